@@ -1,0 +1,53 @@
+Partial Class FrmFechamento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Txt_cliente_cartao As System.Windows.Forms.TextBox
+    Friend WithEvents Txt_cartao_cliente As System.Windows.Forms.TextBox
+    Friend WithEvents Dgv_fechamento As System.Windows.Forms.DataGridView
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtCount As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Btn_atualizar As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents FechaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BloquearToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel_documento As System.Windows.Forms.Panel
+    Friend WithEvents Lbb_Numero_Cartao As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents PanelListado As System.Windows.Forms.Panel
+    Friend WithEvents Panel_titulo As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_Tititulo As System.Windows.Forms.Label
+    Friend WithEvents PictureBox14 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Txt_desc As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents fr_tot_ger_4 As System.Windows.Forms.TextBox
+    Friend WithEvents CbxPagoFech As System.Windows.Forms.ComboBox
+    Friend WithEvents fr_dinheiro_4 As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents fr_troco As System.Windows.Forms.TextBox
+    Friend WithEvents btn_fechar As System.Windows.Forms.Button
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents lbl_troco As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents fr_devolvidas_6 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_tipo_despesa As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox12 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents Btn_Imprimir As System.Windows.Forms.Button
+    Friend WithEvents PrintVendasBar As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintTorneio As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintFichas As System.Drawing.Printing.PrintDocument
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents Btn_incluir_torneio As System.Windows.Forms.Button
+    Friend WithEvents Btn_Cliente As System.Windows.Forms.Button
+    Friend WithEvents Btn_Bar As System.Windows.Forms.Button
+    Friend WithEvents Btn_Vincular_cartao As System.Windows.Forms.Button
+End Class

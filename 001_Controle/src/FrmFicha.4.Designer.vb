@@ -1,0 +1,55 @@
+Partial Class FrmFicha
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Btn_Produtos As Button
+    Friend WithEvents Btn_Cliente As Button
+    Friend WithEvents Btn_incluir_torneio As Button
+    Friend WithEvents Btn_Vincular_cartao As Button
+    Friend WithEvents Btn_Bar As Button
+    Friend WithEvents Btn_Cartaoes_abertos As Button
+    Friend WithEvents PictureBox17 As PictureBox
+    Friend WithEvents Lbl_Tititulo As Label
+    Friend WithEvents Panel_titulo As Panel
+    Friend WithEvents Timer4 As Timer
+    Friend WithEvents fr_pago_6 As TextBox
+    Friend WithEvents Btn_limpa_cartao As Button
+    Friend WithEvents Panel33 As Panel
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Panel34 As Panel
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents TxtValorCartaoCobrado As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents PanelLimiteCredito As Panel
+    Friend WithEvents TxtLimiteCred As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Panel35 As Panel
+    Friend WithEvents TxtCaixa As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Panel37 As Panel
+    Friend WithEvents TxtJackPote As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Panel38 As Panel
+    Friend WithEvents TxtBar As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Panel5129 As Panel
+    Friend WithEvents Panel39 As Panel
+    Friend WithEvents TxtBonus As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents BTN_FICHALHO As Button
+    Friend WithEvents BtnObservacao As Button
+    Friend WithEvents ChkNaoPodeSair As CheckBox
+    Friend WithEvents BtnCaixaGeral As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents ChkNaoPodeEntrar As CheckBox
+    Friend WithEvents Btn_RJ As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents tx_saldo As TextBox
+    Friend WithEvents tx_usado As TextBox
+    Friend WithEvents tx_limite As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents chk_divida As CheckBox
+    Friend WithEvents DataGridView8 As DataGridView
+    Friend WithEvents chk_imprimir As CheckBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class FrmIncluirTorneio
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Btn_Produtos As System.Windows.Forms.Button
+    Friend WithEvents Btn_Cliente As System.Windows.Forms.Button
+    Friend WithEvents Btn_Vincular_cartao As System.Windows.Forms.Button
+    Friend WithEvents Btn_Bar As System.Windows.Forms.Button
+    Friend WithEvents Btn_Cartaoes_abertos As System.Windows.Forms.Button
+    Friend WithEvents PicLogo_evento As System.Windows.Forms.PictureBox
+    Friend WithEvents Btn_Fichas As System.Windows.Forms.Button
+    Friend WithEvents Btn_Relatorios As System.Windows.Forms.Button
+    Friend WithEvents Txt_Valor_da_entarad_ranking As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Codigo As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Deletar As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents Btn_deletar_todos As System.Windows.Forms.Button
+    Friend WithEvents Panel21 As System.Windows.Forms.Panel
+    Friend WithEvents dgv_torneio_ranking As System.Windows.Forms.DataGridView
+    Friend WithEvents Ranking As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DgvBtn_Deletar As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents chkRebyProgresSemDealer As System.Windows.Forms.CheckBox
+    Friend WithEvents txtRebuyDuploProgresFichas As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Btn_Tutorial As System.Windows.Forms.Button
+    Friend WithEvents Panel27 As System.Windows.Forms.Panel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents BtnProcurar_Logo_evento As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label22 As Label
+    Friend WithEvents Panel28 As Panel
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Txt_qtd_jog_por_mesa As TextBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Txt_quantidade_mesas As TextBox
+    Friend WithEvents Label24 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents ChkSorteioAutomatico As CheckBox
+    Friend WithEvents ChkSorteioReentrada As CheckBox
+    Friend WithEvents Panel32 As Panel
+    Friend WithEvents Label27 As Label
+    Friend WithEvents TxtMesaATE As TextBox
+    Friend WithEvents Label30 As Label
+    Friend WithEvents TxtMesaDE As TextBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents PnlJackPoDinheiro As Panel
+    Friend WithEvents LblFinalBonusAtenivel As Label
+    Friend WithEvents Label31 As Label
+    Friend WithEvents MskFinalBonusAtenivel As TextBox
+    Friend WithEvents Msk_qtd_reentrada As TextBox
+    Friend WithEvents PnlPerDealer As Panel
+    Friend WithEvents Txt_perceDealer As TextBox
+    Friend WithEvents Label32 As Label
+End Class

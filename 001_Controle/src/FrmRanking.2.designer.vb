@@ -1,0 +1,49 @@
+Partial Class FrmRanking
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txt_nome_ranking As System.Windows.Forms.TextBox
+    Friend WithEvents txt_id_ranking As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents BtnNovo As System.Windows.Forms.Button
+    Friend WithEvents Btn_confirmar As System.Windows.Forms.Button
+    Friend WithEvents Btn_deletar As System.Windows.Forms.Button
+    Friend WithEvents dgv_ranking As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_Count_ranking As System.Windows.Forms.Label
+    Friend WithEvents lbl_Count_tr_rk As System.Windows.Forms.Label
+    Friend WithEvents Dgv_torneio_ranking As System.Windows.Forms.DataGridView
+    Friend WithEvents Dgv_FMJ As System.Windows.Forms.DataGridView
+    Friend WithEvents Dgv_FMP As System.Windows.Forms.DataGridView
+    Friend WithEvents txt_perc_col1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_col2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txt_perc_max As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Pontos_pres As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents ChkB_Factores_Manualmente As System.Windows.Forms.CheckBox
+    Friend WithEvents Dgv_Clm1 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents DgvBtn_Deletar As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents fmp1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents fmp_2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents fmp_p As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents id_fjpj As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Dgv_FMP_eliminar As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents Btn_atualizar As System.Windows.Forms.Button
+    Friend WithEvents lblCOunt_DGV_FMJ As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+End Class

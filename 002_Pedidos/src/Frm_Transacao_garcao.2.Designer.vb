@@ -1,0 +1,57 @@
+Partial Class Frm_Transacao_garcao
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel_Cliente As System.Windows.Forms.Panel
+    Friend WithEvents Panel_Nome_Cliente As System.Windows.Forms.Panel
+    Friend WithEvents Cbo_Nome_Cliente As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel_Cartão As System.Windows.Forms.Panel
+    Friend WithEvents Txt_Cartão As System.Windows.Forms.TextBox
+    Friend WithEvents Lbl_Cartão As System.Windows.Forms.Label
+    Friend WithEvents Lbl_encabe_pedido_anter As System.Windows.Forms.Label
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel_Materials As System.Windows.Forms.Panel
+    Friend WithEvents Panel_Subgrupos As System.Windows.Forms.Panel
+    Friend WithEvents Lbl_grupos As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Lbl_pedido_novo As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents BtnDesconectar As System.Windows.Forms.Button
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Btn_Salvar_novo_pedido As System.Windows.Forms.Button
+    Friend WithEvents Btn_deletar_no_pedido As System.Windows.Forms.Button
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Txt_Qtd_material As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents Txt_Venda_material As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Btn_confirma_material As System.Windows.Forms.Button
+    Friend WithEvents Dgvmovimento As System.Windows.Forms.DataGridView
+    Friend WithEvents DgvPedidosAnteriores As System.Windows.Forms.DataGridView
+    Friend WithEvents Dgv_Novo_pedidos As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip_deletar_Novo_pedio_itens As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DeletarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Btn_limpa_cartao As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuStrip_deletar_Anterio_pedido As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+End Class

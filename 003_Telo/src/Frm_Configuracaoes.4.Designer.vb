@@ -1,0 +1,50 @@
+Partial Class Frm_Configuracaoes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Dgv_Niveis As System.Windows.Forms.DataGridView
+    Friend WithEvents Txt_Entradas As System.Windows.Forms.TextBox
+    Protected WithEvents Cbo_torneios As System.Windows.Forms.ComboBox
+    Friend WithEvents Btn_guardar As System.Windows.Forms.Button
+    Friend WithEvents Lbl_encabe_entradas As System.Windows.Forms.Label
+    Friend WithEvents txt_Segundos As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Txt_SBlind As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Bblind As System.Windows.Forms.TextBox
+    Friend WithEvents txt_niv_id As System.Windows.Forms.TextBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Btn_Play As System.Windows.Forms.Button
+    Friend WithEvents Btn_pausa As System.Windows.Forms.Button
+    Friend WithEvents Btn_prox_nivel As System.Windows.Forms.Button
+    Friend WithEvents Btn_Ant_nivel As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Txt_SBlind_prox_nível As System.Windows.Forms.TextBox
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents Lbl_Anim_pausa As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Anim_pausa2 As System.Windows.Forms.Label
+    Friend WithEvents Txt_BBlind_prox_nível As System.Windows.Forms.TextBox
+    Friend WithEvents Btn_limpa_fonte As System.Windows.Forms.Button
+    Friend WithEvents Btn_Sons As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents Lbl_my_pub As System.Windows.Forms.Label
+    Friend WithEvents Btn_Texto_pub As System.Windows.Forms.Button
+    Friend WithEvents Btn_imagen_pub As System.Windows.Forms.Button
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents fr_ficha_10 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents fr_end_logo_10 As System.Windows.Forms.TextBox
+    Friend WithEvents fr_ficha_12 As System.Windows.Forms.ComboBox
+    Friend WithEvents fr_end_logo_12 As System.Windows.Forms.TextBox
+    Friend WithEvents fr_ficha_11 As System.Windows.Forms.ComboBox
+    Friend WithEvents fr_end_logo_11 As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Btn_proc_Logo_ficha1 As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,55 @@
+Partial Class Frm_Configuracaoes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents UltimaColocaçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPage_Lista_de_colocacao As System.Windows.Forms.TabPage
+    Friend WithEvents DataGridView_Lista_de_colocacoes As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuStrip_Cancelar_colocacao As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ZeraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZeraTudoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemZera_mesa_e_posicao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_zerar_tudo_mesas_e_posicoes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Btn_atualizar As System.Windows.Forms.Button
+    Friend WithEvents Btn_Ver_no_telao As System.Windows.Forms.Button
+    Public WithEvents Cbo_manual As System.Windows.Forms.ComboBox
+    Friend WithEvents Btn_Duplicar As System.Windows.Forms.Button
+    Friend WithEvents PanelFotosPub As System.Windows.Forms.Panel
+    Friend WithEvents PicBoxPub9 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub8 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub7 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicBoxPub1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Chk_Modificar_manualmente As System.Windows.Forms.CheckBox
+    Friend WithEvents DgvPremio As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel37 As System.Windows.Forms.Panel
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuPremio As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel38 As System.Windows.Forms.Panel
+    Friend WithEvents BtnSorteioMesaFinal As System.Windows.Forms.Button
+    Friend WithEvents btnFontePremio As System.Windows.Forms.Button
+    Friend WithEvents btLimparFontePremio As System.Windows.Forms.Button
+    Friend WithEvents btn_CorFontePremio As System.Windows.Forms.Button
+    Friend WithEvents Panel39 As System.Windows.Forms.Panel
+    Friend WithEvents btnFechaMesa As System.Windows.Forms.Button
+    Friend WithEvents Panel40 As System.Windows.Forms.Panel
+    Friend WithEvents LimpaParametros As System.Windows.Forms.Button
+    Friend WithEvents txtNiveisParametroBB As System.Windows.Forms.TextBox
+    Friend WithEvents txtNiveisParametroSB As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents RdbNiveisMultipli As System.Windows.Forms.RadioButton
+    Friend WithEvents RdbNiveisSoma As System.Windows.Forms.RadioButton
+    Friend WithEvents txtNiveisParametroAnte As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents chKFixarPremios As System.Windows.Forms.CheckBox
+    Friend WithEvents Btn_Tutorial As System.Windows.Forms.Button
+    Friend WithEvents Clpre_colocacao As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Clpre_valor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ClmTxtTexo As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class
