@@ -44,7 +44,7 @@ Module MetodoTravaSiste
     Public Sub AutentificacaoValidacao()
         Frm_espera.Show()
         Frm_espera.Refresh()
-        Frm_Logim_garcom.LblValidacaoLicenca.Text = Nothing
+        FormTrava.LblValidacaoLicenca.Text = Nothing
         If ConectarLocal = False Then MysqlLocalConexao()
         If ConectarFTP = False Then FTPConexõesMysql()
         LerInfEmpLocal()
@@ -412,7 +412,7 @@ Module MetodoTravaSiste
             '##################################################
             '########## LER DATA TRAVA ########################
             Try
-                Frm_Logim_garcom.LblValidacaoLicenca.Text = "Licença até : " & Convert.ToDateTime(DataTrava_Verif)
+                FormTrava.LblValidacaoLicenca.Text = "Licença até : " & Convert.ToDateTime(DataTrava_Verif)
             Catch err As Exception
                 TravaControles()
                 CodigoExisteNuvem = 1
@@ -420,7 +420,7 @@ Module MetodoTravaSiste
                 Exit Sub
 
             End Try
-            Frm_Logim_garcom.LblValidacaoLicenca.Refresh()
+            FormTrava.LblValidacaoLicenca.Refresh()
             DiaTrava_verif = Format(Convert.ToDateTime(DataTrava_Verif), "dd")
             MesTrava_Verif = Format(Convert.ToDateTime(DataTrava_Verif), "MM")
             AnoTrava_verif = Format(Convert.ToDateTime(DataTrava_Verif), "yyyy")
@@ -545,7 +545,7 @@ Module MetodoTravaSiste
 
 
         Try
-            Frm_Logim_garcom.LblValidacaoLicenca.Text = "Licença até : " & Convert.ToDateTime(DataTrava_Verif)
+            FormTrava.LblValidacaoLicenca.Text = "Licença até : " & Convert.ToDateTime(DataTrava_Verif)
         Catch err As Exception
             TravaControles()
             CodigoExisteNuvem = 1
@@ -572,7 +572,7 @@ Module MetodoTravaSiste
 
     Public Sub TravaControles()
 
-        Frm_Logim_garcom.PanelBloqueio.Visible = True
+        FormTrava.PanelBloqueio.Visible = True
         eUlAcString = Nothing
         If ConectarLocal = True Then
             LerEmp()

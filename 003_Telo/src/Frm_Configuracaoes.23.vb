@@ -7,11 +7,6 @@ Partial Public Class Frm_Configuracaoes
 
     ' COM MULTI MONITOR ############ INICIO ##############################
     ' variables for multiple monitor support  
-    Private Const SWP_SHOWWINDOW = &H40
-    Private Declare Function SetWindowPos Lib "user32" _
-         (ByVal hwnd As Int32, ByVal hWndInsertAfter As Int32, _
-         ByVal x As Int32, ByVal y As Int32, ByVal cx As Int32, _
-         ByVal cy As Int32, ByVal wFlags As Int32) As Int32
     ' COM MULTI MONITOR ############ FIM ##############################
 
 

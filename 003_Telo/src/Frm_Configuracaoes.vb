@@ -149,8 +149,6 @@ Partial Public Class Frm_Configuracaoes
     ''' These are the standard Win32 flag values for SetWindowPos. With SWP_HIDEWINDOW the window is
     ''' hidden, and with SWP_SHOWWINDOW it is shown again.
     ''' </summary>
-    Private Const SWP_HIDEWINDOW = &H80
-    Private Const SWP_SHOWWINDOW = &H40
     ''' <summary>
     ''' Holds the handle from FindWindow. A value of 0 means no window was found, and it must not be
     ''' passed on to SetWindowPos as a real window.

@@ -9,8 +9,6 @@ Imports System.Threading
 Partial Public Class Frm_Telao
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
-    Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
 
 #Region "Função Iniciar"
     Public Sub Frm_telao_Load(ByVal sender As System.Object, ByVal e As EventArgs) Handles MyBase.Load

@@ -1,0 +1,88 @@
+Imports System.IO
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' What every test needs before it opens a program's forms: its own database, made afresh from
+''' db/schema.sql on the local MariaDB, and a mysql.ini in the working folder naming it, as the
+''' README's setup writes one for the programs. Tests begin where the login leaves off: behind the
+''' licence check, which nothing passes.
+''' </summary>
+Public Module Ambiente
+    Public ReadOnly Servidor As String = If(Environment.GetEnvironmentVariable("POKER_DB_HOST"), "127.0.0.1")
+    Public ReadOnly Usuario As String = If(Environment.GetEnvironmentVariable("POKER_DB_USER"), "poker")
+    Public ReadOnly Senha As String = If(Environment.GetEnvironmentVariable("POKER_DB_PASS"), "poker")
+    Private preparado As String
+
+    ''' <summary>Drops and creates database <paramref name="banco"/> from the schema, writes mysql.ini, once per run.</summary>
+    Public Sub Preparar(banco As String)
+        If preparado = banco Then Exit Sub
+        Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
+        Using con As New MySqlConnection($"Server={Servidor};Port=3306;Uid={Usuario};Pwd={Senha};Character Set=utf8;Allow User Variables=True")
+            con.Open()
+            Executar(con, $"DROP DATABASE IF EXISTS `{banco}`; CREATE DATABASE `{banco}` CHARACTER SET utf8; USE `{banco}`;")
+            Dim script As New MySqlScript(con, File.ReadAllText(Path.Combine(RaizDoProjeto(), "db", "schema.sql")))
+            script.Execute()
+        End Using
+        File.WriteAllLines("mysql.ini", {"SERVIDOR=" & Servidor, "USUARIO=" & Usuario, "SENHA=" & Senha,
+                                         "MYCAMINHO=" & banco, "URL=www.google.com", "URL=www.google.com"})
+        preparado = banco
+    End Sub
+
+    ''' <summary>Runs SQL on the test database (to arrange rows or read results).</summary>
+    Public Function Sql(banco As String, texto As String) As DataTable
+        Using con As New MySqlConnection($"Server={Servidor};Port=3306;Uid={Usuario};Pwd={Senha};Database={banco};Character Set=utf8;Convert Zero Datetime=True")
+            con.Open()
+            Dim tabela As New DataTable
+            Using adaptador As New MySqlDataAdapter(texto, con)
+                adaptador.Fill(tabela)
+            End Using
+            Return tabela
+        End Using
+    End Function
+
+    Private Sub Executar(con As MySqlConnection, texto As String)
+        Using cmd As New MySqlCommand(texto, con)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Public Function RaizDoProjeto() As String
+        Dim pasta As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While pasta IsNot Nothing AndAlso Not File.Exists(Path.Combine(pasta.FullName, "Suite.slnx"))
+            pasta = pasta.Parent
+        End While
+        Return pasta.FullName
+    End Function
+
+    ''' <summary>
+    ''' Answers the modal dialogs (MsgBox, MessageBox, InputBox, ShowDialog) that the code opens while
+    ''' <paramref name="acao"/> runs: each is closed with <paramref name="resposta"/> and its text is kept.
+    ''' </summary>
+    Public Function ResponderDialogos(acao As Action, Optional resposta As DialogResult = DialogResult.OK) As List(Of String)
+        Dim vistos As New List(Of String)
+        Using relogio As New Timer With {.Interval = 100}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If f.Modal Then
+                            vistos.Add(f.Text & ": " & String.Join(" | ", TextosDe(f)))
+                            f.DialogResult = resposta
+                        End If
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+            relogio.Stop()
+        End Using
+        Return vistos
+    End Function
+
+    Private Function TextosDe(c As Control) As IEnumerable(Of String)
+        Dim textos As New List(Of String)
+        For Each filho As Control In c.Controls
+            If filho.Text <> "" Then textos.Add(filho.Text)
+            textos.AddRange(TextosDe(filho))
+        Next
+        Return textos
+    End Function
+End Module
