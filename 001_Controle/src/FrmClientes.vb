@@ -98,27 +98,7 @@ Partial Public Class FrmClientes
     Friend WithEvents Button1 As Button
     Friend WithEvents dgvDados As DataGridView
 
-    ''' <summary>
-    ''' One As clause at the end of a comma list applies to every name in it, so all of these fields
-    ''' are String.
-    ''' </summary>
-    Dim nome As String
-    Dim apelido As String
-    Dim cidade As String
-    Dim endereco As String
-    Dim numero As String
-    Dim bairro As String
-    Dim complemento As String
-    Dim email_cli As String
-    Dim telefone As String
-    Dim cep As String
-    Dim uf As String
-    ''' <summary>
-    ''' All eight are String, so any date arithmetic needs an explicit parse first.
-    ''' </summary>
-    Dim datanasc, datanasc_dia, datanasc_mes, datanasc_ano As String
-    Dim datanasc1, datanasc_dia1, datanasc_mes1, datanasc_ano1 As String
-    Dim Filtro, Patota As String
+    Dim Patota As String
     Dim Adaptor As MySqlDataAdapter
     Dim Comando As MySqlCommand
     Dim LerCidade As MySqlDataReader

@@ -119,7 +119,6 @@ Partial Public Class FrmFechamento
 
 #Region " BUSCAR DIVIDAS NA TABELA MOVIMENTOS "
     Private Const SWP_SHOWWINDOW As Integer = &H40
-    Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 
     ''' <summary>
     ''' Rebuilds the debt grid for the current cash session: one row per customer and expense type,

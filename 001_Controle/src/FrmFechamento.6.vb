@@ -2,7 +2,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmFechamento
     Inherits System.Windows.Forms.Form
 
-    Private Const SWP_SHOWWINDOW As Integer = 64
 
     ''' <summary>
     ''' Writes one movimento row that closes the selected tab for the current client and register,

@@ -17,23 +17,12 @@ Partial Public Class FrmFicha
     Private id As Integer
     Private total As Decimal
 
-    Private wnr_rebuy As Integer
-    Private nr_rebuy As Integer
-    Private nr_rebuy_1 As Integer
-    Private nr_rebuy_2 As Integer 'para o controle do rebuy
 
-    Private cliente_ant As String
 
-    Private msg_pri As Integer 'controla a mensagem quando troca a ficha
 
     'para rebuy
-    Private tr_entrada, tr_addon As Integer
 
-    Private rebuy_fichas, rebuy_valor As Integer
 
-    Private fichas_rebuy_10 As Integer 'acrescentando para colocar com 10 fichas
-    Private valor_rebuy_10 As Decimal
-    Private dinheiro_fichas As Integer
 
     Private mo_status As String
 

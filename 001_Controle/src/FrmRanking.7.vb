@@ -7,7 +7,6 @@ Partial Public Class FrmRanking
     Inherits System.Windows.Forms.Form
 
 #Region "Process para exibir barra de tarefas"
-    Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
     '
 #End Region
 

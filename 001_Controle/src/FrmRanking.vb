@@ -107,39 +107,6 @@ Partial Public Class FrmRanking
     ''' A single field, so this form can hold a reference to only one transaction at a time.
     ''' </summary>
     Dim thisTransaction As MySqlTransaction
-    Dim p2 As Integer
-    Dim p3 As Integer
-    Dim p4 As Integer
-    Dim p5 As Integer
-    Dim p6 As Integer
-    Dim p7 As Integer
-    Dim p8 As Integer
-    Dim p9 As Integer
-    Dim load_tor As Integer
-    Dim LDMFormula As Boolean
-    Dim nome_ranking As String
-    Dim fmj2 As Decimal
-    Dim fmjp As Decimal
-    Dim fmj1_p As Decimal
-    Dim fmj2_p As Decimal
-    Dim fmjp_p As Decimal
-    Dim fmp2 As Decimal
-    Dim fmpp As Decimal
-    Dim fmp1_p As Decimal
-    Dim fmp2_p As Decimal
-    Dim fmp_pp As Decimal
-    Dim pontos_pre As Decimal
-    Dim fact_manu As Integer
-    Dim rk_geral As Integer
-    Dim fim As Integer
-    Dim coluna_alterar As Integer
-    ''' <summary>
-    ''' Arrays declared without a size stay Nothing until assigned. Indexing one before that throws
-    ''' NullReferenceException.
-    ''' </summary>
-    Dim Coluna_torneio() As String
-    Dim Manu As Integer
-    Dim torneio As String
     Dim cmd As MySqlCommand
     ''' <summary>
     ''' A MySqlConnection allows only one open data reader at a time. READER and DR must not be open
@@ -148,17 +115,8 @@ Partial Public Class FrmRanking
     Dim READER As MySqlDataReader
     Dim DR As MySqlDataReader
     Dim id2() As String
-    Dim id As Integer
     Dim id_tr As String
-    Dim leer As String
     Dim novo_nome1 As String
-    Dim prim As Integer
-    Dim fmjATE As Decimal
-    Dim fmjponto As Decimal
-    Dim fmpATE As String
-    Dim fmpponto As String
-    Dim column As Integer
-    Dim ToPerc As String
 
     ''' <summary>
     ''' Win32 flag values for the wFlags argument of SetWindowPos. They can be combined with Or.
@@ -171,9 +129,6 @@ Partial Public Class FrmRanking
     ''' </summary>
     Private TaskBarHwnd As Integer
 
-    Dim Ranking_geral_nome As String
-    Dim ranking_importacao_id As Integer
-    Dim Duplicar As Boolean
 
     ''' <summary>
     ''' Win32 SetWindowPos. wFlags takes the SWP_ constants above, and a zero return means the call

@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class FrmRelatorios
     Inherits System.Windows.Forms.Form
 
-    Private Sub ConsumoJogador()
+    Private Sub ConsumoJogador_5140()
         Dim cmmd As MySqlCommand = connection1.CreateCommand
         Dim Leitor As MySqlDataReader = Nothing
         Dim jogador As String
@@ -310,7 +310,7 @@ Partial Public Class FrmRelatorios
         End Try
     End Sub
 
-    Private Sub RelatoriosDividasJogadores()
+    Private Sub RelatoriosDividasJogadores_5140()
         Dim idcliente As String
 
         DataGridView12.DataSource = Nothing
@@ -455,7 +455,7 @@ group by cl_cpf,mo_cartao,mo_status,mo_cx_id"
             Else
                 Sql = Sql & " order by Cliente,mo_id,mo_ma_status "
             End If
-            SaldoJog()
+            SaldoJog_5140()
 
         End If
     End Sub

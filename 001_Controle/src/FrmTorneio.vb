@@ -175,7 +175,6 @@ Partial Public Class FrmTorneio
     Dim TorAnt As String
 
 
-    Dim data_vencido As String
 
 
 

@@ -112,7 +112,6 @@ Partial Public Class FrmVendasBar
     ''' matches the "FindWindowA" alias, which must stay the A entry point unless the Declare
     ''' changes with it.
     ''' </summary>
-    Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
     Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
 
 End Class

@@ -5,7 +5,6 @@ Partial Public Class FrmVincularCartao
 
     Const SWP_SHOWWINDOW As Integer = &H40
 
-    Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 
     Private Sub FrmVincularCartao_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         FrmMenuPrincipal.VincularCartõesToolStripMenuItem.BackColor = Color.Transparent
