@@ -1,6 +1,8 @@
 Imports System.IO
 Imports MySql.Data.MySqlClient
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' What every test needs before it opens a program's forms: its own database, made afresh from
 ''' db/schema.sql on the local MariaDB, and a mysql.ini in the working folder naming it, as the
