@@ -310,6 +310,20 @@ Partial Public Class Frm_Configuracaoes
 
     End Sub
     ''' <summary>
+    ''' Removes the current level row from the grid, like emptying it by hand; the levels are
+    ''' renumbered and the change is kept by Guardar.
+    ''' </summary>
+    Private Sub DeletarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeletarToolStripMenuItem.Click
+        If Dgv_Niveis.ReadOnly = True Then Exit Sub
+        Try
+            Dgv_Niveis.Rows.RemoveAt(Dgv_Niveis.CurrentCell.RowIndex)
+        Catch ex As Exception
+            Exit Sub
+        End Try
+        OrganizaGridEstruturas()
+        Btn_guardar.Enabled = True
+    End Sub
+    ''' <summary>
     ''' The box is hidden only while both level labels read "Pausa". Visibility is checked only when
     ''' this text changes.
     ''' </summary>

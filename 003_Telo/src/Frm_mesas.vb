@@ -419,7 +419,7 @@ Public Class Frm_mesas
             Debug.Write(SetWindowPos(TaskBarHwnd, 0, &H0, &H0, &H0, &H0, SWP_SHOWWINDOW))
             ' Menu item "1" uses screen index 0, and so on up to "4" with index 3. With fewer
             ' monitors, Item throws and the catch maximizes the form where it is.
-            Dim scr As Screen = Screen.AllScreens.Item(0)
+            Dim scr As Screen = Screen.AllScreens(0)
             ' The form is set back to Normal and given a manual position on the chosen screen
             ' before maximizing, so the maximize applies on that monitor.
             Me.StartPosition = FormStartPosition.Manual 'prevent the framework from setting the location again
@@ -441,7 +441,7 @@ Public Class Frm_mesas
             Me.Location = New Point(0, 0)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
             Debug.Write(SetWindowPos(TaskBarHwnd, 0, &H0, &H0, &H0, &H0, SWP_SHOWWINDOW))
-            Dim scr As Screen = Screen.AllScreens.Item(1)
+            Dim scr As Screen = Screen.AllScreens(1)
             Me.StartPosition = FormStartPosition.Manual 'prevent the framework from setting the location again
             Me.Location = scr.Bounds.Location + New Point(0, 0)
             Me.Show()
@@ -463,7 +463,7 @@ Public Class Frm_mesas
             Me.Location = New Point(0, 0)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
             Debug.Write(SetWindowPos(TaskBarHwnd, 0, &H0, &H0, &H0, &H0, SWP_SHOWWINDOW))
-            Dim scr As Screen = Screen.AllScreens.Item(2)
+            Dim scr As Screen = Screen.AllScreens(2)
             Me.StartPosition = FormStartPosition.Manual 'prevent the framework from setting the location again
             Me.Location = scr.Bounds.Location + New Point(0, 0)
             Me.Show()
@@ -484,7 +484,7 @@ Public Class Frm_mesas
             Me.Location = New Point(0, 0)
             Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
             Debug.Write(SetWindowPos(TaskBarHwnd, 0, &H0, &H0, &H0, &H0, SWP_SHOWWINDOW))
-            Dim scr As Screen = Screen.AllScreens.Item(3)
+            Dim scr As Screen = Screen.AllScreens(3)
             Me.StartPosition = FormStartPosition.Manual 'prevent the framework from setting the location again
             Me.Location = scr.Bounds.Location + New Point(0, 0)
             Me.Show()
