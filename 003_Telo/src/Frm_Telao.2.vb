@@ -62,6 +62,7 @@ Partial Public Class Frm_Telao
         If CodigoExisteNuvem = 1 And CodigoExisteLocal = 1 Then
 
             Me.Hide()
+            FrmTelaTrava.Show()
             Exit Sub
         End If
         txt_focus.Focus()
