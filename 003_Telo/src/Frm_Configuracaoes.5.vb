@@ -158,6 +158,7 @@ Partial Public Class Frm_Configuracaoes
 
         Cbo_manual.Text = Nothing
         Cbo_manual.Text = Nothing
+        pri_torneio = 1
 
         If Cbo_manual.Text <> "" Then
             altera = 1

@@ -61,4 +61,43 @@ Friend Module Programa
             Thread.Sleep(10)
         Loop While Now < fim
     End Sub
+
+    ''' <summary>
+    ''' Manual tournament 7, "Noite", of today: two 10-minute levels, a 5-minute break, a level and
+    ''' the end of the day. Extra SQL arranges more rows.
+    ''' </summary>
+    Sub TorneioManual(Optional extra As String = "")
+        Ambiente.Preparar(Banco)
+        Ambiente.Sql(Banco, "DELETE FROM telao_tr_manual; DELETE FROM estrutura; DELETE FROM ultimo_uso; DELETE FROM premiacao; DELETE FROM opcoes_enabilitade;" &
+            "INSERT INTO telao_tr_manual (tm_tr_id, tm_tr_nome, tm_tr_data) VALUES (7, 'Noite', CURDATE());" &
+            "INSERT INTO estrutura (es_torneio_id, es_tipo, es_id, es_nivel, es_ante, es_tempo, es_sblind, es_bblind) VALUES " &
+            "(7,'M',1,'Nivel','0',10,'25','50'),(7,'M',2,'Nivel','5',10,'50','100'),(7,'M',3,'Pausa','0',5,'0','0'),(7,'M',4,'Nivel','10',10,'100','200'),(7,'M',5,'Fim do Dia','0',0,'0','0');" & extra)
+    End Sub
+
+    ''' <summary>Manual mode, then the tournament picked in the list as the user does.</summary>
+    Sub SelecionarManual(id As Integer)
+        Config().Rdb_Manual.Checked = True
+        Dim lista = Config().Cbo_manual
+        lista.SelectedIndex = lista.Items.Cast(Of String).ToList().FindIndex(Function(t) t.EndsWith("-" & id))
+    End Sub
+
+    ''' <summary>A key pressed on the big screen.</summary>
+    Sub Tecla(k As Keys)
+        Dim m = Message.Create(Tela().Handle, &H100, New IntPtr(k), IntPtr.Zero)
+        Tela().PreProcessMessage(m)
+    End Sub
+
+    ''' <summary>Lets the program run until the condition holds (at most 5 s).</summary>
+    Function Ate(condicao As Func(Of Boolean)) As Boolean
+        Dim fim = Now.AddSeconds(5)
+        Do Until condicao() OrElse Now > fim
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+        Return condicao()
+    End Function
+
+    Function Valor(sql As String) As String
+        Return Convert.ToString(Ambiente.Sql(Banco, sql).Rows(0)(0))
+    End Function
 End Module
