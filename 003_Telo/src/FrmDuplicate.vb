@@ -22,8 +22,9 @@ Public Class FrmDuplicate
         Else
             Frm_Configuracaoes.nome_torneio = ""
             Frm_Configuracaoes.nome_torneio = Txt_Nome.Text
-            ' Hides rather than closes, so the form instance is kept.
-            Me.Hide()
+            ' Ends the dialog without closing it, so the form instance is kept (a modal form
+            ' that only hides leaves the other windows disabled under Mono).
+            Me.DialogResult = DialogResult.OK
         End If
     End Sub
 

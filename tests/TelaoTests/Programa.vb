@@ -74,11 +74,13 @@ Friend Module Programa
             "(7,'M',1,'Nivel','0',10,'25','50'),(7,'M',2,'Nivel','5',10,'50','100'),(7,'M',3,'Pausa','0',5,'0','0'),(7,'M',4,'Nivel','10',10,'100','200'),(7,'M',5,'Fim do Dia','0',0,'0','0');" & extra)
     End Sub
 
-    ''' <summary>Manual mode, then the tournament picked in the list as the user does.</summary>
+    ''' <summary>Manual mode, then the tournament picked in the list and the grid clicked, as the user does.</summary>
     Sub SelecionarManual(id As Integer)
         Config().Rdb_Manual.Checked = True
         Dim lista = Config().Cbo_manual
+        lista.Focus()
         lista.SelectedIndex = lista.Items.Cast(Of String).ToList().FindIndex(Function(t) t.EndsWith("-" & id))
+        Config().Dgv_Niveis.Focus()
     End Sub
 
     ''' <summary>A key pressed on the big screen.</summary>
@@ -100,4 +102,53 @@ Friend Module Programa
     Function Valor(sql As String) As String
         Return Convert.ToString(Ambiente.Sql(Banco, sql).Rows(0)(0))
     End Function
+
+    ''' <summary>
+    ''' The open register 3 of today with tournament 50, "Sexta" (10% rake on entries): three entries
+    ''' of 100 with 10.000 chips (cards 1 to 3) and a rebuy of 50 with 5.000; its levels as the
+    ''' manual tournament's.
+    ''' </summary>
+    Sub TorneioSistema(Optional extra As String = "")
+        TorneioManual("DELETE FROM caixa; DELETE FROM torneio; DELETE FROM movimento; DELETE FROM fichas_torneio; DELETE FROM cliente; DELETE FROM relatorio_caixa; DELETE FROM eliminacoes; DELETE FROM mesas_eliminadas;" &
+            "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (3, CURDATE(), 'A');" &
+            "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_rake_entrada) VALUES (50, 'Sexta', NOW(), 10);" &
+            "INSERT INTO estrutura (es_torneio_id, es_tipo, es_id, es_nivel, es_ante, es_tempo, es_sblind, es_bblind) SELECT 50, 'S', es_id, es_nivel, es_ante, es_tempo, es_sblind, es_bblind FROM estrutura WHERE es_torneio_id = 7;" &
+            "INSERT INTO movimento (mo_cx_id, mo_codmat, mo_ma_status, mo_entrada, mo_rebuy, mo_tipo_compra, mo_valor, mo_qtd_fichas, mo_cpf, mo_cartao) VALUES " &
+            "(3,50,'T',1,0,'Entrada',100,10000,'111',1),(3,50,'T',1,0,'Entrada',100,10000,'222',2),(3,50,'T',1,0,'Entrada',100,10000,'333',3),(3,50,'T',0,1,'Rebuy',50,5000,'111',1);" & extra)
+    End Sub
+
+    ''' <summary>System mode, then the tournament picked in the list of the open register.</summary>
+    Sub SelecionarSistema()
+        Config().Rdb_torneios.Checked = True
+        Torneios().SelectedIndex = 0
+    End Sub
+
+    Function Torneios() As ComboBox
+        Return CType(Config().Controls.Find("Cbo_torneios", True)(0), ComboBox)
+    End Function
+
+    ''' <summary>Types a value into a grid cell as the user does (edit, then leave the cell).</summary>
+    Sub Editar(grade As DataGridView, linha As Integer, coluna As Integer, texto As String)
+        grade.CurrentCell = grade(coluna, linha)
+        grade.BeginEdit(True)
+        grade.EditingControl.Text = texto
+        grade.EndEdit()
+    End Sub
+
+    Function Linhas(sql As String) As String
+        Return String.Join(";", Ambiente.Sql(Banco, sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
+    End Function
+
+    ''' <summary>While acao runs, the form of type T that opens is answered by responder.</summary>
+    Sub ComDialogo(Of T As Form)(acao As Action, responder As Action(Of T))
+        Using relogio As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick,
+                Sub()
+                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                    If f IsNot Nothing Then relogio.Stop() : responder(f)
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+    End Sub
 End Module

@@ -1,0 +1,30 @@
+''' <summary>Where the tournament comes from (the open register's or a manual one) and its totals.</summary>
+Public Class TorneiosTests
+    <Fact>
+    Sub TorneioDoCaixaAbertoTotalizaMovimento()
+        TorneioSistema()
+        Dim tela = Abrir()
+        SelecionarSistema()
+        Assert.Equal("Sexta - 50", Torneios().Text)
+        Assert.Equal("Sexta ", tela.Lbl_Nome_Torneios.Text)
+        Assert.Equal("3-0-0", tela.Lbl_Entradas.Text)
+        Assert.Equal("1-0", tela.Lbl_Rebuy.Text)
+        Assert.Equal("0", tela.Lbl_Addon.Text)
+        Assert.Equal("35.000", tela.Lbl_tot_fichas.Text)
+        Assert.Equal("3", tela.lbl_jog_activo.Text)
+        Assert.Equal("11.667", tela.Lbl_media.Text)
+        Assert.Equal("320,00", tela.lbl_Premio.Text)
+    End Sub
+
+    ''' <summary>A manual tournament's totals are the ones typed for it in telao_tr_manual.</summary>
+    <Fact>
+    Sub TorneioManualMostraTotaisDigitados()
+        TorneioManual("UPDATE telao_tr_manual SET tm_tr_qfichas = 80000, tm_tr_jogadores = 8, tm_tr_qrebuy = 2, tm_tr_premio = 1500 WHERE tm_tr_id = 7")
+        Dim tela = Abrir()
+        SelecionarManual(7)
+        Assert.Equal("80.000", tela.Lbl_tot_fichas.Text)
+        Assert.Equal("8", tela.lbl_jog_activo.Text)
+        Assert.Equal("2", tela.Lbl_Rebuy.Text)
+        Assert.Equal("1.500,00", tela.lbl_Premio.Text)
+    End Sub
+End Class
