@@ -37,7 +37,7 @@ Partial Class Frm_Logim_garcom
         'Label1
         '
         Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Font = New System.Drawing.Font("Impact", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Font = New System.Drawing.Font("Franklin Gothic Demi", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(430, 250)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(150, 34)
@@ -57,7 +57,7 @@ Partial Class Frm_Logim_garcom
         'Label2
         '
         Me.Label2.BackColor = System.Drawing.Color.Transparent
-        Me.Label2.Font = New System.Drawing.Font("Impact", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Font = New System.Drawing.Font("Franklin Gothic Demi", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(430, 310)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(150, 34)
@@ -101,6 +101,7 @@ Partial Class Frm_Logim_garcom
         '
         'LblDataHora
         '
+        Me.LblDataHora.AutoSize = True
         Me.LblDataHora.BackColor = System.Drawing.Color.Transparent
         Me.LblDataHora.Font = New System.Drawing.Font("Franklin Gothic Medium", 12.0!)
         Me.LblDataHora.Location = New System.Drawing.Point(12, 9)

@@ -40,7 +40,7 @@ Public Class Frm_Logim_garcom
         Timer2.Enabled = True
     End Sub
 
-    Private Sub Ler_empresa()
+    Friend Sub Ler_empresa()
         Dim cmd As MySqlCommand = connection.CreateCommand
         Dim Leitor As MySqlDataReader = Nothing
         connection.Close()
@@ -133,7 +133,12 @@ Public Class Frm_Logim_garcom
         Frm_Transacao_garcao.CboGarcom.Text = fc_apelido & " - " & fc_id
         Frm_Transacao_garcao.mo_numero_garcom = fc_id
         Me.Hide()
-        Frm_Transacao_garcao.Show()
+        Try
+            Frm_Transacao_garcao.Show()
+        Catch ex As ObjectDisposedException
+            ' With no product groups the terminal closes itself while loading and shows this form
+            ' again (SemGrupos); Mono then fails to show the closed form.
+        End Try
     End Sub
 
     ''' <summary>

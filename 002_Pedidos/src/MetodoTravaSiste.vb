@@ -234,7 +234,7 @@ Module MetodoTravaSiste
             Try
                 Dim file As System.IO.StreamReader = Nothing
                 Dim Arquivo As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
-                Arquivo = Arquivo & "\ServDef.ini"
+                Arquivo = Arquivo & "\EcPC.ini"
                 file = System.IO.File.OpenText(Arquivo)
                 CPUCompudator = file.ReadLine
                 CodigoEmp = file.ReadLine

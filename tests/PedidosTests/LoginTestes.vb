@@ -1,0 +1,48 @@
+Imports Pedidos
+
+Public Class LoginTestes
+    Public Sub New()
+        Uteis.Preparar()
+    End Sub
+
+    <Fact>
+    Public Sub Garcom_entra_com_a_senha_certa_e_a_errada_e_recusada()
+        Dim antes = Terminal.mo_numero_garcom
+        Dim avisos = Entrar("Ana-Maria", "1234")
+        Assert.Contains(avisos, Function(a) a.Contains("Erro de garçom ou senha"))
+        Assert.Equal(antes, Terminal.mo_numero_garcom)
+
+        Assert.Empty(Entrar("Zeca", "1234"))
+        Assert.True(Terminal.Visible)
+        Assert.Equal(1, Terminal.mo_numero_garcom)
+        Assert.Equal("Zeca - 1", Terminal.CboGarcom.Text)
+        Assert.StartsWith("GARCOM: Zeca", IO.File.ReadAllText("LogGarcom.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub Desconectar_volta_ao_login_com_o_ultimo_garcom()
+        Entrar("Zeca", "1234")
+        Login.CboGarcons.Text = ""
+        Responder(Sub() Clicar(Terminal.BtnDesconectar))
+        Assert.False(Terminal.Visible)
+        Assert.True(Login.Visible)
+        Assert.Equal("Zeca", Login.CboGarcons.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Sem_grupos_o_terminal_avisa_e_volta_ao_login()
+        Pedidos.My.MyProject.Forms.Frm_Transacao_garcao = Nothing
+        Ambiente.Sql(Banco, "DELETE FROM grupo_produtos")
+        Try
+            Dim avisos = Entrar("Zeca", "1234")
+            Assert.Contains(avisos, Function(a) a.Contains("Nenhum grupo cadastrado"))
+            Assert.True(Login.SemGrupos)
+            Assert.True(Login.Visible)
+        Finally
+            PorGrupos()
+        End Try
+        Assert.Empty(Entrar("Zeca", "1234"))
+        Assert.False(Login.SemGrupos)
+        Assert.Equal(2, Terminal.Lbl_grupos.Controls.Count)
+    End Sub
+End Class
