@@ -323,9 +323,10 @@ Public Class FrmImprimir
             e.Graphics.DrawString(mensagem, fonteCabecalho, Brushes.Black, e.MarginBounds.X + 0.5 * (LeftDistance - tamanhoString.Width), Cabecalho)
             Cabecalho = Cabecalho + 30
             Dim test As String = Frm_Transacao_garcao.Cbo_Nome_Cliente.Text
-            ' The client text must contain "-", or index 1 throws and the page is not drawn.
+            ' The client text is "nickname-name - card", or "name - card" without a nickname: the
+            ' card part is dropped before the name is taken, so it is never printed as the name.
             Dim numero_Cliente As String = CStr(Split(test, "-")(0))
-            Dim nome_Cliente As String = CStr(Split(test, "-")(1))
+            Dim nome_Cliente As String = CStr(Split(Split(test, " - ")(0) & "-", "-")(1))
 
             fonteCabecalho = New Font("Arial", 12, FontStyle.Bold)
             mensagem = "CLIENTE"

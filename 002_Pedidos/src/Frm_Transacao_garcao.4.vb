@@ -52,7 +52,7 @@ Partial Public Class Frm_Transacao_garcao
         ' These names must match the aliases in the query above; renaming an alias makes this line
         ' throw.
         DgvPedidosAnteriores.Columns("Codigo").Visible = False
-        DgvPedidosAnteriores.Columns("id").Visible = False
+        DgvPedidosAnteriores.Columns("Id").Visible = False
         command.Dispose()
         command = Nothing
         id = 0

@@ -274,7 +274,7 @@ Partial Public Class Frm_Transacao_garcao
 
     Private Sub CboGarcom_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CboGarcom.SelectedIndexChanged
 
-        mo_numero_garcom = Split(CboGarcom.Text, "-")(1)
+        mo_numero_garcom = Split(CboGarcom.Text, "-").Last()
         Buscar_caixa()
         Busca_vendas_abertas()
         FrmImprimir.BuscarImpresoras()
@@ -289,7 +289,7 @@ Partial Public Class Frm_Transacao_garcao
         Try
             Select Case e.Button
                 Case Windows.Forms.MouseButtons.Right
-                    id = CStr(DgvPedidosAnteriores.Rows(e.RowIndex).Cells("id").Value)
+                    id = CStr(DgvPedidosAnteriores.Rows(e.RowIndex).Cells("Id").Value)
                     If e.RowIndex < 0 Or e.ColumnIndex < 0 Then
                         'e.RowIndex < 0 evita que MouseClic seja clicado quando o mouse esteja acima de um outro obejto como Cabeçalho 
                         'e.ColumnIndex < 0 evita que MouseClic seja clicado quando  o mouse esteja acima de um outro obejto como Cabeçalho 

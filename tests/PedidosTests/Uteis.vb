@@ -21,8 +21,8 @@ Public Module Uteis
         Ambiente.Sql(Banco, "INSERT INTO empresas (codigo, e_nome) VALUES (1, 'Clube Teste');
             INSERT INTO func_garcom (fc_id, fc_apelido, fc_senha) VALUES (1, 'Zeca', '1234'), (2, 'Ana-Maria', '55');
             INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (1, CURDATE(), 'A');
-            INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) VALUES ('111', 'Pedro Alves', 'Pedrão'), ('222', 'Maria Souza', '');
-            INSERT INTO cartao (ca_numero, ca_cx_id, ca_cpf) VALUES (7, 1, '111'), (8, 1, '222');
+            INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) VALUES ('111', 'Pedro Alves', 'Pedrão'), ('222', 'Maria Souza', ''), ('333', 'Carla Dias', 'Carlinha');
+            INSERT INTO cartao (ca_numero, ca_cx_id, ca_cpf) VALUES (7, 1, '111'), (8, 1, '222'), (9, 1, '333'), (10, 1, '333'), (11, 1, '111');
             INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (1, 'Bar', 'PDF');
             INSERT INTO subgrupo_produtos (sgp_codigo, spg_gp_codigo, spg_nome) VALUES (1, 1, 'Cervejas'), (2, 1, 'Refrigerantes');
             INSERT INTO material (ma_codmat, ma_nome, ma_grupo, ma_subgrupo, ma_venda) VALUES (1, 'Chopp', 1, 1, 8.50), (2, 'Coca-Cola', 1, 2, 6.00), (3, 'X-Burger', 2, 0, 22.00);")
@@ -91,6 +91,11 @@ Public Module Uteis
         Disparar(c, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
     End Sub
 
+    ''' <summary>The grid's rows as text, cells joined by "|".</summary>
+    Public Function Linhas(g As DataGridView) As List(Of String)
+        Return g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))).ToList()
+    End Function
+
     Public Sub Disparar(alvo As Object, metodo As String, args As EventArgs)
         alvo.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(alvo, {args})
     End Sub
@@ -124,14 +129,16 @@ Public Module Uteis
         Clicar(teclado.Controls.Find("Btn_OK", True)(0))
     End Sub
 
-    ''' <summary>The text of the tickets printed to the PDF queue since <paramref name="desde"/>.</summary>
-    Public Function Bilhetes(desde As DateTime) As List(Of String)
-        Dim pasta = If(Environment.GetEnvironmentVariable("POKER_PDF_DIR"), "/tmp/poker-pdf")
+    ''' <summary>Runs <paramref name="acao"/>; returns the text of the tickets it printed to the PDF queue.</summary>
+    Public Function Bilhetes(acao As Action) As List(Of String)
+        Dim pasta As New DirectoryInfo(If(Environment.GetEnvironmentVariable("POKER_PDF_DIR"), "/tmp/poker-pdf"))
+        Dim antes = pasta.GetFiles("*.pdf").Select(Function(f) f.Name).ToList()
+        acao()
         Dim textos As New List(Of String)
         For espera = 1 To 50
             Threading.Thread.Sleep(200)
             textos.Clear()
-            For Each pdf In New DirectoryInfo(pasta).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= desde.AddSeconds(-1))
+            For Each pdf In pasta.GetFiles("*.pdf").Where(Function(f) Not antes.Contains(f.Name))
                 Using p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
                     Dim texto = p.StandardOutput.ReadToEnd()
                     If texto.Contains("PEDIDO(S)") Then textos.Add(texto)
