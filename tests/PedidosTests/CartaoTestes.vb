@@ -14,8 +14,12 @@ Public Class CartaoTestes
         Assert.Equal({"1|17,00", "2|22,00", "TOTAIS|39,00"}, Linhas(Terminal.Dgvmovimento))
         Assert.Equal({"39,00", "10,00", "29,00"}, {Terminal.Lbl_total_consumindo.Text, Terminal.Lbl_total_pago.Text, Terminal.Txt_total_divida.Text})
 
-        Terminal.Txt_Cartão.Text = "99"
-        Assert.Equal("", Terminal.Cbo_Nome_Cliente.Text)
+        ' Unknown, or handed out in a caixa no longer open: no customer.
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (2, '2000-01-01', 'F'); INSERT INTO cartao (ca_numero, ca_cx_id, ca_cpf) VALUES (12, 2, '111')")
+        For Each cartao In {"99", "12"}
+            Terminal.Txt_Cartão.Text = cartao
+            Assert.Equal("", Terminal.Cbo_Nome_Cliente.Text)
+        Next
     End Sub
 
     <Fact>

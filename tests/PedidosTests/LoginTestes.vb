@@ -8,6 +8,7 @@ Public Class LoginTestes
     <Fact>
     Public Sub Garcom_entra_com_a_senha_certa_e_a_errada_e_recusada()
         Dim antes = Terminal.mo_numero_garcom
+        Assert.Contains(Entrar("", "1234"), Function(a) a.Contains("Deve digitar o garçom"))
         Dim avisos = Entrar("Ana-Maria", "1234")
         Assert.Contains(avisos, Function(a) a.Contains("Erro de garçom ou senha"))
         Assert.Equal(antes, Terminal.mo_numero_garcom)
