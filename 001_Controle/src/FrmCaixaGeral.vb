@@ -190,7 +190,7 @@ Public Class FrmCaixaGeral
         ' tp_diminiur_no_cx = -1, a sum of 200 becomes -200. With 0 or 1, it stays 200.
         Dim DIMINUIR_FICHAS As String = "if(tp_diminiur_no_cx=0,1,tp_diminiur_no_cx)"
         Dim FICHAS_IGNORAR_BAR As String = ""
-        If ModuloTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or ModuloTravaSiste.CodigoEmp > 0 Or ModuloTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpPelvatra Then
+        If MetodoTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or MetodoTravaSiste.CodigoEmp > 0 Or MetodoTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpPelvatra Then
             FICHAS_IGNORAR_BAR = Nothing
         End If
         If ChkPorModulo.Checked = False Then
@@ -201,7 +201,7 @@ Public Class FrmCaixaGeral
 
             Dim ABT_VAL_PAGAR As String = Nothing
             Dim ABT_REL_PAGAR As String = Nothing
-            If ModuloTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or ModuloTravaSiste.CodigoEmp > 0 Then
+            If MetodoTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or MetodoTravaSiste.CodigoEmp > 0 Then
                 ' This produces one debt row per client. The value is the amount owed minus
                 ' (returned - received - free + paid). For example, 2 x 50 = 100, with 60 paid,
                 ' gives 40.
@@ -292,7 +292,7 @@ GROUP BY mo_cartao,mo_status
 
                 Dim ABT_VAL_PAGAR As String = Nothing
                 Dim ABT_REL_PAGAR As String = Nothing
-                If ModuloTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or ModuloTravaSiste.CodigoEmp > 0 Then
+                If MetodoTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or MetodoTravaSiste.CodigoEmp > 0 Then
                     ABT_VAL_PAGAR = " SELECT
                                     IF((cl_apelido <> ''),CONCAT (cl_apelido,'-',cl_nome,' | TEM A PAGAR : ') ,
                                     CONCAT (cl_nome,' | TEM A PAGAR : ')) AS 'Descricão',
@@ -332,7 +332,7 @@ GROUP BY mo_cartao,mo_status
                 DgvListado.Columns("Compensado").Visible = True
                 Dim ABT_VAL_PAGAR As String = Nothing
                 Dim ABT_REL_PAGAR As String = Nothing
-                If ModuloTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or ModuloTravaSiste.CodigoEmp > 0 Then
+                If MetodoTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpZenraRel Or MetodoTravaSiste.CodigoEmp > 0 Then
                     ABT_VAL_PAGAR = " SELECT
                                     IF((cl_apelido <> ''),CONCAT (cl_apelido,'-',cl_nome,' | TEM A PAGAR : ') ,
                                     CONCAT (cl_nome,' | TEM A PAGAR : ')) AS 'Descricão',

@@ -273,7 +273,7 @@ Partial Public Class FrmFicha
             If CDec(TxtLimiteCred.Text) < CDec(TxtValorCartaoCobrado.Text) Then
                 If Trim(CbxPagoForma.Text) = Nothing Then
                     If Trim(CbxPagoForma.Text) = Nothing Then
-                        If cl_limite_credito <> 0 Then
+                        If LimiteCredito.cl_limite_credito <> 0 Then
                             Dim msg, style As String
                             Dim response As Short
                             msg = "O Limite de Crédito do " & vbLf & "Cliente : " & nome & vbLf & "Cartão : " & numero & vbLf & "está insuficiente. Continuar?" ' Define message.

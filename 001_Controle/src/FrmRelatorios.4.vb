@@ -313,12 +313,12 @@ Partial Public Class FrmRelatorios
         If chkRanking.Checked = True Then
 
             ' Specific company codes are tested before the "> 0" catch-all. CodEmpBelnoNex and
-            ' CodEmpDratara share ModuloRANKING_5002, and ModuloRANKING_GERAL runs only for codes
-            ' of zero or less.
+            ' CodEmpDratara share ModuloRANKING_5002, and ModuloRANKING_GERAL runs for CodEmpbelraDex
+            ' and for codes of zero or less.
             If codigo_empresa = CodEmpVelveNex Then
                 ModuloRANKING_388.Ranking()
             ElseIf codigo_empresa = CodEmpbelraDex Then
-                ModuloRANKING_278.Ranking()
+                ModuloRANKING_GERAL.Ranking()
             ElseIf codigo_empresa = CodEmpBelnoNex Then
                 ModuloRANKING_5002.Ranking()
             ElseIf codigo_empresa = CodEmpCaltaNia Then

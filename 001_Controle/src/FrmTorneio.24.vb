@@ -399,7 +399,7 @@ Partial Public Class FrmTorneio
         If txtCount.Text = "0" Then Exit Sub
         ' One company code gets its own report. Any other keeps TipoImpresa at 1 only while
         ' Frm_Excel is shown, then resets it to 0.
-        If ModuloTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpSyvoVo Then
+        If MetodoTravaSiste.CodigoEmp = ModuloCodigoEmpPersonalizar.CodEmpSyvoVo Then
             RelacaoJogador5129()
         Else
             TipoImpresa = 1

@@ -12,5 +12,9 @@ Module ModuloCodigoEmpPersonalizar
     Public CodEmpSyvoVo As Integer = 5129
     Public CodEmpBrivoBex As Integer = 5134
     Public CodEmpZenraRel As Integer = 5140
+    Public CodEmpDratara As Integer = 5002
+    Public QuaviVik As Integer = 5002
+    Public CodEmpPeltelinPokerClube As Integer = 388
+    Public CodEmpIxdetoPokerPortoAlegre As Integer = 5140
     Public PastaFotos As String = Nothing
 End Module
