@@ -18,21 +18,22 @@ Public Module Ambiente
     ''' <summary>Drops and creates database <paramref name="banco"/> from the schema, writes mysql.ini, once per run.</summary>
     Public Sub Preparar(banco As String)
         If preparado = banco Then Exit Sub
+        Dim nome As String = Proprio(banco)
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
         Using con As New MySqlConnection($"Server={Servidor};Port=3306;Uid={Usuario};Pwd={Senha};Character Set=utf8;Allow User Variables=True")
             con.Open()
-            Executar(con, $"DROP DATABASE IF EXISTS `{banco}`; CREATE DATABASE `{banco}` CHARACTER SET utf8; USE `{banco}`;")
+            Executar(con, $"DROP DATABASE IF EXISTS `{nome}`; CREATE DATABASE `{nome}` CHARACTER SET utf8; USE `{nome}`;")
             Dim script As New MySqlScript(con, File.ReadAllText(Path.Combine(RaizDoProjeto(), "db", "schema.sql")))
             script.Execute()
         End Using
         File.WriteAllLines("mysql.ini", {"SERVIDOR=" & Servidor, "USUARIO=" & Usuario, "SENHA=" & Senha,
-                                         "MYCAMINHO=" & banco, "URL=www.google.com", "URL=www.google.com"})
+                                         "MYCAMINHO=" & nome, "URL=www.google.com", "URL=www.google.com"})
         preparado = banco
     End Sub
 
     ''' <summary>Runs SQL on the test database (to arrange rows or read results).</summary>
     Public Function Sql(banco As String, texto As String) As DataTable
-        Using con As New MySqlConnection($"Server={Servidor};Port=3306;Uid={Usuario};Pwd={Senha};Database={banco};Character Set=utf8;Convert Zero Datetime=True")
+        Using con As New MySqlConnection($"Server={Servidor};Port=3306;Uid={Usuario};Pwd={Senha};Database={Proprio(banco)};Character Set=utf8;Convert Zero Datetime=True")
             con.Open()
             Dim tabela As New DataTable
             Using adaptador As New MySqlDataAdapter(texto, con)
@@ -40,6 +41,11 @@ Public Module Ambiente
             End Using
             Return tabela
         End Using
+    End Function
+
+    ''' <summary>Each checkout gets databases of its own (named after its folder), so that runs side by side don't meet.</summary>
+    Private Function Proprio(banco As String) As String
+        Return banco & "_" & System.Text.RegularExpressions.Regex.Replace(Path.GetFileName(RaizDoProjeto()), "[^A-Za-z0-9]", "")
     End Function
 
     Private Sub Executar(con As MySqlConnection, texto As String)
