@@ -89,9 +89,9 @@ Friend Module Programa
         Tela().PreProcessMessage(m)
     End Sub
 
-    ''' <summary>Lets the program run until the condition holds (at most 5 s).</summary>
-    Function Ate(condicao As Func(Of Boolean)) As Boolean
-        Dim fim = Now.AddSeconds(5)
+    ''' <summary>Lets the program run until the condition holds (at most ms).</summary>
+    Function Ate(condicao As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean
+        Dim fim = Now.AddMilliseconds(ms)
         Do Until condicao() OrElse Now > fim
             Application.DoEvents()
             Thread.Sleep(10)

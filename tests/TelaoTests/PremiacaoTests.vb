@@ -1,0 +1,34 @@
+''' <summary>The prize table (premiacao) and its lines on the big screen.</summary>
+Public Class PremiacaoTests
+    ''' <summary>
+    ''' Typing a prize saves the table; the big screen rotates the lines; the prize colour comes from
+    ''' FrmSisteCor; the table loads back with the tournament; a deleted row goes and the rest is
+    ''' renumbered.
+    ''' </summary>
+    <Fact>
+    Sub EditarGravarRodarCarregarEApagar()
+        TorneioManual()
+        Dim tela = Abrir()
+        Dim c = Config()
+        SelecionarManual(7)
+        c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
+        Editar(c.DgvPremio, 0, 1, "1500")
+        Editar(c.DgvPremio, 0, 2, "Troféu")
+        Editar(c.DgvPremio, 1, 1, "800")
+        Assert.Equal("1,1500,00,Troféu;2,800,00,", Linhas("SELECT pre_colocacao, pre_valor, pre_texto FROM premiacao WHERE pre_torneio_id = 7 AND pr_tipo = 'M' ORDER BY pre_colocacao"))
+        Assert.True(Ate(Function() tela.LblPr1.Text = "1º) 1.500,00 / Troféu", 6000))
+        Assert.Equal("2º) 800,00", tela.LblPr2.Text)
+        ComDialogo(Of Telão.FrmSisteCor)(Sub() c.btn_CorFontePremio.PerformClick(), Sub(f) f.Btn_Gray.PerformClick())
+        Assert.Equal(Color.Gray, tela.LblPr1.ForeColor)
+
+        tela = Abrir()
+        c = Config()
+        SelecionarManual(7)
+        Assert.Equal("1º,1.500,00,Troféu", String.Join(",", c.DgvPremio.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(x) x.Value)))
+        c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
+        c.DgvPremio.CurrentCell = c.DgvPremio(0, 0)
+        c.ToolStripMenuItem2.PerformClick()
+        Assert.Equal("1,800,00", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 AND pr_tipo = 'M'"))
+        Assert.Equal("1º", c.DgvPremio(0, 0).Value)
+    End Sub
+End Class
