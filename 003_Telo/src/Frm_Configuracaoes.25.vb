@@ -230,7 +230,7 @@ Partial Public Class Frm_Configuracaoes
         End If
 
 
-        Dim Cliente As String = Me.DataGridView_Lista_de_colocacoes.Rows(Linha_colocacao).Cells("Cliente").Value
+        Dim Cliente As String = Me.DataGridView_Lista_de_colocacoes.Rows(Linha_colocacao).Cells("JOGADORES").Value
         msg = "Você está prestes a zerar colocação do jogador : " & Cliente & ". Confirmar?"    ' Define message.
         ' 20 is Yes/No buttons (4) plus the critical icon (16). Only No (7) aborts.
         title = 20

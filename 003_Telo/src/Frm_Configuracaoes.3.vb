@@ -159,6 +159,7 @@ Partial Public Class Frm_Configuracaoes
         Me.Btn_jog_sorteio.Name = "Btn_jog_sorteio"
         Me.Btn_jog_sorteio.Size = New System.Drawing.Size(131, 53)
         Me.Btn_jog_sorteio.TabIndex = 10224
+        Me.Btn_jog_sorteio.Text = "0"
         Me.Btn_jog_sorteio.UseVisualStyleBackColor = False
         '
         'Panel35

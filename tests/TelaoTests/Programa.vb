@@ -105,8 +105,8 @@ Friend Module Programa
 
     ''' <summary>
     ''' The open register 3 of today with tournament 50, "Sexta" (10% rake on entries): three entries
-    ''' of 100 with 10.000 chips (cards 1 to 3) and a rebuy of 50 with 5.000; its levels as the
-    ''' manual tournament's.
+    ''' of 100 with 10.000 chips (Ana, Bruno and Carla, cards 1 to 3) and a rebuy of 50 with 5.000; its
+    ''' levels as the manual tournament's.
     ''' </summary>
     Sub TorneioSistema(Optional extra As String = "")
         TorneioManual("DELETE FROM caixa; DELETE FROM torneio; DELETE FROM movimento; DELETE FROM fichas_torneio; DELETE FROM cliente; DELETE FROM relatorio_caixa; DELETE FROM eliminacoes; DELETE FROM mesas_eliminadas;" &
@@ -114,7 +114,8 @@ Friend Module Programa
             "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_rake_entrada) VALUES (50, 'Sexta', NOW(), 10);" &
             "INSERT INTO estrutura (es_torneio_id, es_tipo, es_id, es_nivel, es_ante, es_tempo, es_sblind, es_bblind) SELECT 50, 'S', es_id, es_nivel, es_ante, es_tempo, es_sblind, es_bblind FROM estrutura WHERE es_torneio_id = 7;" &
             "INSERT INTO movimento (mo_cx_id, mo_codmat, mo_ma_status, mo_entrada, mo_rebuy, mo_tipo_compra, mo_valor, mo_qtd_fichas, mo_cpf, mo_cartao) VALUES " &
-            "(3,50,'T',1,0,'Entrada',100,10000,'111',1),(3,50,'T',1,0,'Entrada',100,10000,'222',2),(3,50,'T',1,0,'Entrada',100,10000,'333',3),(3,50,'T',0,1,'Rebuy',50,5000,'111',1);" & extra)
+            "(3,50,'T',1,0,'Entrada',100,10000,'111',1),(3,50,'T',1,0,'Entrada',100,10000,'222',2),(3,50,'T',1,0,'Entrada',100,10000,'333',3),(3,50,'T',0,1,'Rebuy',50,5000,'111',1);" &
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) VALUES ('111','Ana',''),('222','Bruno',''),('333','Carla','');" & extra)
     End Sub
 
     ''' <summary>System mode, then the tournament picked in the list of the open register.</summary>
@@ -151,4 +152,30 @@ Friend Module Programa
             acao()
         End Using
     End Sub
+
+    ''' <summary>A click on a grid cell: the cell becomes current and the grid raises CellClick.</summary>
+    Sub Clicar(grade As DataGridView, coluna As Integer, linha As Integer)
+        grade.CurrentCell = grade(coluna, linha)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(grade, {New DataGridViewCellEventArgs(coluna, linha)})
+    End Sub
+
+    ''' <summary>Tournament 50 after the draw: Ana and Bruno at table 1 (seats 1, 2), Carla at table 2.</summary>
+    Sub TorneioSorteado(Optional extra As String = "")
+        TorneioSistema("INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_colocacao, ft_posicao) VALUES (50,1,'111',1,1),(50,2,'222',1,2),(50,3,'333',2,1);" & extra)
+    End Sub
+
+    ''' <summary>The table draw tab of tournament 50, once its grids are filled.</summary>
+    Function AbrirSorteio() As Telão.Frm_Configuracaoes
+        Abrir()
+        SelecionarSistema()
+        Dim c = Config()
+        c.TabControl_MENU.SelectedTab = c.TabPage_Sorteio_mesas
+        Ate(Function() c.Dgv_sorteio_jog_ja.RowCount + c.Dgv_Jogadores.RowCount = 3)
+        Return c
+    End Function
+
+    Function Linha(grade As DataGridView, nome As String) As Integer
+        Return grade.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = nome).Index
+    End Function
 End Module
