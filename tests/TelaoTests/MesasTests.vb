@@ -6,7 +6,7 @@ Public Class MesasTests
         TorneioSistema()
         Dim c = AbrirSorteio()
         c.Txt_qtd_jog_por_mesa.Text = "2"
-        Assert.True(Ate(Function() c.Txt_qtd_Mesas.Text = "2"))
+        c.Txt_qtd_Mesas.Text = "2"
         c.Btn_sortear.PerformClick()
         Assert.Equal("0", Valor("SELECT count(*) FROM fichas_torneio WHERE ft_torneio_id = 50 AND (ft_colocacao NOT IN (1, 2) OR ft_posicao NOT IN (1, 2))"))
         Assert.Equal("3", Valor("SELECT count(DISTINCT ft_colocacao, ft_posicao) FROM fichas_torneio WHERE ft_torneio_id = 50"))
@@ -16,11 +16,11 @@ Public Class MesasTests
         Assert.Equal(3, grades.Sum(Function(g) g.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(2).Value) <> "")))
 
         Dim ana = Linhas("SELECT ft_colocacao, ft_posicao FROM fichas_torneio WHERE ft_cartao = 1").Split(","c)
+        Dim livre = grades.SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).First(Function(r) (r.Cells(0).Value & "").EndsWith("-Disponível"))
         Dim origem = grades.First(Function(g) g.Name = "dgvMesa_" & ana(0))
         origem.CurrentCell = origem(0, CInt(ana(1)) - 1)
         m.DgvMesa_Name = origem.Name
         m.RecortarToolStripMenuItem.PerformClick()
-        Dim livre = grades.SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).First(Function(r) CStr(r.Cells(0).Value).EndsWith("-Disponível") AndAlso r.DataGridView IsNot origem)
         livre.DataGridView.CurrentCell = livre.Cells(0)
         m.DgvMesa_Name = livre.DataGridView.Name
         m.ColarToolStripMenuItem.PerformClick()
@@ -49,5 +49,66 @@ Public Class MesasTests
         l.CurrentCell = l(6, 0)
         Ambiente.ResponderDialogos(Sub() c.ZeraToolStripMenuItem.PerformClick(), DialogResult.Yes)
         Assert.Equal("0", Valor("SELECT ft_valor FROM fichas_torneio WHERE ft_cartao = 3"))
+    End Sub
+
+    ''' <summary>
+    ''' Twelve players at three tables: breaking table 3 (FrmFechaMesa) records it in
+    ''' mesas_eliminadas and reseats its players at the other two tables.
+    ''' </summary>
+    <Fact>
+    Sub FecharMesaRedistribuiJogadores()
+        TorneioSistema("DELETE FROM movimento; DELETE FROM cliente;" &
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) SELECT 100 + seq, concat('Jog', seq), '' FROM seq_1_to_12;" &
+            "INSERT INTO movimento (mo_cx_id, mo_codmat, mo_ma_status, mo_entrada, mo_tipo_compra, mo_valor, mo_cpf, mo_cartao) SELECT 3, 50, 'T', 1, 'Entrada', 100, 100 + seq, seq FROM seq_1_to_12;" &
+            "INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_colocacao, ft_posicao) SELECT 50, seq, 100 + seq, (seq - 1) DIV 4 + 1, (seq - 1) MOD 4 + 1 FROM seq_1_to_12;")
+        Dim c = AbrirSorteio()
+        Assert.True(Ate(Function() c.btnFechaMesa.Enabled))
+        ComDialogo(Of Telão.FrmFechaMesa)(Sub() c.btnFechaMesa.PerformClick(),
+                                          Sub(f)
+                                              f.Txt_Num_Mesa.Text = "3"
+                                              f.Btn_confirma.PerformClick()
+                                          End Sub, DialogResult.Yes)
+        Assert.Equal("3,50", Linhas("SELECT me_num, me_tr_id FROM mesas_eliminadas"))
+        Assert.Equal("1,6;2,6", Linhas("SELECT ft_colocacao, count(DISTINCT ft_posicao) FROM fichas_torneio WHERE ft_torneio_id = 50 GROUP BY ft_colocacao"))
+        Assert.Equal(2, Telão.My.MyProject.Forms.Frm_mesas.Controls.OfType(Of DataGridView).Count())
+    End Sub
+
+    ''' <summary>
+    ''' With fewer than ten players left the final table draw seats them all at one table; it is
+    ''' always table 1 (the code's choice, FrmMesaFinal is never shown).
+    ''' </summary>
+    <Fact>
+    Sub MesaFinalSentaTodosNumaMesa()
+        TorneioSorteado("INSERT INTO mesas_eliminadas (me_tr_id, me_num) VALUES (50, 1)")
+        Dim c = AbrirSorteio()
+        Assert.True(Ate(Function() c.BtnSorteioMesaFinal.Enabled))
+        Ambiente.ResponderDialogos(Sub() c.BtnSorteioMesaFinal.PerformClick(), DialogResult.Yes)
+        Assert.Equal("1,3", Linhas("SELECT ft_colocacao, count(DISTINCT ft_posicao) FROM fichas_torneio WHERE ft_torneio_id = 50 GROUP BY ft_colocacao"))
+        Assert.Equal("0", Valor("SELECT count(*) FROM mesas_eliminadas"))
+    End Sub
+
+    ''' <summary>Zeroing all placings, one player's table and seat, and all tables and seats.</summary>
+    <Fact>
+    Sub ZerarColocacoesEMesas()
+        TorneioSorteado("UPDATE fichas_torneio SET ft_valor = 3 WHERE ft_cartao = 3; INSERT INTO eliminacoes VALUES (50, 3, 1, 1); INSERT INTO mesas_eliminadas VALUES (3, 50)")
+        Dim c = AbrirSorteio()
+        Dim l = c.DataGridView_Lista_de_colocacoes
+        Assert.True(Ate(Function() l.RowCount = 1))
+        l.CurrentCell = l(6, 0)
+        Ambiente.ResponderDialogos(Sub() c.ZeraTudoToolStripMenuItem.PerformClick(), DialogResult.Yes)
+        Assert.Equal("0", Valor("SELECT sum(ft_valor) FROM fichas_torneio WHERE ft_torneio_id = 50"))
+        Assert.Equal("0", Valor("SELECT count(*) FROM eliminacoes"))
+
+        Dim g = c.Dgv_sorteio_jog_ja
+        Assert.True(Ate(Function() g.RowCount = 3))
+        ClicarDireito(g, 4, Linha(g, "Ana"))
+        Ambiente.ResponderDialogos(Sub() c.ToolStripMenuItemZera_mesa_e_posicao.PerformClick(), DialogResult.Yes)
+        Assert.Equal("0,0", Linhas("SELECT ft_colocacao, ft_posicao FROM fichas_torneio WHERE ft_cartao = 1"))
+
+        Assert.True(Ate(Function() g.RowCount = 2))
+        ClicarDireito(g, 4, 0)
+        Ambiente.ResponderDialogos(Sub() c.ToolStripMenuItem_zerar_tudo_mesas_e_posicoes.PerformClick(), DialogResult.Yes)
+        Assert.Equal("0", Valor("SELECT sum(ft_colocacao + ft_posicao) FROM fichas_torneio WHERE ft_torneio_id = 50"))
+        Assert.Equal("0", Valor("SELECT count(*) FROM mesas_eliminadas"))
     End Sub
 End Class

@@ -140,20 +140,30 @@ Friend Module Programa
         Return String.Join(";", Ambiente.Sql(Banco, sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
     End Function
 
-    ''' <summary>While acao runs, the form of type T that opens is answered by responder.</summary>
-    Sub ComDialogo(Of T As Form)(acao As Action, responder As Action(Of T))
+    ''' <summary>
+    ''' While acao runs, the form of type T that opens is answered by responder; other dialogs
+    ''' (message boxes) get the answer given, if any.
+    ''' </summary>
+    Sub ComDialogo(Of T As Form)(acao As Action, responder As Action(Of T), Optional outros As DialogResult = DialogResult.None)
+        Dim respondido = False
         Using relogio As New System.Windows.Forms.Timer With {.Interval = 50}
             AddHandler relogio.Tick,
                 Sub()
-                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                    If f IsNot Nothing Then relogio.Stop() : responder(f)
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If TypeOf f Is T AndAlso f.Visible AndAlso Not respondido Then
+                            respondido = True
+                            responder(CType(f, T))
+                        ElseIf f.Modal AndAlso Not TypeOf f Is T AndAlso outros <> DialogResult.None Then
+                            f.DialogResult = outros
+                        End If
+                    Next
                 End Sub
             relogio.Start()
             acao()
         End Using
     End Sub
 
-    ''' <summary>A click on a grid cell: the cell becomes current and the grid raises CellClick.</summary>
+    ''' <summary>A click (or a right click) on a grid cell: the cell becomes current and the grid raises its event.</summary>
     Sub Clicar(grade As DataGridView, coluna As Integer, linha As Integer)
         grade.CurrentCell = grade(coluna, linha)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
@@ -161,6 +171,12 @@ Friend Module Programa
     End Sub
 
     ''' <summary>Tournament 50 after the draw: Ana and Bruno at table 1 (seats 1, 2), Carla at table 2.</summary>
+    Sub ClicarDireito(grade As DataGridView, coluna As Integer, linha As Integer)
+        grade.CurrentCell = grade(coluna, linha)
+        GetType(DataGridView).GetMethod("OnCellMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(grade, {New DataGridViewCellMouseEventArgs(coluna, linha, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))})
+    End Sub
+
     Sub TorneioSorteado(Optional extra As String = "")
         TorneioSistema("INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_colocacao, ft_posicao) VALUES (50,1,'111',1,1),(50,2,'222',1,2),(50,3,'333',2,1);" & extra)
     End Sub
