@@ -212,12 +212,6 @@ Partial Public Class Frm_Configuracaoes
 
     End Sub
 
-    Private Sub Btn_escondi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_escondi.Click
-
-        Me.Hide()
-
-    End Sub
-
     Private Sub Txt_qtd_jog_por_mesa_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_qtd_jog_por_mesa.TextChanged
         If Me.Txt_qtd_jog_por_mesa.Text = Nothing Then
             ' An emptied box snaps back to 9, so the per-table value read elsewhere is never

@@ -418,7 +418,7 @@ Partial Public Class Frm_Configuracaoes
 
             Else
 
-                Dim qr = Nothing
+                Dim qr = 0
 
                 ' Only scheduled tournaments are re-totalled; manual ones have no totals step
                 ' here.

@@ -163,7 +163,7 @@ Partial Public Class Frm_Telao
 
                     Dim words2() As String = ex.Message.ToString.Split(New Char() {Convert.ToChar("'")})
 
-                    If Trim(words2(2)) = "already exists" Or Trim(words2(0)) = "Duplicate column name" Then
+                    If Trim(words2.Last) = "already exists" Or Trim(words2(0)) = "Duplicate column name" Then
                         Exit Try
                     Else
                         Dim myABC As DialogResult
