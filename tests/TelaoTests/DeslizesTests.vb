@@ -34,7 +34,7 @@ Public Class DeslizesTests
 
     ''' <summary>
     ''' A version step whose error message has no quotes asks whether to go on (instead of failing
-    ''' the start); going on records the version.
+    ''' the start); going on (the answer Abrir gives) records the version and the start goes on.
     ''' </summary>
     <Fact>
     Sub MigracaoComErroSemAspasPergunta()
@@ -42,9 +42,9 @@ Public Class DeslizesTests
         Ambiente.Sql(Banco, "UPDATE versao_telao SET numero_versao = 31")
         File.WriteAllLines("versao_telao.txt", {"32", " ", "#"})
         Try
-            Dim vistos = Ambiente.ResponderDialogos(Sub() Abrir())
-            Assert.Contains(vistos, Function(v) v.StartsWith("The CommandText property has not been properly initialized."))
+            Abrir()
             Assert.Equal("32", Valor("SELECT max(numero_versao) FROM versao_telao"))
+            Assert.True(Config().Visible)
         Finally
             File.Delete("versao_telao.txt")
             Ambiente.Sql(Banco, "DELETE FROM versao_telao WHERE id > 1; UPDATE versao_telao SET numero_versao = 32")

@@ -1,7 +1,12 @@
-''' <summary>The start: splash, then the big screen with the settings window, on the test database.</summary>
+''' <summary>The start and the exit.</summary>
 Public Class InicioTests
+    ''' <summary>
+    ''' The start: splash, then the big screen with the settings window, on the test database, back
+    ''' where ultimo_uso left the last tournament (level 2 with 4:30 to go).
+    ''' </summary>
     <Fact>
-    Sub InicioMostraSplashDepoisTelaoEConfiguracoes()
+    Sub InicioMostraSplashTelaoEConfiguracoesNoUltimoUso()
+        TorneioManual("INSERT INTO ultimo_uso VALUES (7, 0, '2', 4, 'Nivel', 30, '00:04:30', 'M')")
         PrepararEstacao()
         Dim splash = SplashScreen()
         Assert.IsType(Of Telão.SplashScreen)(splash)
@@ -12,11 +17,17 @@ Public Class InicioTests
         Dim tela = Abrir()
         Assert.True(tela.Visible)
         Assert.True(Config().Visible)
+        Assert.True(Config().Rdb_Manual.Checked)
+        Assert.EndsWith("-7", Config().Cbo_manual.Text)
+        Assert.Equal("Noite ", tela.Lbl_Nome_Torneios.Text)
+        Assert.Equal("2", tela.Lbl_id_nivel.Text)
+        Assert.Equal("04 : 30", tela.Lbl_Tempo_chrono.Text)
+        Assert.Equal("BLINDS 50 / 100", tela.Lbl_BlindsAtual.Text)
     End Sub
 
     ''' <summary>
     ''' Without today's login the start runs the licence check; a company row with no licence date
-    ''' locks: the lock screen shows instead of the big screen.
+    ''' locks: the lock screen shows instead of the settings window.
     ''' </summary>
     <Fact>
     Sub LicencaSemDataTravaMostraTelaTrava()
@@ -30,5 +41,19 @@ Public Class InicioTests
         Finally
             Ambiente.Sql(Banco, "DELETE FROM empresas")
         End Try
+    End Sub
+
+    ''' <summary>Exit with the clock running: asked to confirm, the state saved in ultimo_uso, every window closed.</summary>
+    <Fact>
+    Sub SairGravaEstadoEFecha()
+        TorneioManual()
+        Dim tela = Abrir()
+        SelecionarManual(7)
+        Tecla(Keys.Space)
+        Assert.True(Ate(Function() Config().txt_Segundos.Text = "58"))
+        Dim vistos = Ambiente.ResponderDialogos(Sub() tela.SauirToolStripMenuItem.PerformClick(), DialogResult.Yes)
+        Assert.Single(vistos)
+        Assert.Equal("1,9,58,M", Linhas("SELECT uu_id_nivel, uu_minutos, uu_segundos, uu_tipo FROM ultimo_uso WHERE uu_id = 7"))
+        Assert.Empty(Application.OpenForms)
     End Sub
 End Class
