@@ -1,4 +1,7 @@
-''' <summary>The clock: play and pause, the one-second tick, the level's end, and what the big screen shows.</summary>
+''' <summary>
+''' The clock: play and pause (Space on the big screen), the one-second tick, the level's end, what
+''' the big screen shows; C on the big screen brings the settings back.
+''' </summary>
 Public Class RelogioTests
     <Fact>
     Sub RelogioContaTrocaDeNivelEGravaEstado()
@@ -29,6 +32,9 @@ Public Class RelogioTests
         Assert.Equal("1", Valor("SELECT es_estado FROM estrutura WHERE es_torneio_id = 7 AND es_id = 1"))
         Assert.True(Ate(Function() c.Btn_pausa.Enabled))
         c.Btn_pausa.PerformClick()
+        c.Hide()
+        Tecla(Keys.C)
+        Assert.True(c.Visible)
     End Sub
 
     ''' <summary>
