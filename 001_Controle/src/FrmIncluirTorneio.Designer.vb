@@ -265,12 +265,12 @@ Partial Class FrmIncluirTorneio
         '
         Me.DataGridView18.AllowDrop = True
         Me.DataGridView18.AllowUserToDeleteRows = False
-        Me.DataGridView18.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridView18.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.DisplayedCells
         Me.DataGridView18.BackgroundColor = System.Drawing.Color.White
         Me.DataGridView18.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Sunken
         Me.DataGridView18.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView18.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Codigo, Me.Deletar})
+        Me.DataGridView18.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridView18.ContextMenuStrip = Me.ContextMenuStrip2
         resources.ApplyResources(Me.DataGridView18, "DataGridView18")
         Me.DataGridView18.GridColor = System.Drawing.Color.Black
@@ -308,12 +308,12 @@ Partial Class FrmIncluirTorneio
         '
         Me.DataGridView17.AllowDrop = True
         Me.DataGridView17.AllowUserToDeleteRows = False
-        Me.DataGridView17.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridView17.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DataGridView17.BackgroundColor = System.Drawing.Color.White
         Me.DataGridView17.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Sunken
         Me.DataGridView17.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView17.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgv_txt_Rebuy, Me.dgv_txt_Fichas, Me.dgv_txt_fichas_bonus, Me.Dgv_txt_Valor})
+        Me.DataGridView17.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridView17.ContextMenuStrip = Me.ContextMenuStrip1
         resources.ApplyResources(Me.DataGridView17, "DataGridView17")
         Me.DataGridView17.GridColor = System.Drawing.Color.Black

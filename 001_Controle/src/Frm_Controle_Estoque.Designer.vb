@@ -189,13 +189,13 @@ Partial Class Frm_Controle_Estoque
         '
         'DGV_items
         '
-        Me.DGV_items.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DGV_items.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DGV_items.BackgroundColor = System.Drawing.Color.White
         Me.DGV_items.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Sunken
         Me.DGV_items.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.Sunken
         Me.DGV_items.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV_items.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DGV_CBO_Codigo, Me.Clm_ce_items, Me.Clm_dce_quantidade, Me.Clm_dce_valor_unit, Me.Clm_dce_imposto, Me.Clm_Total, Me.Clm_documento, Me.Clm_dgv_Valor_Estoque})
+        Me.DGV_items.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DGV_items.ContextMenuStrip = Me.ContextMenuStrip1
         Me.DGV_items.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGV_items.Location = New System.Drawing.Point(0, 0)

@@ -2,7 +2,8 @@ Imports System.IO
 
 ''' <summary>
 ''' The program's start (My Project/Application.Designer.vb): the login, FrmAccessoSist, on the database that
-''' mysql.ini names; with no mysql.ini the login opens FrmADMIN to set the server up.
+''' mysql.ini names; with no mysql.ini the login opens FrmADMIN to set the server up (on a station already set up:
+''' ServDef.ini; a new one would ask the licence server, which can't be had, and end).
 ''' </summary>
 Public Class InicioTests
     Private Class Inicio
@@ -18,6 +19,7 @@ Public Class InicioTests
         Ambiente.Preparar("teste_controle")
         Ambiente.Sql("teste_controle", "INSERT INTO usuario (us_usuario, us_senha) VALUES ('caixa1', '1')")
         Dim ini = File.ReadAllLines("mysql.ini")
+        File.WriteAllLines("ServDef.ini", {"", "127.0.0.1", "1", "", "SERVIDOR"})
 
         File.Delete("mysql.ini")
         Dim login = New Inicio().FormInicial()
