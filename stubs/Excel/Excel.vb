@@ -119,7 +119,7 @@ Namespace Microsoft.Office.Interop.Excel
                 Next
                 texto.Append(String.Join(vbTab, campos)).Append(vbLf)
             Next
-            IO.File.WriteAllText(caminho, texto.ToString(), Text.Encoding.UTF8)
+            IO.File.WriteAllText(caminho, texto.ToString(), New Text.UTF8Encoding(False))
         End Sub
     End Class
 
