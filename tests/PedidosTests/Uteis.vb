@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
 Imports Pedidos
@@ -13,9 +12,6 @@ Public Module Uteis
     Private pronto As Boolean
 
     Public Sub Preparar()
-        ' The terminal runs on a pt-BR machine: amounts are typed and shown with a decimal comma.
-        CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("pt-BR")
-        Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
         If pronto Then Exit Sub
         Ambiente.Preparar(Banco)
         Ambiente.Sql(Banco, "INSERT INTO empresas (codigo, e_nome) VALUES (1, 'Clube Teste');
@@ -139,7 +135,7 @@ Public Module Uteis
             Threading.Thread.Sleep(200)
             textos.Clear()
             For Each pdf In pasta.GetFiles("*.pdf").Where(Function(f) Not antes.Contains(f.Name))
-                Using p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                Using p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout -enc UTF-8 ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False, .StandardOutputEncoding = Text.Encoding.UTF8})
                     Dim texto = p.StandardOutput.ReadToEnd()
                     If texto.Contains("PEDIDO(S)") Then textos.Add(texto)
                 End Using
