@@ -288,7 +288,7 @@ Partial Public Class FrmIncluirTorneio
         End If
         ' The text is converted to a number for this comparison.
         If Msk_qtd_reentrada.Text > 0 Then
-            DtpReEntradaAteHora.Text = "00:00"
+            DtpReEntradaAteHora.Value = Today
         End If
     End Sub
 
@@ -334,7 +334,7 @@ Partial Public Class FrmIncluirTorneio
             MskFinalBonusAtenivel.Text = 0
         End If
         If MskFinalBonusAtenivel.Text > 0 Then
-            MskFinalBonusHora.Text = "00:00"
+            MskFinalBonusHora.Value = Today
         End If
     End Sub
 
@@ -414,7 +414,7 @@ Partial Public Class FrmIncluirTorneio
             Msk_qtd_reentrada.Text = 0
         End If
         If Trim(DtpReEntradaAteHora.Text) = Nothing Then
-            DtpReEntradaAteHora.Text = "00:00"
+            DtpReEntradaAteHora.Value = Today
         End If
         ' A non-zero count with no time locks the time field. Setting Text above raises this event
         ' again once, with a non-empty value.
@@ -432,7 +432,7 @@ Partial Public Class FrmIncluirTorneio
             MskFinalBonusAtenivel.Text = 0
         End If
         If Trim(MskFinalBonusHora.Text) = Nothing Then
-            MskFinalBonusHora.Text = "00:00"
+            MskFinalBonusHora.Value = Today
         End If
         ' A bonus level with no time locks the time field.
         If MskFinalBonusAtenivel.Text <> "0" And MskFinalBonusHora.Text = "00:00" Then

@@ -130,8 +130,8 @@ Partial Public Class FrmIncluirTorneio
             If Not IsDBNull(msdr_1.Item("tr_tempo_time_chip")) Then
                 auxTempo = CDate(CStr(msdr_1.Item("tr_tempo_time_chip")))
                 tr_tempo_time_chip = CStr(msdr_1.Item("tr_tempo_time_chip"))
-                ' The masked box gets the raw column text, not the parsed auxTempo.
-                MskFinalBonusHora.Text = tr_tempo_time_chip
+                ' The picker takes the parsed value (Mono's picker parses Text only in its exact format).
+                MskFinalBonusHora.Value = auxTempo
             End If
             tempo_time_chip_10 = auxTempo
 
@@ -284,7 +284,7 @@ Partial Public Class FrmIncluirTorneio
 
             Fr_torneio_10.Text = torneio_id
             fr_nome_10.Text = torneio_nome
-            fr_data_10.Text = torneio_data
+            fr_data_10.Value = torneio_data
             ' The flag columns use 1 for on; every other value unchecks the box.
             If fechado_10 = 1 Then
                 Ck_fechado.Checked = True
@@ -328,7 +328,7 @@ Partial Public Class FrmIncluirTorneio
             fr_pote_10.Text = pote_10
             Txt_perceDealer.Text = tr_perc_dealer
 
-            fr_datadesc.Text = datadesc
+            fr_datadesc.Value = CDate(datadesc)
             fr_valdesc.Text = valdesc
 
             Txt_bonus_associado_entrada.Text = bonus_associado
@@ -444,7 +444,7 @@ Partial Public Class FrmIncluirTorneio
             Try
                 If Not IsDBNull(msdr_1.Item("tr_entrada_atehora")) Then
                     tr_entrada_atehora = CStr(msdr_1.Item("tr_entrada_atehora"))
-                    DtpEntradaAteHora.Text = tr_entrada_atehora
+                    DtpEntradaAteHora.Value = CDate(tr_entrada_atehora)
                 End If
             Catch ex As Exception
 
@@ -453,7 +453,7 @@ Partial Public Class FrmIncluirTorneio
             Try
                 If Not IsDBNull(msdr_1.Item("tr_reentrada_atehora")) Then
                     tr_reentrada_atehora = CStr(msdr_1.Item("tr_reentrada_atehora"))
-                    DtpReEntradaAteHora.Text = tr_reentrada_atehora
+                    DtpReEntradaAteHora.Value = CDate(tr_reentrada_atehora)
                 End If
             Catch ex As Exception
 

@@ -100,7 +100,7 @@ Partial Public Class FrmIncluirTorneio
 
         fr_time_chip_10_entrada.Text = "0"
 
-        MskFinalBonusHora.Text = "00:00"
+        MskFinalBonusHora.Value = Today
 
         fr_taxa_dealer_10.Text = "0,00"
         txtRebuyDuploProgresFichas.Text = "0,00"
@@ -160,8 +160,8 @@ Partial Public Class FrmIncluirTorneio
         tr_entrada_atehora = Nothing
         tr_reentrada_atehora = Nothing
 
-        DtpEntradaAteHora.Text = "00:00"
-        DtpReEntradaAteHora.Text = "00:00"
+        DtpEntradaAteHora.Value = Today
+        DtpReEntradaAteHora.Value = Today
 
         tr_sorteio_automatico = 0
         ChkSorteioAutomatico.Checked = False
