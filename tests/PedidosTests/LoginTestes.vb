@@ -30,6 +30,25 @@ Public Class LoginTestes
         Assert.Equal("Zeca", Login.CboGarcons.Text)
     End Sub
 
+    ''' <summary>
+    ''' A station set up for company 1 (ServDef.ini) whose row holds no licence date: the licence
+    ''' check locks the login, and no waiter can get in.
+    ''' </summary>
+    <Fact>
+    Public Sub Licenca_sem_data_trava_o_login()
+        Pedidos.My.MyProject.Forms.Frm_Logim_garcom = Nothing
+        IO.File.WriteAllLines("ServDef.ini", {"", "127.0.0.1", "1", "manual", "ESTACAO"})
+        Try
+            Responder(Sub() Login.Show())
+            Assert.True(Login.PanelBloqueio.Visible)
+            Assert.False(Login.BtnEntrar.Enabled)
+            Assert.False(Login.TxtSenha.Enabled)
+        Finally
+            IO.File.Delete("ServDef.ini")
+            Pedidos.My.MyProject.Forms.Frm_Logim_garcom = Nothing
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Sem_grupos_o_terminal_avisa_e_volta_ao_login()
         Pedidos.My.MyProject.Forms.Frm_Transacao_garcao = Nothing
