@@ -158,6 +158,8 @@ Partial Public Class Frm_Configuracaoes
 
         Cbo_manual.Text = Nothing
         Cbo_manual.Text = Nothing
+        ' The list is loaded, so the user's first pick loads its levels, as the system list's
+        ' binding leaves it for Cbo_torneios.
         pri_torneio = 1
 
         If Cbo_manual.Text <> "" Then
