@@ -573,6 +573,7 @@ Module MetodoTravaSiste
     Public Sub TravaControles()
 
         FormTrava.PanelBloqueio.Visible = True
+        FormTrava.PanelBloqueio.BringToFront()
         eUlAcString = Nothing
         If ConectarLocal = True Then
             LerEmp()
