@@ -1,0 +1,103 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports Controle
+
+''' <summary>
+''' Clients (FrmClientes, menu CADASTROS › CLIENTES): list and search, save, delete, the entry and exit
+''' switches, the photo, the address from the postal code, e-mail to clients, the list to Excel and the
+''' import from the club's site.
+''' </summary>
+Public Class ClientesTests
+    Friend Const Banco As String = "teste_controle"
+
+    ''' <summary>Connects as the login does: company 7001 (its photo folder), user caixa1, an open caixa.</summary>
+    Friend Shared Function Conectar() As Integer
+        CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("pt-BR")
+        Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
+        Ambiente.Preparar(Banco)
+        If Not ConectarLocal Then MysqlLocalConexao()
+        Dim fotos = Path.Combine(Path.GetTempPath(), "fotos_clientes")
+        Directory.CreateDirectory(fotos)
+        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_nome, e_pasta_fotos_cliente) VALUES (7001, 'Clube', '" & fotos & "')")
+        PastaFotoCliente = fotos
+        CodigoEmp = "7001"
+        MetodoConexao.USUARIO = "caixa1"
+        FrmAccessoSist.tela_1 = 1
+        FrmAccessoSist.tela_6 = 1
+        Dim aberto = Ambiente.Sql(Banco, "SELECT cx_id FROM caixa WHERE cx_status='A'")
+        If aberto.Rows.Count = 0 Then
+            Ambiente.Sql(Banco, "INSERT INTO caixa (cx_data, cx_status) VALUES ('2032-09-01', 'A')")
+            aberto = Ambiente.Sql(Banco, "SELECT cx_id FROM caixa WHERE cx_status='A'")
+        End If
+        Dim menu = Controle.My.MyProject.Forms.FrmMenuPrincipal
+        menu.codigo_empresa = 7001
+        menu.caixa_id = CInt(aberto.Rows(0)(0))
+        Return menu.caixa_id
+    End Function
+
+    ''' <summary>Clients Ana (member for 40 days), Bruno (member for 5 days) and Carla, and the client screen opened.</summary>
+    Friend Shared Function Abrir() As FrmClientes
+        Conectar()
+        Ambiente.Sql(Banco, "DELETE FROM cliente; DELETE FROM cartao WHERE ca_cpf IN ('111','222','333');" &
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_email, cl_telefone, cl_estado, cl_associa_data_hora) VALUES " &
+            "('111', 'Ana Lima', 'Aninha', 'ana@clube.example', '51999990000', 1, NOW() - INTERVAL 40 DAY)," &
+            "('222', 'Bruno Reis', 'Bru', 'bruno@clube.example', '51999990001', 1, NOW() - INTERVAL 5 DAY)," &
+            "('333', 'Carla Dias', 'Carlinha', '', '51999990002', 0, '0000-00-00 00:00:00')")
+        Dim f = Controle.My.MyProject.Forms.FrmClientes
+        Responder(Sub() f.Show())
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Runs <paramref name="acao"/>; each modal dialog it opens is answered with the next of
+    ''' <paramref name="respostas"/> (OK when none is left). Returns the texts seen, a MessageBox's
+    ''' own text too (Mono keeps it in the field msgbox_text).
+    ''' </summary>
+    Friend Shared Function Responder(acao As Action, ParamArray respostas As DialogResult()) As List(Of String)
+        Dim vistos As New List(Of String)
+        Dim fila As New Queue(Of DialogResult)(respostas)
+        Using relogio As New Timer With {.Interval = 100}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                        Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        vistos.Add(f.Text & ": " & If(campo Is Nothing, "", campo.GetValue(f)))
+                        f.DialogResult = If(fila.Count > 0, fila.Dequeue(), DialogResult.OK)
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+            relogio.Stop()
+        End Using
+        Return vistos
+    End Function
+
+    Friend Shared Function Valor(sql As String) As String
+        Dim t = Ambiente.Sql(Banco, sql)
+        Return String.Join(";", t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, CultureInfo.InvariantCulture)))))
+    End Function
+
+    Private Shared Function Nomes(f As FrmClientes) As String
+        Return String.Join(",", f.DgvClientes.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Nome").Value))
+    End Function
+
+    ''' <summary>The screen lists the clients and the states; a membership older than 30 days has ended; the search filters on every key; Todos lists all again.</summary>
+    <Fact>
+    Sub ListaBuscaETodos()
+        Dim f = Abrir()
+
+        Assert.Equal("Ana Lima,Bruno Reis,Carla Dias", Nomes(f))
+        Assert.Equal("3", f.txtCount.Text)
+        Assert.Contains("RS", f.fr_UF.Items.Cast(Of DataRowView).Select(Function(r) CStr(r("SQL_SIG_UF"))))
+        Assert.Equal("111|0;222|1;333|0", Valor("SELECT cl_cpf, cl_estado FROM cliente ORDER BY cl_cpf"))
+
+        f.txtSearch.Text = "r"
+        Assert.Equal("Bruno Reis,Carla Dias", Nomes(f))
+        f.txtSearch.Text = "carli"
+        Assert.Equal("Carla Dias", Nomes(f))
+        f.btn_todos.PerformClick()
+        Assert.Equal(3, f.DgvClientes.RowCount)
+        f.Close()
+    End Sub
+End Class
