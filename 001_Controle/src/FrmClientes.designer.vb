@@ -506,6 +506,7 @@ Partial Class FrmClientes
         Me.DgvCidade.Name = "DgvCidade"
         Me.DgvCidade.Size = New System.Drawing.Size(10, 29)
         Me.DgvCidade.TabIndex = 10085
+        Me.DgvCidade.Visible = False
         '
         'OpenFileDialog1
         '

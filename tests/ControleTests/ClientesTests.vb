@@ -100,4 +100,65 @@ Public Class ClientesTests
         Assert.Equal(3, f.DgvClientes.RowCount)
         f.Close()
     End Sub
+
+    ''' <summary>Clicks row <paramref name="linha"/> of the client grid, as the user does to load a client.</summary>
+    Friend Shared Sub Clicar(f As FrmClientes, linha As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DgvClientes, {New DataGridViewCellEventArgs(1, linha)})
+    End Sub
+
+    ''' <summary>
+    ''' A new member, with the company suggesting document and card and linking new clients to the open caixa:
+    ''' the client takes the next document and card numbers, gets a card in the caixa and the membership row
+    ''' (fee with cents); clicked in the grid and saved again, the same row is updated.
+    ''' </summary>
+    <Fact>
+    Sub SalvarNovoSugereDocumentoECartaoVinculaAoCaixaEAtualiza()
+        Dim f = Abrir()
+        Dim caixa = Conectar()
+        Ambiente.Sql(Banco, "UPDATE cliente SET cl_cartao=41 WHERE cl_cpf='222'; UPDATE empresas SET e_vincular_cliente=1; DELETE FROM relatorio_associados")
+        Controle.My.MyProject.Forms.FrmAccessoSist.e_Sugestao_documento_cliente = 1
+        Controle.My.MyProject.Forms.FrmAccessoSist.e_sugestao_cartao_cliente = 1
+        Try
+            f.fr_nome.Text = "Davi Souza"
+            f.fr_telefone.Text = "(51) 99999-0003"
+            f.fr_email.Text = "davi@clube.example"
+            f.Chk_estado.Checked = True
+            f.TxtValorAssoc.Text = "150,50"
+            Dim vistos = Responder(Sub() f.BtnEditar.PerformClick())
+
+            Assert.Equal(1, vistos.Count)
+            Assert.EndsWith("O Número de Cartão do cliente é : 42", vistos(0))
+            Assert.Equal("Davi Souza|42|1|150.50", Valor("SELECT cl_nome, cl_cartao, cl_estado, cl_associado_valor FROM cliente WHERE cl_cpf='334'"))
+            Assert.Equal("42", Valor($"SELECT ca_numero FROM cartao WHERE ca_cpf='334' AND ca_cx_id={caixa}"))
+            Assert.Equal($"{caixa}|150.50|caixa1", Valor("SELECT ra_cx_id, ra_valor_assoc, ra_usuario FROM relatorio_associados WHERE ra_cpf='334'"))
+            Assert.Equal(4, f.DgvClientes.RowCount)
+
+            Clicar(f, 3)
+            Assert.Equal("Davi Souza", f.fr_nome.Text)
+            f.fr_apelido.Text = "Davizinho"
+            Assert.Empty(Responder(Sub() f.BtnEditar.PerformClick()))
+            Assert.Equal("Davizinho|1", Valor("SELECT cl_apelido, COUNT(*) FROM cliente WHERE cl_nome='Davi Souza'"))
+        Finally
+            Controle.My.MyProject.Forms.FrmAccessoSist.e_Sugestao_documento_cliente = 0
+            Controle.My.MyProject.Forms.FrmAccessoSist.e_sugestao_cartao_cliente = 0
+            Ambiente.Sql(Banco, "UPDATE empresas SET e_vincular_cliente=0; DELETE FROM cartao WHERE ca_cpf='334'")
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>Without document, name or phone the save is refused with the form's message and nothing is written.</summary>
+    <Theory>
+    <InlineData("", "Eva", "5155", "CPF não pode ser zero ou branco")>
+    <InlineData("444", "", "5155", "Nome não pode ser zero ou branco")>
+    <InlineData("444", "Eva", "", "Fone não pode ser zero ou branco")>
+    Sub SalvarSemCampoObrigatorioRecusa(documento As String, nome As String, fone As String, mensagem As String)
+        Dim f = Abrir()
+        f.TxtDocumento.Text = documento
+        f.fr_nome.Text = nome
+        f.fr_telefone.Text = fone
+        Dim vistos = Responder(Sub() f.BtnEditar.PerformClick())
+        Assert.Equal({"ERRO: " & mensagem}, vistos)
+        Assert.Equal("3", Valor("SELECT COUNT(*) FROM cliente"))
+        f.Close()
+    End Sub
 End Class
