@@ -55,7 +55,7 @@ Partial Public Class FrmClientes
             If Not IsDBNull(reader("cl_email")) Then email_cli = reader("cl_email")
             If Not IsDBNull(reader("cl_telefone")) Then telefone = reader("cl_telefone")
             If Not IsDBNull(reader("cl_datanasc")) Then datanasc = reader("cl_datanasc")
-            If Not IsDBNull(reader("cl_data_cadastra")) Then DateTimePicker2.Text = reader("cl_data_cadastra")
+            If Not IsDBNull(reader("cl_data_cadastra")) Then DateTimePicker2.Value = reader("cl_data_cadastra")
             If Not IsDBNull(reader("cl_estado")) Then estado = reader("cl_estado")
             If Not IsDBNull(reader("cl_WhatsApp")) Then WhatsApp = reader("cl_WhatsApp")
 
@@ -181,10 +181,10 @@ Partial Public Class FrmClientes
             DTP_Data_Assiado.Visible = False
             LblValorAssoc.Visible = False
             TxtValorAssoc.Visible = False
-            DTP_Data_Assiado.Text = Now
+            DTP_Data_Assiado.Value = Now
         Else
             DTP_Data_Assiado.Visible = True
-            DTP_Data_Assiado.Text = Associado_Data_hora
+            DTP_Data_Assiado.Value = Date.Parse(Associado_Data_hora)
             LblValorAssoc.Visible = True
             TxtValorAssoc.Visible = True
             Vencido = True
@@ -323,7 +323,7 @@ Partial Public Class FrmClientes
             cep = reader("cl_cep")
             uf = reader("cl_uf")
 
-            If Not IsDBNull(reader("cl_data_cadastra")) Then DateTimePicker2.Text = reader("cl_data_cadastra")
+            If Not IsDBNull(reader("cl_data_cadastra")) Then DateTimePicker2.Value = reader("cl_data_cadastra")
             If Not IsDBNull(reader("cl_estado")) Then estado = reader("cl_estado")
             If Not IsDBNull(reader("cl_WhatsApp")) Then WhatsApp = reader("cl_WhatsApp")
 

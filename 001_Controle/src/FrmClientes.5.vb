@@ -142,7 +142,7 @@ Partial Public Class FrmClientes
         If Chk_estado.Checked = True Then
 
             If Vencido = True Then
-                DTP_Data_Assiado.Text = Now
+                DTP_Data_Assiado.Value = Now
             End If
             estado = 1
 

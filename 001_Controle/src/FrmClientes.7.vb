@@ -236,7 +236,7 @@ Partial Public Class FrmClientes
             ' The cpf, date and user parameters added for the SELECT are reused here, since the
             ' parameter list is never cleared.
             Comand_Querry.CommandText = "INSERT INTO relatorio_associados(ra_cpf,ra_cx_id,ra_data_associado,ra_valor_assoc,ra_fechamento,ra_usuario) VALUES (@ra_cpf," & FrmMenuPrincipal.caixa_id & ",@ra_data_associado,@cl_associado_valor," & PagoAssociado & ",@ra_usuario)"
-            Comand_Querry.Parameters.Add("@cl_associado_valor", MySqlDbType.Int32)
+            Comand_Querry.Parameters.Add("@cl_associado_valor", MySqlDbType.Decimal)
             Comand_Querry.Parameters("@cl_associado_valor").Value = cl_associado_valor
             Try
                 Comand_Querry.ExecuteNonQuery()
@@ -248,7 +248,7 @@ Partial Public Class FrmClientes
             connection.Open()
             Comand_Querry.CommandText = ""
             Comand_Querry.CommandText = "UPDATE relatorio_associados SET ra_valor_assoc=@cl_associado_valor, ra_fechamento=" & PagoAssociado & " WHERE ra_cpf=@ra_cpf AND ra_data_associado=@ra_data_associado  AND ra_usuario =@ra_usuario "
-            Comand_Querry.Parameters.Add("@cl_associado_valor", MySqlDbType.Int32)
+            Comand_Querry.Parameters.Add("@cl_associado_valor", MySqlDbType.Decimal)
             Comand_Querry.Parameters("@cl_associado_valor").Value = cl_associado_valor
 
             Try

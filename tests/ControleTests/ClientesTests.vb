@@ -41,8 +41,8 @@ Public Class ClientesTests
         Conectar()
         Ambiente.Sql(Banco, "DELETE FROM cliente; DELETE FROM cartao WHERE ca_cpf IN ('111','222','333');" &
             "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_email, cl_telefone, cl_estado, cl_associa_data_hora) VALUES " &
-            "('111', 'Ana Lima', 'Aninha', 'ana@clube.example', '51999990000', 1, NOW() - INTERVAL 40 DAY)," &
-            "('222', 'Bruno Reis', 'Bru', 'bruno@clube.example', '51999990001', 1, NOW() - INTERVAL 5 DAY)," &
+            "('111', 'Ana Lima', 'Aninha', 'ana@clube.com.br', '51999990000', 1, NOW() - INTERVAL 40 DAY)," &
+            "('222', 'Bruno Reis', 'Bru', 'bruno@clube.com.br', '51999990001', 1, NOW() - INTERVAL 5 DAY)," &
             "('333', 'Carla Dias', 'Carlinha', '', '51999990002', 0, '0000-00-00 00:00:00')")
         Dim f = Controle.My.MyProject.Forms.FrmClientes
         Responder(Sub() f.Show())
@@ -121,7 +121,7 @@ Public Class ClientesTests
         Try
             f.fr_nome.Text = "Davi Souza"
             f.fr_telefone.Text = "(51) 99999-0003"
-            f.fr_email.Text = "davi@clube.example"
+            f.fr_email.Text = "davi@clube.com.br"
             f.Chk_estado.Checked = True
             f.TxtValorAssoc.Text = "150,50"
             Dim vistos = Responder(Sub() f.BtnEditar.PerformClick())
@@ -144,6 +144,49 @@ Public Class ClientesTests
             Ambiente.Sql(Banco, "UPDATE empresas SET e_vincular_cliente=0; DELETE FROM cartao WHERE ca_cpf='334'")
             f.Close()
         End Try
+    End Sub
+
+    ''' <summary>A client with a card or with movements is not deleted; one without, once confirmed, is.</summary>
+    <Fact>
+    Sub ExcluirRecusaComCartaoOuMovimentoSenaoExclui()
+        Dim f = Abrir()
+        Dim caixa = Conectar()
+        Ambiente.Sql(Banco, $"INSERT INTO cartao (ca_cpf, ca_cx_id, ca_numero) VALUES ('111', {caixa}, 77); DELETE FROM movimento WHERE mo_cpf='222';" &
+                     $"INSERT INTO movimento (mo_cpf, mo_cx_id, mo_cartao, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor) VALUES ('222', {caixa}, 0, 1, 'M', 'A', 1, 10)")
+        Try
+            For linha = 0 To 1
+                Clicar(f, linha)
+                Dim vistos = Responder(Sub() f.BtnDeletar.PerformClick())
+                Assert.Equal(1, vistos.Count)
+                Assert.StartsWith("ERRO: Cliente possui transaçoes para deleta-lo", vistos(0))
+            Next
+            Clicar(f, 2)
+            Dim confirmar = Responder(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes)
+            Assert.EndsWith("Excluir o cliente  Carla Dias Carlinha-333 Tem Certeza?", confirmar.Single())
+            Assert.Equal("111,222", Valor("SELECT GROUP_CONCAT(cl_cpf ORDER BY cl_cpf) FROM cliente"))
+            Assert.Equal("Ana Lima,Bruno Reis", Nomes(f))
+        Finally
+            Ambiente.Sql(Banco, "DELETE FROM cartao WHERE ca_cpf='111'; DELETE FROM movimento WHERE mo_cpf='222'")
+            f.Close()
+        End Try
+    End Sub
+
+    ''' <summary>The "may not enter" and "may not leave" boxes write the loaded client's switches; loading a client shows them without writing.</summary>
+    <Fact>
+    Sub NaoPodeEntrarENaoPodeSairGravamNoCliente()
+        Dim f = Abrir()
+        Ambiente.Sql(Banco, "UPDATE cliente SET cl_pode_sair=1 WHERE cl_cpf='222'")
+        Clicar(f, 1)
+        Assert.True(f.ChkNaoPodeSair.Checked)
+        Assert.False(f.ChkNaoPodeEntrar.Checked)
+        Assert.Equal("0|1", Valor("SELECT cl_pode_entrar, cl_pode_sair FROM cliente WHERE cl_cpf='222'"))
+
+        f.ChkNaoPodeEntrar.Checked = True
+        Assert.Equal("1|1", Valor("SELECT cl_pode_entrar, cl_pode_sair FROM cliente WHERE cl_cpf='222'"))
+        f.ChkNaoPodeSair.Checked = False
+        Assert.Equal("1|0", Valor("SELECT cl_pode_entrar, cl_pode_sair FROM cliente WHERE cl_cpf='222'"))
+        Assert.Equal("0|0", Valor("SELECT cl_pode_entrar, cl_pode_sair FROM cliente WHERE cl_cpf='111'"))
+        f.Close()
     End Sub
 
     ''' <summary>Without document, name or phone the save is refused with the form's message and nothing is written.</summary>
