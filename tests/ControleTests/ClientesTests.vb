@@ -189,6 +189,30 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
+    ''' <summary>Raises a control's Leave, as moving to the next field does.</summary>
+    Friend Shared Sub Sair(c As Control)
+        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Leaving the postal code asks the postal-code service (its stand-in, stubs/cep): a known code fills
+    ''' street, district, city and state; an unknown one leaves what was typed.
+    ''' </summary>
+    <Fact>
+    Sub CepPreencheEnderecoEDesconhecidoMantem()
+        Dim f = Abrir()
+        f.TxtCep.Text = "90010000"
+        Sair(f.TxtCep)
+        Assert.Equal("DOS ANDRADAS|CENTRO HISTÓRICO|Porto Alegre|RS", String.Join("|", f.fr_endereco.Text.ToUpper(), f.fr_bairro.Text.ToUpper(), f.Fr_cidade.Text, f.fr_UF.Text))
+
+        f.fr_endereco.Text = "Rua Sete"
+        f.fr_bairro.Text = "Moinhos"
+        f.TxtCep.Text = "99999999"
+        Sair(f.TxtCep)
+        Assert.Equal("Rua Sete|Moinhos|Porto Alegre|RS", String.Join("|", f.fr_endereco.Text, f.fr_bairro.Text, f.Fr_cidade.Text, f.fr_UF.Text))
+        f.Close()
+    End Sub
+
     ''' <summary>Without document, name or phone the save is refused with the form's message and nothing is written.</summary>
     <Theory>
     <InlineData("", "Eva", "5155", "CPF não pode ser zero ou branco")>
