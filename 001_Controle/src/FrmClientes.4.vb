@@ -480,11 +480,11 @@ Partial Public Class FrmClientes
         If DgvClientes.SelectedRows.Count > 0 Then
             With DgvClientes.SelectedRows
                 For x As Integer = 0 To .Count - 1
-                    ' Grid columns are read by position: 0 is the code, 4 the name and 11 the
-                    ' e-mail. Reordering the grid changes what is sent.
+                    ' The code is the first column; name and e-mail are read by their column names,
+                    ' which the full list and the search's list share.
                     codigo = .Item(x).Cells(0).Value
-                    nome_para = .Item(x).Cells(4).Value
-                    email_para = .Item(x).Cells(11).Value
+                    nome_para = .Item(x).Cells("Nome").Value
+                    email_para = .Item(x).Cells("Email").Value
                     fr_enviando.Text = codigo & "-" & nome_para
                     fr_enviando.Refresh()
                     ' Rows without an e-mail address are skipped and not counted.

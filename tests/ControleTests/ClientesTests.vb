@@ -213,6 +213,52 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' E-mail to the selected client: with no email.ini the screen asks for the settings (FrmConfiguracoesEmail,
+    ''' which writes email.ini for the SMTP stand-in, stubs/smtp); then, after a search, the message goes to the
+    ''' selected client's address and the stand-in keeps it.
+    ''' </summary>
+    <Fact>
+    Sub EmailVaiAoClienteSelecionadoPeloServidorDoEmailIni()
+        Dim f = Abrir()
+        File.Delete("email.ini")
+        Dim assunto = "Torneio " & Guid.NewGuid().ToString("N")
+        Try
+            f.fr_email_de.Text = "clube@clube.com.br"
+            Dim vistos = Responder(Sub() f.Btn_EnviaEmail.PerformClick())
+            Assert.Equal(2, vistos.Count)
+            Assert.EndsWith("Favor configurar a sua conta de email para poder esta opção.", vistos(0))
+
+            Dim config = Controle.My.MyProject.Forms.FrmConfiguracoesEmail
+            config.Show()
+            config.TxtPorta.Text = "2525"
+            config.TxtServidor.Text = "127.0.0.1"
+            config.TxtConta.Text = "clube@clube.com.br"
+            config.TxtSenha.Text = "segredo"
+            config.BtnEditar.PerformClick()
+            config.Close()
+            Assert.Equal({"2525", "127.0.0.1", "clube@clube.com.br", "segredo", "False"}, File.ReadAllLines("email.ini"))
+
+            f.txtSearch.Text = "bru"
+            f.DgvClientes.Rows(0).Selected = True
+            f.fr_email_assunto.Text = assunto
+            f.fr_email_msg.Text = "Quinta tem torneio."
+            vistos = Responder(Sub() f.Btn_EnviaEmail.PerformClick())
+
+            Assert.Equal({"SUCESSO:  Terminado enviados:1"}, vistos)
+            Assert.EndsWith("-Bruno Reis", f.fr_enviando.Text)
+            Dim mail = Directory.GetFiles(Path.Combine(If(Environment.GetEnvironmentVariable("POKER_MAIL_DIR"), "/tmp/poker-mail"), "new")).
+                Select(Function(a) File.ReadAllText(a)).Single(Function(t) t.Contains(assunto))
+            Assert.Contains("To: bruno@clube.com.br", mail)
+            Assert.Contains("From: clube@clube.com.br", mail)
+            Dim corpo = mail.Substring(mail.IndexOf(vbLf & vbLf) + 2).Trim()
+            Assert.Equal("Quinta tem torneio.", If(mail.Contains("base64"), Text.Encoding.UTF8.GetString(Convert.FromBase64String(corpo)), corpo))
+        Finally
+            File.Delete("email.ini")
+            f.Close()
+        End Try
+    End Sub
+
     ''' <summary>Without document, name or phone the save is refused with the form's message and nothing is written.</summary>
     <Theory>
     <InlineData("", "Eva", "5155", "CPF não pode ser zero ou branco")>
