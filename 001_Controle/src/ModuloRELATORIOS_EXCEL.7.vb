@@ -135,11 +135,11 @@ Partial Module ModuloRELATORIOS_EXCEL
                 .Cells(CInt(j), 11) = texto
                 'Uf
                 texto = Nothing
-                texto = FrmClientes.DgvClientes.Rows(CInt(i)).Cells(12).Value
+                texto = FrmClientes.DgvClientes.Rows(CInt(i)).Cells("UF").Value
                 .Cells(CInt(j), 12) = texto
                 'Nmº
                 texto = Nothing
-                texto = FrmClientes.DgvClientes.Rows(CInt(i)).Cells("UF").Value
+                texto = FrmClientes.DgvClientes.Rows(CInt(i)).Cells("Cidade").Value
                 .Cells(CInt(j), 13) = texto
                 'Número
                 texto = Nothing

@@ -51,19 +51,24 @@ Public Class ClientesTests
 
     ''' <summary>
     ''' Runs <paramref name="acao"/>; each modal dialog it opens is answered with the next of
-    ''' <paramref name="respostas"/> (OK when none is left). Returns the texts seen, a MessageBox's
-    ''' own text too (Mono keeps it in the field msgbox_text).
+    ''' <paramref name="respostas"/>: a DialogResult, or the name of the dialog's button to click (OK when
+    ''' none is left). Returns the texts seen, a MessageBox's own text too (Mono keeps it in msgbox_text).
     ''' </summary>
-    Friend Shared Function Responder(acao As Action, ParamArray respostas As DialogResult()) As List(Of String)
+    Friend Shared Function Responder(acao As Action, ParamArray respostas As Object()) As List(Of String)
         Dim vistos As New List(Of String)
-        Dim fila As New Queue(Of DialogResult)(respostas)
+        Dim fila As New Queue(Of Object)(respostas)
         Using relogio As New Timer With {.Interval = 100}
             AddHandler relogio.Tick,
                 Sub()
                     For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
                         Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                         vistos.Add(f.Text & ": " & If(campo Is Nothing, "", campo.GetValue(f)))
-                        f.DialogResult = If(fila.Count > 0, fila.Dequeue(), DialogResult.OK)
+                        Dim resposta = If(fila.Count > 0, fila.Dequeue(), DialogResult.OK)
+                        If TypeOf resposta Is String Then
+                            DirectCast(f.Controls.Find(CStr(resposta), True).Single(), Button).PerformClick()
+                        Else
+                            f.DialogResult = DirectCast(resposta, DialogResult)
+                        End If
                     Next
                 End Sub
             relogio.Start()
@@ -257,6 +262,23 @@ Public Class ClientesTests
             File.Delete("email.ini")
             f.Close()
         End Try
+    End Sub
+
+    ''' <summary>Gerar Excel (the grid's menu) saves the listed clients through the Excel stand-in, each value under its heading.</summary>
+    <Fact>
+    Sub ExcelGravaClientesListados()
+        Dim f = Abrir()
+        Ambiente.Sql(Banco, "UPDATE cliente SET cl_cep='90010000', cl_uf='RS', cl_cidade='PORTO ALEGRE', cl_bairro='CENTRO' WHERE cl_cpf='222'")
+        f.btn_todos.PerformClick()
+        File.Delete("relatorio_Clientes.xls")
+        Responder(Sub() f.RelatorioSToolStripMenuItem.PerformClick(), "Btn_gerar_excel")
+
+        Dim linhas = File.ReadAllLines("relatorio_Clientes.xls").Select(Function(l) l.Split(ControlChars.Tab)).ToList()
+        Assert.Equal("Documento|Nome|Telefone|Email|CEP|UF|Cidade|Bairro", String.Join("|", {0, 2, 8, 9, 10, 11, 12, 14}.Select(Function(c) linhas(1)(c))))
+        Assert.Equal("222|Bruno Reis|51999990001|bruno@clube.com.br|90010000|RS|PORTO ALEGRE|CENTRO", String.Join("|", {0, 2, 8, 9, 10, 11, 12, 14}.Select(Function(c) linhas(3)(c))))
+        Assert.Equal({"111", "222", "333"}, linhas.Skip(2).Take(3).Select(Function(l) l(0)))
+        Assert.Equal("3 CLIENTE(S) REGISTRADO(S)", linhas(6)(2))
+        f.Close()
     End Sub
 
     ''' <summary>Without document, name or phone the save is refused with the form's message and nothing is written.</summary>
