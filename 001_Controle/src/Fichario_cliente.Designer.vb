@@ -55,13 +55,13 @@ Partial Class Fichario_cliente
         '
         'dgv_filhasusuario
         '
-        Me.dgv_filhasusuario.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv_filhasusuario.BackgroundColor = System.Drawing.SystemColors.Control
         Me.dgv_filhasusuario.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.Raised
         Me.dgv_filhasusuario.ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
         Me.dgv_filhasusuario.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
         Me.dgv_filhasusuario.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgv_filhasusuario.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3})
+        Me.dgv_filhasusuario.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgv_filhasusuario.Location = New System.Drawing.Point(3, 79)
         Me.dgv_filhasusuario.Name = "dgv_filhasusuario"
         Me.dgv_filhasusuario.RowHeadersVisible = False

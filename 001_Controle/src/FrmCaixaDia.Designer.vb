@@ -76,11 +76,11 @@ Partial Class FrmCaixaDia
         '
         Me.DgvListado.AllowDrop = True
         Me.DgvListado.AllowUserToOrderColumns = True
-        Me.DgvListado.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DgvListado.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DgvListado.BackgroundColor = System.Drawing.Color.White
         Me.DgvListado.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvListado.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Descrição, Me.Valor, Me.ID, Me.Documento, Me.Torneio, Me.Cartao, Me.manual, Me.TipoPag, Me.Data, Me.Compensado})
+        Me.DgvListado.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DgvListado.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DgvListado.Enabled = False
         Me.DgvListado.GridColor = System.Drawing.Color.Black

@@ -43,9 +43,9 @@ Public Class FrmCaixaDia
         PanelFichas.Visible = False
         PanelAReceber.Visible = False
         CAIX_ID = FrmMenuPrincipal.caixa_id ' <=== CAIXA ATUAL
-        ' The previous cash is taken as the current id minus one, and its saved closing balance
-        ' becomes this session's opening balance.
-        CAIX_ID_ANT = CAIX_ID - 1 ' <=== CAIXA ANTERIOR
+        ' The previous cash is the highest id below the current one (ids have gaps after a
+        ' deletion), and its saved closing balance becomes this session's opening balance.
+        CAIX_ID_ANT = CaixaAnterior(CAIX_ID) ' <=== CAIXA ANTERIOR
 
         USUA_NOME = MetodoConexao.USUARIO
 
@@ -68,7 +68,7 @@ Public Class FrmCaixaDia
         PanelAReceber.Visible = False
 
         CAIX_ID = FrmMenuPrincipal.caixa_id ' <=== CAIXA ATUAL
-        CAIX_ID_ANT = CAIX_ID - 1 ' <=== CAIXA ANTERIOR
+        CAIX_ID_ANT = CaixaAnterior(CAIX_ID) ' <=== CAIXA ANTERIOR
 
         USUA_NOME = MetodoConexao.USUARIO
 
@@ -78,6 +78,19 @@ Public Class FrmCaixaDia
 
 
     End Sub
+    ''' <summary>
+    ''' The register before CXID, as FrmCaixa looks it up: the highest cx_id below it, 0 when none.
+    ''' </summary>
+    Private Function CaixaAnterior(ByVal CXID As Integer) As Integer
+        Dim Comando = connection.CreateCommand()
+        connection.Close()
+        connection.Open()
+        Comando.CommandText = "SELECT IFNULL(MAX(cx_id), 0) FROM caixa WHERE cx_id < @cx_id"
+        Comando.Parameters.AddWithValue("@cx_id", CXID)
+        CaixaAnterior = CInt(Comando.ExecuteScalar())
+        connection.Close()
+    End Function
+
     ''' <summary>
     ''' Reloads the grid for the current module. Clearing relCheq re-enables Excel export after a
     ''' drill-down report.
@@ -120,6 +133,9 @@ Public Class FrmCaixaDia
         DgvListado.BackgroundColor = Color.White
         DgvListado.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
 
+        ' An autosized grid takes no new columns while it shows the new-row placeholder (Mono throws);
+        ' CAIXA turns the placeholder back on once the rows are in.
+        DgvListado.AllowUserToAddRows = False
         Try
             ' The column order fixes indexes used elsewhere: 0 is the description, 1 is Valor and
             ' 9 is Compensado (Tb_KeyPress, Format_coluna, CellContentClick).
@@ -198,8 +214,8 @@ Public Class FrmCaixaDia
         connection3.Close()
         connection3.Open()
         ' Must match the description GRAVAR_CAIXADIA writes for the closing balance. The opening
-        ' balance of cash N is the row saved under cash N-1, so cash 120 reads "SALDO DO
-        ' CAIXA_119".
+        ' balance of cash N is the row saved under the previous cash, so cash 120 after 119 reads
+        ' "SALDO DO CAIXA_119".
         Dim SqlSaldoCaixaAnt As String = "SALDO DO CAIXA_" + CXIDANT.ToString
 
         ' SQL fragment that multiplies each payment-type sum by tp_diminiur_no_cx, with 0 treated
@@ -1273,6 +1289,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
         Catch ex As Exception
 
         End Try
+        DgvListado.AllowUserToAddRows = False
         DgvListado.ColumnCount = 7
         DgvListado.Enabled = True
         DgvListado.ReadOnly = True

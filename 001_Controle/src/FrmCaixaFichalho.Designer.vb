@@ -162,11 +162,11 @@ Partial Class FrmCaixaFichalho
         '
         Me.DgvListado.AllowDrop = True
         Me.DgvListado.AllowUserToOrderColumns = True
-        Me.DgvListado.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DgvListado.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DgvListado.BackgroundColor = System.Drawing.Color.White
         Me.DgvListado.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvListado.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ID, Me.Nome, Me.Valor, Me.Qtd, Me.Total, Me.Sair, Me.Devolver, Me.ClmDgDelBtnDeletar})
+        Me.DgvListado.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DgvListado.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DgvListado.Enabled = False
         Me.DgvListado.GridColor = System.Drawing.Color.Black
@@ -395,11 +395,11 @@ Partial Class FrmCaixaFichalho
         '
         Me.DgvDevolucaoDealer.AllowDrop = True
         Me.DgvDevolucaoDealer.AllowUserToOrderColumns = True
-        Me.DgvDevolucaoDealer.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DgvDevolucaoDealer.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.DgvDevolucaoDealer.BackgroundColor = System.Drawing.Color.White
         Me.DgvDevolucaoDealer.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvDevolucaoDealer.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DGVTxtCDealer, Me.DataGridViewTextBoxColumn3, Me.TxtDelDevol, Me.TxtDealDif, Me.Detalhes, Me.ClmBtnDeletar})
+        Me.DgvDevolucaoDealer.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DgvDevolucaoDealer.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DgvDevolucaoDealer.GridColor = System.Drawing.Color.Black
         Me.DgvDevolucaoDealer.Location = New System.Drawing.Point(0, 0)

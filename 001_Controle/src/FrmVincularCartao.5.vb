@@ -365,9 +365,8 @@ Partial Public Class FrmVincularCartao
         connection4.Close()
 
         connection4.Open()
-        ' The card number is the client's cl_id and every client row is inserted; ORDER BY
-        ' cl_cartao only sets the insert order and filters nothing.
-        command.CommandText = "INSERT INTO cartao (ca_numero,ca_cpf,ca_cx_id) SELECT cl_id, cl_cpf," & caixa_id & " FROM CLIENTE ORDER BY cl_cartao DESC;"
+        ' Each client with a card of its own (cl_cartao) is linked under that card number.
+        command.CommandText = "INSERT INTO cartao (ca_numero,ca_cpf,ca_cx_id) SELECT cl_cartao, cl_cpf," & caixa_id & " FROM CLIENTE WHERE cl_cartao > 0 ORDER BY cl_cartao DESC;"
         Try
             command.ExecuteNonQuery()
         Catch ex As Exception

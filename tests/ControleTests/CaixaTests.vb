@@ -1,0 +1,210 @@
+Imports System.Globalization
+Imports Controle.My.MyProject
+
+''' <summary>
+''' Cash register and cards (issue 10): FrmVincularCartao, the register switch, the day and overall
+''' summaries, chip counts, open cards' settling, a client's debts and a movement's note.
+''' </summary>
+Partial Public Class CaixaTests
+    Private Const Banco As String = "teste_controle"
+
+    ''' <summary>Behind the login: the database, a cashier with every right, no open register.</summary>
+    Private Shared Sub Entrar()
+        Ambiente.Preparar(Banco)
+        CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("pt-BR")
+        Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
+        If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
+        Forms.FrmAccessoSist.Hide()
+        Ambiente.Sql(Banco, "DELETE FROM movimento; DELETE FROM cartao; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM relatorio_caixa; " &
+                     "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) VALUES ('111', 'Ana', 'Aninha'), ('222', 'Bia', 'B')")
+        Controle.USUARIO = "caixa1"
+        Controle.us_abr_fec_tro_cx = 1
+        Controle.us_master = 1
+        Controle.us_fazr_fehmento = 1
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/>
+    ''' on it once shown, then closes it. Errors inside come back out.
+    ''' </summary>
+    Private Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
+        Dim erro As Exception = Nothing
+        Using relogio As New Timer With {.Interval = 200}
+            AddHandler relogio.Tick,
+                Sub()
+                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                    If f Is Nothing Then Exit Sub
+                    relogio.Stop()
+                    Try
+                        acao(f)
+                    Catch ex As Exception
+                        erro = ex
+                    End Try
+                    f.Close()
+                End Sub
+            relogio.Start()
+            abrir()
+        End Using
+        If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
+    End Sub
+
+    ''' <summary>
+    ''' Runs <paramref name="acao"/> answering each dialog it opens (MsgBox, InputBox) with <paramref name="resposta"/>,
+    ''' typing <paramref name="texto"/> into an InputBox; returns the dialogs' texts.
+    ''' </summary>
+    Private Shared Function Dialogos(acao As Action, Optional resposta As DialogResult = DialogResult.OK, Optional texto As String = Nothing) As List(Of String)
+        Dim antes = Application.OpenForms.Cast(Of Form).ToList()
+        Dim vistos As New List(Of String)
+        Using relogio As New Timer With {.Interval = 100}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not antes.Contains(x)).ToList()
+                        vistos.Add(String.Join(" | ", Textos(f)))
+                        If texto IsNot Nothing Then
+                            For Each c In Todos(f).OfType(Of TextBox)()
+                                c.Text = texto
+                            Next
+                        End If
+                        f.DialogResult = resposta
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return vistos
+    End Function
+
+    Private Shared Function Todos(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Todos(x)))
+    End Function
+
+    Private Shared Function Textos(f As Form) As IEnumerable(Of String)
+        Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return {f.Text, CStr(msg?.GetValue(f))}.Concat(Todos(f).Select(Function(c) c.Text)).Where(Function(s) s <> "")
+    End Function
+
+    ''' <summary>Raises a grid event as a click of the user does (OnCellClick, OnCellDoubleClick ...).</summary>
+    Private Shared Sub Grade(g As DataGridView, evento As String, coluna As Integer, linha As Integer)
+        g.CurrentCell = g(coluna, linha)
+        GetType(DataGridView).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(coluna, linha)})
+    End Sub
+
+    Private Shared Function Valor(sql As String) As Object
+        Dim t = Ambiente.Sql(Banco, sql)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    Private Shared Function Linhas(sql As String) As String
+        Return String.Join(";", Ambiente.Sql(Banco, sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+    End Function
+
+    ''' <summary>Lets the program's timers run a moment, as time passes between a user's clicks.</summary>
+    Private Shared Sub Esperar()
+        For i = 1 To 6
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Next
+    End Sub
+
+    Private Shared Sub VincularCartao(acao As Action(Of Controle.FrmVincularCartao))
+        NaTela(Sub() Forms.FrmMenuPrincipal.VincularCartõesToolStripMenuItem.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Menu MOVIMENTOS › VINCULAR CARTÕES: open a register, link a card, unlink it, close the register.</summary>
+    <Fact>
+    Sub VincularCartaoAbreCaixaVinculaDesvinculaEFecha()
+        Entrar()
+        VincularCartao(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                f.fr_cx_data_3.Value = New Date(2031, 1, 10)
+                f.bt_confirmar_3.PerformClick()
+                Esperar()
+                Assert.Equal("10|A", Linhas("SELECT DAY(cx_data), cx_status FROM caixa"))
+                f.Txt_Cliente.Text = "Ana Aninha  - 111"
+                f.TxtCartao.Text = "7"
+                f.BtnRegistrar.PerformClick()
+                Assert.Equal("7|111", Linhas("SELECT ca_numero, ca_cpf FROM cartao"))
+                Assert.Equal("8", f.TxtCartao.Text)
+                Grade(f.DgvCartao, "OnCellClick", 0, 0)
+                Dialogos(Sub() f.BtnEliminar.PerformClick(), DialogResult.Yes)
+                Assert.Equal("", Linhas("SELECT * FROM cartao"))
+                Grade(f.DgvCaixa, "OnCellClick", 0, 0)
+                f.fr_cx_status_3.Checked = True
+                f.bt_confirmar_3.PerformClick()
+            End Sub)
+        Assert.Equal("F", Valor("SELECT cx_status FROM caixa"))
+    End Sub
+
+    ''' <summary>
+    ''' One register open at a time; a register with movements or cards is not deleted, an empty one is;
+    ''' a double-click makes that register the open one (the main menu follows).
+    ''' </summary>
+    <Fact>
+    Sub VincularCartaoUmCaixaAbertoExclusaoETrocaPorDuploClique()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (6, '2031-02-06', 'A'), (5, '2031-02-05', 'F'), (4, '2031-02-04', 'F'), (3, '2031-02-03', 'F'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status) VALUES (7, '111', 5, 4, 'F'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (8, '222', 4)")
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+        Dim vistos As New List(Of String)
+        VincularCartao(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                vistos.AddRange(Dialogos(Sub() f.bt_confirmar_3.PerformClick()))
+                For linha = 1 To 3
+                    Grade(f.DgvCaixa, "OnCellClick", 0, linha)
+                    vistos.AddRange(Dialogos(Sub() f.bt_excluir_3.PerformClick(), DialogResult.Yes))
+                Next
+                vistos.AddRange(Dialogos(Sub() Grade(f.DgvCaixa, "OnCellDoubleClick", 0, 1)))
+                Esperar()
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("Já existe um caixa aberto"))
+        Assert.Contains(vistos, Function(v) v.Contains("Caixa possui movimentos"))
+        Assert.Contains(vistos, Function(v) v.Contains("Caixa possui cliente"))
+        Assert.Equal("6|F;5|A;4|F", Linhas("SELECT cx_id, cx_status FROM caixa ORDER BY cx_id DESC"))
+        Assert.Equal(5, Forms.FrmMenuPrincipal.caixa_id)
+    End Sub
+
+    ''' <summary>
+    ''' A client holds one card per register and a card one client; a card's new number follows in
+    ''' cartao, movimento and fichas_torneio.
+    ''' </summary>
+    <Fact>
+    Sub VincularCartaoRecusaRepetidosEEditaNumero()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (6, '2031-02-06', 'A'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 6); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status) VALUES (7, '111', 6, 4, 'F'); DELETE FROM fichas_torneio; INSERT INTO fichas_torneio (ft_cartao, ft_cpf) VALUES (7, '111')")
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+        Dim vistos As New List(Of String)
+        VincularCartao(
+            Sub(f)
+                For Each tentativa In {"Ana Aninha  - 111|9", "Bia B  - 222|7"}
+                    f.Txt_Cliente.Text = tentativa.Split("|"c)(0)
+                    f.TxtCartao.Text = tentativa.Split("|"c)(1)
+                    vistos.AddRange(Dialogos(Sub() f.BtnRegistrar.PerformClick()))
+                Next
+                Grade(f.DgvCartao, "OnCellClick", 0, 0)
+                Dialogos(Sub() f.EditarCartãoToolStripMenuItem.PerformClick(), texto:="9")
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("Cliente esta com cartao : 7"))
+        Assert.Contains(vistos, Function(v) v.Contains("Cartao ja com Cliente : 111"))
+        Assert.Equal("9|9|9", Linhas("SELECT (SELECT GROUP_CONCAT(ca_numero) FROM cartao), (SELECT mo_cartao FROM movimento), (SELECT ft_cartao FROM fichas_torneio)"))
+    End Sub
+
+    ''' <summary>With the company's setting to bring clients with their card, a new register links each such client under its own card.</summary>
+    <Fact>
+    Sub NovoCaixaTrazClientesComSeuCartao()
+        Entrar()
+        Ambiente.Sql(Banco, "UPDATE cliente SET cl_cartao = 30 WHERE cl_cpf = '222'; DELETE FROM empresas; INSERT INTO empresas (codigo, e_trazer_cliente_com_cartao) VALUES (7001, 1)")
+        Forms.FrmMenuPrincipal.codigo_empresa = 7001
+        Forms.FrmAccessoSist.e_trazer_cliente_com_cartao = 1
+        VincularCartao(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                f.bt_confirmar_3.PerformClick()
+            End Sub)
+        Forms.FrmAccessoSist.e_trazer_cliente_com_cartao = 0
+        Assert.Equal("30|222", Linhas("SELECT ca_numero, ca_cpf FROM cartao JOIN caixa ON cx_id = ca_cx_id AND cx_status = 'A'"))
+    End Sub
+End Class
