@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports Controle.My.MyProject
 
 ''' <summary>
@@ -11,8 +10,6 @@ Partial Public Class CaixaTests
     ''' <summary>Behind the login: the database, a cashier with every right, no open register.</summary>
     Private Shared Sub Entrar()
         Ambiente.Preparar(Banco)
-        CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("pt-BR")
-        Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
         If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
         Forms.FrmAccessoSist.Hide()
         Ambiente.Sql(Banco, "DELETE FROM movimento; DELETE FROM cartao; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM relatorio_caixa; " &
