@@ -98,7 +98,7 @@ Public Class FrmTrocarCaixa
         cx_status = FrmMenuPrincipal.cx_status
 
         fr_caixa_11.Text = caixa_id
-        fr_datacaixa_11.Text = cx_data
+        fr_datacaixa_11.Value = cx_data
         Mostrar_caixa_11()
 
         LoadRecord()
@@ -209,7 +209,7 @@ Public Class FrmTrocarCaixa
             FrmMenuPrincipal.caixa_id = cx_id
         End If
         fr_caixa_11.Text = cx_id
-        fr_datacaixa_11.Text = cx_data
+        fr_datacaixa_11.Value = cx_data
         caixa_id = cx_id
         connection.Close()
         Troca_caixa_11()
@@ -270,7 +270,7 @@ Public Class FrmTrocarCaixa
         cx_status = FrmMenuPrincipal.cx_status
 
         fr_caixa_11.Text = caixa_id
-        fr_datacaixa_11.Text = cx_data
+        fr_datacaixa_11.Value = cx_data
         Mostrar_caixa_11()
 
         LoadRecord()

@@ -63,7 +63,7 @@ Public Class Frm_Caixa_trocar
         End If
 
         fr_caixa_11.Text = cx_id
-        fr_datacaixa_11.Text = (cx_data)
+        fr_datacaixa_11.Value = (cx_data)
 
         caixa_id = cx_id
         connection.Close()

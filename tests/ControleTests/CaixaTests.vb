@@ -81,10 +81,14 @@ Partial Public Class CaixaTests
         Return {f.Text, CStr(msg?.GetValue(f))}.Concat(Todos(f).Select(Function(c) c.Text)).Where(Function(s) s <> "")
     End Function
 
-    ''' <summary>Raises a grid event as a click of the user does (OnCellClick, OnCellDoubleClick ...).</summary>
+    ''' <summary>Raises a control's event as the user's action does (OnCellClick, OnDateSelected ...).</summary>
+    Private Shared Sub Disparar(c As Control, evento As String, args As EventArgs)
+        c.GetType().GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {args})
+    End Sub
+
     Private Shared Sub Grade(g As DataGridView, evento As String, coluna As Integer, linha As Integer)
         g.CurrentCell = g(coluna, linha)
-        GetType(DataGridView).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(coluna, linha)})
+        Disparar(g, evento, New DataGridViewCellEventArgs(coluna, linha))
     End Sub
 
     Private Shared Function Valor(sql As String) As Object
@@ -203,5 +207,40 @@ Partial Public Class CaixaTests
             End Sub)
         Forms.FrmAccessoSist.e_trazer_cliente_com_cartao = 0
         Assert.Equal("30|222", Linhas("SELECT ca_numero, ca_cpf FROM cartao JOIN caixa ON cx_id = ca_cx_id AND cx_status = 'A'"))
+    End Sub
+
+    ''' <summary>Menu TROCAR DE CAIXA: a double-click opens that register and closes the others; the main menu follows.</summary>
+    <Fact>
+    Sub TrocarCaixaAbreOEscolhidoEFechaOsOutros()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (6, '2031-02-06', 'A'), (5, '2031-02-05', 'F'), (4, '2031-02-04', 'A')")
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+        NaTela(Of Controle.FrmTrocarCaixa)(
+            Sub() Forms.FrmMenuPrincipal.TrocarDeCaixaToolStripMenuItem1.PerformClick(),
+            Sub(f)
+                Dialogos(Sub() Grade(f.DataGridView15, "OnCellDoubleClick", 0, 1))
+                Esperar()
+            End Sub)
+        Assert.Equal("6|F;5|A;4|F", Linhas("SELECT cx_id, cx_status FROM caixa ORDER BY cx_id DESC"))
+        Assert.Equal(5, Forms.FrmMenuPrincipal.caixa_id)
+    End Sub
+
+    ''' <summary>From a module form, by date: the register of the chosen day becomes the open one; a day without one is told.</summary>
+    <Fact>
+    Sub TrocarCaixaPorDataNoCalendario()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (6, '2031-02-06', 'A'), (5, '2031-02-05', 'F')")
+        Dim vistos As New List(Of String)
+        For Each dia In {7, 5}
+            NaTela(Of Controle.Frm_Caixa_trocar)(
+                Sub() Forms.Frm_Caixa_trocar.ShowDialog(),
+                Sub(f)
+                    f.MonthCalendar1.SetDate(New Date(2031, 2, dia))
+                    vistos.AddRange(Dialogos(Sub() Disparar(f.MonthCalendar1, "OnDateSelected", New DateRangeEventArgs(New Date(2031, 2, dia), New Date(2031, 2, dia)))))
+                End Sub)
+        Next
+        Assert.Contains(vistos, Function(v) v.Contains("Não existe caixa aberto Caixa no este Dia: 07/02/2031"))
+        Assert.Equal("6|F;5|A", Linhas("SELECT cx_id, cx_status FROM caixa ORDER BY cx_id DESC"))
+        Assert.Equal(5, Forms.FrmMenuPrincipal.caixa_id)
     End Sub
 End Class
