@@ -315,7 +315,7 @@ Public Class FrmCaixaDia
             ' row per type. The manual code 3 marks these rows for Format_coluna and CellEndEdit.
             rol = "SELECT IF((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome,' | RECEBIDO EM ', tp_descricao,' : ') ,
                                    CONCAT (cl_nome,' | RECEBIDO EM ', tp_descricao,' : ')) as 'Descricão',
-                                   -mo_recebido AS Valor,' ' AS ID, mo_documento AS Documento, ' ' AS Torneio,mo_cartao AS Cartao,
+                                   -mo_recebido AS Valor,mo_id AS ID, mo_documento AS Documento, ' ' AS Torneio,mo_cartao AS Cartao,
                                    '3' AS manual,mo_tipo_pag AS TipoPag,mo_data_compensado AS Data,
                                     mo_compensado AS Compensado
                                     FROM movimento

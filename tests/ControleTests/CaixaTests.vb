@@ -243,4 +243,90 @@ Partial Public Class CaixaTests
         Assert.Equal("6|F;5|A", Linhas("SELECT cx_id, cx_status FROM caixa ORDER BY cx_id DESC"))
         Assert.Equal(5, Forms.FrmMenuPrincipal.caixa_id)
     End Sub
+
+    ''' <summary>Register 10 follows 8 (9 was deleted): chips bought and paid by Ana; 8 closed with 500.</summary>
+    Private Shared Sub CaixaDoDia()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (8, '2031-03-01', 'F'), (10, '2031-03-03', 'A'); " &
+                     "INSERT INTO relatorio_caixa (rc_cx_id, rc_ma_status, rc_descricao, rc_valor) VALUES (8, 'F', 'SALDO DO CAIXA_8', 500); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 10); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_pago, mo_recebido, mo_tipo_pag, mo_tipo_pagamento, mo_usuario, mo_data, mo_data_compensado) VALUES " &
+                     "(7, '111', 10, 4, 'F', 'A', 100, 1, 60, 0, 1, 'Dinheiro', 'caixa1', NOW(), ''), (7, '111', 10, 0, 'F', 'A', 0, 1, 0, 50, 7, 'Cheque', 'caixa1', NOW(), '2031/03/05')")
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+    End Sub
+
+    Private Shared Sub CaixaDia(modulo As String, acao As Action(Of Controle.FrmCaixaDia))
+        NaTela(Sub()
+                   Forms.FrmCaixaDia.MODULO_CAIXA_DIA = modulo
+                   Forms.FrmCaixaDia.ShowDialog()
+               End Sub, acao)
+    End Sub
+
+    Private Shared Sub Editar(g As DataGridView, coluna As Integer, linha As Integer, texto As String)
+        g.CurrentCell = g(coluna, linha)
+        g.BeginEdit(True)
+        g.EditingControl.Text = texto
+        g.EndEdit()
+    End Sub
+
+    ''' <summary>
+    ''' Day summary of the chips module (FrmFicha's Relatório): the previous register's balance and the day's
+    ''' payments, rewritten into relatorio_caixa; a manual line is added and deleted; the Excel export.
+    ''' </summary>
+    <Fact>
+    Sub CaixaDiaMostraGravaLinhaManualEExcel()
+        CaixaDoDia()
+        Dim arquivo = IO.Path.Combine(Environment.CurrentDirectory, "relatorio_de_caixa.xls")
+        IO.File.Delete(arquivo)
+        CaixaDia("F",
+            Sub(f)
+                Dim g = f.DgvListado
+                Assert.Equal("SALDO DO CAIXA|500,00;Dinheiro|60,00", String.Join(";", Enumerable.Range(0, 2).Select(Function(r) g(0, r).Value & "|" & g(1, r).Value)))
+                Editar(g, 0, g.RowCount - 1, "Gorjeta")
+                Editar(g, 1, g.RowCount - 2, "15")
+                Assert.Equal("Gorjeta|15,00|1", Linhas("SELECT rc_descricao, rc_valor, rc_manual FROM relatorio_caixa WHERE rc_descricao = 'Gorjeta'"))
+                NaTela(Of Controle.Frm_Excel)(Sub() f.BtnExcel.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
+                g.CurrentCell = g(0, g.RowCount - 2)
+                Disparar(g, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            End Sub)
+        Assert.Equal("SALDO DO CAIXA|500,00;Dinheiro|60,00", Linhas("SELECT rc_descricao, rc_valor FROM relatorio_caixa WHERE rc_cx_id = 10 AND rc_ma_status = 'F' AND rc_descricao IN ('SALDO DO CAIXA', 'Dinheiro', 'Gorjeta')"))
+        Assert.Equal(1, Valor("SELECT COUNT(*) FROM relatorio_caixa WHERE rc_descricao = 'SALDO DO CAIXA_10'"))
+        Dim planilha = IO.File.ReadAllText(arquivo)
+        Assert.Contains("SALDO DO CAIXA" & vbTab & "500", planilha)
+        Assert.Contains("Gorjeta" & vbTab & "15", planilha)
+    End Sub
+
+    ''' <summary>
+    ''' Compensado (the cheque's tick on its dated row) marks its movement; a double-click on a payment type
+    ''' lists that type's payments by client.
+    ''' </summary>
+    <Fact>
+    Sub CaixaDiaCompensaChequeEDetalhaTipoDePagamento()
+        CaixaDoDia()
+        CaixaDia("F",
+            Sub(f)
+                Dim g = f.DgvListado
+                Dim cheque = Enumerable.Range(0, g.RowCount).First(Function(r) ("" & g(0, r).Value).Contains("RECEBIDO EM Cheque"))
+                Assert.Equal("05/03/2031", g("Data", cheque).Value)
+                g.CurrentCell = g("Compensado", cheque)
+                Disparar(g, "OnCellBeginEdit", New DataGridViewCellCancelEventArgs(9, cheque))
+                g("Compensado", cheque).Value = True
+                Disparar(g, "OnCellContentClick", New DataGridViewCellEventArgs(9, cheque))
+                Grade(g, "OnCellDoubleClick", 0, 1)
+                Assert.Equal("Ana (111)|Fichas|Dinheiro|60,00", String.Join("|", g(0, 0).Value, g(1, 0).Value, g(3, 0).Value, g(4, 0).Value))
+            End Sub)
+        Assert.Equal("1|2031/03/05", Linhas("SELECT mo_compensado, mo_data_compensado FROM movimento WHERE mo_tipo_pag = 7"))
+    End Sub
+
+    ''' <summary>The tournament, bar and members' modules (FrmTorneio, FrmVendasBar, FrmClientes) each show their own day.</summary>
+    <Theory>
+    <InlineData("T", "Dinheiro|50,00")>
+    <InlineData("M", "Dinheiro|20,00;Custo de Produtos|-8,00")>
+    <InlineData("C", "ASSOCIADOS-Dinheiro|100,00")>
+    Sub CaixaDiaPorModulo(modulo As String, esperado As String)
+        CaixaDoDia()
+        Ambiente.Sql(Banco, "DELETE FROM relatorio_associados; INSERT INTO relatorio_associados (ra_cpf, ra_cx_id, ra_fechamento, ra_tipopag, ra_usuario, ra_valor_assoc) VALUES ('111', 10, 1, 1, 'caixa1', 100); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_compra, mo_pago, mo_tipo_pag, mo_usuario) VALUES " &
+                     "(7, '111', 10, 1, 'T', 'F', 1, 50, 0, 50, 1, 'caixa1'), (7, '111', 10, 1, 'M', 'F', 2, 10, 4, 20, 1, 'caixa1')")
+        CaixaDia(modulo, Sub(f) Assert.Equal(esperado, String.Join(";", Enumerable.Range(0, esperado.Split(";"c).Length).Select(Function(r) f.DgvListado(0, r).Value & "|" & CDec(f.DgvListado(1, r).Value).ToString("N2")))))
+    End Sub
 End Class
