@@ -789,6 +789,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
             Else
                 mo_compensado = 0
             End If
+            RowsEdit = DgvListado.CurrentCell.RowIndex
             ColumEdit = DgvListado.CurrentCell.ColumnIndex
             ' Index 9 is Compensado because of the AddRange order in MontarDGV. Reordering that
             ' list changes the index. ColumnIndex does not follow columns the user drags, because

@@ -295,6 +295,16 @@ Partial Public Class CaixaTests
         Assert.Contains("Gorjeta" & vbTab & "15", planilha)
     End Sub
 
+    ''' <summary>Ticks Compensado on the cheque's received row, dated 05/03/2031, as a click on the box does.</summary>
+    Private Shared Sub Compensar(g As DataGridView)
+        Dim cheque = Enumerable.Range(0, g.RowCount).First(Function(r) ("" & g(0, r).Value).Contains("RECEBIDO EM Cheque"))
+        Assert.Equal("05/03/2031", g("Data", cheque).Value)
+        g.CurrentCell = g("Compensado", cheque)
+        Disparar(g, "OnCellBeginEdit", New DataGridViewCellCancelEventArgs(9, cheque))
+        g("Compensado", cheque).Value = True
+        Disparar(g, "OnCellContentClick", New DataGridViewCellEventArgs(9, cheque))
+    End Sub
+
     ''' <summary>
     ''' Compensado (the cheque's tick on its dated row) marks its movement; a double-click on a payment type
     ''' lists that type's payments by client.
@@ -305,12 +315,7 @@ Partial Public Class CaixaTests
         CaixaDia("F",
             Sub(f)
                 Dim g = f.DgvListado
-                Dim cheque = Enumerable.Range(0, g.RowCount).First(Function(r) ("" & g(0, r).Value).Contains("RECEBIDO EM Cheque"))
-                Assert.Equal("05/03/2031", g("Data", cheque).Value)
-                g.CurrentCell = g("Compensado", cheque)
-                Disparar(g, "OnCellBeginEdit", New DataGridViewCellCancelEventArgs(9, cheque))
-                g("Compensado", cheque).Value = True
-                Disparar(g, "OnCellContentClick", New DataGridViewCellEventArgs(9, cheque))
+                Compensar(g)
                 Grade(g, "OnCellDoubleClick", 0, 1)
                 Assert.Equal("Ana (111)|Fichas|Dinheiro|60,00", String.Join("|", g(0, 0).Value, g(1, 0).Value, g(3, 0).Value, g(4, 0).Value))
             End Sub)
@@ -328,5 +333,32 @@ Partial Public Class CaixaTests
                      "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_compra, mo_pago, mo_tipo_pag, mo_usuario) VALUES " &
                      "(7, '111', 10, 1, 'T', 'F', 1, 50, 0, 50, 1, 'caixa1'), (7, '111', 10, 1, 'M', 'F', 2, 10, 4, 20, 1, 'caixa1')")
         CaixaDia(modulo, Sub(f) Assert.Equal(esperado, String.Join(";", Enumerable.Range(0, esperado.Split(";"c).Length).Select(Function(r) f.DgvListado(0, r).Value & "|" & CDec(f.DgvListado(1, r).Value).ToString("N2")))))
+    End Sub
+
+    ''' <summary>
+    ''' Overall summary (the module forms' Caixa geral): combined and by module; a double-click lists a payment
+    ''' type's payments; the Excel export of the summary.
+    ''' </summary>
+    <Fact>
+    Sub CaixaGeralCombinadoPorModuloDetalheEExcel()
+        CaixaDoDia()
+        Ambiente.Sql(Banco, "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_pago, mo_tipo_pag, mo_tipo_pagamento, mo_usuario, mo_data) VALUES " &
+                     "(7, '111', 10, 1, 'M', 'F', 2, 10, 20, 1, 'Dinheiro', 'caixa1', NOW())")
+        Dim arquivo = IO.Path.Combine(Environment.CurrentDirectory, "relatorio_de_caixa.xls")
+        IO.File.Delete(arquivo)
+        Dim primeira = Function(g As DataGridView) g(0, 0).Value & "|" & CDec(g(1, 0).Value).ToString("N2")
+        NaTela(Of Controle.FrmCaixaGeral)(
+            Sub() Forms.FrmCaixaGeral.ShowDialog(),
+            Sub(f)
+                Assert.Equal("Dinheiro|80,00", primeira(f.DgvListado))
+                NaTela(Of Controle.Frm_Excel)(Sub() f.BtnExcel.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
+                f.ChkPorModulo.Checked = True
+                Compensar(f.DgvListado)
+                Assert.Equal("Dinheiro|20,00|BAR", primeira(f.DgvListado) & "|" & f.DgvListado("ClmTxtMudolo", 0).Value)
+                Grade(f.DgvListado, "OnCellDoubleClick", 0, 0)
+                Assert.Equal("Ana (111)|Bar|Dinheiro|20,00", String.Join("|", f.DgvListado(0, 0).Value, f.DgvListado(1, 0).Value, f.DgvListado(3, 0).Value, f.DgvListado(4, 0).Value))
+            End Sub)
+        Assert.Contains("Dinheiro" & vbTab & "80", IO.File.ReadAllText(arquivo))
+        Assert.Equal("1", Linhas("SELECT mo_compensado FROM movimento WHERE mo_tipo_pag = 7"))
     End Sub
 End Class
