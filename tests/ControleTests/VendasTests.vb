@@ -1,0 +1,152 @@
+Imports Controle.My.MyProject
+
+''' <summary>
+''' Chip and bar sales and the bar's catalogue (issue 11): FrmFicha, FrmVendasBar, FrmProdutos,
+''' Frm_Controle_Estoque, Frm_Grupo, Frm_impressoras, FrmTiposPagamentos.
+''' </summary>
+Partial Public Class VendasTests
+    Private Const Banco As String = "teste_controle"
+
+    ''' <summary>Behind the login: the database, a master cashier with every screen, an open register (id 61).</summary>
+    Private Shared Sub Entrar()
+        Ambiente.Preparar(Banco)
+        If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
+        Forms.FrmAccessoSist.Hide()
+        Ambiente.Sql(Banco, "DELETE FROM movimento; DELETE FROM cartao; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM relatorio_caixa; " &
+                     "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
+                     "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (61, '2032-03-01', 'A'); " &
+                     "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_limite_credito) VALUES ('111', 'Ana', 'Aninha', 500); " &
+                     "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61)")
+        Controle.USUARIO = "caixa1"
+        Controle.us_master = 1
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+    End Sub
+
+    ''' <summary>Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/> on it, closes it.</summary>
+    Private Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
+        Dim erro As Exception = Nothing
+        Using relogio As New Timer With {.Interval = 200}
+            AddHandler relogio.Tick,
+                Sub()
+                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                    If f Is Nothing Then Exit Sub
+                    relogio.Stop()
+                    Try
+                        acao(f)
+                    Catch ex As Exception
+                        erro = ex
+                    End Try
+                    f.Close()
+                End Sub
+            relogio.Start()
+            abrir()
+        End Using
+        If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
+    End Sub
+
+    ''' <summary>Runs <paramref name="acao"/> answering the dialogs it opens with <paramref name="resposta"/>; returns their texts.</summary>
+    Private Shared Function Dialogos(acao As Action, Optional resposta As DialogResult = DialogResult.OK, Optional texto As String = Nothing) As List(Of String)
+        Dim antes = Application.OpenForms.Cast(Of Form).ToList()
+        Dim vistos As New List(Of String)
+        Using relogio As New Timer With {.Interval = 100}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not antes.Contains(x)).ToList()
+                        Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                        vistos.Add(f.Text & ": " & CStr(msg?.GetValue(f)))
+                        If texto IsNot Nothing Then
+                            For Each c In f.Controls.OfType(Of TextBox)()
+                                c.Text = texto
+                            Next
+                        End If
+                        f.DialogResult = resposta
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return vistos
+    End Function
+
+    ''' <summary>Raises a grid event as the user's click does (OnCellClick, OnCellDoubleClick ...).</summary>
+    Private Shared Sub Grade(g As DataGridView, evento As String, coluna As Integer, linha As Integer)
+        g.CurrentCell = g(coluna, linha)
+        GetType(DataGridView).GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(coluna, linha)})
+    End Sub
+
+    Private Shared Function Linhas(sql As String) As String
+        Return String.Join(";", Ambiente.Sql(Banco, sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+    End Function
+
+    ''' <summary>Menu TIPOS DE PAGAMENTOS: new type saved, edited from the list (inactive), deleted.</summary>
+    <Fact>
+    Sub TiposPagamentosNovoSalvaEditaExclui()
+        Entrar()
+        NaTela(Of Controle.FrmTiposPagamentos)(
+            Sub() Forms.FrmMenuPrincipal.ToolStripMenuItem3.PerformClick(),
+            Sub(f)
+                f.Txt_nome.Text = "Pix"
+                f.TxtAbreviacao.Text = "px"
+                f.RdbSaida.Checked = True
+                f.BtnEditar.PerformClick()
+                Assert.Equal("10|Pix|px|-1|1", Linhas("SELECT tp_id, tp_descricao, tp_signo, tp_diminiur_no_cx, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Grade(f.Dgv_listado, "OnCellClick", 0, 9)
+                Assert.Equal("Pix", f.Txt_nome.Text)
+                f.Chk_Ativo.Checked = False
+                f.BtnEditar.PerformClick()
+                Assert.Equal("10|Pix|0", Linhas("SELECT tp_id, tp_descricao, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Grade(f.Dgv_listado, "OnCellClick", 0, 9)
+                Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("", Linhas("SELECT tp_id FROM tipospagamentos WHERE tp_id >= 10"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Menu IMPRESSORAS: this machine's printers offered; new printer saved, renamed from the list, deleted.</summary>
+    <Fact>
+    Sub ImpressorasNovaSalvaEditaExclui()
+        Entrar()
+        NaTela(Of Controle.Frm_impressoras)(
+            Sub() Forms.FrmMenuPrincipal.ImpressorasToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Assert.Contains("PDF", f.CboImpresora.Items.Cast(Of String))
+                f.Txt_nome.Text = "Cozinha"
+                f.CboImpresora.Text = "PDF"
+                f.BtnEditar.PerformClick()
+                Grade(f.Dgv_Impressoras, "OnCellClick", 0, 0)
+                f.Txt_nome.Text = "Bar"
+                f.BtnEditar.PerformClick()
+                Assert.Equal("Bar|PDF", Linhas("SELECT imp_nome, imp_endere_red FROM impressora"))
+                Grade(f.Dgv_Impressoras, "OnCellClick", 0, 0)
+                Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("", Linhas("SELECT * FROM impressora"))
+    End Sub
+
+    ''' <summary>Menu GRUPOS: a group with its printer, a subgroup under it, both deleted.</summary>
+    <Fact>
+    Sub GruposComImpressoraESubgrupo()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (3, 'Bar', 'PDF')")
+        NaTela(Of Controle.Frm_Grupo)(
+            Sub() Forms.FrmMenuPrincipal.GRUPOSESUBGRUPOSToolStripMenuItem.PerformClick(),
+            Sub(f)
+                f.Txt_nome.Text = "Bebidas"
+                f.Cbo_gr_imp_codigo.Text = "Bar - 3"
+                f.BtnEditar_grupo.PerformClick()
+                Assert.Equal("Bebidas|3", Linhas("SELECT gr_nome, gr_imp_codigo FROM grupo_produtos"))
+                Grade(f.Dgv_Grupos, "OnCellClick", 0, 0)
+                Assert.Equal("Bar - 3", f.Cbo_gr_imp_codigo.Text)
+                f.Txt_nome_subgrupo.Text = "Cervejas"
+                f.BtnEditar_subgrupo.PerformClick()
+                Assert.Equal("Cervejas", Linhas("SELECT spg_nome FROM subgrupo_produtos JOIN grupo_produtos ON gr_codigo = spg_gp_codigo"))
+                Grade(f.Dgv_subgrupo, "OnCellClick", 0, 0)
+                Dialogos(Sub() f.BtnDeletar_subgrupo.PerformClick(), DialogResult.Yes)
+                Assert.Equal("", Linhas("SELECT * FROM subgrupo_produtos"))
+                Grade(f.Dgv_Grupos, "OnCellClick", 0, 0)
+                Dialogos(Sub() f.BtnDeletar_grupo.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("", Linhas("SELECT * FROM grupo_produtos"))
+    End Sub
+End Class
