@@ -315,7 +315,7 @@ Public Class FrmProdutos
         End If
     End Sub
     Private Sub BtnEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Confirmar.Click
-        If Trim(fr_nomemat.Text) = Nothing Or "0" Then
+        If Trim(fr_nomemat.Text) = Nothing Or Trim(fr_nomemat.Text) = "0" Then
             MsgBox("Nome não pode ser zero ou branco", MsgBoxStyle.Information, "ERRO")
             fr_nomemat.Focus()
             Exit Sub
@@ -835,19 +835,19 @@ Public Class FrmProdutos
 
         comando.CommandText = Nothing
         ' Each row's balance is built in SQL. ENTRADAS is the sum of controle_estoque_itens
-        ' quantities with dce_E_S=1, or 0 when there are none. SAÍDAS falls back to the movimento
-        ' sum alone when the combined expression is NULL. SALDO is ENTRADAS minus SAÍDAS, and the
+        ' quantities with dce_E_S=1, or 0 when there are none. SAÍDAS is the movimento sum plus
+        ' the dce_E_S=2 quantities, each 0 when there are none. SALDO is ENTRADAS minus SAÍDAS, and the
         ' two totals are SALDO times ma_compra and ma_venda. For example, SALDO 10 with ma_compra
         ' 2,50 gives TOTAL R$ ESTOQUE 25,00. The aliases must match the names read from drmat
         ' below.
         comando.CommandText = "Select ma_codmat As CÓDIGO, ma_nome As NOME" _
         & ", if ((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1) is null,0, (select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1)) as ENTRADAS" _
-        & ", if((select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2)is null, (select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat), (select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2)) as SAÍDAS" _
-        & ", (if ((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1) is null,0, (select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1))- if((select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2)is null, (select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat), (select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2))) AS SALDO" _
+        & ", (IFNULL((select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat),0)+IFNULL((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=2),0)) as SAÍDAS" _
+        & ", (if ((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1) is null,0, (select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1))- (IFNULL((select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat),0)+IFNULL((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=2),0))) AS SALDO" _
         & ", ma_compra As 'R$ UNIT. COMPRA'" _
         & ", ma_venda As 'R$ UNIT. VENDA'" _
-        & ", ((if ((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1) is null,0, (select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1))- if((select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2)is null, (select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat), (select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2)))* ma_compra) AS 'TOTAL R$ ESTOQUE'" _
-        & ", ((if ((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1) is null,0, (select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1))- if((select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2)is null, (select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat), (select sum(mo_quantidade)+SUM(dce_quantidade) from controle_estoque_itens,movimento where mo_codmat=ma_codmat  AND dce_codmat = mo_codmat AND dce_E_S=2)))* ma_venda) AS 'TOTAL R$ PARA VENDA'" _
+        & ", ((if ((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1) is null,0, (select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1))- (IFNULL((select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat),0)+IFNULL((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=2),0)))* ma_compra) AS 'TOTAL R$ ESTOQUE'" _
+        & ", ((if ((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1) is null,0, (select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=1))- (IFNULL((select sum(mo_quantidade) from movimento where mo_codmat=ma_codmat),0)+IFNULL((select SUM(dce_quantidade) from controle_estoque_itens where dce_codmat=ma_codmat AND dce_E_S=2),0)))* ma_venda) AS 'TOTAL R$ PARA VENDA'" _
         & ", (select gr_nome from grupo_produtos WHERE gr_codigo=ma_grupo order by gr_nome)AS GRUPO" _
         & ", (select spg_nome from subgrupo_produtos where sgp_codigo=ma_subgrupo and spg_gp_codigo=ma_grupo order by spg_nome)AS 'SUB-GRUPO'" _
         & " from material where ma_status = 'M'  " & Buscador & " AND ma_codmat>0 GROUP by ma_codmat order by ma_nome;"
@@ -890,9 +890,6 @@ Public Class FrmProdutos
                     If Not IsDBNull(drmat.Item("Nome")) Then NOME = drmat.Item("Nome")
                     If Not IsDBNull(drmat.Item("ENTRADAS")) Then ENTRADAS = drmat.Item("ENTRADAS")
                     If Not IsDBNull(drmat.Item("SAÍDAS")) Then SAIDA = CStr(drmat.Item("SAÍDAS"))
-                    ' When SALDO comes back NULL, as when a product has no movimento rows, the
-                    ' per-row reset keeps it at 0. Such a row then counts as a zero balance for
-                    ' the filters below.
                     If Not IsDBNull(drmat.Item("SALDO")) Then SALDO = CStr(drmat.Item("SALDO"))
                     If Not IsDBNull(drmat.Item("R$ UNIT. COMPRA")) Then UNITCOMPRA = CStr(drmat.Item("R$ UNIT. COMPRA"))
                     If Not IsDBNull(drmat.Item("R$ UNIT. VENDA")) Then UNITVENDA = CStr(drmat.Item("R$ UNIT. VENDA"))
@@ -1062,6 +1059,7 @@ Public Class FrmProdutos
     ''' </summary>
     Private Sub Cbo_gr_codigo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Cbo_gr_codigo.SelectedIndexChanged
         Try
+            Cbo_sgp_codigo.DataSource = Nothing
             Cbo_sgp_codigo.Items.Clear()
             Cbo_sgp_codigo.Items.Remove(Cbo_sgp_codigo.DisplayMember)
         Catch ex As Exception

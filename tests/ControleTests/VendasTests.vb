@@ -150,3 +150,83 @@ Partial Public Class VendasTests
         Assert.Equal("", Linhas("SELECT * FROM grupo_produtos"))
     End Sub
 End Class
+
+Partial Public Class VendasTests
+    Private Shared Sub Produtos(acao As Action(Of Controle.FrmProdutos))
+        NaTela(Sub() Forms.FrmMenuPrincipal.ProdutosToolStripMenuItem.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Menu PRODUTOS: a new product in a group and subgroup, edited from the list, deleted.</summary>
+    <Fact>
+    Sub ProdutosNovoSalvaEditaExclui()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO grupo_produtos (gr_codigo, gr_nome) VALUES (5, 'Bebidas'); INSERT INTO subgrupo_produtos (sgp_codigo, spg_gp_codigo, spg_nome) VALUES (8, 5, 'Cervejas')")
+        Produtos(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                f.fr_nomemat.Text = "Chopp"
+                f.fr_compra.Text = "2,50"
+                f.fr_venda.Text = "6,00"
+                f.Cbo_gr_codigo.SelectedIndex = 0
+                f.Cbo_sgp_codigo.SelectedIndex = 0
+                f.Btn_Confirmar.PerformClick()
+                Assert.Equal("Chopp|2,50|6,00|M|5|8", Linhas("SELECT ma_nome, ma_compra, ma_venda, ma_status, ma_grupo, ma_subgrupo FROM material WHERE ma_codmat > 4"))
+                Assert.Equal("Chopp", f.DgvProductos(1, 0).Value)
+                Grade(f.DgvProductos, "OnCellClick", 0, 0)
+                Assert.Equal("Cervejas - 8", f.Cbo_sgp_codigo.Text)
+                f.fr_nomemat.Text = "Chopp 300ml"
+                f.Btn_Confirmar.PerformClick()
+                Assert.Equal("Chopp 300ml|6,00|5", Linhas("SELECT ma_nome, ma_venda, ma_grupo FROM material WHERE ma_codmat > 4"))
+                Grade(f.DgvProductos, "OnCellClick", 0, 0)
+                Dialogos(Sub() f.Btn_Deletar.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("", Linhas("SELECT * FROM material WHERE ma_codmat > 4"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' The four stock reports (total, positive, negative, zero) write the products of their balance to the sheet;
+    ''' the balance is entries less sales and stock exits.
+    ''' </summary>
+    <Fact>
+    Sub ProdutosRelatoriosDeEstoquePorSaldo()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_compra) VALUES (21, 'Agua', 'M', 1), (22, 'Suco', 'M', 2), (23, 'Vinho', 'M', 3), (24, 'Gelo', 'M', 1); " &
+                     "INSERT INTO controle_estoque_itens (dce_codmat, dce_e_s, dce_quantidade) VALUES (21, 1, 10), (21, 2, 1), (22, 1, 5), (24, 1, 2); " &
+                     "INSERT INTO movimento (mo_codmat, mo_ma_status, mo_quantidade, mo_cx_id) VALUES (21, 'M', 3, 61), (21, 'M', 2, 61), (23, 'M', 4, 61), (24, 'M', 2, 61)")
+        Dim planilhas As New List(Of String)
+        Produtos(
+            Sub(f)
+                For Each item In {f.GerarExcelToolStripMenuItem, f.RelatórioEstoquePositivoToolStripMenuItem, f.RelatórioEstoqueComSaldoNegativoToolStripMenuItem, f.RelatórioEstoqueComSaldoToolStripMenuItem}
+                    item.PerformClick()
+                    planilhas.Add(String.Join(";", IO.File.ReadAllLines("relatorio_de_estoque_fisico.xls").Skip(2).Select(Function(l) String.Join("|", l.Split(vbTab(0)).Take(5)))))
+                Next
+            End Sub)
+        Assert.Equal({"21|Agua|10|6|4;24|Gelo|2|2|0;22|Suco|5|0|5;23|Vinho|0|4|-4;|TOTAIS|17|12|5", "21|Agua|10|6|4;22|Suco|5|0|5;|TOTAIS|15|6|9",
+                      "23|Vinho|0|4|-4;|TOTAIS|0|4|-4", "24|Gelo|2|2|0;|TOTAIS|2|2|0"}, planilhas)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A product named blank or "0" is refused; a product with movement is not deleted.</summary>
+    <Fact>
+    Sub ProdutosRecusaNomeZeroEExclusaoComMovimento()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'); INSERT INTO movimento (mo_codmat, mo_ma_status, mo_quantidade) VALUES (21, 'M', 1)")
+        Dim vistos As New List(Of String)
+        Produtos(
+            Sub(f)
+                For Each nome In {" ", "0"}
+                    f.BtnNovo.PerformClick()
+                    f.fr_nomemat.Text = nome
+                    vistos.AddRange(Dialogos(Sub() f.Btn_Confirmar.PerformClick()))
+                Next
+                Grade(f.DgvProductos, "OnCellClick", 0, 0)
+                vistos.AddRange(Dialogos(Sub() f.Btn_Deletar.PerformClick(), DialogResult.Yes))
+            End Sub)
+        Assert.Equal(2, vistos.Where(Function(v) v.Contains("Nome não pode ser zero ou branco")).Count)
+        Assert.Contains(vistos, Function(v) v.Contains("Produtos com movimento, não pode ser deletado"))
+        Assert.Equal("21|Agua", Linhas("SELECT ma_codmat, ma_nome FROM material WHERE ma_codmat > 4"))
+    End Sub
+End Class
