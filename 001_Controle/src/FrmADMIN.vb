@@ -1205,15 +1205,18 @@ Public Class FrmADMIN
 
     Function CpuId() As String
         Dim strComputer As String = "."
-
-        Dim objWMIService As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
-
-        Dim colItems As Object = objWMIService.ExecQuery("Select * from Win32_Processor")
-
         Dim result As String = ""
-        For Each strItem As Object In colItems
-            result &= ", " & strItem.ProcessorId
-        Next
+        ' Where WMI can't be had (Mono), there is no processor id, as in the login's CpuId1.
+        Try
+            Dim objWMIService As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
+
+            Dim colItems As Object = objWMIService.ExecQuery("Select * from Win32_Processor")
+
+            For Each strItem As Object In colItems
+                result &= ", " & strItem.ProcessorId
+            Next
+        Catch
+        End Try
 
         If result.Length > 0 Then result = result.Substring(2)
         Return result
@@ -1281,10 +1284,8 @@ Public Class FrmADMIN
 
 
         If txtPaginaInicial.Text = "" Then txtPaginaInicial.Text = "www.google.com"
-        txtPaginaInicial.Text = "URL=" & txtPaginaInicial.Text
 
         If txtPaginaMaps.Text = "" Then txtPaginaMaps.Text = "www.google.com"
-        txtPaginaMaps.Text = "URL=" & txtPaginaMaps.Text
 
         Dim fs As New FileStream("mysql.ini", FileMode.Create)
         Dim w As New StreamWriter(fs)
@@ -1293,8 +1294,8 @@ Public Class FrmADMIN
         w.WriteLine(sUsuario)
         w.WriteLine(sSenha)
         w.WriteLine(sCaminho)
-        w.WriteLine(txtPaginaInicial.Text)
-        w.WriteLine(txtPaginaMaps.Text)
+        w.WriteLine("URL=" & txtPaginaInicial.Text)
+        w.WriteLine("URL=" & txtPaginaMaps.Text)
         w.Close()
 
         OpcaoSel = Nothing

@@ -133,7 +133,15 @@ Public Class FrmAccessoSist
         End If
         Dim conection = New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
 
-        conection.Open()
+        ' A server that mysql.ini names but that can't be reached is set up again, as a missing mysql.ini.
+        Try
+            conection.Open()
+        Catch ex As Exception
+            Me.Opacity = 100
+            Frm_espera.Close()
+            FrmADMIN.ShowDialog()
+            Exit Sub
+        End Try
 
         Dim transaction As MySqlTransaction = Nothing
         transaction = conection.BeginTransaction()

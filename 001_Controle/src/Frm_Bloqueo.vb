@@ -54,8 +54,9 @@ Public Class Frm_Bloqueo
             ' instance, so surrounding spaces must match too.
             If Fr_senha_2.Text = FrmMenuPrincipal.txtSenha.Text Then
                 Fr_senha_2.Text = Nothing
-                ' Hiding rather than closing keeps this instance for the next lock.
-                Me.Hide()
+                ' Ending the dialog rather than closing keeps this instance for the next lock (a modal form
+                ' that only hides leaves the other windows disabled under Mono).
+                Me.DialogResult = DialogResult.OK
                 FrmMenuPrincipal.Show()
             Else
                 MessageBox.Show("Erro de senha", "Repetir",
