@@ -230,6 +230,9 @@ Public Class Fichario_cliente
         Dim command As String
         dgv_filhasusuario.DataSource = Nothing
         dgv_filhasusuario.Columns.Clear()
+        ' The grid sizes by its cells only once its columns are in (Mono throws while it sizes new
+        ' columns against the new-row placeholder).
+        dgv_filhasusuario.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         ' ifd_id and ifd_fd_id must stay in the result under these names, because CellEndEdit
         ' looks the cells up by name. Columns.Clear drops the designer columns, so the grid shows
         ' only these.
@@ -241,6 +244,7 @@ Public Class Fichario_cliente
             .DataSource = dt.DefaultView
             .AutoResizeColumns()
         End With
+        dgv_filhasusuario.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         dgv_filhasusuario.Columns("FICHAS").ReadOnly = True
         dgv_filhasusuario.Columns("FICHAS VALOR").ReadOnly = True
 

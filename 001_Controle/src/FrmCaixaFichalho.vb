@@ -3,7 +3,8 @@ Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Cashier chip screen for one session. The left grid holds the chosen cashier's fichalho rows. The
 ''' right grid holds that cashier's dealers and their returned items. Everything is keyed by CAIX_ID
-''' and the shared MetodoConexao.USUARIO.
+''' and the shared MetodoConexao.USUARIO, which holds the chosen fichário's name while the form is
+''' open; the signed-in cashier's name is put back when it closes.
 ''' </summary>
 Public Class FrmCaixaFichalho
 
@@ -44,8 +45,10 @@ Public Class FrmCaixaFichalho
     Dim LendoDetalhesFichas As Boolean = False
     Dim DgvDealerRowsEdit As Integer = 0
     Dim DgvDealerColumEdit As Integer = 0
+    Dim usuario_caixa As String = Nothing
 
     Private Sub FrmCaixaFichalho_Load(sender As Object, e As EventArgs) Handles Me.Load
+        usuario_caixa = MetodoConexao.USUARIO
         Dim cmd As MySqlCommand = MetodoConexao.connection.CreateCommand
         Dim sql As String
         Dim dtset As New DataTable
@@ -83,6 +86,10 @@ Public Class FrmCaixaFichalho
         CarregarFichasDevol(CAIX_ID)
         DgvListado.DataSource = Nothing
         cb_fichario.Focus()
+    End Sub
+
+    Private Sub FrmCaixaFichalho_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        MetodoConexao.USUARIO = usuario_caixa
     End Sub
 
     ''' <summary>
@@ -562,6 +569,9 @@ Public Class FrmCaixaFichalho
 
             dadapter = New MySqlDataAdapter(comando)
             dadapter.Fill(myDataSet, "fichas_devol_por_dealer")
+            ' The grid sizes by its cells only once its columns are in (Mono throws while it sizes
+            ' new columns against the new-row placeholder).
+            DgvDevolucaoDealer.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             DgvDevolucaoDealer.DataSource = myDataSet
             DgvDevolucaoDealer.DataMember = "fichas_devol_por_dealer"
             MetodoConexao.connection.Close()
@@ -574,18 +584,21 @@ Public Class FrmCaixaFichalho
             ' indexes 0 to 3 (fd_id, DEALER, DEVOL, DIF). These two buttons therefore become 4 and
             ' 5. GgvDevolucaoDealer_CellContentClick tests those indexes, so the query's column
             ' list and this order must stay in step.
+            ' Each button column is set up before it is added, so its cells take the column's text
+            ' (Mono's cells keep the settings they were made with).
             Dim ClmBtnAdd As DataGridViewButtonColumn = New DataGridViewButtonColumn
-            DgvDevolucaoDealer.Columns.Add(ClmBtnAdd)
             ClmBtnAdd.HeaderText = ""
             ClmBtnAdd.Text = "+"
             ClmBtnAdd.Name = "BtnAdd"
             ClmBtnAdd.UseColumnTextForButtonValue = True
+            DgvDevolucaoDealer.Columns.Add(ClmBtnAdd)
             Dim ClmBtnDel As DataGridViewButtonColumn = New DataGridViewButtonColumn
-            DgvDevolucaoDealer.Columns.Add(ClmBtnDel)
             ClmBtnDel.HeaderText = ""
             ClmBtnDel.Text = "Deletar"
             ClmBtnDel.Name = "BtnDel"
             ClmBtnDel.UseColumnTextForButtonValue = True
+            DgvDevolucaoDealer.Columns.Add(ClmBtnDel)
+            DgvDevolucaoDealer.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             TotQtdDealer()
             FormatQtdDevolItenDel1()
         Catch ex As Exception
@@ -756,6 +769,7 @@ Public Class FrmCaixaFichalho
             Catch ex As Exception
             End Try
 
+            DgvDevolucaoDealer.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             DgvDevolucaoDealer.DataSource = myDataSet
             DgvDevolucaoDealer.DataMember = "itens_fichas_devol_por_dealer"
             MetodoConexao.connection.Close()
@@ -767,6 +781,7 @@ Public Class FrmCaixaFichalho
             ' Set only once the item columns exist, because the click and end-edit handlers switch
             ' behaviour on this flag.
             LendoDetalhesFichas = True
+            DgvDevolucaoDealer.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             TotQtdDealer()
             FormatQtdDevolItenDel()
         Catch ex As Exception

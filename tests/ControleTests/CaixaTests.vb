@@ -262,6 +262,7 @@ Partial Public Class CaixaTests
     End Sub
 
     Private Shared Sub Editar(g As DataGridView, coluna As Integer, linha As Integer, texto As String)
+        g.Focus()
         g.CurrentCell = g(coluna, linha)
         g.BeginEdit(True)
         g.EditingControl.Text = texto
@@ -360,5 +361,55 @@ Partial Public Class CaixaTests
             End Sub)
         Assert.Contains("Dinheiro" & vbTab & "80", IO.File.ReadAllText(arquivo))
         Assert.Equal("1", Linhas("SELECT mo_compensado FROM movimento WHERE mo_tipo_pag = 7"))
+    End Sub
+
+    Private Shared Sub Fichalho()
+        CaixaDoDia()
+        Ambiente.Sql(Banco, "DELETE FROM fichalho; DELETE FROM fichas_devol_por_dealer; DELETE FROM itens_fichas_devol_por_dealer; " &
+                     "INSERT INTO fichalho (fi_cx_id, fi_nome, fi_valor, fi_qtd, fi_usuario) VALUES (10, 'FICHAS', 25, 40, 'Mesa1')")
+    End Sub
+
+    ''' <summary>
+    ''' Chip counts (FrmFicha's Fichário): a count is entered and saved for the fichário, a dealer's return
+    ''' is entered and comes back as returned chips, the totals follow; the cashier's name is kept.
+    ''' </summary>
+    <Fact>
+    Sub FichalhoContagemEDevolucaoPorDealer()
+        Fichalho()
+        NaTela(Of Controle.FrmCaixaFichalho)(
+            Sub() Forms.FrmCaixaFichalho.ShowDialog(),
+            Sub(f)
+                Dim g = f.DgvListado
+                Editar(g, 1, g.RowCount - 1, "FICHAS")
+                Editar(g, 2, g.RowCount - 2, "100")
+                Editar(g, 3, g.RowCount - 2, "10")
+                Dim d = f.DgvDevolucaoDealer
+                Editar(d, 1, d.RowCount - 1, "Joao")
+                d.CurrentCell = d("BtnAdd", 0)
+                Disparar(d, "OnCellContentClick", New DataGridViewCellEventArgs(4, 0))
+                Editar(d, 4, 0, "8")
+                f.Btn_atualizar.PerformClick()
+                Assert.Equal("25,00|8,00", g(2, 0).Value & "|" & g(6, 0).Value)
+                Assert.Equal("50|2.000|8", f.LBL_QTD.Text & "|" & f.LblValTot.Text & "|" & f.LBL_DEVOLVER.Text)
+            End Sub)
+        Assert.Equal("25,00|40|Mesa1;100,00|10|Mesa1", Linhas("SELECT fi_valor, fi_qtd, fi_usuario FROM fichalho ORDER BY fi_valor"))
+        Assert.Equal("Joao|Mesa1|25,00|8,00", Linhas("SELECT fd_nome, fd_usuario, ifd_valor, fd_devol FROM fichas_devol_por_dealer JOIN itens_fichas_devol_por_dealer ON ifd_fd_id = fd_id"))
+        Assert.Equal("caixa1", Controle.USUARIO)
+    End Sub
+
+    ''' <summary>A client's returned chips (FrmFicha, on closing with chips back) go to a fichário and are totalled by value.</summary>
+    <Fact>
+    Sub FicharioClienteTotalizaDevolvidas()
+        Fichalho()
+        Ambiente.Sql(Banco, "INSERT INTO fichalho (fi_cx_id, fi_nome, fi_valor, fi_qtd, fi_usuario) VALUES (10, 'FICHAS', 100, 10, 'Mesa1')")
+        Forms.FrmFicha.nome = "Ana"
+        NaTela(Of Controle.Fichario_cliente)(
+            Sub() Forms.Fichario_cliente.ShowDialog(),
+            Sub(f)
+                Editar(f.dgv_filhasusuario, 4, 0, "3")
+                Editar(f.dgv_filhasusuario, 4, 1, "2")
+            End Sub)
+        Assert.Equal(275, Forms.Fichario_cliente.DEVOL_CLIENTES)
+        Assert.Equal("Ana|Mesa1|25,00|3,00;Ana|Mesa1|100,00|2,00", Linhas("SELECT fd_nome, fd_usuario, ifd_valor, fd_devol FROM fichas_devol_por_dealer JOIN itens_fichas_devol_por_dealer ON ifd_fd_id = fd_id"))
     End Sub
 End Class
