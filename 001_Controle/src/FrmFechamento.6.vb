@@ -34,19 +34,6 @@ Partial Public Class FrmFechamento
         If fr_troco.Text = "" Then
             fr_troco.Text = "0,00"
         End If
-        ' The devolvidas subtracted here is whatever the field held before this call. It is only
-        ' reloaded from fr_devolvidas_6 further down, so moving either block changes the amount
-        ' stored in mo_pago.
-        If dinheiro < fr_tot_ger Then
-            dinheiro = fr_dinheiro_4.Text
-        Else
-            If tipo_pag = 4 Then
-                dinheiro = (dinheiro)
-            Else
-              
-                dinheiro = (dinheiro - devolvidas)
-            End If
-        End If
         ' Returned chips are stored only for chip closings ("F"), and every other type stores 0.
         If mo_ma_status = "F" Then
             If fr_devolvidas_6.Text = "" Then
@@ -56,6 +43,18 @@ Partial Public Class FrmFechamento
             End If
         Else
             devolvidas = 0
+        End If
+        ' This closing's returned chips come off an amount that covers the total: 100 paid on a
+        ' debt of 100 with 20 chips back stores 80 paid (20 is change).
+        If dinheiro < fr_tot_ger Then
+            dinheiro = fr_dinheiro_4.Text
+        Else
+            If tipo_pag = 4 Then
+                dinheiro = (dinheiro)
+            Else
+              
+                dinheiro = (dinheiro - devolvidas)
+            End If
         End If
         If Txt_desc.Text = "" Then
             Txt_desc.Text = "0,00"

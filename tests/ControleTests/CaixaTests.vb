@@ -412,4 +412,62 @@ Partial Public Class CaixaTests
         Assert.Equal(275, Forms.Fichario_cliente.DEVOL_CLIENTES)
         Assert.Equal("Ana|Mesa1|25,00|3,00;Ana|Mesa1|100,00|2,00", Linhas("SELECT fd_nome, fd_usuario, ifd_valor, fd_devol FROM fichas_devol_por_dealer JOIN itens_fichas_devol_por_dealer ON ifd_fd_id = fd_id"))
     End Sub
+
+    ''' <summary>The text of the PDF the print queue writes after <paramref name="desde"/> that holds <paramref name="marca"/>.</summary>
+    Private Shared Function Impresso(desde As Date, marca As String) As String
+        For i = 1 To 150
+            For Each pdf In New IO.DirectoryInfo("/tmp/poker-pdf").GetFiles("*.pdf").Where(Function(a) a.LastWriteTime >= desde)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                Dim texto = p.StandardOutput.ReadToEnd()
+                If texto.Contains(marca) Then Return texto
+            Next
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Register 10 open: Ana (card 7) owes 100 chips.</summary>
+    Private Shared Sub CartaoAberto()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (10, '2031-03-03', 'A'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 10); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_usuario) VALUES (7, '111', 10, 4, 'F', 'A', 100, 1, 'caixa1')")
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+    End Sub
+
+    Private Shared Sub Fechamento(acao As Action(Of Controle.FrmFechamento))
+        NaTela(Sub() Forms.FrmMenuPrincipal.CartõesAbertasToolStripMenuItem.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Picks a debt's row, a payment type and the amounts, and settles it.</summary>
+    Private Shared Sub Fechar(f As Controle.FrmFechamento, linha As Integer, tipo As String, valor As String, Optional devolvidas As String = "")
+        Grade(f.Dgv_fechamento, "OnCellClick", 2, linha)
+        Grade(f.Dgv_fechamento, "OnCellContentClick", 2, linha)
+        f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact(tipo)
+        f.fr_dinheiro_4.Text = valor
+        f.fr_devolvidas_6.Text = devolvidas
+        f.btn_fechar.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Menu CARTÕES ABERTOS: the open card's chip debt is listed, its statement printed, and it is settled
+    ''' in cash with chips returned: the closing row takes the cash less the change, and the card's rows close.
+    ''' </summary>
+    <Fact>
+    Sub FechamentoImprimeEFechaFichas()
+        CartaoAberto()
+        Dim inicio = Now.AddSeconds(-1)
+        Dim recibo As String = Nothing
+        Fechamento(
+            Sub(f)
+                Assert.Equal("Aninha-Ana|FICHA|100,00|7", String.Join("|", f.Dgv_fechamento(1, 0).Value, f.Dgv_fechamento(2, 0).Value, f.Dgv_fechamento(3, 0).Value, f.Dgv_fechamento(6, 0).Value))
+                Grade(f.Dgv_fechamento, "OnCellClick", 2, 0)
+                Grade(f.Dgv_fechamento, "OnCellContentClick", 2, 0)
+                f.Btn_Imprimir.PerformClick()
+                recibo = Impresso(inicio, "CONSUMO FICHAS")
+                Fechar(f, 0, "Dinheiro", "100", "20")
+                Assert.Equal(0, f.Dgv_fechamento.RowCount)
+            End Sub)
+        Assert.Matches("Cliente: 7 -Ana(.|\n)*CASH GAME +100(.|\n)*SALDO TOTAL +100", recibo)
+        Assert.Equal("F|F|80,00|20,00|Dinheiro|F", Linhas("SELECT mo_ma_status, mo_status, mo_pago, mo_devolvidas, mo_tipo_pagamento FROM movimento WHERE mo_codmat = 0") & "|" & Linhas("SELECT mo_status FROM movimento WHERE mo_codmat = 4"))
+    End Sub
 End Class
