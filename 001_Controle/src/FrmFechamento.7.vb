@@ -215,6 +215,41 @@ Partial Public Class FrmFechamento
                         CmdE.Parameters.AddWithValue("@mo_tipo_pagamento", mo_tipo_pagamento)
                         CmdE.Parameters.AddWithValue("@mo_ma_status", modulo)
                         CmdE.ExecuteNonQuery()
+                        ' Each vale settled from another register gets its own line in this register's report.
+                        If caixa_id = caixaidvale Then
+
+                        Else
+
+                            Dim cmd As MySqlCommand = connection.CreateCommand
+                            connection.Close()
+                            connection.Open()
+                            Dim cx_descricao As String = Cbo_clientes.Text
+                            cmd.CommandText = Nothing
+
+                            cmd.CommandText = "INSERT INTO relatorio_caixa" & _
+                                    " (rc_cx_id,rc_ma_status,rc_descricao,rc_valor)" & _
+                                    " VALUES" & _
+                                    "(" & caixa_id & "" & _
+                                    ",@rc_ma_status," & _
+                                    "@rc_descricao" & _
+                                    ",@rc_valor)"
+
+                            cmd.Parameters.AddWithValue("@rc_ma_status", If(modulo, ""))
+                            cmd.Parameters.AddWithValue("@rc_descricao", cx_descricao)
+                            cmd.Parameters.Add("@rc_valor", MySqlDbType.Decimal)
+                            ' ValorFechamento is the grid cell as text. It is assigned to a Decimal parameter.
+                            cmd.Parameters("@rc_valor").Value = ValorFechamento
+                            Try
+                                cmd.ExecuteNonQuery()
+                            Catch myerror As Exception
+                                cmd.Parameters.Clear()
+                                cmd.Dispose()
+                                connection.Close()
+                                MsgBox(myerror.Message)
+                                Exit Sub
+                            End Try
+                            connection.Close()
+                        End If
                     End If
                 Next
 
@@ -224,45 +259,6 @@ Partial Public Class FrmFechamento
                 createtransaction5.Rollback()
             End Try
             connection5.Close()
-            ' The comparison and the cash-report entry use caixaidvale, modulo and ValorFechamento
-            ' from the last selected row processed. A report line is written only when that row's
-            ' session differs from the current caixa_id.
-            If caixa_id = caixaidvale Then
-
-            Else
-
-                Dim cmd As MySqlCommand = connection.CreateCommand
-                connection.Close()
-                connection.Open()
-                Dim cx_descricao As String = Cbo_clientes.Text
-                cmd.CommandText = Nothing
-
-                cmd.CommandText = "INSERT INTO relatorio_caixa" & _
-                        " (rc_cx_id,rc_ma_status,rc_descricao,rc_valor)" & _
-                        " VALUES" & _
-                        "(" & caixa_id & "" & _
-                        ",@rc_ma_status," & _
-                        "@rc_descricao" & _
-                        ",@rc_valor)"
-
-                ' modulo stays Nothing when no row was selected, so an empty string is stored
-                ' instead.
-                cmd.Parameters.AddWithValue("@rc_ma_status", If(modulo, ""))
-                cmd.Parameters.AddWithValue("@rc_descricao", cx_descricao)
-                cmd.Parameters.Add("@rc_valor", MySqlDbType.Decimal)
-                ' ValorFechamento is the grid cell as text. It is assigned to a Decimal parameter.
-                cmd.Parameters("@rc_valor").Value = ValorFechamento
-                Try
-                    cmd.ExecuteNonQuery()
-                Catch myerror As Exception
-                    cmd.Parameters.Clear()
-                    cmd.Dispose()
-                    connection.Close()
-                    MsgBox(myerror.Message)
-                    Exit Sub
-                End Try
-                connection.Close()
-            End If
             ' Reloads the list so that settled tabs drop out.
             RelatoriosValeJogadores()
 

@@ -470,4 +470,28 @@ Partial Public Class CaixaTests
         Assert.Matches("Cliente: 7 -Ana(.|\n)*CASH GAME +100(.|\n)*SALDO TOTAL +100", recibo)
         Assert.Equal("F|F|80,00|20,00|Dinheiro|F", Linhas("SELECT mo_ma_status, mo_status, mo_pago, mo_devolvidas, mo_tipo_pagamento FROM movimento WHERE mo_codmat = 0") & "|" & Linhas("SELECT mo_status FROM movimento WHERE mo_codmat = 4"))
     End Sub
+
+    ''' <summary>
+    ''' Vales (IOUs) of earlier registers: the client's open vales are listed, those chosen are settled with a
+    ''' payment type, and each settled vale gets its line in the open register's report.
+    ''' </summary>
+    <Fact>
+    Sub FechamentoQuitaValesDeOutrosCaixas()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (8, '2031-03-01', 'F'), (9, '2031-03-02', 'F'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_vale, mo_tipo_pag, mo_tipo_pagamento) VALUES " &
+                     "(5, '111', 8, 0, 'M', 'V', 0, 1, 30.5, 3, 'Vale'), (6, '111', 9, 0, 'F', 'V', 0, 1, 20, 3, 'Vale')")
+        Fechamento(
+            Sub(f)
+                f.Cbo_clientes.Text = "Ana Aninha - 111"
+                Disparar(f.Cbo_clientes, "OnLeave", EventArgs.Empty)
+                Assert.Equal("R$ 50,50", f.txtTotalVale.Text)
+                f.CbTipo_FechamentoVale.SelectedIndex = f.CbTipo_FechamentoVale.FindStringExact("Dinheiro")
+                f.DgvListadoVale.SelectAll()
+                f.btnFechamentoVale.PerformClick()
+                Assert.Equal(0, f.DgvListadoVale.RowCount)
+            End Sub)
+        Assert.Equal("0,00|Dinheiro;0,00|Dinheiro", Linhas("SELECT mo_vale, mo_tipo_pagamento FROM movimento WHERE mo_cx_id < 10"))
+        Assert.Equal("10|M|30,50;10|F|20,00", Linhas("SELECT rc_cx_id, rc_ma_status, rc_valor FROM relatorio_caixa"))
+    End Sub
 End Class
