@@ -417,7 +417,7 @@ Partial Public Class CaixaTests
     Private Shared Function Impresso(desde As Date, marca As String) As String
         For i = 1 To 150
             For Each pdf In New IO.DirectoryInfo("/tmp/poker-pdf").GetFiles("*.pdf").Where(Function(a) a.LastWriteTime >= desde)
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False})
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False})
                 Dim texto = p.StandardOutput.ReadToEnd()
                 If texto.Contains(marca) Then Return texto
             Next
@@ -439,9 +439,11 @@ Partial Public Class CaixaTests
     End Sub
 
     ''' <summary>Picks a debt's row, a payment type and the amounts, and settles it.</summary>
-    Private Shared Sub Fechar(f As Controle.FrmFechamento, linha As Integer, tipo As String, valor As String, Optional devolvidas As String = "")
-        Grade(f.Dgv_fechamento, "OnCellClick", 2, linha)
-        Grade(f.Dgv_fechamento, "OnCellContentClick", 2, linha)
+    Private Shared Sub Fechar(f As Controle.FrmFechamento, despesa As String, tipo As String, valor As String, Optional devolvidas As String = "")
+        Dim g = f.Dgv_fechamento
+        Dim linha = Function() Enumerable.Range(0, g.RowCount).First(Function(r) g(2, r).Value = despesa)
+        Grade(g, "OnCellClick", 2, linha())
+        Grade(g, "OnCellContentClick", 2, linha())
         f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact(tipo)
         f.fr_dinheiro_4.Text = valor
         f.fr_devolvidas_6.Text = devolvidas
@@ -464,7 +466,7 @@ Partial Public Class CaixaTests
                 Grade(f.Dgv_fechamento, "OnCellContentClick", 2, 0)
                 f.Btn_Imprimir.PerformClick()
                 recibo = Impresso(inicio, "CONSUMO FICHAS")
-                Fechar(f, 0, "Dinheiro", "100", "20")
+                Fechar(f, "FICHA", "Dinheiro", "100", "20")
                 Assert.Equal(0, f.Dgv_fechamento.RowCount)
             End Sub)
         Assert.Matches("Cliente: 7 -Ana(.|\n)*CASH GAME +100(.|\n)*SALDO TOTAL +100", recibo)
@@ -493,5 +495,50 @@ Partial Public Class CaixaTests
             End Sub)
         Assert.Equal("0,00|Dinheiro;0,00|Dinheiro", Linhas("SELECT mo_vale, mo_tipo_pagamento FROM movimento WHERE mo_cx_id < 10"))
         Assert.Equal("10|M|30,50;10|F|20,00", Linhas("SELECT rc_cx_id, rc_ma_status, rc_valor FROM relatorio_caixa"))
+    End Sub
+
+    ''' <summary>A client's membership and social-action dues of the open register are listed and settled with a payment type.</summary>
+    <Fact>
+    Sub FechamentoQuitaAssociadoEAcaoSocial()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "DELETE FROM relatorio_associados; DELETE FROM relatorio_acaosocial; INSERT INTO relatorio_associados (ra_cpf, ra_cx_id, ra_valor_assoc) VALUES ('111', 10, 50); " &
+                     "INSERT INTO relatorio_acaosocial (rac_cpf, rac_cx_id, rac_valor) VALUES ('111', 10, 10)")
+        Fechamento(
+            Sub(f)
+                For Each despesa In {"ASSOCIADOS", "ACAO SOCIAL"}
+                    Dim linha = Enumerable.Range(0, f.Dgv_fechamento.RowCount).First(Function(r) f.Dgv_fechamento(2, r).Value = despesa)
+                    Grade(f.Dgv_fechamento, "OnCellClick", 2, linha)
+                    Grade(f.Dgv_fechamento, "OnCellContentClick", 2, linha)
+                    f.CbTipo_FechamentoAssoAcSo.SelectedIndex = f.CbTipo_FechamentoAssoAcSo.FindStringExact("Cartão Débito")
+                    f.btnFecharAssociado.PerformClick()
+                Next
+                Assert.Equal("FICHA", String.Join(",", Enumerable.Range(0, f.Dgv_fechamento.RowCount).Select(Function(r) f.Dgv_fechamento(2, r).Value)))
+            End Sub)
+        Assert.Equal("1|caixa1|2;1|caixa1|2", Linhas("SELECT ra_fechamento, ra_usuario, ra_tipopag FROM relatorio_associados UNION ALL SELECT rac_fechamento, ra_usuario, ra_tipopag FROM relatorio_acaosocial"))
+        Assert.Equal("1", Linhas("SELECT cl_pago FROM cliente WHERE cl_cpf = '111'"))
+    End Sub
+
+    ''' <summary>
+    ''' All registers' open cards (Chk_Todos_Caixa); a part payment keeps the card open with the rest owed,
+    ''' and paying the rest by Vale leaves its rows as vales (status V).
+    ''' </summary>
+    <Fact>
+    Sub FechamentoTodosOsCaixasParcialEVale()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (9, '2031-03-02', 'F'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (3, '222', 9); " &
+                     "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (1, 'Chopp', 'M'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor) VALUES (3, '222', 9, 1, 'M', 'A', 2, 15)")
+        Dim despesas = Function(g As DataGridView) String.Join(";", Enumerable.Range(0, g.RowCount).Select(Function(r) g(2, r).Value & "|" & g(3, r).Value))
+        Fechamento(
+            Sub(f)
+                Assert.Equal("FICHA|100,00", despesas(f.Dgv_fechamento))
+                f.Chk_Todos_Caixa.Checked = True
+                Assert.Equal("FICHA|100,00;BAR|30,00", despesas(f.Dgv_fechamento))
+                Fechar(f, "BAR", "Dinheiro", "10")
+                Assert.Equal("BAR|20,00", despesas(f.Dgv_fechamento))
+                Fechar(f, "BAR", "Vale", "20")
+                Assert.Equal(0, f.Dgv_fechamento.RowCount)
+            End Sub)
+        Assert.Equal("V|0,00|0,00;V|10,00|0,00;V|20,00|20,00", Linhas("SELECT mo_status, mo_pago, mo_vale FROM movimento WHERE mo_cx_id = 9 ORDER BY mo_id"))
     End Sub
 End Class
