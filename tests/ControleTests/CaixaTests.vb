@@ -541,4 +541,29 @@ Partial Public Class CaixaTests
             End Sub)
         Assert.Equal("V|0,00|0,00;V|10,00|0,00;V|20,00|20,00", Linhas("SELECT mo_status, mo_pago, mo_vale FROM movimento WHERE mo_cx_id = 9 ORDER BY mo_id"))
     End Sub
+
+    ''' <summary>
+    ''' A client's debts (FrmFicha's Dívida): each movement with its balance, also when opened again; a movement's
+    ''' note (FrmFicha's Observação) is read and saved when the form closes.
+    ''' </summary>
+    <Fact>
+    Sub DividaDoClienteEObservacaoDoMovimento()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "UPDATE movimento SET mo_quantidade = 1, mo_valor = 100, mo_pago = 40, mo_data = '2031-03-03 21:00', mo_observacao = 'mesa 2'")
+        Forms.FrmFicha.cpf = "111"
+        For vez = 1 To 2
+            NaTela(Of Controle.Frm_divida)(Sub() Forms.Frm_divida.ShowDialog(),
+                Sub(f) Assert.Equal("03-03-2031|100,00|40,00|60,00|mesa 2", String.Join("|", Enumerable.Range(2, 5).Select(Function(c) f.drg_divida(c, 0).Value))))
+        Next
+        Dim o = Forms.FrmObservacoa
+        o.CxId = 10
+        o.Cartao = 7
+        o.Cpf = "111"
+        NaTela(Of Controle.FrmObservacoa)(Sub() o.ShowDialog(),
+            Sub(f)
+                Assert.Equal("mesa 2", f.TxtObservacao.Text)
+                f.TxtObservacao.Text = "mesa 5"
+            End Sub)
+        Assert.Equal("mesa 5", Valor("SELECT mo_observacao FROM movimento"))
+    End Sub
 End Class
