@@ -262,6 +262,7 @@ Partial Public Class CaixaTests
     End Sub
 
     Private Shared Sub Editar(g As DataGridView, coluna As Integer, linha As Integer, texto As String)
+        g.Focus()
         g.CurrentCell = g(coluna, linha)
         g.BeginEdit(True)
         g.EditingControl.Text = texto
@@ -360,5 +361,209 @@ Partial Public Class CaixaTests
             End Sub)
         Assert.Contains("Dinheiro" & vbTab & "80", IO.File.ReadAllText(arquivo))
         Assert.Equal("1", Linhas("SELECT mo_compensado FROM movimento WHERE mo_tipo_pag = 7"))
+    End Sub
+
+    Private Shared Sub Fichalho()
+        CaixaDoDia()
+        Ambiente.Sql(Banco, "DELETE FROM fichalho; DELETE FROM fichas_devol_por_dealer; DELETE FROM itens_fichas_devol_por_dealer; " &
+                     "INSERT INTO fichalho (fi_cx_id, fi_nome, fi_valor, fi_qtd, fi_usuario) VALUES (10, 'FICHAS', 25, 40, 'Mesa1')")
+    End Sub
+
+    ''' <summary>
+    ''' Chip counts (FrmFicha's Fichário): a count is entered and saved for the fichário, a dealer's return
+    ''' is entered and comes back as returned chips, the totals follow; the cashier's name is kept.
+    ''' </summary>
+    <Fact>
+    Sub FichalhoContagemEDevolucaoPorDealer()
+        Fichalho()
+        NaTela(Of Controle.FrmCaixaFichalho)(
+            Sub() Forms.FrmCaixaFichalho.ShowDialog(),
+            Sub(f)
+                Dim g = f.DgvListado
+                Editar(g, 1, g.RowCount - 1, "FICHAS")
+                Editar(g, 2, g.RowCount - 2, "100")
+                Editar(g, 3, g.RowCount - 2, "10")
+                Dim d = f.DgvDevolucaoDealer
+                Editar(d, 1, d.RowCount - 1, "Joao")
+                d.CurrentCell = d("BtnAdd", 0)
+                Disparar(d, "OnCellContentClick", New DataGridViewCellEventArgs(4, 0))
+                Editar(d, 4, 0, "8")
+                f.Btn_atualizar.PerformClick()
+                Assert.Equal("25,00|8,00", g(2, 0).Value & "|" & g(6, 0).Value)
+                Assert.Equal("50|2.000|8", f.LBL_QTD.Text & "|" & f.LblValTot.Text & "|" & f.LBL_DEVOLVER.Text)
+            End Sub)
+        Assert.Equal("25,00|40|Mesa1;100,00|10|Mesa1", Linhas("SELECT fi_valor, fi_qtd, fi_usuario FROM fichalho ORDER BY fi_valor"))
+        Assert.Equal("Joao|Mesa1|25,00|8,00", Linhas("SELECT fd_nome, fd_usuario, ifd_valor, fd_devol FROM fichas_devol_por_dealer JOIN itens_fichas_devol_por_dealer ON ifd_fd_id = fd_id"))
+        Assert.Equal("caixa1", Controle.USUARIO)
+    End Sub
+
+    ''' <summary>A client's returned chips (FrmFicha, on closing with chips back) go to a fichário and are totalled by value.</summary>
+    <Fact>
+    Sub FicharioClienteTotalizaDevolvidas()
+        Fichalho()
+        Ambiente.Sql(Banco, "INSERT INTO fichalho (fi_cx_id, fi_nome, fi_valor, fi_qtd, fi_usuario) VALUES (10, 'FICHAS', 100, 10, 'Mesa1')")
+        Forms.FrmFicha.nome = "Ana"
+        NaTela(Of Controle.Fichario_cliente)(
+            Sub() Forms.Fichario_cliente.ShowDialog(),
+            Sub(f)
+                Editar(f.dgv_filhasusuario, 4, 0, "3")
+                Editar(f.dgv_filhasusuario, 4, 1, "2")
+            End Sub)
+        Assert.Equal(275, Forms.Fichario_cliente.DEVOL_CLIENTES)
+        Assert.Equal("Ana|Mesa1|25,00|3,00;Ana|Mesa1|100,00|2,00", Linhas("SELECT fd_nome, fd_usuario, ifd_valor, fd_devol FROM fichas_devol_por_dealer JOIN itens_fichas_devol_por_dealer ON ifd_fd_id = fd_id"))
+    End Sub
+
+    ''' <summary>The text of the PDF the print queue writes after <paramref name="desde"/> that holds <paramref name="marca"/>.</summary>
+    Private Shared Function Impresso(desde As Date, marca As String) As String
+        For i = 1 To 150
+            For Each pdf In New IO.DirectoryInfo("/tmp/poker-pdf").GetFiles("*.pdf").Where(Function(a) a.LastWriteTime >= desde)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .RedirectStandardError = True, .UseShellExecute = False})
+                Dim texto = p.StandardOutput.ReadToEnd()
+                If texto.Contains(marca) Then Return texto
+            Next
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Register 10 open: Ana (card 7) owes 100 chips.</summary>
+    Private Shared Sub CartaoAberto()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (10, '2031-03-03', 'A'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 10); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_usuario) VALUES (7, '111', 10, 4, 'F', 'A', 100, 1, 'caixa1')")
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+    End Sub
+
+    Private Shared Sub Fechamento(acao As Action(Of Controle.FrmFechamento))
+        NaTela(Sub() Forms.FrmMenuPrincipal.CartõesAbertasToolStripMenuItem.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Picks a debt's row, a payment type and the amounts, and settles it.</summary>
+    Private Shared Sub Fechar(f As Controle.FrmFechamento, despesa As String, tipo As String, valor As String, Optional devolvidas As String = "")
+        Dim g = f.Dgv_fechamento
+        Dim linha = Function() Enumerable.Range(0, g.RowCount).First(Function(r) g(2, r).Value = despesa)
+        Grade(g, "OnCellClick", 2, linha())
+        Grade(g, "OnCellContentClick", 2, linha())
+        f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact(tipo)
+        f.fr_dinheiro_4.Text = valor
+        f.fr_devolvidas_6.Text = devolvidas
+        f.btn_fechar.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Menu CARTÕES ABERTOS: the open card's chip debt is listed, its statement printed, and it is settled
+    ''' in cash with chips returned: the closing row takes the cash less the change, and the card's rows close.
+    ''' </summary>
+    <Fact>
+    Sub FechamentoImprimeEFechaFichas()
+        CartaoAberto()
+        Dim inicio = Now.AddSeconds(-1)
+        Dim recibo As String = Nothing
+        Fechamento(
+            Sub(f)
+                Assert.Equal("Aninha-Ana|FICHA|100,00|7", String.Join("|", f.Dgv_fechamento(1, 0).Value, f.Dgv_fechamento(2, 0).Value, f.Dgv_fechamento(3, 0).Value, f.Dgv_fechamento(6, 0).Value))
+                Grade(f.Dgv_fechamento, "OnCellClick", 2, 0)
+                Grade(f.Dgv_fechamento, "OnCellContentClick", 2, 0)
+                f.Btn_Imprimir.PerformClick()
+                recibo = Impresso(inicio, "CONSUMO FICHAS")
+                Fechar(f, "FICHA", "Dinheiro", "100", "20")
+                Assert.Equal(0, f.Dgv_fechamento.RowCount)
+            End Sub)
+        Assert.Matches("Cliente: 7 -Ana(.|\n)*CASH GAME +100(.|\n)*SALDO TOTAL +100", recibo)
+        Assert.Equal("F|F|80,00|20,00|Dinheiro|F", Linhas("SELECT mo_ma_status, mo_status, mo_pago, mo_devolvidas, mo_tipo_pagamento FROM movimento WHERE mo_codmat = 0") & "|" & Linhas("SELECT mo_status FROM movimento WHERE mo_codmat = 4"))
+    End Sub
+
+    ''' <summary>
+    ''' Vales (IOUs) of earlier registers: the client's open vales are listed, those chosen are settled with a
+    ''' payment type, and each settled vale gets its line in the open register's report.
+    ''' </summary>
+    <Fact>
+    Sub FechamentoQuitaValesDeOutrosCaixas()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (8, '2031-03-01', 'F'), (9, '2031-03-02', 'F'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_vale, mo_tipo_pag, mo_tipo_pagamento) VALUES " &
+                     "(5, '111', 8, 0, 'M', 'V', 0, 1, 30.5, 3, 'Vale'), (6, '111', 9, 0, 'F', 'V', 0, 1, 20, 3, 'Vale')")
+        Fechamento(
+            Sub(f)
+                f.Cbo_clientes.Text = "Ana Aninha - 111"
+                Disparar(f.Cbo_clientes, "OnLeave", EventArgs.Empty)
+                Assert.Equal("R$ 50,50", f.txtTotalVale.Text)
+                f.CbTipo_FechamentoVale.SelectedIndex = f.CbTipo_FechamentoVale.FindStringExact("Dinheiro")
+                f.DgvListadoVale.SelectAll()
+                f.btnFechamentoVale.PerformClick()
+                Assert.Equal(0, f.DgvListadoVale.RowCount)
+            End Sub)
+        Assert.Equal("0,00|Dinheiro;0,00|Dinheiro", Linhas("SELECT mo_vale, mo_tipo_pagamento FROM movimento WHERE mo_cx_id < 10"))
+        Assert.Equal("10|M|30,50;10|F|20,00", Linhas("SELECT rc_cx_id, rc_ma_status, rc_valor FROM relatorio_caixa"))
+    End Sub
+
+    ''' <summary>A client's membership and social-action dues of the open register are listed and settled with a payment type.</summary>
+    <Fact>
+    Sub FechamentoQuitaAssociadoEAcaoSocial()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "DELETE FROM relatorio_associados; DELETE FROM relatorio_acaosocial; INSERT INTO relatorio_associados (ra_cpf, ra_cx_id, ra_valor_assoc) VALUES ('111', 10, 50); " &
+                     "INSERT INTO relatorio_acaosocial (rac_cpf, rac_cx_id, rac_valor) VALUES ('111', 10, 10)")
+        Fechamento(
+            Sub(f)
+                For Each despesa In {"ASSOCIADOS", "ACAO SOCIAL"}
+                    Dim linha = Enumerable.Range(0, f.Dgv_fechamento.RowCount).First(Function(r) f.Dgv_fechamento(2, r).Value = despesa)
+                    Grade(f.Dgv_fechamento, "OnCellClick", 2, linha)
+                    Grade(f.Dgv_fechamento, "OnCellContentClick", 2, linha)
+                    f.CbTipo_FechamentoAssoAcSo.SelectedIndex = f.CbTipo_FechamentoAssoAcSo.FindStringExact("Cartão Débito")
+                    f.btnFecharAssociado.PerformClick()
+                Next
+                Assert.Equal("FICHA", String.Join(",", Enumerable.Range(0, f.Dgv_fechamento.RowCount).Select(Function(r) f.Dgv_fechamento(2, r).Value)))
+            End Sub)
+        Assert.Equal("1|caixa1|2;1|caixa1|2", Linhas("SELECT ra_fechamento, ra_usuario, ra_tipopag FROM relatorio_associados UNION ALL SELECT rac_fechamento, ra_usuario, ra_tipopag FROM relatorio_acaosocial"))
+        Assert.Equal("1", Linhas("SELECT cl_pago FROM cliente WHERE cl_cpf = '111'"))
+    End Sub
+
+    ''' <summary>
+    ''' All registers' open cards (Chk_Todos_Caixa); a part payment keeps the card open with the rest owed,
+    ''' and paying the rest by Vale leaves its rows as vales (status V).
+    ''' </summary>
+    <Fact>
+    Sub FechamentoTodosOsCaixasParcialEVale()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (9, '2031-03-02', 'F'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (3, '222', 9); " &
+                     "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (1, 'Chopp', 'M'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor) VALUES (3, '222', 9, 1, 'M', 'A', 2, 15)")
+        Dim despesas = Function(g As DataGridView) String.Join(";", Enumerable.Range(0, g.RowCount).Select(Function(r) g(2, r).Value & "|" & g(3, r).Value))
+        Fechamento(
+            Sub(f)
+                Assert.Equal("FICHA|100,00", despesas(f.Dgv_fechamento))
+                f.Chk_Todos_Caixa.Checked = True
+                Assert.Equal("FICHA|100,00;BAR|30,00", despesas(f.Dgv_fechamento))
+                Fechar(f, "BAR", "Dinheiro", "10")
+                Assert.Equal("BAR|20,00", despesas(f.Dgv_fechamento))
+                Fechar(f, "BAR", "Vale", "20")
+                Assert.Equal(0, f.Dgv_fechamento.RowCount)
+            End Sub)
+        Assert.Equal("V|0,00|0,00;V|10,00|0,00;V|20,00|20,00", Linhas("SELECT mo_status, mo_pago, mo_vale FROM movimento WHERE mo_cx_id = 9 ORDER BY mo_id"))
+    End Sub
+
+    ''' <summary>
+    ''' A client's debts (FrmFicha's Dívida): each movement with its balance, also when opened again; a movement's
+    ''' note (FrmFicha's Observação) is read and saved when the form closes.
+    ''' </summary>
+    <Fact>
+    Sub DividaDoClienteEObservacaoDoMovimento()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "UPDATE movimento SET mo_quantidade = 1, mo_valor = 100, mo_pago = 40, mo_data = '2031-03-03 21:00', mo_observacao = 'mesa 2'")
+        Forms.FrmFicha.cpf = "111"
+        For vez = 1 To 2
+            NaTela(Of Controle.Frm_divida)(Sub() Forms.Frm_divida.ShowDialog(),
+                Sub(f) Assert.Equal("03-03-2031|100,00|40,00|60,00|mesa 2", String.Join("|", Enumerable.Range(2, 5).Select(Function(c) f.drg_divida(c, 0).Value))))
+        Next
+        Dim o = Forms.FrmObservacoa
+        o.CxId = 10
+        o.Cartao = 7
+        o.Cpf = "111"
+        NaTela(Of Controle.FrmObservacoa)(Sub() o.ShowDialog(),
+            Sub(f)
+                Assert.Equal("mesa 2", f.TxtObservacao.Text)
+                f.TxtObservacao.Text = "mesa 5"
+            End Sub)
+        Assert.Equal("mesa 5", Valor("SELECT mo_observacao FROM movimento"))
     End Sub
 End Class
