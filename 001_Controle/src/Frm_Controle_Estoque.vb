@@ -108,7 +108,7 @@ Public Class Frm_Controle_Estoque
 
         Btn_deletar.Enabled = False
 
-        Me.DTP_Data.Text = Now
+        Me.DTP_Data.Value = Now
 
         lbl_Count_registros.Text = "0"
 
@@ -340,7 +340,7 @@ Public Class Frm_Controle_Estoque
             RDb_entrada.Checked = False
         End If
 
-        Me.DTP_Data.Text = ce_data
+        Me.DTP_Data.Value = If(ce_data = Nothing, Now, CDate(ce_data))
 
         Txt_Valor_total.Text = ce_valor_total
 
@@ -358,6 +358,9 @@ Public Class Frm_Controle_Estoque
             DGV_items.DataSource = Nothing
             DGV_items.Columns.Clear()
             DGV_items.Rows.Clear()
+            ' An autosized grid takes no new columns while it shows the new row (Mono throws); the
+            ' new row comes back below.
+            DGV_items.AllowUserToAddRows = False
 
             DGV_items.Anchor = AnchorStyles.Left Or AnchorStyles.Top Or AnchorStyles.Right Or AnchorStyles.Bottom
 
@@ -845,12 +848,13 @@ Public Class Frm_Controle_Estoque
             Catch myerror As MySqlException
                 MsgBox("Erro de gravação no item: " & CStr(dce_item))
             End Try
+            transation = Nothing
 
         Finally
 
             ' Finally runs on every way out of the Try, including the Exit Sub inside the loop, so
-            ' the lines inserted before that point are committed.
-            transation.Commit()
+            ' the lines inserted before that point are committed; a rolled-back save commits nothing.
+            If transation IsNot Nothing Then transation.Commit()
 
         End Try
         connection.Close()
@@ -1171,7 +1175,7 @@ Public Class Frm_Controle_Estoque
         connection.Open()
 
         command.CommandText = Nothing
-        command.CommandText = "DELETE FROM controle_estoque WHERE ce_documento=@ce_documento"
+        command.CommandText = "DELETE FROM controle_estoque WHERE ce_documento=@ce_documento; DELETE FROM controle_estoque_itens WHERE dce_documento=@ce_documento"
         command.Parameters.AddWithValue("@ce_documento", CBO_ce_documento.Text)
 
         Try
@@ -1350,7 +1354,7 @@ Public Class Frm_Controle_Estoque
             RDb_entrada.Checked = False
             RDB_saida.Checked = False
             Btn_deletar.Enabled = False
-            Me.DTP_Data.Text = Now
+            Me.DTP_Data.Value = Now
             lbl_Count_registros.Text = "0"
             Txt_Valor_total.Text = "0"
             Try
@@ -1644,6 +1648,11 @@ Public Class Frm_Controle_Estoque
             Parcelamento_estoque = New MySqlDataAdapter(Parcelamento_Engine_estoque)
             Parcelamento_estoque.Fill(LerTodosDocumentos_estoque, "controle_estoque")
 
+            ' In list mode there is no blank new row, so the count below is RowCount itself, not
+            ' RowCount - 1. It goes before the binding: an autosized grid takes no new columns
+            ' while it shows the new row (Mono throws).
+            DGV_items.AllowUserToAddRows = False
+
             DGV_items.DataSource = LerTodosDocumentos_estoque
 
             DGV_items.DataMember = "controle_estoque"
@@ -1658,10 +1667,6 @@ Public Class Frm_Controle_Estoque
             connection.Close()
             Exit Sub
         End Try
-
-        ' In list mode there is no blank new row, so the count below is RowCount itself, not
-        ' RowCount - 1.
-        DGV_items.AllowUserToAddRows = False
 
         lbl_Count_registros.Text = DGV_items.RowCount
 
@@ -1840,7 +1845,7 @@ Public Class Frm_Controle_Estoque
 
         Btn_deletar.Enabled = False
 
-        Me.DTP_Data.Text = Now
+        Me.DTP_Data.Value = Now
 
         lbl_Count_registros.Text = "0"
 

@@ -25,6 +25,8 @@ Partial Public Class VendasTests
     ''' <summary>Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/> on it, closes it.</summary>
     Private Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
         Dim erro As Exception = Nothing
+        Dim falha As Threading.ThreadExceptionEventHandler = Sub(o, e) erro = e.Exception
+        AddHandler System.Windows.Forms.Application.ThreadException, falha
         Using relogio As New Timer With {.Interval = 200}
             AddHandler relogio.Tick,
                 Sub()
@@ -41,6 +43,7 @@ Partial Public Class VendasTests
             relogio.Start()
             abrir()
         End Using
+        RemoveHandler System.Windows.Forms.Application.ThreadException, falha
         If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
     End Sub
 
@@ -228,5 +231,88 @@ Partial Public Class VendasTests
         Assert.Equal(2, vistos.Where(Function(v) v.Contains("Nome não pode ser zero ou branco")).Count)
         Assert.Contains(vistos, Function(v) v.Contains("Produtos com movimento, não pode ser deletado"))
         Assert.Equal("21|Agua", Linhas("SELECT ma_codmat, ma_nome FROM material WHERE ma_codmat > 4"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Raises a control's event as the user's action does (OnLeave, OnCellMouseUp ...).</summary>
+    Private Shared Sub Evento(c As Object, evento As String, args As EventArgs)
+        c.GetType().GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(c, {args})
+    End Sub
+
+    Private Shared Sub Estoque(acao As Action(Of Controle.Frm_Controle_Estoque))
+        NaTela(Sub() Forms.FrmMenuPrincipal.ControleEstoqueToolStripMenuItem.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Types a document number and leaves the box, as the user starts or opens a document.</summary>
+    Private Shared Sub Documento(f As Controle.Frm_Controle_Estoque, numero As String)
+        f.CBO_ce_documento.Text = numero
+        Evento(f.CBO_ce_documento, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Menu ESTOQUE: an entry document with two lines (the product's cost becomes unit price plus tax), an exit
+    ''' document; one line deleted; the documents of a date range; a document deleted with its lines.
+    ''' </summary>
+    <Fact>
+    Sub EstoqueDocumentosEntradaSaidaItensEConsulta()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'), (22, 'Suco', 'M')")
+        Estoque(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                Documento(f, "NF10")
+                f.RDb_entrada.Checked = True
+                f.DTP_Data.Value = New Date(2032, 3, 1)
+                f.Txt_Valor_total.Text = "31,00"
+                f.DGV_items.Rows.Add("Agua-21", Nothing, 10, 2D, 1D)
+                f.DGV_items.Rows.Add("Suco-22", Nothing, 4, 2.5D, 0D)
+                f.Btn_Confirmar.PerformClick()
+                Assert.Equal("3,00;2,50", Linhas("SELECT ma_compra FROM material WHERE ma_codmat > 20"))
+                Documento(f, "NF11")
+                f.RDB_saida.Checked = True
+                f.DTP_Data.Value = New Date(2032, 4, 1)
+                f.DGV_items.Rows.Add("Agua-21", Nothing, 3, 0D, 0D)
+                Dialogos(Sub() f.Btn_Confirmar.PerformClick(), DialogResult.Yes)
+                Assert.Equal("NF10|1|01/03/2032 00:00:00|31,00;NF11|2|01/04/2032 00:00:00|0,00", Linhas("SELECT ce_documento, ce_e_s, ce_data, ce_valor_total FROM controle_estoque ORDER BY 1"))
+                Assert.Equal("NF10|1|21|10|2,00|1,00|1;NF10|2|22|4|2,50|0,00|1;NF11|1|21|3|0,00|0,00|2",
+                             Linhas("SELECT dce_documento, dce_item, dce_codmat, dce_quantidade, dce_valor_unit, dce_imposto, dce_e_s FROM controle_estoque_itens ORDER BY 1, 2"))
+                Documento(f, "NF10")
+                Evento(f.DGV_items, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 1, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)))
+                f.DeletarToolStripMenuItem.PerformClick()
+                Assert.Equal("NF10|1|21", Linhas("SELECT dce_documento, dce_item, dce_codmat FROM controle_estoque_itens WHERE dce_documento = 'NF10'"))
+                f.dtDE.Value = New Date(2032, 3, 25)
+                f.dtAte.Value = New Date(2032, 4, 2)
+                f.btnConsultar.PerformClick()
+                Assert.Equal({"NF11"}, f.DGV_items.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Documento").Value)))
+                Documento(f, "NF11")
+                Dialogos(Sub() f.Btn_deletar.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("NF10|NF10", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A line the database refuses undoes the document's lines and leaves the screen working.</summary>
+    <Fact>
+    Sub EstoqueLinhaRecusadaDesfazOsItens()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'); DROP TRIGGER IF EXISTS recusa; " &
+                     "CREATE TRIGGER recusa BEFORE INSERT ON controle_estoque_itens FOR EACH ROW BEGIN IF NEW.dce_quantidade = 99 THEN SIGNAL SQLSTATE '45000'; END IF; END")
+        Try
+            Estoque(
+                Sub(f)
+                    f.BtnNovo.PerformClick()
+                    Documento(f, "NF12")
+                    f.RDb_entrada.Checked = True
+                    f.Txt_Valor_total.Text = "9,00"
+                    f.DGV_items.Rows.Add("Agua-21", Nothing, 1, 9D, 0D)
+                    f.DGV_items.Rows.Add("Agua-21", Nothing, 99, 0D, 0D)
+                    f.Btn_Confirmar.PerformClick()
+                End Sub)
+        Finally
+            Ambiente.Sql(Banco, "DROP TRIGGER recusa")
+        End Try
+        Assert.Equal("NF12|", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
     End Sub
 End Class
