@@ -319,6 +319,8 @@ Partial Public Class FrmVendasBar
         End If
         ' The displayed total includes fees, and Troco_4 reads this box back as the total.
         fr_tot_ger_4.Text = Format(fr_tot_ger + mo_valortaxa, "N2")
+        ' The card's total, as a pick from the open tabs sets it: the service fee is worked out on it.
+        total = fr_tot_ger + mo_valortaxa
         fr_tot_pag_4.Text = Format(fr_tot_pag + dev, "N2")
 
         connection.Close()

@@ -455,9 +455,8 @@ Partial Public Class FrmVendasBar
 
             connection.Close()
             connection.Open()
-            ' alte_compra = 1 means a grid row was loaded, so this updates instead of inserting.
-            ' Every row matching card, product, CPF and register is changed, not only the clicked
-            ' mo_id.
+            ' alte_compra = 1 means a grid row was loaded, so this updates that row (the clicked
+            ' mo_id) instead of inserting.
             If alte_compra = 1 Then
 
                 command.CommandText = " "
@@ -469,7 +468,8 @@ Partial Public Class FrmVendasBar
                     " AND mo_codmat=" & codmat &
                     " AND mo_cpf=" & "@cpf" &
                     " AND mo_cx_id=" & caixa_id &
-                    " AND mo_ma_status='M'"
+                    " AND mo_ma_status='M' AND mo_id=@mo_id"
+                command.Parameters.AddWithValue("@mo_id", id)
 
 
                 ' Int16 limits the stored quantity to 32767.

@@ -316,3 +316,116 @@ Partial Public Class VendasTests
         Assert.Equal("NF12|", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
     End Sub
 End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Runs <paramref name="acao"/> and returns the text of the PDFs the print queue "PDF" made meanwhile.</summary>
+    Private Shared Function Impressos(acao As Action) As String
+        Const Pasta As String = "/tmp/poker-pdf"
+        Dim antes = IO.Directory.GetFiles(Pasta)
+        acao()
+        Dim novos As String() = {}
+        For i = 1 To 50
+            Threading.Thread.Sleep(100)
+            novos = IO.Directory.GetFiles(Pasta).Except(antes).ToArray()
+            If novos.Length > 0 AndAlso novos.All(Function(p) New IO.FileInfo(p).Length > 0) Then Exit For
+        Next
+        Threading.Thread.Sleep(300)
+        Return String.Join(vbLf, novos.Select(Function(p) Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{p}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()))
+    End Function
+
+    Private Shared Sub Bar(acao As Action(Of Controle.FrmVendasBar))
+        NaTela(Sub() Forms.FrmMenuPrincipal.VendasBarToolStripMenuItem1.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Types a card number and leaves the box, as the cashier opens a card's tab.</summary>
+    Private Shared Sub Cartao(f As Controle.FrmVendasBar, numero As String)
+        f.fr_cartao_cliente.Text = numero
+        Evento(f.fr_cartao_cliente, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Produto(f As Controle.FrmVendasBar, nome As String, quantidade As Integer)
+        f.fr_nome_mat_cartao.SelectedIndex = f.fr_nome_mat_cartao.FindStringExact(nome)
+        f.fr_quantidade_cartao.Text = quantidade
+    End Sub
+
+    ''' <summary>
+    ''' Menu MOVIMENTOS › BAR › VENDAS BAR: two items added to a card (the order ticket prints on the printer of
+    ''' the product's group), one's quantity changed, the other deleted from the list's menu.
+    ''' </summary>
+    <Fact>
+    Sub BarAdicionaImprimeAlteraEExcluiItens()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (3, 'Bar', 'PDF'); INSERT INTO grupo_produtos (gr_codigo, gr_nome, gr_imp_codigo) VALUES (5, 'Bebidas', 3); " &
+                     "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda, ma_compra, ma_grupo) VALUES (21, 'Chopp', 'M', 8, 3, 5), (22, 'Pastel', 'M', 6, 2, 0)")
+        Forms.FrmMenuPrincipal.e_imprimir = 1
+        Dim ticket As String = Nothing
+        Bar(
+            Sub(f)
+                Cartao(f, "7")
+                Produto(f, "Chopp - 21", 2)
+                ticket = Impressos(Sub() f.BtnConfirmar.PerformClick())
+                Produto(f, "Pastel - 22", 1)
+                f.BtnConfirmar.PerformClick()
+                Assert.Equal("21|2,00|8,00|3,00|A;22|1,00|6,00|2,00|A", Linhas("SELECT mo_codmat, mo_quantidade, mo_valor, mo_compra, mo_status FROM movimento WHERE mo_cartao = 7 AND mo_ma_status = 'M' ORDER BY mo_id"))
+                Grade(f.DataGridView5, "OnCellClick", 0, 0)
+                f.fr_quantidade_cartao.Text = "3"
+                f.BtnConfirmar.PerformClick()
+                Grade(f.DataGridView5, "OnCellClick", 0, 1)
+                Dialogos(Sub() f.DeletarToolStripMenuItem.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("21|3,00", Linhas("SELECT mo_codmat, mo_quantidade FROM movimento WHERE mo_cartao = 7"))
+        Assert.Matches("CONSUMO BAR[\s\S]*Cliente: 7 -Ana[\s\S]*2 +Chopp +R\$ 8", ticket)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' A tab picked from the open tabs prints with its balance, then closes with the company's service fee and a
+    ''' discount: the closing row holds the amount paid, the fee and the discount, and the tab is settled ('F').
+    ''' </summary>
+    <Fact>
+    Sub BarFechaContaComTaxaEDescontoEImprime()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (7, '111', 61, 21, 'M', 2, 8, 'A'), (7, '111', 61, 22, 'M', 1, 6, 'A')")
+        Forms.FrmAccessoSist.codigo_empresa = 7001
+        Dim conta As String = Nothing
+        Bar(
+            Sub(f)
+                Grade(f.Dgvmovimento, "OnCellClick", 0, 0)
+                conta = Impressos(Sub() f.fr_imprimir.PerformClick())
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+                f.chk_Pagataxa.Checked = True
+                Assert.Equal("24,20", f.fr_tot_ger_4.Text)
+                f.Txt_desc.Text = "4,20"
+                f.fr_dinheiro_4.Text = "20,00"
+                Assert.Equal("0,00", f.fr_troco_4.Text)
+                f.br_fechar_4.PerformClick()
+            End Sub)
+        Assert.Equal("0|0,00|20,00|4,20|2,20|1|Dinheiro|F;21|2,00|0,00|0,00|0,00|0||F;22|1,00|0,00|0,00|0,00|0||F",
+                     Linhas("SELECT mo_codmat, mo_quantidade, mo_pago, mo_desc, mo_valortaxa, mo_tipo_pag, mo_tipo_pagamento, mo_status FROM movimento WHERE mo_cartao = 7 ORDER BY mo_codmat"))
+        Assert.Matches("CONSUMO BAR[\s\S]*2 +Chopp +R\$ 16[\s\S]*1 +Pastel +R\$ 6[\s\S]*SALDO TOTAL +: +R\$ 22,00", conta)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A card typed in: a change touches only the clicked item (not the card's other rows of that product); the fee is on its total.</summary>
+    <Fact>
+    Sub BarAlteraSoOItemClicadoETaxaDoCartaoDigitado()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor) VALUES (7, '111', 61, 21, 'M', 1, 8), (7, '111', 61, 21, 'M', 1, 8)")
+        Forms.FrmAccessoSist.codigo_empresa = 7001
+        Bar(
+            Sub(f)
+                Cartao(f, "7")
+                Grade(f.DataGridView5, "OnCellClick", 0, 0)
+                f.fr_quantidade_cartao.Text = "3"
+                f.BtnConfirmar.PerformClick()
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+                f.chk_Pagataxa.Checked = True
+                Assert.Equal("35,20", f.fr_tot_ger_4.Text)
+            End Sub)
+        Assert.Equal("3,00;1,00", Linhas("SELECT mo_quantidade FROM movimento WHERE mo_cartao = 7 ORDER BY mo_id"))
+    End Sub
+End Class
