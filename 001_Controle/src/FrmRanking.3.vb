@@ -38,9 +38,8 @@ Partial Public Class FrmRanking
 
         Me.BackColor = FrmAccessoSist.BackColor
 
-        ' The order of these checks matters: any positive code not matched above gets the
-        ' Objeto_LDM layout, so the CodEmpSyvoVo branch is reached only when that constant is
-        ' zero or negative.
+        ' The order of these checks matters: the company codes are matched before any other
+        ' positive code, which gets the Objeto_LDM layout.
         If FrmMenuPrincipal.codigo_empresa = CodEmpVelveNex Then
 
             Escondi_objeto_388()
@@ -51,10 +50,10 @@ Partial Public Class FrmRanking
         ElseIf FrmMenuPrincipal.codigo_empresa = QuaviVik Then
             Escondi_objeto_5002()
 
-        ElseIf FrmMenuPrincipal.codigo_empresa > 0 Then
-            Objeto_LDM()
         ElseIf FrmMenuPrincipal.codigo_empresa = CodEmpSyvoVo Then
             Escondi_objeto_5129()
+        ElseIf FrmMenuPrincipal.codigo_empresa > 0 Then
+            Objeto_LDM()
         Else
             Objeto_LDM()
         End If
@@ -136,7 +135,6 @@ Partial Public Class FrmRanking
     Sub Escondi_objeto_385()
 
 
-        PanelFatores.Visible = False
         lblCOunt_DGV_FMJ.Visible = False
         Label26.Visible = False
         Dgv_FMJ.Visible = False

@@ -66,9 +66,12 @@ Partial Public Class FrmRanking
             RefrescarDatos()
         End Try
 
+        ' A new or duplicated ranking's factors go under the id it was given.
+        If altera_ranking = 0 Then id_ranking = cmd.LastInsertedId
+
         ' These two checks are independent. When manual factors are off and LDMFormula is True,
-        ' the factor registration runs twice.
-        If ChkB_Factores_Manualmente.Checked = False Then
+        ' the factor registration runs twice. A duplicate takes the factors shown in the grids.
+        If ChkB_Factores_Manualmente.Checked = False Or Duplicar Then
             ExecuteSqlTransaction_Registrar_factores()
         End If
 

@@ -208,7 +208,8 @@ Module ModuloCadastrosAuto
 
         Dim arqEntrada As StreamReader = Nothing
         strSQL = Nothing
-        strNomArq = "Lib\rankingsmodelos"
+        ' Forward slash: Mono's File.Exists maps no backslash (MONO_IOMAP or not), and Windows takes both.
+        strNomArq = "Lib/rankingsmodelos"
 
         If Not File.Exists(strNomArq) Then
             MsgBox("O arquivo " + strNomArq + " não foi encontrado.", MsgBoxStyle.Critical, "ERRO")
