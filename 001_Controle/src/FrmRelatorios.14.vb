@@ -280,32 +280,27 @@ Partial Public Class FrmRelatorios
             FilialStringMation = "cl_cpf='" & MySqlHelper.EscapeString(Trim(pureCPF)) & "' AND "
         End If
         Sql = Nothing
+        ' Each kind's SELECT is grouped: summary mode by client CPF, analytic mode by movement id as well.
+        Dim Agrupar As String = If(ChkCxCAnalitico.Checked, " group by mo_id,mo_cpf ", " group by mo_cpf ")
         If ChkCxM.Checked = True Then
             tipo_rel = "'M'"
-            Sql = "SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,'BAR' as Evento, ma_nome as Consumo, sum(mo_quantidade) as Comprado,sum(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento,sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & " mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf  and ma_status=mo_ma_status "
+            Sql = "SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,'BAR' as Evento, ma_nome as Consumo, sum(mo_quantidade) as Comprado,sum(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento,sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & " mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf  and ma_status=mo_ma_status " & Agrupar
         End If
         If ChkCxF.Checked = True Then
             tipo_rel = "'F'"
             If Trim(Sql) <> Nothing Then Sql &= " UNION "
             ' Comprado is at least 1. A sum of quantities that is 0 is shown as 1.
-            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento,  ma_nome as Consumo,  IF(sum(mo_quantidade)=0,1,sum(mo_quantidade)) as Comprado,(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & "  mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  "
+            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento,  ma_nome as Consumo,  IF(sum(mo_quantidade)=0,1,sum(mo_quantidade)) as Comprado,(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & "  mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  " & Agrupar
         End If
         If ChkCxT.Checked = True Then
             tipo_rel = "'T'"
             If Trim(Sql) <> Nothing Then Sql &= " UNION "
             ' The LEFT JOIN keeps tournament movements that have no torneio row. Their Evento is
             ' plain 'TORNEIO'; otherwise it is 'TORNEIO (name)'.
-            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,IF(tr_nome IS NULL,'TORNEIO',CONCAT('TORNEIO ','(', tr_nome,')')) as Evento, mo_tipo_compra as Consumo, sum(mo_quantidade) as Comprado,mo_valor-mo_valor_gratuito,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,cliente,material ) LEFT JOIN torneio ON tr_id=mo_codmat WHERE " & FilialStringMation & " mo_cx_id = cx_id AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status GROUP BY Cliente,Data,Evento,mo_id "
+            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,IF(tr_nome IS NULL,'TORNEIO',CONCAT('TORNEIO ','(', tr_nome,')')) as Evento, mo_tipo_compra as Consumo, sum(mo_quantidade) as Comprado,mo_valor-mo_valor_gratuito as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,cliente,material ) LEFT JOIN torneio ON tr_id=mo_codmat WHERE " & FilialStringMation & " mo_cx_id = cx_id AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND ma_codmat=mo_codmat AND cl_cpf=mo_cpf and ma_status=mo_ma_status " & Agrupar
         End If
         ' Nothing is appended and ConsumoJogador_5140 is not called when no kind is ticked.
         If Trim(Sql) <> Nothing Then
-            If ChkCxCAnalitico.Checked = False Then
-                ' Summary mode groups by client CPF. Analytic mode groups by movement id as well.
-                Sql &= " group by mo_cpf "
-
-            Else
-                Sql &= " group by mo_id,mo_cpf "
-            End If
             Sql &= " ORDER BY Cliente,Data,Evento "
             ConsumoJogador_5140()
         End If

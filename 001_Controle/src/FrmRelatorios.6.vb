@@ -94,7 +94,7 @@ Partial Public Class FrmRelatorios
             ChkCxC.Visible = False
             ChkConsumoJog.Checked = False
             ChkCxTodos.Visible = False
-            Txt_Total_Cta.Text = FormatCurrency("0,00", TriState.UseDefault)
+            Txt_Total_Cta.Text = FormatCurrency("0,00")
             ' Cbo_clientes ends up enabled, overriding the False set above.
             Cbo_clientes.Enabled = True
             fr_dataini.Enabled = True
@@ -307,11 +307,11 @@ Partial Public Class FrmRelatorios
 
         ' The totals show zero as currency until the queries run. The later assignments write
         ' plain numbers over them.
-        fr_total_ger_9.Text = FormatCurrency(fr_total_ger_9.Text, TriState.UseDefault)
-        fr_total_pag_9.Text = FormatCurrency(fr_total_pag_9.Text, TriState.UseDefault)
-        Txt_tot_compra.Text = FormatCurrency(Txt_tot_compra.Text, TriState.UseDefault)
-        Txt_tot_jackpot.Text = FormatCurrency(Txt_tot_jackpot.Text, TriState.UseDefault)
-        Txt_Total_Desconto.Text = FormatCurrency(Txt_Total_Desconto.Text, TriState.UseDefault)
+        fr_total_ger_9.Text = FormatCurrency(fr_total_ger_9.Text)
+        fr_total_pag_9.Text = FormatCurrency(fr_total_pag_9.Text)
+        Txt_tot_compra.Text = FormatCurrency(Txt_tot_compra.Text)
+        Txt_tot_jackpot.Text = FormatCurrency(Txt_tot_jackpot.Text)
+        Txt_Total_Desconto.Text = FormatCurrency(Txt_Total_Desconto.Text)
 
         Dim Produto As String = Nothing
         Dim doc As String = Nothing

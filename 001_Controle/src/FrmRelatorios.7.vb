@@ -173,10 +173,6 @@ Partial Public Class FrmRelatorios
         DataGridView12.Columns(4).Width = 250
         DataGridView12.Columns(4).ReadOnly = True
 
-        DataGridView12.Columns(4).Name = "JACKPOT"
-        DataGridView12.Columns(4).Width = 250
-        DataGridView12.Columns(4).ReadOnly = True
-
         DataGridView12.Columns(5).Name = "VENDAS"
         DataGridView12.Columns(5).Width = 250
         DataGridView12.Columns(5).ReadOnly = True
@@ -271,7 +267,7 @@ Partial Public Class FrmRelatorios
                 RESULTADO = TOTAL_PAGO - (RAKE + JACKPOT + TOTAL_VENDAS)
 
                 With DataGridView12.Rows
-                    .Add(NOME, DATA_Formatada, QTDE_VENDAS, RAKE, JACKPOT, TOTAL_VENDAS, TOTAL_PAGO, RESULTADO)
+                    .Add(NOME, DATA_Formatada, QTDE_VENDAS, J_POTE, RAKE, TOTAL_VENDAS, TOTAL_PAGO, RESULTADO)
                     .ToString()
                 End With
 

@@ -58,7 +58,7 @@ Public Class Frm_Excel_Ranking
 
 
     ' Switching the thread to en-US makes the "N0" format below group thousands with commas, so
-    ' 12345 is written as "12,345".
+    ' 12345 is written as "12,345". The option handlers below give the culture back afterwards.
     Thread.CurrentThread.CurrentCulture = CultureInfo.CreateSpecificCulture("en-US")
 
     appExcel = New Microsoft.Office.Interop.Excel.Application
@@ -600,14 +600,18 @@ final:
   Private Sub Rdb_Excel_Analitico_CheckedChanged(sender As Object, e As EventArgs) Handles Rdb_Excel_Analitico.CheckedChanged
     tabela = "rank"
     sintetico = 0
+    Dim cultura = Thread.CurrentThread.CurrentCulture
     GerarPlanilhasExcel()
+    Thread.CurrentThread.CurrentCulture = cultura
     Me.Close()
   End Sub
 
   Private Sub Rdb_Excel_Sintetico_CheckedChanged(sender As Object, e As EventArgs) Handles Rdb_Excel_Sintetico.CheckedChanged
     tabela = "rank"
     sintetico = 1
+    Dim cultura = Thread.CurrentThread.CurrentCulture
     GerarPlanilhasExcel()
+    Thread.CurrentThread.CurrentCulture = cultura
     Me.Close()
   End Sub
 

@@ -582,7 +582,7 @@ nao_muda_torneio:
                             body_vet_contador(i) = body_vet_contador(i) + body_entrada_t
                             ' The tournament column is overwritten, but the total comes from
                             ' body_vet_contador, which holds the running sum over all tournaments.
-                            string_ranking = "UPDATE rank SET " & string_sql_col_a & "=" & body_entrada_t & ",Total=" & body_vet_contador(i) & " WHERE id= " & i
+                            string_ranking = "UPDATE rank SET `" & string_sql_col_a & "`=" & body_entrada_t & ",Total=" & body_vet_contador(i) & " WHERE id= " & i
                         Else
 
                             ' The first appearance sets both the tournament column and TOTAL to

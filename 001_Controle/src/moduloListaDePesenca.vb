@@ -90,7 +90,9 @@ Module moduloListaDePesenca
         connection.Close()
         ' Runs the whole chain synchronously: load DAT, rebuild the table, export to Excel. The
         ' form is reset only after the chain returns.
+        Dim cultura = Thread.CurrentThread.CurrentCulture
         ListaRkNormal(id_ranking, rk_geral)
+        Thread.CurrentThread.CurrentCulture = cultura
         FrmRelatorios.Txt_Linhas.Text = Nothing
         FrmRelatorios.Rdb_Excel_Analitico.Checked = False
         FrmRelatorios.Rdb_Excel_Sintetico.Checked = False
@@ -374,8 +376,8 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
     End Sub
     Public Sub GerarPlanilhasExcel()
         ' Excel interop calls can fail under some non-English cultures, and en-US also makes the
-        ' "N0" format below use ',' as the group separator. The culture stays set on this thread
-        ' after the sub returns.
+        ' "N0" format below use ',' as the group separator. VerifcarTipoRk gives the culture back
+        ' once the list is done.
         Thread.CurrentThread.CurrentCulture = CultureInfo.CreateSpecificCulture("en-US")
         appExcel = New Excel.Application
         appExcel.Visible = False
