@@ -85,3 +85,79 @@ Public MustInherit Class TelasDeRelatorio
         Return vistos
     End Function
 End Class
+
+''' <summary>
+''' Reports (issue 13): FrmRelatorios, opened from the menu RELATÓRIOS. Confirmar fills the grid for the ticked report over
+''' the dates chosen; Gerar Excel (Frm_Excel) writes the report's workbook in the working folder. One club's March:
+''' Ana and Bia play a tournament, buy chips and beer; Bia leaves debts, a voucher and an uncleared cheque.
+''' </summary>
+Public Class RelatoriosTests
+    Inherits TelasDeRelatorio
+
+    Private Shared Sub Marco()
+        Ambiente.Sql(Banco, "DELETE FROM movimento; DELETE FROM cartao; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM torneio; DELETE FROM fichas_torneio; DELETE FROM relatorio_caixa; " &
+            "DELETE FROM relatorio_associados; DELETE FROM relatorio_acaosocial; DELETE FROM material WHERE ma_codmat > 4; " &
+            "INSERT INTO caixa VALUES (901, '2024-03-10', 'F'), (902, '2024-03-11', 'F'); " &
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_associa_data_hora, cl_associado_valor, cl_estado, cl_pago) VALUES " &
+            "('111', 'Ana', 'Aninha', '2024-03-10 20:00', 50, 1, 1), ('222', 'Bia', '', '0000-00-00 00:00:00', 0, 0, 0); " &
+            "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (10, 'Cerveja', 'M', 10.5), (20, 'Abril', 'T', 100); " &
+            "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_taxa, tr_pote) VALUES (20, 'Abril', '2024-03-10 20:00', 10, 10); " &
+            "INSERT INTO movimento (mo_id, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_data, mo_tipo_pag, mo_cartao, mo_entrada, mo_status, mo_vale, mo_desc, mo_tipo_pagamento) VALUES " &
+            "(1, '111', 901, 10, 'M', 2, 10.5, 21, '2024-03-10 21:00', 1, 7, 0, 'F', 0, 0, 'Dinheiro'), (2, '222', 902, 10, 'M', 1, 10.5, 0, '2024-03-11 21:00', 0, 8, 0, 'A', 0, 1, ''), " &
+            "(3, '111', 901, 4, 'F', 100, 1, 100, '2024-03-10 21:10', 1, 7, 0, 'F', 0, 0, 'Dinheiro'), (4, '222', 902, 4, 'F', 50, 1, 20, '2024-03-11 21:10', 3, 8, 0, 'A', 30, 0, 'Vale'), " &
+            "(5, '111', 901, 20, 'T', 1, 100, 100, '2024-03-10 20:00', 1, 7, 1, 'F', 0, 0, 'Dinheiro'), (6, '222', 901, 20, 'T', 1, 100, 50, '2024-03-10 20:05', 2, 8, 1, 'A', 0, 0, 'Cartão Débito'); " &
+            "INSERT INTO movimento (mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_recebido, mo_tipo_pag, mo_documento, mo_data_compensado, mo_data) VALUES ('222', 902, 0, 'F', 40, 7, 'CH-1', '2024-04-10', '2024-03-11 23:00'); " &
+            "INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_valor) VALUES (20, 7, '111', 1), (20, 8, '222', 2); " &
+            "INSERT INTO relatorio_associados (ra_cpf, ra_cx_id, ra_data_associado, ra_valor_assoc, ra_fechamento) VALUES ('111', 901, '2024-03-10 20:00', 50, 1), ('111', 902, '2024-03-11 20:00', 50, 1); " &
+            "INSERT INTO relatorio_acaosocial (rac_cpf, rac_cx_id, rac_valor, rac_fechamento) VALUES ('111', 901, 20, 1); " &
+            "INSERT INTO cartao (ca_cpf, ca_cx_id, ca_numero) VALUES ('111', 901, 7), ('222', 901, 8), ('222', 902, 8)")
+    End Sub
+
+    ''' <summary>Opens the reports from the menu, runs <paramref name="acao"/> on the form; returns the messages shown.</summary>
+    Private Shared Function NosRelatorios(acao As Action(Of Controle.FrmRelatorios)) As List(Of String)
+        Return Dialogos(Sub() NaTela(Sub() Forms.FrmMenuPrincipal.RelatoriosToolStripMenuItem.PerformClick(), acao))
+    End Function
+
+    ''' <summary>Ticks the options named in <paramref name="opcoes"/> (comma-separated), picks March 2024 and confirms.</summary>
+    Private Shared Sub Confirmar(f As Controle.FrmRelatorios, opcoes As String)
+        For Each nome In opcoes.Split(","c)
+            DirectCast(f.Controls.Find(nome, True).Single(), CheckBox).Checked = True
+        Next
+        f.fr_dataini.Value = New Date(2024, 3, 1)
+        f.fr_datafim.Value = New Date(2024, 3, 31)
+        f.Bt_confirma_9.PerformClick()
+    End Sub
+
+    Private Shared Function Linha(g As DataGridView, i As Integer) As String
+        Return String.Join("|", g.Rows(i).Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) Convert.ToString(c.FormattedValue)))
+    End Function
+
+    ''' <summary>Each report's grid: its row count, first row, and the totals (sales, paid, account) it computes from March's data.</summary>
+    <Theory>
+    <InlineData("fr_bar_9", 2, "10-Cerveja|10-03-2024|2|10,50|21,00", "R$ 31,50 R$ 21,00 R$ 1,00")>
+    <InlineData("fr_ficha_9", 3, "4-CASH GAME|10-03-2024|100|1,00|100,00|100,00|0,00", "R$ 150,00 R$ 120,00 R$ 0,00")>
+    <InlineData("fr_torneio_9", 1, "20-Abril|10-03-2024|2|0,10|20,00|200,00|150,00|-70,00", "R$ 200,00 R$ 150,00 R$ 0,00")>
+    <InlineData("fr_resumo,fr_bar_9", 2, "10-03-2024|21,00", "R$ 31,50 R$ 21,00 R$ 1,00")>
+    <InlineData("Chk_movimentacao", 2, "10-Cerveja|1|Venda|10-03-2024|2|10,50|21,00", "R$ 31,50 R$ 21,00 R$ 1,00")>
+    <InlineData("Chk_caixa,ChkCxTodos", 10, "901|10-03-2024|BAR|Dinheiro no Caixa|21,00", "481,00")>
+    <InlineData("Chk_divida_jogadores,ChkCxTodos", 5, "Bia|11-03-2024|FICHAS|-40,00", "-R$ 130,50")>
+    <InlineData("chk_Vale,ChkCxTodos", 1, "Bia|30,00|Fichas|11-03-2024", "R$ 30,00")>
+    <InlineData("ChkAssociados", 2, "Aninha-Ana  - 111|10-03-2024|50,00", "100,00")>
+    <InlineData("ChkTipoPag,ChkCxTodos", 5, "Ana|Torneio|10/03/2024 20:00:00|Dinheiro|100,00|0,00|100,00", "291,00")>
+    <InlineData("Chk_AcoaSocial", 1, "Aninha-Ana  - 111|10-03-2024|20,00", "20,00")>
+    <InlineData("Chk_NaoCompensados", 1, "Bia|FICHAS|11-03-2024|Cheque|CH-1|10-04-2024|40,00", "40,00")>
+    <InlineData("ChkJackPot", 1, "20|Abril|10/03/2024 20:00|20,00", "20,00")>
+    <InlineData("ChkHistoricoDeEntrada", 3, "111|Ana-Aninha|10/03/2024|7|Sim|Sim|Sim", "R$ 0,00")>
+    Sub RelatorioMostraLinhasETotais(opcoes As String, linhas As Integer, primeira As String, totais As String)
+        Entrar()
+        Marco()
+        Dim vistos = NosRelatorios(Sub(f)
+                                       Confirmar(f, opcoes)
+                                       Assert.Equal(linhas, CInt(f.Txt_count.Text))
+                                       Assert.StartsWith(primeira, Linha(f.DataGridView12, 0))
+                                       Dim caixas = If(opcoes.StartsWith("fr_") OrElse opcoes = "Chk_movimentacao", {f.fr_total_ger_9, f.fr_total_pag_9, f.Txt_Total_Desconto}, {f.Txt_Total_Cta})
+                                       Assert.Equal(totais, String.Join(" ", caixas.Select(Function(c) c.Text)))
+                                   End Sub)
+        Assert.Empty(vistos)
+    End Sub
+End Class
