@@ -647,9 +647,10 @@ Partial Public Class FrmFechamento
         Dim Nomelogo As String = Nothing
 
         ' The logo path is taken from the current working directory, and Image.FromFile throws if
-        ' the file is absent.
+        ' the file is absent. The path is joined with the system's separator, which the image
+        ' loader needs (Mono's does not read Windows paths).
         Nomelogo = System.Environment.CurrentDirectory
-        Nomelogo = Nomelogo + "\logo_empresa\logo_impressão\logo.png"
+        Nomelogo = IO.Path.Combine(Nomelogo, "logo_empresa", "logo_impressão", "logo.png")
 
         Dim largura_logo As Integer = 75
         Dim alt_logo As Integer = 50

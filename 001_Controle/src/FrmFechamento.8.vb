@@ -303,9 +303,10 @@ Partial Public Class FrmFechamento
 
         Dim filename As String = Nothing
         ' The logo path depends on the current directory, not the executable's folder, and
-        ' Image.FromFile throws if the file is missing.
+        ' Image.FromFile throws if the file is missing. It is joined with the system's separator,
+        ' which the image loader needs (Mono's does not read Windows paths).
         filename = System.Environment.CurrentDirectory
-        filename += "\logo_empresa\logo_impressão\logo.png"
+        filename = IO.Path.Combine(filename, "logo_empresa", "logo_impressão", "logo.png")
 
 
         Dim logowidth As Integer

@@ -439,11 +439,15 @@ Partial Public Class CaixaTests
     End Sub
 
     ''' <summary>Picks a debt's row, a payment type and the amounts, and settles it.</summary>
-    Private Shared Sub Fechar(f As Controle.FrmFechamento, despesa As String, tipo As String, valor As String, Optional devolvidas As String = "")
+    Private Shared Sub Escolher(f As Controle.FrmFechamento, despesa As String)
         Dim g = f.Dgv_fechamento
         Dim linha = Function() Enumerable.Range(0, g.RowCount).First(Function(r) g(2, r).Value = despesa)
         Grade(g, "OnCellClick", 2, linha())
         Grade(g, "OnCellContentClick", 2, linha())
+    End Sub
+
+    Private Shared Sub Fechar(f As Controle.FrmFechamento, despesa As String, tipo As String, valor As String, Optional devolvidas As String = "")
+        Escolher(f, despesa)
         f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact(tipo)
         f.fr_dinheiro_4.Text = valor
         f.fr_devolvidas_6.Text = devolvidas
@@ -457,19 +461,25 @@ Partial Public Class CaixaTests
     <Fact>
     Sub FechamentoImprimeEFechaFichas()
         CartaoAberto()
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (2, 'Freeroll', 'T'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_entrada) VALUES (7, '111', 10, 2, 'T', 'A', 1, 50, 1)")
         Dim inicio = Now.AddSeconds(-1)
-        Dim recibo As String = Nothing
+        Dim recibos As New List(Of String)
         Fechamento(
             Sub(f)
-                Assert.Equal("Aninha-Ana|FICHA|100,00|7", String.Join("|", f.Dgv_fechamento(1, 0).Value, f.Dgv_fechamento(2, 0).Value, f.Dgv_fechamento(3, 0).Value, f.Dgv_fechamento(6, 0).Value))
-                Grade(f.Dgv_fechamento, "OnCellClick", 2, 0)
-                Grade(f.Dgv_fechamento, "OnCellContentClick", 2, 0)
-                f.Btn_Imprimir.PerformClick()
-                recibo = Impresso(inicio, "CONSUMO FICHAS")
+                Dim g = f.Dgv_fechamento
+                Assert.Equal("Aninha-Ana|FICHA|100,00|7;Aninha-Ana|TORNEIO|50,00|7", String.Join(";", Enumerable.Range(0, 2).Select(Function(r) String.Join("|", g(1, r).Value, g(2, r).Value, g(3, r).Value, g(6, r).Value)).OrderBy(Function(x) x)))
+                For Each despesa In {"FICHA", "TORNEIO"}
+                    Escolher(f, despesa)
+                    f.Btn_Imprimir.PerformClick()
+                Next
+                recibos.Add(Impresso(inicio, "CONSUMO FICHAS"))
+                recibos.Add(Impresso(inicio, "CONSUMO TORNEIO"))
                 Fechar(f, "FICHA", "Dinheiro", "100", "20")
-                Assert.Equal(0, f.Dgv_fechamento.RowCount)
+                Assert.Equal("TORNEIO", g(2, 0).Value)
             End Sub)
-        Assert.Matches("Cliente: 7 -Ana(.|\n)*CASH GAME +100(.|\n)*SALDO TOTAL +100", recibo)
+        Assert.Matches("Cliente: 7 -Ana(.|\n)*CASH GAME +100(.|\n)*SALDO TOTAL +100", recibos(0))
+        Assert.Matches("Cliente: 7 -Ana(.|\n)*Entrada +R\$ 50(.|\n)*SALDO TOTAL +R\$ 50", recibos(1))
         Assert.Equal("F|F|80,00|20,00|Dinheiro|F", Linhas("SELECT mo_ma_status, mo_status, mo_pago, mo_devolvidas, mo_tipo_pagamento FROM movimento WHERE mo_codmat = 0") & "|" & Linhas("SELECT mo_status FROM movimento WHERE mo_codmat = 4"))
     End Sub
 
