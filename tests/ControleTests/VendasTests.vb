@@ -25,6 +25,8 @@ Partial Public Class VendasTests
     ''' <summary>Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/> on it, closes it.</summary>
     Private Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
         Dim erro As Exception = Nothing
+        Dim falha As Threading.ThreadExceptionEventHandler = Sub(o, e) erro = e.Exception
+        AddHandler System.Windows.Forms.Application.ThreadException, falha
         Using relogio As New Timer With {.Interval = 200}
             AddHandler relogio.Tick,
                 Sub()
@@ -41,6 +43,7 @@ Partial Public Class VendasTests
             relogio.Start()
             abrir()
         End Using
+        RemoveHandler System.Windows.Forms.Application.ThreadException, falha
         If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
     End Sub
 
@@ -228,5 +231,201 @@ Partial Public Class VendasTests
         Assert.Equal(2, vistos.Where(Function(v) v.Contains("Nome não pode ser zero ou branco")).Count)
         Assert.Contains(vistos, Function(v) v.Contains("Produtos com movimento, não pode ser deletado"))
         Assert.Equal("21|Agua", Linhas("SELECT ma_codmat, ma_nome FROM material WHERE ma_codmat > 4"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Raises a control's event as the user's action does (OnLeave, OnCellMouseUp ...).</summary>
+    Private Shared Sub Evento(c As Object, evento As String, args As EventArgs)
+        c.GetType().GetMethod(evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(c, {args})
+    End Sub
+
+    Private Shared Sub Estoque(acao As Action(Of Controle.Frm_Controle_Estoque))
+        NaTela(Sub() Forms.FrmMenuPrincipal.ControleEstoqueToolStripMenuItem.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Types a document number and leaves the box, as the user starts or opens a document.</summary>
+    Private Shared Sub Documento(f As Controle.Frm_Controle_Estoque, numero As String)
+        f.CBO_ce_documento.Text = numero
+        Evento(f.CBO_ce_documento, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Menu ESTOQUE: an entry document with two lines (the product's cost becomes unit price plus tax), an exit
+    ''' document; one line deleted; the documents of a date range; a document deleted with its lines.
+    ''' </summary>
+    <Fact>
+    Sub EstoqueDocumentosEntradaSaidaItensEConsulta()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'), (22, 'Suco', 'M')")
+        Estoque(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                Documento(f, "NF10")
+                f.RDb_entrada.Checked = True
+                f.DTP_Data.Value = New Date(2032, 3, 1)
+                f.Txt_Valor_total.Text = "31,00"
+                f.DGV_items.Rows.Add("Agua-21", Nothing, 10, 2D, 1D)
+                f.DGV_items.Rows.Add("Suco-22", Nothing, 4, 2.5D, 0D)
+                f.Btn_Confirmar.PerformClick()
+                Assert.Equal("3,00;2,50", Linhas("SELECT ma_compra FROM material WHERE ma_codmat > 20"))
+                Documento(f, "NF11")
+                f.RDB_saida.Checked = True
+                f.DTP_Data.Value = New Date(2032, 4, 1)
+                f.DGV_items.Rows.Add("Agua-21", Nothing, 3, 0D, 0D)
+                Dialogos(Sub() f.Btn_Confirmar.PerformClick(), DialogResult.Yes)
+                Assert.Equal("NF10|1|01/03/2032 00:00:00|31,00;NF11|2|01/04/2032 00:00:00|0,00", Linhas("SELECT ce_documento, ce_e_s, ce_data, ce_valor_total FROM controle_estoque ORDER BY 1"))
+                Assert.Equal("NF10|1|21|10|2,00|1,00|1;NF10|2|22|4|2,50|0,00|1;NF11|1|21|3|0,00|0,00|2",
+                             Linhas("SELECT dce_documento, dce_item, dce_codmat, dce_quantidade, dce_valor_unit, dce_imposto, dce_e_s FROM controle_estoque_itens ORDER BY 1, 2"))
+                Documento(f, "NF10")
+                Evento(f.DGV_items, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 1, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)))
+                f.DeletarToolStripMenuItem.PerformClick()
+                Assert.Equal("NF10|1|21", Linhas("SELECT dce_documento, dce_item, dce_codmat FROM controle_estoque_itens WHERE dce_documento = 'NF10'"))
+                f.dtDE.Value = New Date(2032, 3, 25)
+                f.dtAte.Value = New Date(2032, 4, 2)
+                f.btnConsultar.PerformClick()
+                Assert.Equal({"NF11"}, f.DGV_items.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Documento").Value)))
+                Documento(f, "NF11")
+                Dialogos(Sub() f.Btn_deletar.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("NF10|NF10", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A line the database refuses undoes the document's lines and leaves the screen working.</summary>
+    <Fact>
+    Sub EstoqueLinhaRecusadaDesfazOsItens()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'); DROP TRIGGER IF EXISTS recusa; " &
+                     "CREATE TRIGGER recusa BEFORE INSERT ON controle_estoque_itens FOR EACH ROW BEGIN IF NEW.dce_quantidade = 99 THEN SIGNAL SQLSTATE '45000'; END IF; END")
+        Try
+            Estoque(
+                Sub(f)
+                    f.BtnNovo.PerformClick()
+                    Documento(f, "NF12")
+                    f.RDb_entrada.Checked = True
+                    f.Txt_Valor_total.Text = "9,00"
+                    f.DGV_items.Rows.Add("Agua-21", Nothing, 1, 9D, 0D)
+                    f.DGV_items.Rows.Add("Agua-21", Nothing, 99, 0D, 0D)
+                    f.Btn_Confirmar.PerformClick()
+                End Sub)
+        Finally
+            Ambiente.Sql(Banco, "DROP TRIGGER recusa")
+        End Try
+        Assert.Equal("NF12|", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Runs <paramref name="acao"/> and returns the text of the PDFs the print queue "PDF" made meanwhile.</summary>
+    Private Shared Function Impressos(acao As Action) As String
+        Const Pasta As String = "/tmp/poker-pdf"
+        Dim antes = IO.Directory.GetFiles(Pasta)
+        acao()
+        Dim novos As String() = {}
+        For i = 1 To 50
+            Threading.Thread.Sleep(100)
+            novos = IO.Directory.GetFiles(Pasta).Except(antes).ToArray()
+            If novos.Length > 0 AndAlso novos.All(Function(p) New IO.FileInfo(p).Length > 0) Then Exit For
+        Next
+        Threading.Thread.Sleep(300)
+        Return String.Join(vbLf, novos.Select(Function(p) Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{p}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()))
+    End Function
+
+    Private Shared Sub Bar(acao As Action(Of Controle.FrmVendasBar))
+        NaTela(Sub() Forms.FrmMenuPrincipal.VendasBarToolStripMenuItem1.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Types a card number and leaves the box, as the cashier opens a card's tab.</summary>
+    Private Shared Sub Cartao(f As Controle.FrmVendasBar, numero As String)
+        f.fr_cartao_cliente.Text = numero
+        Evento(f.fr_cartao_cliente, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Produto(f As Controle.FrmVendasBar, nome As String, quantidade As Integer)
+        f.fr_nome_mat_cartao.SelectedIndex = f.fr_nome_mat_cartao.FindStringExact(nome)
+        f.fr_quantidade_cartao.Text = quantidade
+    End Sub
+
+    ''' <summary>
+    ''' Menu MOVIMENTOS › BAR › VENDAS BAR: two items added to a card (the order ticket prints on the printer of
+    ''' the product's group), one's quantity changed, the other deleted from the list's menu.
+    ''' </summary>
+    <Fact>
+    Sub BarAdicionaImprimeAlteraEExcluiItens()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (3, 'Bar', 'PDF'); INSERT INTO grupo_produtos (gr_codigo, gr_nome, gr_imp_codigo) VALUES (5, 'Bebidas', 3); " &
+                     "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda, ma_compra, ma_grupo) VALUES (21, 'Chopp', 'M', 8, 3, 5), (22, 'Pastel', 'M', 6, 2, 0)")
+        Forms.FrmMenuPrincipal.e_imprimir = 1
+        Dim ticket As String = Nothing
+        Bar(
+            Sub(f)
+                Cartao(f, "7")
+                Produto(f, "Chopp - 21", 2)
+                ticket = Impressos(Sub() f.BtnConfirmar.PerformClick())
+                Produto(f, "Pastel - 22", 1)
+                f.BtnConfirmar.PerformClick()
+                Assert.Equal("21|2,00|8,00|3,00|A;22|1,00|6,00|2,00|A", Linhas("SELECT mo_codmat, mo_quantidade, mo_valor, mo_compra, mo_status FROM movimento WHERE mo_cartao = 7 AND mo_ma_status = 'M' ORDER BY mo_id"))
+                Grade(f.DataGridView5, "OnCellClick", 0, 0)
+                f.fr_quantidade_cartao.Text = "3"
+                f.BtnConfirmar.PerformClick()
+                Grade(f.DataGridView5, "OnCellClick", 0, 1)
+                Dialogos(Sub() f.DeletarToolStripMenuItem.PerformClick(), DialogResult.Yes)
+            End Sub)
+        Assert.Equal("21|3,00", Linhas("SELECT mo_codmat, mo_quantidade FROM movimento WHERE mo_cartao = 7"))
+        Assert.Matches("CONSUMO BAR[\s\S]*Cliente: 7 -Ana[\s\S]*2 +Chopp +R\$ 8", ticket)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' A tab picked from the open tabs prints with its balance, then closes with the company's service fee and a
+    ''' discount: the closing row holds the amount paid, the fee and the discount, and the tab is settled ('F').
+    ''' </summary>
+    <Fact>
+    Sub BarFechaContaComTaxaEDescontoEImprime()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (7, '111', 61, 21, 'M', 2, 8, 'A'), (7, '111', 61, 22, 'M', 1, 6, 'A')")
+        Forms.FrmAccessoSist.codigo_empresa = 7001
+        Dim conta As String = Nothing
+        Bar(
+            Sub(f)
+                Grade(f.Dgvmovimento, "OnCellClick", 0, 0)
+                conta = Impressos(Sub() f.fr_imprimir.PerformClick())
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+                f.chk_Pagataxa.Checked = True
+                Assert.Equal("24,20", f.fr_tot_ger_4.Text)
+                f.Txt_desc.Text = "4,20"
+                f.fr_dinheiro_4.Text = "20,00"
+                Assert.Equal("0,00", f.fr_troco_4.Text)
+                f.br_fechar_4.PerformClick()
+            End Sub)
+        Assert.Equal("0|0,00|20,00|4,20|2,20|1|Dinheiro|F;21|2,00|0,00|0,00|0,00|0||F;22|1,00|0,00|0,00|0,00|0||F",
+                     Linhas("SELECT mo_codmat, mo_quantidade, mo_pago, mo_desc, mo_valortaxa, mo_tipo_pag, mo_tipo_pagamento, mo_status FROM movimento WHERE mo_cartao = 7 ORDER BY mo_codmat"))
+        Assert.Matches("CONSUMO BAR[\s\S]*2 +Chopp +R\$ 16[\s\S]*1 +Pastel +R\$ 6[\s\S]*SALDO TOTAL +: +R\$ 22,00", conta)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A card typed in: a change touches only the clicked item (not the card's other rows of that product); the fee is on its total.</summary>
+    <Fact>
+    Sub BarAlteraSoOItemClicadoETaxaDoCartaoDigitado()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor) VALUES (7, '111', 61, 21, 'M', 1, 8), (7, '111', 61, 21, 'M', 1, 8)")
+        Forms.FrmAccessoSist.codigo_empresa = 7001
+        Bar(
+            Sub(f)
+                Cartao(f, "7")
+                Grade(f.DataGridView5, "OnCellClick", 0, 0)
+                f.fr_quantidade_cartao.Text = "3"
+                f.BtnConfirmar.PerformClick()
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+                f.chk_Pagataxa.Checked = True
+                Assert.Equal("35,20", f.fr_tot_ger_4.Text)
+            End Sub)
+        Assert.Equal("3,00;1,00", Linhas("SELECT mo_quantidade FROM movimento WHERE mo_cartao = 7 ORDER BY mo_id"))
     End Sub
 End Class
