@@ -18,6 +18,7 @@ Partial Public Class CaixaTests
         Controle.us_abr_fec_tro_cx = 1
         Controle.us_master = 1
         Controle.us_fazr_fehmento = 1
+        Controle.MetodoTravaSiste.CodigoEmp = "0"
         Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
     End Sub
 
