@@ -4,7 +4,7 @@ Imports Controle.My.MyProject
 ''' Cash register and cards (issue 10): FrmVincularCartao, the register switch, the day and overall
 ''' summaries, chip counts, open cards' settling, a client's debts and a movement's note.
 ''' </summary>
-Partial Public Class CaixaTests
+Public Class CaixaTests
     Private Const Banco As String = "teste_controle"
 
     ''' <summary>Behind the login: the database, a cashier with every right, no open register.</summary>
