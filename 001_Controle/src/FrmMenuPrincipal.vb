@@ -174,10 +174,9 @@ Public Class FrmMenuPrincipal
             MsgBox("O sistema incluiu o caixa de hoje e abriu - Você deve fechar o caixa e abrir novo todos os dias. No menu principal MOVIMENTOS - VINCULAR CARTÕES. ", MsgBoxStyle.Critical, "AVISO")
             connection.Close()
             connection.Open()
-            Dim data_cx As String = Now()
-            ' The substring positions assume Now converts, in the current culture, as
-            ' day/month/four-digit year plus time. cx_dia takes characters 7-10, cx_mes 4-5 and
-            ' cx_ano 1-2, so the value written reads yyyy-MM-dd.
+            Dim data_cx As String = Now.ToString("dd/MM/yyyy HH:mm:ss")
+            ' cx_dia takes characters 7-10, cx_mes 4-5 and cx_ano 1-2, so the value written reads
+            ' yyyy-MM-dd in any culture.
             Dim cx_dia As String = data_cx.Substring(6, 4)
             Dim cx_mes As String = data_cx.Substring(3, 2)
             Dim cx_ano As String = data_cx.Substring(0, 2)
@@ -295,7 +294,7 @@ Public Class FrmMenuPrincipal
         ModuloEND.EndSistema()
     End Sub
 
-    Private Sub AAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AAToolStripMenuItem.Click
+    Private Sub AAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AAToolStripMenuItem.Click, AAToolStripMenuItem1.Click
         Try
             ' The executable is looked up under Environment.CurrentDirectory, the working
             ' directory, which need not be the executable's folder. Launch errors go to a message
