@@ -1253,7 +1253,8 @@ Public Class FrmAccessoSist
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
-        DTP_Data_Atual.Text = Now()
+        ' Through Value: Mono's picker parses Text only in its own custom format.
+        DTP_Data_Atual.Value = Now()
     End Sub
 
     Private Sub Btn_Cor_KeyDown(sender As Object, e As KeyEventArgs) Handles Btn_Cor.KeyDown
