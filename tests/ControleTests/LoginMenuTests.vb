@@ -182,7 +182,9 @@ Public Class LoginMenuTests
     <Fact>
     Sub MenuAbreOFormDeCadaItem()
         Conectar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_data, cx_status) VALUES (CURDATE(), 'A')")
         Dim m = Forms.FrmMenuPrincipal
+        m.Timer2_Tick(Nothing, Nothing)
         Dim abertos As New List(Of String)
         ' An error in a form's Load is the test's failure (unhandled, Mono would close every window).
         Dim erros As New List(Of String)
