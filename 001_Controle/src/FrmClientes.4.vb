@@ -203,12 +203,13 @@ Partial Public Class FrmClientes
         TXT_Limite_credito.Text = cl_limite_credito
 
         PicFoto.Image = Nothing
-        ' The photo is loaded only when this pass set cl_id. Ler_cliente never sets it.
+        ' The photo is loaded only when this pass set cl_id (the grid click and Ler_cliente set it).
         If cl_id > 0 Then
 
             If Trim(cl_foto) <> Nothing Then
                 Try
-                    Dim F As String = PastaFotoCliente & "\" & cl_foto
+                    ' Joined with the system's separator: the image library opens the file by this exact path.
+                    Dim F As String = IO.Path.Combine(PastaFotoCliente, cl_foto)
                     If My.Computer.FileSystem.FileExists(F) Then
                         ' Image.FromFile keeps the file open until the image is disposed.
                         PicFoto.Image = Image.FromFile(F)
@@ -309,6 +310,7 @@ Partial Public Class FrmClientes
         If reader.Read Then
 
             Consulta = reader("cl_cpf")
+            If Not IsDBNull(reader("cl_id")) Then cl_id = CInt(CStr(reader("cl_id")))
 
             nome = reader("cl_nome")
             apelido = reader("cl_apelido")

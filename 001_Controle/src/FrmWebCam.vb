@@ -28,7 +28,7 @@ Public Class FrmWebCam
         ' The file is named after the client and the moment, so a new photo never overwrites another.
         Dim arquivo As String = Replace(Trim(FrmClientes.fr_nome.Text), " ", "_") & "_" & Now.ToString("yyyyMMddHHmmss") & ".jpg"
         Try
-            foto.Save(PastaFotoCliente & "\" & arquivo, Imaging.ImageFormat.Jpeg)
+            foto.Save(IO.Path.Combine(PastaFotoCliente, arquivo), Imaging.ImageFormat.Jpeg)
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub

@@ -17,7 +17,7 @@ Public Class ClientesTests
         Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
         Ambiente.Preparar(Banco)
         If Not ConectarLocal Then MysqlLocalConexao()
-        Dim fotos = Path.Combine(Path.GetTempPath(), "fotos_clientes")
+        Dim fotos = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fotos_clientes")
         Directory.CreateDirectory(fotos)
         Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_nome, e_pasta_fotos_cliente) VALUES (7001, 'Clube', '" & fotos & "')")
         PastaFotoCliente = fotos
@@ -40,10 +40,10 @@ Public Class ClientesTests
     Friend Shared Function Abrir() As FrmClientes
         Conectar()
         Ambiente.Sql(Banco, "DELETE FROM cliente; DELETE FROM cartao WHERE ca_cpf IN ('111','222','333');" &
-            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_email, cl_telefone, cl_estado, cl_associa_data_hora) VALUES " &
-            "('111', 'Ana Lima', 'Aninha', 'ana@clube.com.br', '51999990000', 1, NOW() - INTERVAL 40 DAY)," &
-            "('222', 'Bruno Reis', 'Bru', 'bruno@clube.com.br', '51999990001', 1, NOW() - INTERVAL 5 DAY)," &
-            "('333', 'Carla Dias', 'Carlinha', '', '51999990002', 0, '0000-00-00 00:00:00')")
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_email, cl_telefone, cl_datanasc, cl_estado, cl_associa_data_hora) VALUES " &
+            "('111', 'Ana Lima', 'Aninha', 'ana@clube.com.br', '51999990000', '1990-05-06', 1, NOW() - INTERVAL 40 DAY)," &
+            "('222', 'Bruno Reis', 'Bru', 'bruno@clube.com.br', '51999990001', '1985-11-20', 1, NOW() - INTERVAL 5 DAY)," &
+            "('333', 'Carla Dias', 'Carlinha', '', '51999990002', '2000-01-31', 0, '0000-00-00 00:00:00')")
         Dim f = Controle.My.MyProject.Forms.FrmClientes
         Responder(Sub() f.Show())
         Return f
@@ -51,20 +51,28 @@ Public Class ClientesTests
 
     ''' <summary>
     ''' Runs <paramref name="acao"/>; each modal dialog it opens is answered with the next of
-    ''' <paramref name="respostas"/>: a DialogResult, or the name of the dialog's button to click (OK when
-    ''' none is left). Returns the texts seen, a MessageBox's own text too (Mono keeps it in msgbox_text).
+    ''' <paramref name="respostas"/>: a DialogResult, the name of the dialog's button to click or what to do
+    ''' with it (OK when none is left). Returns the texts seen, a MessageBox's own text too (Mono keeps it in msgbox_text).
     ''' </summary>
     Friend Shared Function Responder(acao As Action, ParamArray respostas As Object()) As List(Of String)
         Dim vistos As New List(Of String)
         Dim fila As New Queue(Of Object)(respostas)
+        Dim idade As New Dictionary(Of Form, Integer)
         Using relogio As New Timer With {.Interval = 100}
             AddHandler relogio.Tick,
                 Sub()
                     For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                        Dim resposta = If(fila.Count > 0, fila.Peek(), DialogResult.OK)
+                        idade(f) = If(idade.ContainsKey(f), idade(f), 0) + 1
+                        ' A file dialog is answered once its folder view has settled: Mono's thumbnail thread
+                        ' deadlocks a close that comes while it works.
+                        If TypeOf resposta Is Action(Of Form) AndAlso idade(f) < 8 Then Continue For
+                        If fila.Count > 0 Then fila.Dequeue()
                         Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                         vistos.Add(f.Text & ": " & If(campo Is Nothing, "", campo.GetValue(f)))
-                        Dim resposta = If(fila.Count > 0, fila.Dequeue(), DialogResult.OK)
-                        If TypeOf resposta Is String Then
+                        If TypeOf resposta Is Action(Of Form) Then
+                            DirectCast(resposta, Action(Of Form))(f)
+                        ElseIf TypeOf resposta Is String Then
                             DirectCast(f.Controls.Find(CStr(resposta), True).Single(), Button).PerformClick()
                         Else
                             f.DialogResult = DirectCast(resposta, DialogResult)
@@ -278,6 +286,52 @@ Public Class ClientesTests
         Assert.Equal("222|Bruno Reis|51999990001|bruno@clube.com.br|90010000|RS|PORTO ALEGRE|CENTRO", String.Join("|", {0, 2, 8, 9, 10, 11, 12, 14}.Select(Function(c) linhas(3)(c))))
         Assert.Equal({"111", "222", "333"}, linhas.Skip(2).Take(3).Select(Function(l) l(0)))
         Assert.Equal("3 CLIENTE(S) REGISTRADO(S)", linhas(6)(2))
+        f.Close()
+    End Sub
+
+    Private Shared Function Todos(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Todos(x)))
+    End Function
+
+    ''' <summary>
+    ''' The photo: one chosen from the company's photo folder (Buscar foto) and one taken with the camera (its
+    ''' stand-in) are recorded in cl_foto when the client is saved, and shown when the client is loaded again,
+    ''' from the grid or by typing the document.
+    ''' </summary>
+    <Fact>
+    Sub FotoDoArquivoEDaCameraGravadaEMostrada()
+        Dim f = Abrir()
+        For Each antiga In Directory.GetFiles(PastaFotoCliente)
+            File.Delete(antiga)
+        Next
+        Using imagem As New Bitmap(8, 8)
+            imagem.Save(Path.Combine(PastaFotoCliente, "ana.png"), Imaging.ImageFormat.Png)
+        End Using
+        Dim escolher As Action(Of Form) =
+            Sub(d)
+                Todos(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.Combine(PastaFotoCliente, "ana.png")
+                DirectCast(d.AcceptButton, Button).PerformClick()
+            End Sub
+        Clicar(f, 0)
+        Responder(Sub() f.Btn_BuscarFoto.PerformClick(), escolher)
+        Assert.NotNull(f.PicFoto.Image)
+        Assert.Empty(Responder(Sub() f.BtnEditar.PerformClick()))
+        Assert.Equal("ana.png", Valor("SELECT cl_foto FROM cliente WHERE cl_cpf='111'"))
+        Assert.Null(f.PicFoto.Image)
+        Clicar(f, 0)
+        Assert.NotNull(f.PicFoto.Image)
+
+        Clicar(f, 1)
+        Responder(Sub() f.Btn_Foto.PerformClick(), "BtnCapturar")
+        Responder(Sub() f.BtnEditar.PerformClick())
+        Dim foto = Valor("SELECT cl_foto FROM cliente WHERE cl_cpf='222'")
+        Assert.StartsWith("Bruno_Reis_", foto)
+        Assert.True(File.Exists(Path.Combine(PastaFotoCliente, foto)))
+
+        f.TxtDocumento.Text = "222"
+        Sair(f.TxtDocumento)
+        Assert.Equal("Bruno Reis", f.fr_nome.Text)
+        Assert.NotNull(f.PicFoto.Image)
         f.Close()
     End Sub
 
