@@ -135,6 +135,8 @@ Partial Public Class FrmClientes
         cidade = i_cidade.Replace(Chr(34), "")
         apelido = i_apelido.Replace(Chr(34), "")
 
+        ' ver_cpf clears cpf when its check digits are wrong, and such a row is not imported.
+        ver_cpf()
         If cpf = "" Then
             Exit Sub
         End If
@@ -214,7 +216,8 @@ Partial Public Class FrmClientes
         cpf = ""
     End Sub
     Private Sub importa_site()
-        ConnectionString = "Uid=<user>;Pwd=<password>;Database=cgprs;Server=db.example;Port=3306;Connect Timeout=28800;Command Timeout=288000; Character Set=utf8;Convert Zero Datetime=True"
+        ' A local string: the session's ConnectionString keeps naming the local database.
+        Dim ConnectionString As String = "Uid=<user>;Pwd=<password>;Database=cgprs;Server=db.example;Port=3306;Connect Timeout=28800;Command Timeout=288000; Character Set=utf8;Convert Zero Datetime=True"
         connectionsite = New MySqlConnection(ConnectionString)
         connectionsite.Open()
         importa_site1()

@@ -335,6 +335,27 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' Imp imports the people who signed up on the club's site in the last 600 days (its stand-in database,
+    ''' stubs/site) as clients: a CPF with wrong check digits and a person already imported are skipped; the
+    ''' session goes on with the local database.
+    ''' </summary>
+    <Fact>
+    Sub ImportaDoSiteComCpfValidoSemRepetirENaBaseLocal()
+        Dim f = Abrir()
+        Dim local = ConnectionString
+        Dim vistos = Responder(Sub() f.Button1.PerformClick())
+
+        Assert.Equal(1, vistos.Count)
+        Assert.EndsWith("Terminado de importar cadastros", vistos(0))
+        Assert.Equal("111.444.777-35|MARCOS PRADO|MARQUINHO|PORTO ALEGRE|marcos@site.com.br|51988880001|1988-03-14;" &
+                     "52998224725|SARA LOPES|SARINHA|CANOAS|sara@site.com.br|51988880004|1995-09-09",
+                     Valor("SELECT cl_cpf, cl_nome, cl_apelido, cl_cidade, cl_email, cl_telefone, DATE_FORMAT(cl_datanasc, '%Y-%m-%d') FROM cliente WHERE cl_cpf NOT IN ('111','222','333') ORDER BY cl_nome"))
+        Assert.Equal(5, f.DgvClientes.RowCount)
+        Assert.Equal(local, ConnectionString)
+        f.Close()
+    End Sub
+
     ''' <summary>Without document, name or phone the save is refused with the form's message and nothing is written.</summary>
     <Theory>
     <InlineData("", "Eva", "5155", "CPF não pode ser zero ou branco")>
