@@ -760,3 +760,10 @@ INSERT INTO cadcid (SQL_COD_UF_CID, SQL_NOM_CID) VALUES
   (29, 'Salvador'), (31, 'Belo Horizonte'), (32, 'Vitória'), (33, 'Rio de Janeiro'),
   (35, 'São Paulo'), (35, 'Campinas'), (41, 'Curitiba'), (42, 'Florianópolis'),
   (43, 'Porto Alegre'), (50, 'Campo Grande'), (51, 'Cuiabá'), (52, 'Goiânia'), (53, 'Brasília');
+
+-- The chip sheet (FrmFicha) reads mo_permanencia, the stay time of a card, into a String: text, as
+-- mo_permanencia_vendicido.
+ALTER TABLE movimento MODIFY COLUMN mo_permanencia VARCHAR(20) DEFAULT NULL;
+-- A closing row (material code 0) is printed by its material name: the receipts of FrmFicha,
+-- FrmVendasBar, FrmFechamento and FrmTorneio tell a closing by the name FECHAMENTO.
+UPDATE material SET ma_nome = 'FECHAMENTO' WHERE ma_codmat = 0;

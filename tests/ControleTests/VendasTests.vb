@@ -7,7 +7,7 @@ Imports Controle.My.MyProject
 Partial Public Class VendasTests
     Private Const Banco As String = "teste_controle"
 
-    ''' <summary>Behind the login: the database, a master cashier with every screen, an open register (id 61).</summary>
+    ''' <summary>Behind the login: the database, a master cashier, the company (7001, 10% service fee), an open register (id 61), Ana's card 7.</summary>
     Private Shared Sub Entrar()
         Ambiente.Preparar(Banco)
         If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
@@ -16,9 +16,11 @@ Partial Public Class VendasTests
                      "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
                      "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (61, '2032-03-01', 'A'); " &
                      "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_limite_credito) VALUES ('111', 'Ana', 'Aninha', 500); " &
-                     "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61)")
+                     "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61); DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10)")
         Controle.USUARIO = "caixa1"
         Controle.us_master = 1
+        Controle.CodigoEmp = "7001"
+        Forms.FrmAccessoSist.codigo_empresa = 7001
         Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
     End Sub
 
@@ -386,9 +388,8 @@ Partial Public Class VendasTests
     <Fact>
     Sub BarFechaContaComTaxaEDescontoEImprime()
         Entrar()
-        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
                      "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (7, '111', 61, 21, 'M', 2, 8, 'A'), (7, '111', 61, 22, 'M', 1, 6, 'A')")
-        Forms.FrmAccessoSist.codigo_empresa = 7001
         Dim conta As String = Nothing
         Bar(
             Sub(f)
@@ -413,9 +414,8 @@ Partial Public Class VendasTests
     <Fact>
     Sub BarAlteraSoOItemClicadoETaxaDoCartaoDigitado()
         Entrar()
-        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
                      "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor) VALUES (7, '111', 61, 21, 'M', 1, 8), (7, '111', 61, 21, 'M', 1, 8)")
-        Forms.FrmAccessoSist.codigo_empresa = 7001
         Bar(
             Sub(f)
                 Cartao(f, "7")
@@ -427,5 +427,45 @@ Partial Public Class VendasTests
                 Assert.Equal("35,20", f.fr_tot_ger_4.Text)
             End Sub)
         Assert.Equal("3,00;1,00", Linhas("SELECT mo_quantidade FROM movimento WHERE mo_cartao = 7 ORDER BY mo_id"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    Private Shared Sub Fichas(acao As Action(Of Controle.FrmFicha))
+        NaTela(Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Types a card number and leaves the box, as the cashier opens a player's sheet.</summary>
+    Private Shared Sub Cartao(f As Controle.FrmFicha, numero As String)
+        f.fr_cartao_cliente_6.Text = numero
+        Evento(f.fr_cartao_cliente_6, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Ana's 200 chips of register 60 (28/02/2032), still open.</summary>
+    Private Const DividaAnterior As String = "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (60, '2032-02-28', 'F'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (9, '111', 60); " &
+        "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (9, '111', 60, 4, 'F', 200, 1, 'A'); "
+
+    ''' <summary>
+    ''' Menu MOVIMENTOS › FICHAS: a card typed in shows the player's chip debt of an earlier register and the credit
+    ''' left (limit 500 less that debt); Confirmar sells 100 chips paid in cash ('F') and prints the CONSUMO FICHAS receipt.
+    ''' </summary>
+    <Fact>
+    Sub FichasCartaoDividaCreditoEVendaImpressa()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Forms.FrmMenuPrincipal.e_imprimir = 1
+        Dim recibo As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Assert.Equal({"Ana Cta.de : 200,00 Dt: 28/02/2032", "Ana Total geral: 200,00"}, f.fr_cliente_cartao_6.Items.Cast(Of String))
+                Assert.Equal("300,00", f.TxtLimiteCred.Text)
+                f.fr_quantidade_cartao_6.Text = "100"
+                Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                f.CbxPagoForma.SelectedIndex = f.CbxPagoForma.FindStringExact("Dinheiro")
+                recibo = Impressos(Sub() f.Bt_confirma_6.PerformClick())
+            End Sub)
+        Assert.Equal("4|100,00|1,00|100,00|F|1|Dinheiro", Linhas("SELECT mo_codmat, mo_quantidade, mo_valor, mo_pago, mo_status, mo_tipo_pag, mo_tipo_pagamento FROM movimento WHERE mo_cx_id = 61"))
+        Assert.Matches("CONSUMO FICHAS[\s\S]*Cliente: 7[\s\S]*Ana[\s\S]*CASH GAME +100 ?din", recibo)
     End Sub
 End Class
