@@ -616,8 +616,8 @@ Partial Public Class FrmFicha
 
         ' Positive means change to give, negative means an amount still due. With a tab total of
         ' 100, 30 paid, 10 returned, nothing received and the three entry fields empty: (30 - 100)
-        ' + 10 + 0 = -60, so the label reads "Pagar".
-        troco = ((fr_tot_pag - fr_tot_ger) + fr_tot_dev + fr_tot_rec) - valor_devendo - f_devendo + valor_devedor
+        ' + 10 + 0 = -60, so the label reads "Pagar"; the money typed in the closing pays it off.
+        troco = ((fr_tot_pag - fr_tot_ger) + fr_tot_dev + fr_tot_rec) + valor_devendo - f_devendo + valor_devedor
         fr_troco_6.Text = Convert.ToInt32(troco)
 
         If troco < 0 Then

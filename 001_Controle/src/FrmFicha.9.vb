@@ -491,13 +491,14 @@ Partial Public Class FrmFicha
         ypos += 20
         Dim caminho As String = Nothing
         caminho = Environment.CurrentDirectory
-        caminho &= "\logo_empresa\logo_impressão\logo.png"
+        caminho = IO.Path.Combine(caminho, "logo_empresa", "logo_impressão", "logo.png")
 
         Dim largura As Integer = 75
         Dim altura As Integer = 50
 
         ' The logo is read relative to the working directory; Image.FromFile throws if the file is
-        ' absent.
+        ' absent. The path is joined with the system's separator, which the image loader needs
+        ' (Mono's does not read Windows paths).
         e.Graphics.DrawImage(Image.FromFile(caminho), pageWidth, ypos, largura, altura)
         e.Graphics.RotateTransform(270)
         e.Graphics.Flush()

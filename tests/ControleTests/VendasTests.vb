@@ -469,3 +469,51 @@ Partial Public Class VendasTests
         Assert.Matches("CONSUMO FICHAS[\s\S]*Cliente: 7[\s\S]*Ana[\s\S]*CASH GAME +100 ?din", recibo)
     End Sub
 End Class
+
+Partial Public Class VendasTests
+    Private Const VendaDe300 As String = "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status, mo_data) VALUES (7, '111', 61, 4, 'F', 300, 1, 'A', '2032-03-01 21:00:00'); "
+
+    ''' <summary>The sheet's list menu Deletar removes a sale for the master user only, and logs it (LogExclusaoTransac).</summary>
+    <Fact>
+    Sub FichasExcluirVendaSoMasterComLog()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300 & "DELETE FROM log_exclusao")
+        Dim vistos As New List(Of String)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                For Each master In {0, 1}
+                    Controle.us_master = master
+                    Evento(f.DataGridView9, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)))
+                    vistos.AddRange(Dialogos(Sub() f.DeletarToolStripMenuItem.PerformClick(), DialogResult.Yes))
+                    Assert.Equal(1 - master, CInt(Ambiente.Sql(Banco, "SELECT COUNT(*) FROM movimento WHERE mo_cx_id = 61").Rows(0)(0)))
+                Next
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("Você não é autorizado"))
+        Assert.Equal("F|111|caixa1|CASH GAME|300,00", Linhas("SELECT lg_modudo, lg_cliente, lg_usuario, lg_tipotransac, lg_quantidade FROM log_exclusao"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' FECHAR CONTA: 300 chips owed; the money typed pays them off (nothing left to pay); paid by vale, the closing
+    ''' row holds the vale, the card's rows become 'V' and the VALE slip prints.
+    ''' </summary>
+    <Fact>
+    Sub FichasFecharContaComVale()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Dim vale As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Assert.Equal("-300|Pagar", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Vale")
+                f.fr_valor_6.Text = "300"
+                Assert.Equal("0|Receber", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
+                vale = Impressos(Sub() f.Bt_fecha_6.PerformClick())
+            End Sub)
+        Assert.Equal("0|0,00|300,00|300,00|3|Vale|V;4|300,00|0,00|0,00|0||V", Linhas("SELECT mo_codmat, mo_quantidade, mo_pago, mo_vale, mo_tipo_pag, mo_tipo_pagamento, mo_status FROM movimento WHERE mo_cx_id = 61 ORDER BY mo_codmat"))
+        Assert.Matches("VALE[\s\S]*Vale de +- 300[\s\S]*Cliente: 7-Ana", vale)
+    End Sub
+End Class
