@@ -108,6 +108,7 @@ Partial Public Class FrmFicha
         End If
 
         TxtBonus.Text = Format(CDec(TxtBonus.Text), "N0")
+        ValBonus = CInt(TxtBonus.Text)
 
         ' Values are saved and the rake is recalculated only when this condition holds. Otherwise
         ' the boxes are only reformatted.

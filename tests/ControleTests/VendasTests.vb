@@ -517,3 +517,62 @@ Partial Public Class VendasTests
         Assert.Matches("VALE[\s\S]*Vale de +- 300[\s\S]*Cliente: 7-Ana", vale)
     End Sub
 End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' An earlier register's debt picked from the player's list is paid in this register: the payment row goes to that
+    ''' register and card (received here, mo_cx_id_fichas), and the old sale is settled.
+    ''' </summary>
+    <Fact>
+    Sub FichasPagarDividaDeCaixaAnterior()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                f.fr_cliente_cartao_6.SelectedIndex = 0
+                Dialogos(Sub() Evento(f.fr_cliente_cartao_6, "OnSelectionChangeCommitted", EventArgs.Empty), DialogResult.Yes)
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+                f.fr_valor_6.Text = "200"
+                Assert.Equal("0", f.fr_troco_6.Text)
+                f.Bt_fecha_6.PerformClick()
+            End Sub)
+        Assert.Equal("9|60|61|0|200,00|1|F;9|60|0|4|0,00|0|F", Linhas("SELECT mo_cartao, mo_cx_id, mo_cx_id_fichas, mo_codmat, mo_pago, mo_tipo_pag, mo_status FROM movimento ORDER BY mo_codmat"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Imprimir prints the card's statement: the sale, the closing that paid part of it, and what is left.</summary>
+    <Fact>
+    Sub FichasImprimirExtratoDoCartao()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300 & "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_tipo_pag, mo_status, mo_data) VALUES (7, '111', 61, 0, 'F', 0, 1, 100, 1, 'A', '2032-03-01 23:00:00')")
+        Dim extrato As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                extrato = Impressos(Sub() f.BtnImprimir.PerformClick())
+            End Sub)
+        Assert.Matches("CONSUMO FICHAS[\s\S]*Cliente: 7[\s\S]*21:00:00 +CASH GAME +300[\s\S]*23:00:00 FECHAMENTO +100[\s\S]*SALDO +200[\s\S]*TOTAL DA COMPRA +300[\s\S]*TOTAL PAGO +100[\s\S]*DIVIDA +200", extrato)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>The Caixa/JP/Bar/Bônus boxes write the register's relatorio_caixa rows and come off the rake shown.</summary>
+    <Fact>
+    Sub FichasRetiradasDoRakeEmRelatorioCaixa()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Fichas(
+            Sub(f)
+                Assert.Equal("300", f.fr_rake_6.Text)
+                f.TxtCaixa.Text = "100"
+                f.TxtJackPote.Text = "50"
+                f.TxtBar.Text = "30"
+                f.TxtBonus.Text = "20"
+                Evento(f.TxtBonus, "OnLeave", EventArgs.Empty)
+                Assert.Equal("100", f.fr_rake_6.Text)
+            End Sub)
+        Assert.Equal("CX|-100,00|caixa1|1;JP|50,00|caixa1|1;BAR|-30,00|caixa1|1;BÔNUS|-20,00|caixa1|1", Linhas("SELECT rc_descricao, rc_valor, rc_usuario, rc_manual FROM relatorio_caixa WHERE rc_cx_id = 61 AND rc_ma_status = 'F' ORDER BY rc_id"))
+    End Sub
+End Class
