@@ -760,3 +760,7 @@ INSERT INTO cadcid (SQL_COD_UF_CID, SQL_NOM_CID) VALUES
   (29, 'Salvador'), (31, 'Belo Horizonte'), (32, 'Vitória'), (33, 'Rio de Janeiro'),
   (35, 'São Paulo'), (35, 'Campinas'), (41, 'Curitiba'), (42, 'Florianópolis'),
   (43, 'Porto Alegre'), (50, 'Campo Grande'), (51, 'Cuiabá'), (52, 'Goiânia'), (53, 'Brasília');
+
+-- A tournament is linked to a ranking once: the pair is a key (the link's rewrite deletes and
+-- inserts pair by pair on two connections, which without a key lock each other's rows).
+ALTER TABLE torneio_ranking ADD UNIQUE KEY IF NOT EXISTS trk_par (trk_rk_id, trk_tr_id);

@@ -299,13 +299,13 @@ Partial Public Class FrmIncluirTorneio
         End If
         Try
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                Dim linha As Integer = DataGridView17.CurrentCell.RowIndex
-                ' This stores the level number that the delete menu item uses.
-                rebuy_dgv_id = (DataGridView17.Rows(linha).Cells(0).Value)
                 ' Header clicks give -1 for an index and leave the current cell unchanged.
                 If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
                 DataGridView17.CurrentCell = DataGridView17(e.ColumnIndex,
                                                             e.RowIndex)
+                Dim linha As Integer = DataGridView17.CurrentCell.RowIndex
+                ' This stores the level number of the clicked row, which the delete menu item uses.
+                rebuy_dgv_id = (DataGridView17.Rows(linha).Cells(0).Value)
             End If
         Catch ex As Exception
         End Try

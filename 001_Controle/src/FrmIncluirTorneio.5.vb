@@ -57,8 +57,8 @@ Partial Public Class FrmIncluirTorneio
         ' unchanged from any earlier load.
         If msdr_1.Read() Then
             If Not IsDBNull(msdr_1.Item("tr_id")) Then
-                ' The id read back from the row replaces the one parsed from the text box, and it
-                ' is shown again below.
+                ' The id read back from the row replaces the one parsed from the text box; the combo
+                ' keeps the chosen item's text ("name  date - id"), which the other handlers split.
                 torneio_id = CStr(msdr_1.Item("tr_id"))
             End If
             If Not IsDBNull(msdr_1.Item("tr_nome")) Then
@@ -282,7 +282,6 @@ Partial Public Class FrmIncluirTorneio
                 tr_super_addon_pervalor = CDec(msdr_1.Item("tr_super_addon_pervalor"))
             End If
 
-            Fr_torneio_10.Text = torneio_id
             fr_nome_10.Text = torneio_nome
             fr_data_10.Value = torneio_data
             ' The flag columns use 1 for on; every other value unchecks the box.

@@ -396,7 +396,21 @@ Partial Public Class FrmIncluirTorneio
 
         connection.Open()
 
-        ' Without a selected ranking the form is reset and the ranking link is left in place.
+        ' Every ranking link of the tournament goes with it (the rankings are linked in
+        ' dgv_torneio_ranking; Cbo_id_ranking below is never filled).
+        cmd.CommandText = "DELETE FROM torneio_ranking WHERE trk_tr_id = @trk_tr_id"
+        cmd.Parameters.AddWithValue("@trk_tr_id", torneio_id)
+        Try
+            reader = cmd.ExecuteReader()
+        Catch myerror As Exception
+            MsgBox(myerror.Message)
+        End Try
+
+        connection.Close()
+
+        connection.Open()
+
+        ' Without a selected ranking the form is reset.
         If Trim(Cbo_id_ranking.Text) = Nothing Then
 
             Inicio()
