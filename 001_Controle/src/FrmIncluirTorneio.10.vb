@@ -111,9 +111,9 @@ Partial Public Class FrmIncluirTorneio
             connection2.Close()
             connection2.Open()
             commandkk.CommandText = Nothing
-            ' Any 'T' movement for this desk and tournament counts as a purchase. Only the first
-            ' row is read.
-            commandkk.CommandText = "SELECT * FROM movimento WHERE mo_cx_id=" & FrmMenuPrincipal.caixa_id & " and mo_codmat=" & torneio_id_x & " and mo_ma_status='T' "
+            ' A 'T' movement with a quantity for this desk and tournament is a purchase (the entry rows
+            ' the merge itself writes have none). Only the first row is read.
+            commandkk.CommandText = "SELECT * FROM movimento WHERE mo_cx_id=" & FrmMenuPrincipal.caixa_id & " and mo_codmat=" & torneio_id_x & " and mo_ma_status='T' and mo_quantidade > 0 "
             Try
                 readerkk = commandkk.ExecuteReader()
             Catch ex As Exception
@@ -356,7 +356,8 @@ Partial Public Class FrmIncluirTorneio
         connection2.Close()
         connection2.Open()
         commandkk.CommandText = Nothing
-        commandkk.CommandText = "SELECT * FROM movimento WHERE mo_cx_id=" & FrmMenuPrincipal.caixa_id & " and mo_codmat=" & torneio_id & " and mo_ma_status='T'  "
+        ' Purchases only: the merges' own entry rows have no quantity.
+        commandkk.CommandText = "SELECT * FROM movimento WHERE mo_cx_id=" & FrmMenuPrincipal.caixa_id & " and mo_codmat=" & torneio_id & " and mo_ma_status='T' and mo_quantidade > 0 "
         Try
             readerkk = commandkk.ExecuteReader()
         Catch ex As Exception

@@ -513,7 +513,7 @@ Partial Public Class FrmIncluirTorneio
                 ElseIf Frm_Message.Result = "Adicionar" Then
                     Qtd_ft_qtdfichasjogadores_torneio_juntado = Qtd_ft_qtdfichasjogadores_torneio_juntado + Qtd_fichas_torneio
                 ElseIf Frm_Message.Result = "Substituir" Then
-                    Qtd_ft_qtdfichasjogadores_torneio_juntado = Qtd_fichas_torneio
+                    ' The merged chips replace the target's: the UPDATE below writes them as read.
                 Else
                     Frm_Message.Close()
                     Exit Sub

@@ -42,7 +42,7 @@ Public Class TorneioTests
     End Sub
 
     ''' <summary>Runs <paramref name="acao"/>; each modal dialog it opens is answered by the button
-    ''' whose text is the next of <paramref name="botoes"/> (or Yes when it has none). Returns the texts seen.</summary>
+    ''' whose text is the next of <paramref name="botoes"/> ("": Yes, or OK when it has no Yes). Returns the texts seen.</summary>
     Friend Shared Function Responder(acao As Action, ParamArray botoes As String()) As List(Of String)
         Dim vistos As New List(Of String)
         Dim fila As New Queue(Of String)(botoes)
@@ -58,7 +58,8 @@ Public Class TorneioTests
                         espera = 0
                         vistos.Add(f.Text & ": " & Textos(f))
                         Dim texto = If(fila.Count > 0, fila.Dequeue(), "")
-                        Dim botao = Todos(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = texto)
+                        Dim botoesDoForm = Todos(f).OfType(Of Button).ToList()
+                        Dim botao = If(botoesDoForm.FirstOrDefault(Function(b) b.Text = texto), botoesDoForm.FirstOrDefault(Function(b) texto = "" AndAlso (b.Text = "Yes" OrElse b.Text = "OK")))
                         If botao IsNot Nothing Then botao.PerformClick() Else f.DialogResult = DialogResult.Yes
                     Next
                 End Sub
@@ -191,6 +192,66 @@ Public Class TorneioTests
         Assert.Equal(New IO.FileInfo(arquivo).Length.ToString(), Valor("SELECT LENGTH(tr_logo_evento) FROM torneio WHERE tr_id=7"))
         Escolher(f, 7)
         Assert.Equal(New Size(8, 8), f.PicLogo_evento.Image.Size)
+        f.Close()
+    End Sub
+    ''' <summary>Tournament 8's players come into 7: Ana (no card in this caixa) gets the next card, her chips and an entry;
+    ''' Bia, already in 7 with 4000 chips, takes what the answer in Frm_Message says.</summary>
+    <Theory>
+    <InlineData("Adicionar", 6000)>
+    <InlineData("Substituir", 2000)>
+    <InlineData("Não aceitar", 4000)>
+    Sub JuntarTrazJogadoresEPerguntaPeloQueJaEsta(resposta As String, fichasBia As Integer)
+        Dim f = Cadastro()
+        Dim cx = Controle.My.MyProject.Forms.FrmMenuPrincipal.caixa_id
+        Ambiente.Sql(Banco, $"DELETE FROM fichas_torneio; DELETE FROM movimento WHERE mo_ma_status='T'; DELETE FROM cartao WHERE ca_cx_id={cx}; DELETE FROM cliente WHERE cl_cpf IN ('901','902');" &
+            "INSERT INTO torneio (tr_id, tr_nome, tr_data) VALUES (8, 'Sabado', '2031-03-01 20:00:00');" &
+            "INSERT INTO cliente (cl_cpf, cl_nome) VALUES ('901', 'Ana'), ('902', 'Bia');" &
+            $"INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (12, '902', {cx});" &
+            $"INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_qtdfichas, ft_cpf, ft_cx_id) VALUES (8, 11, 3000, '901', {cx}), (8, 12, 2000, '902', {cx}), (7, 12, 4000, '902', {cx});" &
+            $"INSERT INTO movimento (mo_cartao, mo_codmat, mo_cpf, mo_cx_id, mo_entrada, mo_quantidade, mo_ma_status) VALUES (12, 7, '902', {cx}, 1, 1, 'T')")
+        Escolher(f, 7)
+        Dim juntar = f.DataGridView18
+        juntar.CurrentCell = juntar.Rows(juntar.Rows.Add(f.Codigo.Items.Cast(Of String).Single(Function(i) i.EndsWith("-  8")))).Cells(0)
+
+        Dim vistos = Responder(Sub() Evento(juntar, "OnCellEndEdit", New DataGridViewCellEventArgs(0, juntar.CurrentCell.RowIndex)), "", resposta)
+
+        Assert.Contains("Deseja importar todos jogadores classificados do Torneio: 8", vistos(0))
+        Assert.Contains("O jogador Bia e suas fichas já foram inseridas", vistos(1))
+        Assert.Equal("7|8", Valor("SELECT ju_torneio_id, ju_torneio_id_id FROM juntar_torneio"))
+        Assert.Equal($"13|901|3000;12|902|{fichasBia}", Valor("SELECT ft_cartao, ft_cpf, ft_qtdfichas FROM fichas_torneio WHERE ft_torneio_id=7 ORDER BY ft_cpf"))
+        Assert.Equal($"13|{cx}", Valor("SELECT ca_numero, ca_cx_id FROM cartao WHERE ca_cpf='901'"))
+        Assert.Equal("13|1|F", Valor("SELECT mo_cartao, mo_entrada, mo_status FROM movimento WHERE mo_codmat=7 AND mo_cpf='901' AND mo_ma_status='T'"))
+        f.Close()
+    End Sub
+    <Fact>
+    Sub DesfazerJuntarTiraOsJogadoresDeUmOuDeTodosSemCompras()
+        Dim f = Cadastro()
+        Dim cx = Controle.My.MyProject.Forms.FrmMenuPrincipal.caixa_id
+        Ambiente.Sql(Banco, $"DELETE FROM fichas_torneio; DELETE FROM movimento WHERE mo_ma_status='T'; DELETE FROM cartao WHERE ca_cx_id={cx};" &
+            "INSERT INTO torneio (tr_id, tr_nome, tr_data) VALUES (8, 'Sabado', '2031-03-01 20:00:00'), (9, 'Domingo', '2031-03-02 20:00:00');" &
+            $"INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_qtdfichas, ft_cpf, ft_cx_id) VALUES (8, 11, 3000, '901', {cx}), (8, 12, 2000, '902', {cx}), (9, 13, 1000, '903', {cx})")
+        Escolher(f, 7)
+        Dim juntar = f.DataGridView18
+        For Each origem In {8, 9}
+            juntar.CurrentCell = juntar.Rows(juntar.Rows.Add(f.Codigo.Items.Cast(Of String).Single(Function(i) i.EndsWith("-  " & origem)))).Cells(0)
+            Responder(Sub() Evento(juntar, "OnCellEndEdit", New DataGridViewCellEventArgs(0, juntar.CurrentCell.RowIndex)))
+        Next
+        Assert.Equal("901;902;903", Valor("SELECT mo_cpf FROM movimento WHERE mo_codmat=7 AND mo_ma_status='T' ORDER BY 1"))
+        Escolher(f, 7)
+        juntar.CurrentCell = juntar.Rows(0).Cells(1)
+        Ambiente.Sql(Banco, $"INSERT INTO movimento (mo_codmat, mo_cpf, mo_cx_id, mo_quantidade, mo_valor, mo_ma_status) VALUES (7, '904', {cx}, 1, 100, 'T')")
+
+        Assert.Contains("Há jogadores com compras", Responder(Sub() Evento(juntar, "OnCellContentClick", New DataGridViewCellEventArgs(1, 0))).Single())
+        Assert.Equal("8;9", Valor("SELECT ju_torneio_id_id FROM juntar_torneio ORDER BY 1"))
+
+        Ambiente.Sql(Banco, "DELETE FROM movimento WHERE mo_cpf='904'")
+        Responder(Sub() Evento(juntar, "OnCellContentClick", New DataGridViewCellEventArgs(1, 0)))
+        Assert.Equal("9|903|903", Valor("SELECT ju_torneio_id_id, (SELECT GROUP_CONCAT(ft_cpf) FROM fichas_torneio WHERE ft_torneio_id=7), " &
+                                        "(SELECT GROUP_CONCAT(mo_cpf) FROM movimento WHERE mo_codmat=7 AND mo_ma_status='T') FROM juntar_torneio"))
+
+        Responder(Sub() f.Btn_deletar_todos.PerformClick())
+        Assert.Equal("0|0|0", Valor("SELECT (SELECT COUNT(*) FROM juntar_torneio), (SELECT COUNT(*) FROM fichas_torneio WHERE ft_torneio_id=7), " &
+                                    "(SELECT COUNT(*) FROM movimento WHERE mo_codmat=7 AND mo_ma_status='T')"))
         f.Close()
     End Sub
 End Class
