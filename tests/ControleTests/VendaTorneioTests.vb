@@ -1,0 +1,104 @@
+Imports System.IO
+Imports Controle
+Imports ControleTests.TorneioTests
+
+''' <summary>
+''' Tournament sales (FrmTorneio, menu MOVIMENTOS › TORNEIOS): the open caixa's tournament, a player found by card or
+''' by the grid, each kind of sale with its receipt and the table draw, the available credit, deleting a sale,
+''' closing the account and reprinting the card's purchases.
+''' </summary>
+Public Class VendaTorneioTests
+    Private Const Banco As String = "teste_controle"
+
+    ''' <summary>Tournament 20 "Noite" on the caixa's day (entry 100, three rebuy levels, add-on 40, jackpot 30,
+    ''' re-entry 90, automatic draw on 2 tables of 9); Ana holds card 21, Bia card 22. The screen is open on it.</summary>
+    Friend Shared Function Abrir(Optional fechado As Integer = 0) As FrmTorneio
+        Dim cx = Conectar()
+        Dim dia = CDate(Ambiente.Sql(Banco, $"SELECT cx_data FROM caixa WHERE cx_id={cx}").Rows(0)(0)).ToString("yyyy-MM-dd")
+        Dim menu = Controle.My.MyProject.Forms.FrmMenuPrincipal
+        menu.cx_data = CStr(CDate(dia))
+        menu.e_imprimir = 1
+        Controle.My.MyProject.Forms.FrmAccessoSist.usuario_2 = "caixa1"
+        MetodoConexao.USUARIO = "caixa1"
+        Ambiente.Sql(Banco, $"DELETE FROM torneio; DELETE FROM rebuy; DELETE FROM fichas_torneio; DELETE FROM ultimo_sorteio; DELETE FROM movimento WHERE mo_ma_status='T';" &
+            $"DELETE FROM material WHERE ma_status='T' AND ma_codmat>0; DELETE FROM cartao WHERE ca_cx_id={cx}; DELETE FROM cliente WHERE cl_cpf IN ('901','902');" &
+            "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_fechado, tr_qtd_entrada, tr_entrada, tr_fichas_entrada, tr_valor_entrada, tr_rebuy, tr_qtd_rebuy, tr_addon, tr_fichas_addon, tr_valor_addon," &
+            " tr_start_by, tr_qtd_fichas_start_by, tr_valor_start_by, tr_reentrada, tr_qtd_fichas_reentrada, tr_valor_reentrada, tr_reentrada_ate_nivel, tr_sorteio_automatico, tr_mesas_com, tr_qtd_mesas, tr_mesa_de, tr_mesa_ate," &
+            " tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora) VALUES" &
+            $" (20, 'Noite', '{dia} 20:00:00', {fechado}, 1, 1, 10000, 100, 1, 3, 1, 8000, 40, 1, 3000, 30, 1, 9000, 90, 5, 1, 9, 2, 1, 2, '{dia} 20:00:00', '{dia}', '{dia}', '{dia}');" &
+            "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (20, 'Noite', 'T');" &
+            "INSERT INTO rebuy (re_id, re_rebuy, re_fichas, re_valor) VALUES (20, 1, 5000, 50), (20, 2, 5000, 60), (20, 3, 5000, 70);" &
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_limite_credito) VALUES ('901', 'Ana', 500), ('902', 'Bia', 0);" &
+            $"INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (21, '901', {cx}), (22, '902', {cx})")
+        Dim f = Controle.My.MyProject.Forms.FrmTorneio
+        Responder(Sub() f.Show())
+        ' The list shows the caixa's tournaments; picking one loads it (and the kinds of sale it offers).
+        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
+        lista.SelectedIndex = -1
+        Responder(Sub() lista.SelectedIndex = 0)
+        Return f
+    End Function
+
+    ''' <summary>Types the card and leaves the field, as the cashier does.</summary>
+    Friend Shared Function Cartao(f As FrmTorneio, numero As Integer) As List(Of String)
+        f.Fr_cartao_cliente_5.Text = numero.ToString()
+        Return Responder(Sub() Evento(f.Fr_cartao_cliente_5, "OnLeave", EventArgs.Empty))
+    End Function
+
+    ''' <summary>Picks the kind of sale and confirms it; returns the messages shown.</summary>
+    Friend Shared Function Vender(f As FrmTorneio, tipo As String) As List(Of String)
+        f.CbxTipoCompra.SelectedIndex = -1
+        Dim vistos = Responder(Sub() f.CbxTipoCompra.SelectedIndex = f.CbxTipoCompra.Items.IndexOf(tipo))
+        vistos.AddRange(Responder(Sub() f.Bt_confirma_5.PerformClick()))
+        Return vistos
+    End Function
+
+    ''' <summary>The text of the PDFs printed to the "PDF" queue while <paramref name="acao"/> runs that contain <paramref name="marca"/>.</summary>
+    Friend Shared Function Impressos(acao As Action, marca As String) As List(Of String)
+        Dim pasta As New DirectoryInfo(If(Environment.GetEnvironmentVariable("POKER_PDF_DIR"), "/tmp/poker-pdf"))
+        Dim antes = pasta.GetFiles("*.pdf").Select(Function(a) a.Name).ToList()
+        acao()
+        Dim textos As New List(Of String)
+        For espera = 1 To 40
+            Threading.Thread.Sleep(250)
+            textos.Clear()
+            For Each pdf In pasta.GetFiles("*.pdf").Where(Function(a) Not antes.Contains(a.Name)).OrderBy(Function(a) a.LastWriteTime)
+                Using p = Process.Start(New ProcessStartInfo("pdftotext", $"-layout ""{pdf.FullName}"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False, .StandardOutputEncoding = Text.Encoding.UTF8})
+                    Dim texto = p.StandardOutput.ReadToEnd()
+                    If texto.Contains(marca) Then textos.Add(texto)
+                End Using
+            Next
+            If textos.Count > 0 AndAlso espera > 4 Then Exit For
+        Next
+        Return textos
+    End Function
+
+    Private Shared Function Limpo(texto As String) As String
+        Return Text.RegularExpressions.Regex.Replace(texto, "\s+", " ")
+    End Function
+
+    <Fact>
+    Sub CadaVendaGravaMovimentoComFichasSorteiaAMesaEImprimeRecibo()
+        Dim f = Abrir()
+        Cartao(f, 21)
+        Assert.Equal("Ana", f.fr_cliente_cartao_5.Text)
+        Dim recibo = Impressos(Sub() Assert.Empty(Vender(f, "Entrada")), "Entrada-1").Single()
+        For Each tipo In {"Jackpot", "Rebuy", "Rebuy duplo", "AddOn"}
+            Assert.Empty(Vender(f, tipo))
+        Next
+        Cartao(f, 22)
+        Vender(f, "Reentrada")
+
+        Assert.Contains("Noite Entrada-1 Ana Doc. 901 Valor: R$ 100,00 Fichas : 10.000", Limpo(recibo))
+        Assert.Equal("21|Entrada|100.00|10000;21|Jackpot|30.00|3000;21|Rebuy - 1|50.00|5000;21|Rebuy - 2|60.00|5000;21|Rebuy - 3|70.00|5000;21|AddOn|40.00|8000;22|Reentrada-1|90.00|9000",
+                     Valor("SELECT mo_cartao, mo_tipo_compra, mo_valor, mo_qtd_fichas FROM movimento WHERE mo_codmat=20 AND mo_ma_status='T' ORDER BY mo_id"))
+        Assert.Equal("0,1,1", Valor("SELECT GROUP_CONCAT(mo_rebuy_duplo ORDER BY mo_id) FROM movimento WHERE mo_codmat=20 AND mo_rebuy=1"))
+        ' The entry drew Ana's table and seat.
+        Dim lugar = Valor("SELECT ft_colocacao, ft_posicao FROM fichas_torneio WHERE ft_torneio_id=20 AND ft_cpf='901'").Split("|"c)
+        Assert.InRange(CInt(lugar(0)), 1, 2)
+        Assert.InRange(CInt(lugar(1)), 1, 9)
+        Assert.Equal(lugar(0) & "|20", Valor("SELECT uls_mesa, uls_torneio FROM ultimo_sorteio"))
+        Assert.Contains($"Mesa Posição {lugar(0)} {lugar(1)} ", Limpo(recibo))
+        f.Close()
+    End Sub
+End Class
