@@ -382,9 +382,9 @@ Partial Public Class FrmTorneio
 
         Dim Path As String = Nothing
         ' The logo is loaded from a path relative to the current working directory on every
-        ' printed page.
+        ' printed page, joined with the system's separator (Mono's image loader reads no Windows paths).
         Path = Environment.CurrentDirectory
-        Path += "\logo_empresa\logo_impressão\logo.png"
+        Path = IO.Path.Combine(Path, "logo_empresa", "logo_impressão", "logo.png")
 
         Dim imageWidth As Integer = 75
         Dim imageHeight As Integer = 50

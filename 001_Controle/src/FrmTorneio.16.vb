@@ -41,6 +41,7 @@ Partial Public Class FrmTorneio
                     atualisar_as = 0
                     Timers_true()
                     caixa_id_pg = 0
+                    Exit Sub
                 End If
             End If
 

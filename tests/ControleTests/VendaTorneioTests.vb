@@ -101,4 +101,86 @@ Public Class VendaTorneioTests
         Assert.Contains($"Mesa Posição {lugar(0)} {lugar(1)} ", Limpo(recibo))
         f.Close()
     End Sub
+    ''' <summary>Sales the rules refuse write nothing: a closed tournament, a rebuy before the entry, a second entry,
+    ''' a rebuy after the add-on.</summary>
+    <Theory>
+    <InlineData(1, "", "Rebuy", "Este torneio esta fechado")>
+    <InlineData(0, "", "Rebuy", "Cliente não adquiriu entrada")>
+    <InlineData(0, "Entrada", "Entrada", "quantidade máximas de entradas")>
+    <InlineData(0, "Entrada,AddOn", "Rebuy", "esgotou o limite de compra")>
+    Sub VendaRecusadaPelasRegrasNaoGrava(fechado As Integer, antes As String, tipo As String, aviso As String)
+        Dim f = Abrir(fechado)
+        Cartao(f, 21)
+        For Each feito In antes.Split({","c}, StringSplitOptions.RemoveEmptyEntries)
+            Vender(f, feito)
+        Next
+        Dim vendas = Valor("SELECT COUNT(*) FROM movimento WHERE mo_codmat=20")
+
+        Assert.Contains(Vender(f, tipo), Function(v) v.Contains(aviso))
+        Assert.Equal(vendas, Valor("SELECT COUNT(*) FROM movimento WHERE mo_codmat=20"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub GradeAchaJogadorEMostraCreditoDisponivel()
+        Dim f = Abrir()
+        Controle.My.MyProject.Forms.FrmAccessoSist.e_limite_cred = 1
+        Cartao(f, 21)
+        Vender(f, "Entrada")
+        Cartao(f, 22)
+        Vender(f, "Entrada")
+        Dim grade = f.Dgvtorneios
+        Dim linha = grade.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Cartao").Value) = "21").Index
+        Responder(Sub() Evento(grade, "OnCellClick", New DataGridViewCellEventArgs(0, linha)))
+        Controle.My.MyProject.Forms.FrmAccessoSist.e_limite_cred = 0
+
+        Assert.Equal("21|Ana", f.Fr_cartao_cliente_5.Text & "|" & f.fr_cliente_cartao_5.Text)
+        Assert.Equal(400D, CDec(f.TxtLimiteCred.Text))
+        f.Close()
+    End Sub
+    ''' <summary>Fills the closing: payment type and money, as typed.</summary>
+    Private Shared Sub Pagar(f As FrmTorneio, dinheiro As String)
+        f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+        f.fr_dinheiro_5.Text = dinheiro
+    End Sub
+
+    <Fact>
+    Sub ExcluirVendaFecharContaEReimprimirCompras()
+        Dim f = Abrir()
+        ModuloLOGUsuario.us_master = 1
+        Cartao(f, 21)
+        Vender(f, "Entrada")
+        Vender(f, "AddOn")
+        Dim compras = f.DataGridView7
+        Dim addon = compras.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("tipo").Value) = "AddOn").Index
+        Evento(compras, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, addon, 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)))
+        Assert.Contains("Excluir:  do Cliente: Ana", Responder(Sub() f.DeletarToolStripMenuItem.PerformClick()).Single())
+        ModuloLOGUsuario.us_master = 0
+        Assert.Equal("Entrada", Valor("SELECT mo_tipo_compra FROM movimento WHERE mo_codmat=20"))
+
+        Pagar(f, "120,00")
+        Assert.Equal("20,00", f.fr_troco_5.Text)
+        Responder(Sub() f.Bt_fechar_5.PerformClick())
+        Assert.Equal("Entrada|0.00|F;Fechamento|100.00|F", Valor("SELECT mo_tipo_compra, mo_pago, mo_status FROM movimento WHERE mo_cartao=21 AND mo_ma_status='T' ORDER BY mo_id"))
+
+        Dim extrato = Limpo(Impressos(Sub() f.fr_imprimir_5.PerformClick(), "CONSUMO TORNEIO").Single())
+        Assert.Contains("Ana", extrato)
+        Assert.Contains("Noite", extrato)
+        f.Close()
+    End Sub
+
+    ''' <summary>Closing a card that owes nothing says so and writes no Fechamento row.</summary>
+    <Fact>
+    Sub FecharContaSemDividaNaoGravaFechamento()
+        Dim f = Abrir()
+        Cartao(f, 21)
+        Vender(f, "Entrada")
+        Pagar(f, "100,00")
+        Responder(Sub() f.Bt_fechar_5.PerformClick())
+        Pagar(f, "50,00")
+
+        Assert.Contains(Responder(Sub() f.Bt_fechar_5.PerformClick()), Function(v) v.Contains("Cliente não possui Torneio para fechar"))
+        Assert.Equal("100.00", Valor("SELECT GROUP_CONCAT(mo_pago) FROM movimento WHERE mo_tipo_compra='Fechamento' AND mo_ma_status='T'"))
+        f.Close()
+    End Sub
 End Class
