@@ -45,10 +45,11 @@ Public Class VendaTorneioTests
         Return Responder(Sub() Evento(f.Fr_cartao_cliente_5, "OnLeave", EventArgs.Empty))
     End Function
 
-    ''' <summary>Picks the kind of sale and confirms it; returns the messages shown.</summary>
-    Friend Shared Function Vender(f As FrmTorneio, tipo As String) As List(Of String)
+    ''' <summary>Picks the kind of sale (free or not) and confirms it; returns the messages shown.</summary>
+    Friend Shared Function Vender(f As FrmTorneio, tipo As String, Optional gratuita As Boolean = False) As List(Of String)
         f.CbxTipoCompra.SelectedIndex = -1
         Dim vistos = Responder(Sub() f.CbxTipoCompra.SelectedIndex = f.CbxTipoCompra.Items.IndexOf(tipo))
+        f.Chk_Gratuito.Checked = gratuita
         vistos.AddRange(Responder(Sub() f.Bt_confirma_5.PerformClick()))
         Return vistos
     End Function
@@ -181,6 +182,31 @@ Public Class VendaTorneioTests
 
         Assert.Contains(Responder(Sub() f.Bt_fechar_5.PerformClick()), Function(v) v.Contains("Cliente não possui Torneio para fechar"))
         Assert.Equal("100.00", Valor("SELECT GROUP_CONCAT(mo_pago) FROM movimento WHERE mo_tipo_compra='Fechamento' AND mo_ma_status='T'"))
+        f.Close()
+    End Sub
+    ''' <summary>The players grid counts the shown tournament's entries only, and takes off every free entry of the
+    ''' register (not one row's): Ana's paid entry in "Noite" and free one in "Madrugada".</summary>
+    <Fact>
+    Sub GradeContaAsEntradasDoTorneioEOsGratuitosDeTodas()
+        Dim f = Abrir()
+        f.Close()
+        Ambiente.Sql(Banco, "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_qtd_entrada, tr_entrada, tr_fichas_entrada, tr_valor_entrada, tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora) " &
+                            "SELECT 21, 'Madrugada', tr_data, 1, 1, 10000, 100, tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora FROM torneio WHERE tr_id=20;" &
+                            "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Madrugada', 'T')")
+        f = Controle.My.MyProject.Forms.FrmTorneio
+        Responder(Sub() f.Show())
+        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
+        For Each torneio In {"Noite - 20", "Madrugada - 21"}
+            lista.SelectedIndex = -1
+            Responder(Sub() lista.SelectedIndex = lista.FindStringExact(torneio))
+            Cartao(f, 21)
+            Vender(f, "Entrada", torneio.StartsWith("Madrugada"))
+        Next
+        lista.SelectedIndex = -1
+        Responder(Sub() lista.SelectedIndex = lista.FindStringExact("Noite - 20"))
+
+        Dim ana = f.Dgvtorneios.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Cartao").Value) = "21")
+        Assert.Equal("100,00|1", CDec(ana.Cells("Total").Value).ToString("N2") & "|" & CStr(ana.Cells("Entrada").Value))
         f.Close()
     End Sub
 End Class
