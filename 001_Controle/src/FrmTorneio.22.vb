@@ -73,7 +73,7 @@ Partial Public Class FrmTorneio
         e.Graphics.DrawString(impressao_imagem, impressao_font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (y - impressao_stringsize.Width)), x)
 
         x = x + 30
-        impressao_imagem = "Cliente: " & numero & " -" & Dgvtorneios.Rows(linha_fichas).Cells("Cliente").Value
+        impressao_imagem = "Cliente: " & Dgvtorneios.Rows(linha_fichas).Cells("Cartao").Value & " -" & Dgvtorneios.Rows(linha_fichas).Cells("Cliente").Value
         impressao_font = New Font("Tahoma", 10)
         impressao_stringsize = e.Graphics.MeasureString(impressao_imagem, impressao_font)
         e.Graphics.DrawString(impressao_imagem, impressao_font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (y - impressao_stringsize.Width)), x)

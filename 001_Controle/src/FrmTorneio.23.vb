@@ -199,7 +199,7 @@ Partial Public Class FrmTorneio
             y = y + 30
         End If
 
-        texto = ("Cliente: " & numero & " -" & Dgvtorneios.Rows(linha_fichas).Cells("Cliente").Value)
+        texto = ("Cliente: " & Dgvtorneios.Rows(linha_fichas).Cells("Cartao").Value & " -" & Dgvtorneios.Rows(linha_fichas).Cells("Cliente").Value)
 
         fonte = New Font("Tahoma", 10)
         tamanho = e.Graphics.MeasureString(texto, fonte)

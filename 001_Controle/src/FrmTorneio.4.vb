@@ -82,7 +82,7 @@ Partial Public Class FrmTorneio
                 If IsDBNull(VerCartao("cl_associa_data_hora")) = False Then
 
                     data_associado = VerCartao("cl_associa_data_hora")
-                    DateTimePicker1.Text = data_associado
+                    DateTimePicker1.Value = CDate(data_associado)
 
                     If estado_cliente_associado = 1 Then
 

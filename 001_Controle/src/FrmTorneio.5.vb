@@ -100,7 +100,7 @@ Partial Public Class FrmTorneio
         Associado_Data_hora = Nothing
         estado = 1
         Chk_estado.Checked = True
-        DTP_Data_Assiado.Text = FrmMenuPrincipal.cx_data
+        DTP_Data_Assiado.Value = CDate(FrmMenuPrincipal.cx_data)
         Associado_Data_hora = FrmMenuPrincipal.cx_data
 
         dia = Format(Convert.ToDateTime(Associado_Data_hora), "dd")
@@ -248,7 +248,7 @@ Partial Public Class FrmTorneio
 
             If Associado_Data_hora <> "0000-00-00" Then
                 Try
-                    DTP_Data_Assiado.Text = Associado_Data_hora
+                    DTP_Data_Assiado.Value = CDate(Associado_Data_hora)
                     Estado_associado_do_cliente()
                 Catch ex As Exception
                 End Try

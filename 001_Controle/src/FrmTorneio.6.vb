@@ -342,7 +342,7 @@ Partial Public Class FrmTorneio
             Try
                 If Not IsDBNull(_reader.Item("cl_associa_data_hora")) Then
                     data_associado = CType(CStr(_reader.Item("cl_associa_data_hora")), String)
-                    DateTimePicker1.Text = data_associado
+                    DateTimePicker1.Value = CDate(data_associado)
                     If estado_cliente_associado = 1 Then
                         Chk_estado.Text = "Associado : " & DateTimePicker1.Text
                     Else
@@ -381,7 +381,7 @@ Partial Public Class FrmTorneio
             Try
                 If Not IsDBNull(_reader.Item("cl_associa_data_hora")) Then
                     data_associado = CType(CStr(_reader.Item("cl_associa_data_hora")), String)
-                    DateTimePicker1.Text = data_associado
+                    DateTimePicker1.Value = CDate(data_associado)
                     data_associado_reinicio = Split(DateTimePicker1.Text, " ")(0)
                     If estado_cliente_associado = 1 Then
                         Chk_estado.Text = "Associado : " & data_associado_reinicio
@@ -397,8 +397,8 @@ Partial Public Class FrmTorneio
                     ' Membership lasts 30 days from cl_associa_data_hora. Example: a member who
                     ' joins on day 1 expires on day 31 and is prompted from that cash day on.
                     data_vencido = Format(DateAdd("d", 30.0, data_associado), "dd/MM/yyyy")
-                    DTPVencido.Text = data_vencido
-                    DTPCaixa.Text = FrmMenuPrincipal.cx_data
+                    DTPVencido.Value = CDate(data_vencido)
+                    DTPCaixa.Value = CDate(FrmMenuPrincipal.cx_data)
                     ' Both dates become eight-digit yyyyMMdd text, and 'yyy' still prints all four
                     ' year digits. Text comparison therefore orders them as dates.
                     Dim date1 As String = DTPVencido.Value.ToString("yyyyMMdd")

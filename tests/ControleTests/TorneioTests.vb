@@ -42,7 +42,7 @@ Public Class TorneioTests
     End Sub
 
     ''' <summary>Runs <paramref name="acao"/>; each modal dialog it opens is answered by the button
-    ''' whose text is the next of <paramref name="botoes"/> ("": Yes, or OK when it has no Yes). Returns the texts seen.</summary>
+    ''' whose text is the next of <paramref name="botoes"/> ("": Yes, or OK when it has no Yes; "=x": x typed, then OK). Returns the texts seen.</summary>
     Friend Shared Function Responder(acao As Action, ParamArray botoes As String()) As List(Of String)
         Dim vistos As New List(Of String)
         Dim fila As New Queue(Of String)(botoes)
@@ -58,6 +58,12 @@ Public Class TorneioTests
                         espera = 0
                         vistos.Add(f.Text & ": " & Textos(f))
                         Dim texto = If(fila.Count > 0, fila.Dequeue(), "")
+                        If texto.StartsWith("=") Then
+                            For Each caixa In Todos(f).OfType(Of TextBox)
+                                caixa.Text = texto.Substring(1)
+                            Next
+                            texto = "OK"
+                        End If
                         Dim botoesDoForm = Todos(f).OfType(Of Button).ToList()
                         Dim botao = If(botoesDoForm.FirstOrDefault(Function(b) b.Text = texto), botoesDoForm.FirstOrDefault(Function(b) texto = "" AndAlso (b.Text = "Yes" OrElse b.Text = "OK")))
                         If botao IsNot Nothing Then botao.PerformClick() Else f.DialogResult = DialogResult.Yes
