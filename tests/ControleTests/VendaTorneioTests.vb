@@ -209,4 +209,29 @@ Public Class VendaTorneioTests
         Assert.Equal("100,00|1", CDec(ana.Cells("Total").Value).ToString("N2") & "|" & CStr(ana.Cells("Entrada").Value))
         f.Close()
     End Sub
+    ''' <summary>Relação Jogadores: the players go to the spreadsheet, by table and seat or, with chips, by chip count.</summary>
+    <Theory>
+    <InlineData(False, "relacao_Jogadores.xls", "Mesa|Posição|Jogador|Documento|Cidade|Cartão|Qtd. Ficha")>
+    <InlineData(True, "relacao_Jogadores_ComFichas.xls", "Colocação|Jogador|Documento|Cidade|Cartão|Mesa|Posição|Qtd. Ficha")>
+    Sub RelacaoDeJogadoresVaiParaAPlanilha(comFichas As Boolean, nome As String, cabecalho As String)
+        Dim f = Abrir()
+        For Each c In {21, 22}
+            Cartao(f, c)
+            Vender(f, "Entrada")
+        Next
+        Ambiente.Sql(Banco, "UPDATE fichas_torneio SET ft_qtdfichas = IF(ft_cartao=22, 30000, 12000) WHERE ft_torneio_id=20")
+        Dim arquivo = Path.Combine(Environment.CurrentDirectory, nome)
+        File.Delete(arquivo)
+        f.Chk_ComFichas.Checked = comFichas
+
+        Responder(Sub() f.Btn_RJ.PerformClick(), "Gerar .xls")
+
+        Dim linhas = File.ReadAllLines(arquivo).Select(Function(l) l.Split(ControlChars.Tab)).ToList()
+        Dim topo = linhas.FindIndex(Function(l) l(0) = cabecalho.Split("|"c)(0))
+        Assert.Equal(cabecalho, String.Join("|", linhas(topo).Take(cabecalho.Split("|"c).Length)))
+        Dim jogadores = linhas.Skip(topo + 1).Select(Function(l) l(Array.IndexOf(cabecalho.Split("|"c), "Jogador"))).ToList()
+        Dim ordem = If(comFichas, "ft_qtdfichas DESC", "ft_colocacao, ft_posicao")
+        Assert.Equal(Valor($"SELECT GROUP_CONCAT(cl_nome ORDER BY {ordem}) FROM fichas_torneio, cliente WHERE ft_torneio_id=20 AND cl_cpf=ft_cpf"), String.Join(",", jogadores))
+        f.Close()
+    End Sub
 End Class
