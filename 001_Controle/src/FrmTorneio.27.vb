@@ -504,10 +504,9 @@ Handles PrintDocumentRelacaoJog.PrintPage
 
             connection.Close()
             connection.Open()
-            ' The @codmat parameter is matched against ft_torneio_id. In SQL, AND binds before OR,
-            ' so ft_inativa<>1 limits only the empty-string case. Rows whose card is '0' or NULL
-            ' are deleted whatever ft_inativa holds.
-            Card.CommandText = "DELETE FROM fichas_torneio WHERE ft_torneio_id=@codmat AND (ft_cartao='0' OR ft_cartao IS NULL OR ft_cartao='' AND ft_inativa<>1)"
+            ' The @codmat parameter is matched against ft_torneio_id. Rows without a card are
+            ' deleted unless they mark an inactive seat (ft_inativa=1).
+            Card.CommandText = "DELETE FROM fichas_torneio WHERE ft_torneio_id=@codmat AND (ft_cartao='0' OR ft_cartao IS NULL OR ft_cartao='') AND ft_inativa<>1"
             Card.Parameters.AddWithValue("@codmat", codmat)
             Leitor = Card.ExecuteReader()
 

@@ -509,9 +509,9 @@ Public Class Frm_MapaMesas
 
     ''' <summary>
     ''' Moves the card's record to table colocacao and seat posicao. It keeps the record's chip
-    ''' count and value, deletes it, deletes whatever is at the target seat, then inserts anew.
-    ''' Example: card 17 at table 2 seat 4 pasted to table 3 seat 1 deletes the 2/4 row and any 3/1
-    ''' row, then inserts 17 at 3/1.
+    ''' count and value, deletes it, deletes an inactive marker at the target seat, then inserts anew.
+    ''' Example: card 17 at table 2 seat 4 pasted to table 3 seat 1 deletes the 2/4 row and a
+    ''' card-less 3/1 row, then inserts 17 at 3/1.
     ''' </summary>
     Public Sub Gravar_mesa_e_posicao_jogadores()
         '-----------conectando ao banco de dados
@@ -570,9 +570,9 @@ Public Class Frm_MapaMesas
         Mysqlconexao.Close()
         Mysqlconexao.Open()
 
-        ' Clears the target seat, including an inactive marker or an earlier occupant, so the seat
-        ' ends with a single record.
-        add1.CommandText = "DELETE FROM fichas_torneio WHERE ft_torneio_id=@torneio AND ft_colocacao=@colocacao AND ft_posicao= @posicao"
+        ' Clears the target seat's inactive marker (a row without card); a player sitting there
+        ' keeps his record.
+        add1.CommandText = "DELETE FROM fichas_torneio WHERE ft_torneio_id=@torneio AND ft_colocacao=@colocacao AND ft_posicao= @posicao AND ft_cartao=0"
         add1.Parameters.AddWithValue("@colocacao", colocacao)
         add1.Parameters.AddWithValue("@posicao", posicao)
 

@@ -35,7 +35,7 @@ Public Class TorneioTests
     End Function
 
     ''' <summary>Raises a control's event through its own On... method (as a click or an edit does).</summary>
-    Friend Shared Sub Evento(c As Control, metodo As String, args As EventArgs)
+    Friend Shared Sub Evento(c As Object, metodo As String, args As EventArgs)
         Dim m = c.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).
             First(Function(x) x.Name = metodo AndAlso x.GetParameters().Length = 1 AndAlso x.GetParameters()(0).ParameterType.IsInstanceOfType(args))
         m.Invoke(c, {args})
