@@ -38,7 +38,11 @@ Public Class TorneioTests
     Friend Shared Sub Evento(c As Object, metodo As String, args As EventArgs)
         Dim m = c.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).
             First(Function(x) x.Name = metodo AndAlso x.GetParameters().Length = 1 AndAlso x.GetParameters()(0).ParameterType.IsInstanceOfType(args))
-        m.Invoke(c, {args})
+        Try
+            m.Invoke(c, {args})
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
     End Sub
 
     ''' <summary>Runs <paramref name="acao"/>; each modal dialog it opens is answered by the button

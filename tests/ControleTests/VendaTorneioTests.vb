@@ -234,4 +234,18 @@ Public Class VendaTorneioTests
         Assert.Equal(Valor($"SELECT GROUP_CONCAT(cl_nome ORDER BY {ordem}) FROM fichas_torneio, cliente WHERE ft_torneio_id=20 AND cl_cpf=ft_cpf"), String.Join(",", jogadores))
         f.Close()
     End Sub
+    ''' <summary>Chip-count reports (their buttons are hidden in the designer): the request row for the report
+    ''' program is written; the report program (ireport) is an outside program that is not here, so starting it fails.</summary>
+    <Theory>
+    <InlineData("BtnPreChipCount", "controle8")>
+    <InlineData("BtnChipCount", "controle7")>
+    Sub ChipCountPedeORelatorioAoProgramaDeRelatorios(botao As String, relatorio As String)
+        Dim f = Abrir()
+        Ambiente.Sql(Banco, "DELETE FROM releconomic")
+        Assert.Throws(Of ComponentModel.Win32Exception)(Sub() Evento(Ctl(Of Button)(f, botao), "OnClick", EventArgs.Empty))
+        Dim cx = Controle.My.MyProject.Forms.FrmMenuPrincipal.caixa_id
+        Assert.Equal($"{relatorio}|20|{cx}|logo.png|{relatorio}.pdf|{Today:yyyyMMdd}",
+                     Valor("SELECT sql_nom_rel, sql_par1_rel, sql_par2_rel, sql_par48_rel, sql_pasta_pdf_rel, sql_dat_rel FROM releconomic"))
+        f.Close()
+    End Sub
 End Class
