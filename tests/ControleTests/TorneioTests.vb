@@ -99,7 +99,7 @@ Public Class TorneioTests
     ''' <summary>Tournament 7 "Quinta" with two blind levels, two rebuy levels and ranking 3's link.</summary>
     Private Shared Function Cadastro() As FrmIncluirTorneio
         Conectar()
-        Ambiente.Sql(Banco, "DELETE FROM torneio; DELETE FROM estrutura; DELETE FROM rebuy; DELETE FROM torneio_ranking; DELETE FROM ranking; DELETE FROM juntar_torneio; DELETE FROM material WHERE ma_status='T';" &
+        Ambiente.Sql(Banco, "DELETE FROM torneio; DELETE FROM estrutura; DELETE FROM rebuy; DELETE FROM torneio_ranking; DELETE FROM ranking; DELETE FROM juntar_torneio; DELETE FROM material WHERE ma_status='T' AND ma_codmat>0;" &
             "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_rebuy, tr_qtd_rebuy, tr_entrada, tr_fichas_entrada, tr_valor_entrada, tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora) VALUES (7, 'Quinta', '2031-03-06 20:00:00', 1, 2, 1, 5000, 100, '2031-03-06 20:00:00', '2031-03-06 22:00:00', '2031-03-06 21:00:00', '2031-03-06 21:30:00');" &
             "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (7, 'Quinta', 'T');" &
             "INSERT INTO estrutura (es_torneio_id, es_id, es_nivel, es_ante, es_tempo, es_sblind, es_bblind, es_tipo) VALUES (7, 1, '1', '0', 20, '25', '50', 'S'), (7, 2, '2', '0', 20, '50', '100', 'S');" &
@@ -165,7 +165,7 @@ Public Class TorneioTests
         Ambiente.Sql(Banco, "DELETE FROM movimento WHERE mo_codmat=7")
         Escolher(f, 7)
         Responder(Sub() f.Btn_Deletar.PerformClick())
-        Assert.Equal("0|0|0|0|0", Valor("SELECT (SELECT COUNT(*) FROM torneio), (SELECT COUNT(*) FROM material WHERE ma_status='T'), (SELECT COUNT(*) FROM rebuy), " &
+        Assert.Equal("0|0|0|0|0", Valor("SELECT (SELECT COUNT(*) FROM torneio), (SELECT COUNT(*) FROM material WHERE ma_status='T' AND ma_codmat>0), (SELECT COUNT(*) FROM rebuy), " &
                                         "(SELECT COUNT(*) FROM estrutura WHERE es_torneio_id=7), (SELECT COUNT(*) FROM torneio_ranking)"))
         f.Close()
     End Sub
@@ -229,7 +229,7 @@ Public Class TorneioTests
         Assert.Contains("O jogador Bia e suas fichas já foram inseridas", vistos(1))
         Assert.Equal("7|8", Valor("SELECT ju_torneio_id, ju_torneio_id_id FROM juntar_torneio"))
         Assert.Equal($"13|901|3000;12|902|{fichasBia}", Valor("SELECT ft_cartao, ft_cpf, ft_qtdfichas FROM fichas_torneio WHERE ft_torneio_id=7 ORDER BY ft_cpf"))
-        Assert.Equal($"13|{cx}", Valor("SELECT ca_numero, ca_cx_id FROM cartao WHERE ca_cpf='901'"))
+        Assert.Equal("13", Valor($"SELECT ca_numero FROM cartao WHERE ca_cpf='901' AND ca_cx_id={cx}"))
         Assert.Equal("13|1|F", Valor("SELECT mo_cartao, mo_entrada, mo_status FROM movimento WHERE mo_codmat=7 AND mo_cpf='901' AND mo_ma_status='T'"))
         f.Close()
     End Sub

@@ -20,7 +20,8 @@ Public Class VendaTorneioTests
         menu.e_imprimir = 1
         Controle.My.MyProject.Forms.FrmAccessoSist.usuario_2 = "caixa1"
         MetodoConexao.USUARIO = "caixa1"
-        Ambiente.Sql(Banco, $"DELETE FROM torneio; DELETE FROM rebuy; DELETE FROM fichas_torneio; DELETE FROM ultimo_sorteio; DELETE FROM movimento WHERE mo_ma_status='T';" &
+        ' The club does not offer membership when a card is read here.
+        Ambiente.Sql(Banco, $"UPDATE empresas SET e_usar_associado=0; DELETE FROM torneio; DELETE FROM rebuy; DELETE FROM fichas_torneio; DELETE FROM ultimo_sorteio; DELETE FROM movimento WHERE mo_ma_status='T';" &
             $"DELETE FROM material WHERE ma_status='T' AND ma_codmat>0; DELETE FROM cartao WHERE ca_cx_id={cx}; DELETE FROM cliente WHERE cl_cpf IN ('901','902','903','904'); DELETE FROM relatorio_associados WHERE ra_cpf IN ('901','902');" &
             "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_fechado, tr_qtd_entrada, tr_entrada, tr_fichas_entrada, tr_valor_entrada, tr_rebuy, tr_qtd_rebuy, tr_addon, tr_fichas_addon, tr_valor_addon," &
             " tr_start_by, tr_qtd_fichas_start_by, tr_valor_start_by, tr_reentrada, tr_qtd_fichas_reentrada, tr_valor_reentrada, tr_reentrada_ate_nivel, tr_sorteio_automatico, tr_mesas_com, tr_qtd_mesas, tr_mesa_de, tr_mesa_ate," &
