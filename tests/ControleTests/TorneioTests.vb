@@ -264,4 +264,33 @@ Public Class TorneioTests
                                     "(SELECT COUNT(*) FROM movimento WHERE mo_codmat=7 AND mo_ma_status='T')"))
         f.Close()
     End Sub
+    ''' <summary>Opens a screen from its menu item (it is shown modal), reads it and closes it.</summary>
+    Friend Shared Function PeloMenu(Of T As Form)(item As ToolStripMenuItem, ler As Func(Of T, String)) As String
+        Dim lido As String = Nothing
+        Using relogio As New Timer With {.Interval = 200}
+            AddHandler relogio.Tick,
+                Sub()
+                    Dim tela = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                    If tela Is Nothing Then Exit Sub
+                    relogio.Stop()
+                    lido = ler(tela)
+                    tela.Close()
+                End Sub
+            relogio.Start()
+            item.PerformClick()
+        End Using
+        Return lido
+    End Function
+
+    ''' <summary>CADASTROS › TORNEIOS lists every tournament; MOVIMENTOS › TORNEIOS the open caixa's.</summary>
+    <Fact>
+    Sub MenusAbremOCadastroEAVendaDeTorneios()
+        VendaTorneioTests.Abrir().Close()
+        Cadastro().Close()
+        Ambiente.Sql(Banco, "INSERT INTO torneio (tr_id, tr_nome, tr_data) SELECT 20, 'Noite', cx_data + INTERVAL 20 HOUR FROM caixa WHERE cx_status='A'")
+        Dim menu = Controle.My.MyProject.Forms.FrmMenuPrincipal
+
+        Assert.Equal(2, CInt(PeloMenu(Of FrmIncluirTorneio)(menu.IncluirTorneiosToolStripMenuItem1, Function(f) Ctl(Of ComboBox)(f, "Fr_torneio_10").Items.Count.ToString())))
+        Assert.Equal("Noite - 20", PeloMenu(Of FrmTorneio)(menu.TorneiosToolStripMenuItem, Function(f) String.Join(",", Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5").Items.Cast(Of DataRowView).Select(Function(r) CStr(r("nome_cod"))))))
+    End Sub
 End Class
