@@ -132,10 +132,11 @@ Partial Public Class FrmRelatorios
                     Dim ls_logo_cabecalho As String = Nothing
 
                     ls_logo_cabecalho = System.Environment.CurrentDirectory
-                    ls_logo_cabecalho += "\logo_empresa\logo_impressão\logo.png"
+                    ls_logo_cabecalho = IO.Path.Combine(ls_logo_cabecalho, "logo_empresa", "logo_impressão", "logo.png")
                     ' The logo is read from the process's current directory, so printing fails if
-                    ' that file is missing there. Tamanho is never measured, so its width is 0 and
-                    ' the logo sits at X + 250.
+                    ' that file is missing there. The path is joined with the system's separator,
+                    ' which the image loader needs (Mono's does not read Windows paths). Tamanho is
+                    ' never measured, so its width is 0 and the logo sits at X + 250.
                     e.Graphics.DrawImage(Image.FromFile(ls_logo_cabecalho), e.MarginBounds.X + CInt(0.5 * (500.0F - Tamanho.Width)), 15, 150, 150)
                     'Titulo
                     Dim titulo_empresa As Font = New Font("Tahoma", 16)

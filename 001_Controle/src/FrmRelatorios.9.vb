@@ -19,6 +19,7 @@ Partial Public Class FrmRelatorios
         fec_pagamentos = 0
         fec_pagamentofichas_bar = 0
         fe_dinheiro_gaveta_Cliente = 0
+        fec_vales = 0
 
         fe_dinheiro_Vale = 0
         fe_dinheiro_TrVale = 0

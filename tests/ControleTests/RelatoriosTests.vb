@@ -143,6 +143,8 @@ Public Class RelatoriosTests
     <InlineData("Chk_divida_jogadores,ChkCxTodos", 5, "Bia|11-03-2024|FICHAS|-40,00", "-R$ 130,50")>
     <InlineData("chk_Vale,ChkCxTodos", 1, "Bia|30,00|Fichas|11-03-2024", "R$ 30,00")>
     <InlineData("ChkAssociados", 2, "Aninha-Ana  - 111|10-03-2024|50,00", "100,00")>
+    <InlineData("ChkConsumoJog,ChkCxT", 2, "Ana|100,00|100,00", "R$ 0,00")>
+    <InlineData("ChkConsumoJog,ChkCxTodos,ChkCxCAnalitico", 9, "Ana|111|10/03/2024 20:00|TORNEIO (ABRIL)||1,00|100,00|100,00", "R$ 381,50")>
     <InlineData("ChkTipoPag,ChkCxTodos", 5, "Ana|Torneio|10/03/2024 20:00:00|Dinheiro|100,00|0,00|100,00", "291,00")>
     <InlineData("Chk_AcoaSocial", 1, "Aninha-Ana  - 111|10-03-2024|20,00", "20,00")>
     <InlineData("Chk_NaoCompensados", 1, "Bia|FICHAS|11-03-2024|Cheque|CH-1|10-04-2024|40,00", "40,00")>
@@ -159,5 +161,78 @@ Public Class RelatoriosTests
                                        Assert.Equal(totais, String.Join(" ", caixas.Select(Function(c) c.Text)))
                                    End Sub)
         Assert.Empty(vistos)
+    End Sub
+    ''' <summary>Gerar Excel: each report's export writes its workbook (here the stand-in's text, "|" for a cell break) in the working folder.</summary>
+    <Theory>
+    <InlineData("fr_bar_9", "relatorio_Bar.xls", "10-Cerveja|03-11-2024|1|10,5|10,5")>
+    <InlineData("fr_ficha_9", "relatorio_Fichas.xls", "TOTAL PAGO|R$ 120,00")>
+    <InlineData("fr_torneio_9", "relatorio_Torneios.xls", "20-Abril|03-10-2024|2|0,1|20|200|150|-70")>
+    <InlineData("fr_resumo,fr_bar_9", "relatorio.xls", "TOTAL|31,5")>
+    <InlineData("Chk_movimentacao", "relatorio_de_movimentacao.xls", "TOTAL DE VENDA|R$ 31,50")>
+    <InlineData("Chk_caixa,ChkCxTodos", "relatorio_de_caixa.xls", "TOTAL|481")>
+    <InlineData("Chk_divida_jogadores,ChkCxTodos", "relatorio_divida_jogadores.xls", "TOTAL:|-130,5")>
+    <InlineData("chk_Vale,ChkCxTodos", "relatorio_divida_jogadores.xls", "Bia|30|Fichas|03-11-2024")>
+    <InlineData("ChkAssociados", "relatorio_Cliente_Associado.xls", "Aninha-Ana  - 111|03-11-2024|50")>
+    <InlineData("ChkConsumoJog,ChkCxTodos,ChkCxCAnalitico", "relatorio_divida_jogadores.xls", "TOTAL|||||||160,50|1,00|70,00||0,00|40,00|-130,50")>
+    <InlineData("ChkTipoPag,ChkCxTodos", "relatorio_divida_jogadores.xls", "Total :|291")>
+    <InlineData("Chk_AcoaSocial", "relatorio_Cliente_Associado.xls", "Aninha-Ana  - 111|03-10-2024|20")>
+    <InlineData("Chk_NaoCompensados", "relatorio_divida_jogadores.xls", "Bia|FICHAS|03-11-2024|Cheque|CH-1|04-10-2024|40")>
+    <InlineData("ChkJackPot", "relatorio_jackpot.xls", "20|Abril|03/10/2024 20:00|20")>
+    <InlineData("ChkHistoricoDeEntrada", "relatorio_historicoDeEntrada.xls", "222|Bia|03/11/2024|8|Sim|Não|Sim")>
+    Sub RelatorioVaiParaOExcel(opcoes As String, arquivo As String, linha As String)
+        Entrar()
+        Marco()
+        IO.File.Delete(arquivo)
+        Dim vistos = NosRelatorios(Sub(f)
+                                       Confirmar(f, opcoes)
+                                       NaTela(Of Controle.Frm_Excel)(Sub() f.RelatorioSToolStripMenuItem.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
+                                   End Sub)
+        Assert.Contains(linha.Replace("|", vbTab), IO.File.ReadAllText(arquivo))
+        Assert.Empty(vistos)
+    End Sub
+    ''' <summary>Consumo's Imprimir shows the clients' consumption in a print preview; printed from it, it reaches the printer (PDF).</summary>
+    <Fact>
+    Sub ConsumoImprimeDaVisualizacao()
+        Entrar()
+        Marco()
+        Dim antes = IO.Directory.GetFiles("/tmp/poker-pdf")
+        Using relogio As New Timer With {.Interval = 200}
+            AddHandler relogio.Tick,
+                Sub()
+                    Dim previa = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault()
+                    If previa Is Nothing Then Exit Sub
+                    relogio.Stop()
+                    previa.Document.Print()
+                    previa.Close()
+                End Sub
+            relogio.Start()
+            NosRelatorios(Sub(f)
+                              Confirmar(f, "ChkConsumoJog,ChkCxTodos")
+                              f.ImprimirToolStripMenuItem.PerformClick()
+                          End Sub)
+        End Using
+        ' The queue is shared: the job is the new PDF that carries the report's title.
+        Dim texto As String = Nothing
+        For i = 1 To 50
+            For Each pdf In IO.Directory.GetFiles("/tmp/poker-pdf").Except(antes)
+                Dim t = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}).StandardOutput.ReadToEnd()
+                If t.Contains("Relatório de Consumo") Then texto = t
+            Next
+            If texto IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.Contains("Cliente   : Bia", texto)
+        Assert.Matches("11/03/2024 21:00:00 +BAR +Cerveja", texto)
+    End Sub
+    ''' <summary>A cash day's report shows only that day's vouchers: run again, the day without any shows none.</summary>
+    <Fact>
+    Sub CaixaNaoLevaValesDeOutroDia()
+        Entrar()
+        Marco()
+        NosRelatorios(Sub(f)
+                          Confirmar(f, "Chk_caixa,ChkCxTodos")
+                          f.Bt_confirma_9.PerformClick()
+                          Assert.Equal({"902|11-03-2024|FICHAS|Vale|30,00"}, Enumerable.Range(0, f.DataGridView12.RowCount).Select(Function(i) Linha(f.DataGridView12, i)).Where(Function(l) l.Contains("|Vale|")))
+                      End Sub)
     End Sub
 End Class
