@@ -162,4 +162,112 @@ Public Class RankingTests
         Assert.Equal("MODELO PONTOS POR COLOCAÇÃO,1,10,100 ; MODELO PONTOS POR PARTICIPAÇÃO,1,3,50",
                      Linhas("SELECT rk_nome, CAST(rk_fac_man AS SIGNED), COUNT(*), CAST(MAX(fjpr_fmp) AS SIGNED) FROM ranking JOIN factores_jp_ranking ON fjpr_tr_id = rk_id GROUP BY rk_id ORDER BY rk_nome"))
     End Sub
+    ''' <summary>
+    ''' Two tournaments of the ranking Liga: Ana, Bia and Caio place 1-2-3 in Abril; Caio and Ana 1-2 in "Copa (final)".
+    ''' Liga weighs places 1-3 by hand (100, 80, 65; percentages 50/30/20) and company 385 by its one pool band;
+    ''' the general ranking Geral is made of Liga.
+    ''' </summary>
+    Private Shared Sub Temporada()
+        Arrumar("DELETE FROM movimento; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM fichas_torneio; " &
+            "INSERT INTO caixa VALUES (901, '2024-03-10', 'F'), (902, '2024-03-17', 'F'); " &
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) VALUES ('111', 'Ana', 'Aninha'), ('222', 'Bia', ''), ('333', 'Caio', ''); " &
+            "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_taxa, tr_valor_entrada) VALUES (20, 'Abril', '2024-03-10 20:00', 10, 100), (21, 'Copa (final)', '2024-03-17 20:00', 10, 100); " &
+            "INSERT INTO movimento (mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_cartao, mo_entrada) VALUES " &
+            "('111', 901, 20, 'T', 1, 100, 100, 7, 1), ('222', 901, 20, 'T', 1, 100, 100, 8, 1), ('333', 901, 20, 'T', 1, 100, 100, 9, 1), ('111', 902, 21, 'T', 1, 100, 100, 7, 1), ('333', 902, 21, 'T', 1, 100, 100, 9, 1); " &
+            "INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_valor) VALUES (20, 7, '111', 1), (20, 8, '222', 2), (20, 9, '333', 3), (21, 9, '333', 1), (21, 7, '111', 2); " &
+            "INSERT INTO ranking (rk_id, rk_nome, rk_fac_man, rk_perc_col1, rk_perc_col2, rk_perc_col3) VALUES (5, 'Liga', 1, 50, 30, 20); INSERT INTO torneio_ranking VALUES (5, 20), (5, 21); " &
+            "INSERT INTO factores_jp_ranking (fjpr_id, fjpr_tr_id, fjpr_fmj1, fjpr_fmj2, fjpr_fmp, fjpr_fmp1, fjpr_fmp2, fjpr_fmpp) VALUES (1, 5, 1, 100, 100, 0, 10000, 1), (2, 5, 2, 100, 80, 0, 10000, 1), (3, 5, 3, 100, 65, 0, 10000, 1); " &
+            "INSERT INTO fatores_vpb_385 VALUES (1, 100000, 0, 1, 5); INSERT INTO ranking (rk_id, rk_nome, rk_geral) VALUES (9, 'Geral', 1); INSERT INTO ranking_ranking VALUES (5, 9)")
+    End Sub
+
+    ''' <summary>Opens the reports from the menu on the ranking <paramref name="ranking"/> (as picked in its list) and confirms.</summary>
+    Private Shared Function RelatorioDoRanking(ranking As String, acao As Action(Of Controle.FrmRelatorios)) As List(Of String)
+        Return Dialogos(Sub() NaTela(Sub() Forms.FrmMenuPrincipal.RelatoriosToolStripMenuItem.PerformClick(),
+            Sub(f As Controle.FrmRelatorios)
+                f.chkRanking.Checked = True
+                f.Cbo_Id_ranking.Text = f.Cbo_Id_ranking.Items.Cast(Of DataRowView).Select(Function(r) CStr(r(0))).Single(Function(r) r.StartsWith(ranking & " - "))
+                f.Bt_confirma_9.PerformClick()
+                acao(f)
+            End Sub))
+    End Function
+
+    Private Shared Function Classificacao(g As DataGridView) As String
+        Return String.Join(" ; ", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).Select(Function(c) c.FormattedValue))))
+    End Function
+
+    ''' <summary>
+    ''' Ranking report: the company's module rebuilds rank and shows each player's points per tournament and total,
+    ''' best first (a tournament named with "(" is a column as any other).
+    ''' </summary>
+    <Theory>
+    <InlineData(7001, "Aninha-Ana|100|80|180 ; Caio|65|100|165 ; Bia|80|0|80")>
+    <InlineData(278, "Aninha-Ana|25000|15000|40000 ; Caio|10000|25000|35000 ; Bia|15000|0|15000")>
+    <InlineData(5002, "Aninha-Ana|53|31|84 ; Caio|21|52|73 ; Bia|32|0|32")>
+    <InlineData(388, "Aninha-Ana|21|11|32 ; Caio|12|15|27 ; Bia|15|0|15")>
+    <InlineData(385, "Aninha-Ana|53|31|84 ; Caio|31|43|74 ; Bia|37|0|37")>
+    Sub RelatorioDoRankingPorEmpresa(empresa As Integer, esperado As String)
+        Entrar(empresa)
+        Temporada()
+        Dim vistos = RelatorioDoRanking("Liga", Sub(f)
+                                                    Assert.Equal(esperado, Classificacao(f.DataGridView12))
+                                                    Assert.Equal({"JOGADOR", "20_10_03_Abril", "21_17_03_Copa_(final)", "TOTAL"}, f.DataGridView12.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.Name))
+                                                End Sub)
+        Assert.Empty(vistos)
+        Assert.Equal("3", Linhas("SELECT COUNT(*) FROM rank"))
+    End Sub
+
+    ''' <summary>
+    ''' A general ranking (5129's module, any club's code) scores each of its rankings again into jogadores_ranking and
+    ''' shows their sums, one column per ranking.
+    ''' </summary>
+    <Fact>
+    Sub RelatorioDoRankingGeralSomaSeusRankings()
+        Entrar()
+        Temporada()
+        RelatorioDoRanking("Geral", Sub(f) Assert.Equal("Aninha-Ana|80|80 ; Caio|70|70 ; Bia|30|30", Classificacao(f.DataGridView12)))
+        Assert.Equal("111,20,50 ; 111,21,30 ; 222,20,30 ; 333,20,20 ; 333,21,50", Linhas("SELECT jr_cl_cpf, jr_tr_id, jr_pontos FROM jogadores_ranking WHERE jr_rk_id = 5 ORDER BY jr_cl_cpf, jr_tr_id"))
+    End Sub
+    ''' <summary>
+    ''' Ranking to Excel (Gerar Excel → Frm_Excel_Ranking): the analytic sheet has each tournament's points, the synthetic
+    ''' one the totals, each by position; the program's culture is back afterwards.
+    ''' </summary>
+    <Theory>
+    <InlineData(True, "ranking_Análitico.xls", "1|Aninha-Ana|100|80|180")>
+    <InlineData(False, "ranking_Sintético.xls", "1|Aninha-Ana|180")>
+    Sub RankingVaiParaOExcel(analitico As Boolean, arquivo As String, linha As String)
+        Entrar()
+        Temporada()
+        IO.File.Delete(arquivo)
+        RelatorioDoRanking("Liga", Sub(f) NaTela(Of Controle.Frm_Excel_Ranking)(Sub() f.RelatorioSToolStripMenuItem.PerformClick(),
+            Sub(x)
+                Dim opcao = If(analitico, x.Rdb_Excel_Analitico, x.Rdb_Excel_Sintetico)
+                opcao.Checked = True
+            End Sub))
+        Assert.Contains(linha.Replace("|", vbTab), IO.File.ReadAllText(arquivo))
+        Assert.Equal("pt-BR", Threading.Thread.CurrentThread.CurrentCulture.Name)
+    End Sub
+
+    ''' <summary>
+    ''' Attendance list (the report's "Gerar lista de presença" options): lista_cli_ranking is rebuilt with a column per
+    ''' tournament and each player's presences, and its workbook written (analytic: per tournament; synthetic: totals);
+    ''' the program's culture is back afterwards.
+    ''' </summary>
+    <Theory>
+    <InlineData(True, "111|ANINHA-ANA (111)|1|1|2")>
+    <InlineData(False, "111|ANINHA-ANA (111)|2")>
+    Sub ListaDePresencaDoRanking(analitico As Boolean, linha As String)
+        Entrar()
+        Temporada()
+        For Each velha In IO.Directory.GetFiles(".", "Lista de Jogadores *.xls")
+            IO.File.Delete(velha)
+        Next
+        Dim vistos = RelatorioDoRanking("Liga", Sub(f)
+                                                    Dim opcao = If(analitico, f.Rdb_Excel_Analitico, f.Rdb_Excel_Sintetico)
+                                                    opcao.Checked = True
+                                                End Sub)
+        Assert.Empty(vistos)
+        Assert.Equal("111,ANINHA-ANA (111),1,1,2 ; 222,BIA,1,0,1 ; 333,CAIO,1,1,2", Linhas("SELECT * FROM lista_cli_ranking ORDER BY DOCUMENTO"))
+        Assert.Contains(linha.Replace("|", vbTab), IO.File.ReadAllText(IO.Directory.GetFiles(".", "Lista de Jogadores *.xls").Single()))
+        Assert.Equal("pt-BR", Threading.Thread.CurrentThread.CurrentCulture.Name)
+    End Sub
 End Class
