@@ -46,6 +46,7 @@ Public Class LoginTestes
         Finally
             IO.File.Delete("ServDef.ini")
             Pedidos.My.MyProject.Forms.Frm_Logim_garcom = Nothing
+            Login.Ler_empresa() ' the next login form holds the club, as its start reads it
         End Try
     End Sub
 

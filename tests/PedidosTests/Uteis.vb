@@ -47,7 +47,6 @@ Public Module Uteis
 
     ''' <summary>A waiter logs in on the login form; returns the messages shown.</summary>
     Public Function Entrar(apelido As String, senha As String) As List(Of String)
-        Login.Ler_empresa() ' as the login's start does: a login form made anew since has not read it
         Login.CboGarcons.Text = apelido
         Login.TxtSenha.Text = senha
         Return Responder(Sub() Clicar(Login.BtnEntrar))
