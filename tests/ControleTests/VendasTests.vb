@@ -7,7 +7,7 @@ Imports Controle.My.MyProject
 Partial Public Class VendasTests
     Private Const Banco As String = "teste_controle"
 
-    ''' <summary>Behind the login: the database, a master cashier with every screen, an open register (id 61).</summary>
+    ''' <summary>Behind the login: the database, a master cashier, the company (7001, 10% service fee), an open register (id 61), Ana's card 7.</summary>
     Private Shared Sub Entrar()
         Ambiente.Preparar(Banco)
         If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
@@ -16,9 +16,11 @@ Partial Public Class VendasTests
                      "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
                      "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (61, '2032-03-01', 'A'); " &
                      "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_limite_credito) VALUES ('111', 'Ana', 'Aninha', 500); " &
-                     "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61)")
+                     "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61); DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10)")
         Controle.USUARIO = "caixa1"
         Controle.us_master = 1
+        Controle.CodigoEmp = "7001"
+        Forms.FrmAccessoSist.codigo_empresa = 7001
         Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
     End Sub
 
@@ -386,9 +388,8 @@ Partial Public Class VendasTests
     <Fact>
     Sub BarFechaContaComTaxaEDescontoEImprime()
         Entrar()
-        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
                      "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (7, '111', 61, 21, 'M', 2, 8, 'A'), (7, '111', 61, 22, 'M', 1, 6, 'A')")
-        Forms.FrmAccessoSist.codigo_empresa = 7001
         Dim conta As String = Nothing
         Bar(
             Sub(f)
@@ -413,9 +414,8 @@ Partial Public Class VendasTests
     <Fact>
     Sub BarAlteraSoOItemClicadoETaxaDoCartaoDigitado()
         Entrar()
-        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
                      "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor) VALUES (7, '111', 61, 21, 'M', 1, 8), (7, '111', 61, 21, 'M', 1, 8)")
-        Forms.FrmAccessoSist.codigo_empresa = 7001
         Bar(
             Sub(f)
                 Cartao(f, "7")
@@ -427,5 +427,152 @@ Partial Public Class VendasTests
                 Assert.Equal("35,20", f.fr_tot_ger_4.Text)
             End Sub)
         Assert.Equal("3,00;1,00", Linhas("SELECT mo_quantidade FROM movimento WHERE mo_cartao = 7 ORDER BY mo_id"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    Private Shared Sub Fichas(acao As Action(Of Controle.FrmFicha))
+        NaTela(Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Types a card number and leaves the box, as the cashier opens a player's sheet.</summary>
+    Private Shared Sub Cartao(f As Controle.FrmFicha, numero As String)
+        f.fr_cartao_cliente_6.Text = numero
+        Evento(f.fr_cartao_cliente_6, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Ana's 200 chips of register 60 (28/02/2032), still open.</summary>
+    Private Const DividaAnterior As String = "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (60, '2032-02-28', 'F'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (9, '111', 60); " &
+        "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (9, '111', 60, 4, 'F', 200, 1, 'A'); "
+
+    ''' <summary>
+    ''' Menu MOVIMENTOS › FICHAS: a card typed in shows the player's chip debt of an earlier register and the credit
+    ''' left (limit 500 less that debt); Confirmar sells 100 chips paid in cash ('F') and prints the CONSUMO FICHAS receipt.
+    ''' </summary>
+    <Fact>
+    Sub FichasCartaoDividaCreditoEVendaImpressa()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Forms.FrmMenuPrincipal.e_imprimir = 1
+        Dim recibo As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Assert.Equal({"Ana Cta.de : 200,00 Dt: 28/02/2032", "Ana Total geral: 200,00"}, f.fr_cliente_cartao_6.Items.Cast(Of String))
+                Assert.Equal("300,00", f.TxtLimiteCred.Text)
+                f.fr_quantidade_cartao_6.Text = "100"
+                Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                f.CbxPagoForma.SelectedIndex = f.CbxPagoForma.FindStringExact("Dinheiro")
+                recibo = Impressos(Sub() f.Bt_confirma_6.PerformClick())
+            End Sub)
+        Assert.Equal("4|100,00|1,00|100,00|F|1|Dinheiro", Linhas("SELECT mo_codmat, mo_quantidade, mo_valor, mo_pago, mo_status, mo_tipo_pag, mo_tipo_pagamento FROM movimento WHERE mo_cx_id = 61"))
+        Assert.Matches("CONSUMO FICHAS[\s\S]*Cliente: 7[\s\S]*Ana[\s\S]*CASH GAME +100 ?din", recibo)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    Private Const VendaDe300 As String = "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status, mo_data) VALUES (7, '111', 61, 4, 'F', 300, 1, 'A', '2032-03-01 21:00:00'); "
+
+    ''' <summary>The sheet's list menu Deletar removes a sale for the master user only, and logs it (LogExclusaoTransac).</summary>
+    <Fact>
+    Sub FichasExcluirVendaSoMasterComLog()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300 & "DELETE FROM log_exclusao")
+        Dim vistos As New List(Of String)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                For Each master In {0, 1}
+                    Controle.us_master = master
+                    Evento(f.DataGridView9, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)))
+                    vistos.AddRange(Dialogos(Sub() f.DeletarToolStripMenuItem.PerformClick(), DialogResult.Yes))
+                    Assert.Equal(1 - master, CInt(Ambiente.Sql(Banco, "SELECT COUNT(*) FROM movimento WHERE mo_cx_id = 61").Rows(0)(0)))
+                Next
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("Você não é autorizado"))
+        Assert.Equal("F|111|caixa1|CASH GAME|300,00", Linhas("SELECT lg_modudo, lg_cliente, lg_usuario, lg_tipotransac, lg_quantidade FROM log_exclusao"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' FECHAR CONTA: 300 chips owed; the money typed pays them off (nothing left to pay); paid by vale, the closing
+    ''' row holds the vale, the card's rows become 'V' and the VALE slip prints.
+    ''' </summary>
+    <Fact>
+    Sub FichasFecharContaComVale()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Dim vale As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Assert.Equal("-300|Pagar", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Vale")
+                f.fr_valor_6.Text = "300"
+                Assert.Equal("0|Receber", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
+                vale = Impressos(Sub() f.Bt_fecha_6.PerformClick())
+            End Sub)
+        Assert.Equal("0|0,00|300,00|300,00|3|Vale|V;4|300,00|0,00|0,00|0||V", Linhas("SELECT mo_codmat, mo_quantidade, mo_pago, mo_vale, mo_tipo_pag, mo_tipo_pagamento, mo_status FROM movimento WHERE mo_cx_id = 61 ORDER BY mo_codmat"))
+        Assert.Matches("VALE[\s\S]*Vale de +- 300[\s\S]*Cliente: 7-Ana", vale)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' An earlier register's debt picked from the player's list is paid in this register: the payment row goes to that
+    ''' register and card (received here, mo_cx_id_fichas), and the old sale is settled.
+    ''' </summary>
+    <Fact>
+    Sub FichasPagarDividaDeCaixaAnterior()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                f.fr_cliente_cartao_6.SelectedIndex = 0
+                Dialogos(Sub() Evento(f.fr_cliente_cartao_6, "OnSelectionChangeCommitted", EventArgs.Empty), DialogResult.Yes)
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+                f.fr_valor_6.Text = "200"
+                Assert.Equal("0", f.fr_troco_6.Text)
+                f.Bt_fecha_6.PerformClick()
+            End Sub)
+        Assert.Equal("9|60|61|0|200,00|1|F;9|60|0|4|0,00|0|F", Linhas("SELECT mo_cartao, mo_cx_id, mo_cx_id_fichas, mo_codmat, mo_pago, mo_tipo_pag, mo_status FROM movimento ORDER BY mo_codmat"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Imprimir prints the card's statement: the sale, the closing that paid part of it, and what is left.</summary>
+    <Fact>
+    Sub FichasImprimirExtratoDoCartao()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300 & "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_tipo_pag, mo_status, mo_data) VALUES (7, '111', 61, 0, 'F', 0, 1, 100, 1, 'A', '2032-03-01 23:00:00')")
+        Dim extrato As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                extrato = Impressos(Sub() f.BtnImprimir.PerformClick())
+            End Sub)
+        Assert.Matches("CONSUMO FICHAS[\s\S]*Cliente: 7[\s\S]*21:00:00 +CASH GAME +300[\s\S]*23:00:00 FECHAMENTO +100[\s\S]*SALDO +200[\s\S]*TOTAL DA COMPRA +300[\s\S]*TOTAL PAGO +100[\s\S]*DIVIDA +200", extrato)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>The Caixa/JP/Bar/Bônus boxes write the register's relatorio_caixa rows and come off the rake shown.</summary>
+    <Fact>
+    Sub FichasRetiradasDoRakeEmRelatorioCaixa()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Fichas(
+            Sub(f)
+                Assert.Equal("300", f.fr_rake_6.Text)
+                f.TxtCaixa.Text = "100"
+                f.TxtJackPote.Text = "50"
+                f.TxtBar.Text = "30"
+                f.TxtBonus.Text = "20"
+                Evento(f.TxtBonus, "OnLeave", EventArgs.Empty)
+                Assert.Equal("100", f.fr_rake_6.Text)
+            End Sub)
+        Assert.Equal("CX|-100,00|caixa1|1;JP|50,00|caixa1|1;BAR|-30,00|caixa1|1;BÔNUS|-20,00|caixa1|1", Linhas("SELECT rc_descricao, rc_valor, rc_usuario, rc_manual FROM relatorio_caixa WHERE rc_cx_id = 61 AND rc_ma_status = 'F' ORDER BY rc_id"))
     End Sub
 End Class
