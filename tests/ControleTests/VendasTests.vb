@@ -576,3 +576,41 @@ Partial Public Class VendasTests
         Assert.Equal("CX|-100,00|caixa1|1;JP|50,00|caixa1|1;BAR|-30,00|caixa1|1;BÔNUS|-20,00|caixa1|1", Linhas("SELECT rc_descricao, rc_valor, rc_usuario, rc_manual FROM relatorio_caixa WHERE rc_cx_id = 61 AND rc_ma_status = 'F' ORDER BY rc_id"))
     End Sub
 End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A note typed in the Observação cell of a movement is saved to it.</summary>
+    <Fact>
+    Sub FichasObservacaoDoMovimento()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Dim g = f.DataGridView9
+                Dim coluna = g.Columns("Observação").Index
+                Evento(g, "OnCellBeginEdit", New DataGridViewCellCancelEventArgs(coluna, 0))
+                g(coluna, 0).Value = "paga amanhã"
+                Evento(g, "OnCellEndEdit", New DataGridViewCellEventArgs(coluna, 0))
+            End Sub)
+        Assert.Equal("paga amanhã", Linhas("SELECT mo_observacao FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Relação Jogadores lists the register's cash-game players to Excel; the résumé button writes the day's résumé (Ana owes 300).</summary>
+    <Fact>
+    Sub FichasRelacaoDeJogadoresEResumoDoDiaEmExcel()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        For Each arquivo In {"relacao_Jogadores_cashgame.xls", "caixa.xls"}
+            IO.File.Delete(arquivo)
+        Next
+        Fichas(
+            Sub(f)
+                NaTela(Of Controle.Frm_Excel)(Sub() f.Btn_RJ.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
+                f.Button1.PerformClick()
+            End Sub)
+        Assert.Equal("7|111|Aninha-Ana|03/01/2032 21:00:00", IO.File.ReadAllLines("relacao_Jogadores_cashgame.xls")(4).Replace(vbTab, "|"))
+        Assert.Contains(IO.File.ReadAllLines("caixa.xls"), Function(l) l.StartsWith("PENDENCIAS JOGADORES" & vbTab & "-300" & vbTab))
+    End Sub
+End Class
