@@ -614,3 +614,34 @@ Partial Public Class VendasTests
         Assert.Contains(IO.File.ReadAllLines("caixa.xls"), Function(l) l.StartsWith("PENDENCIAS JOGADORES" & vbTab & "-300" & vbTab))
     End Sub
 End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' A card found by the player's name; with the credit check on, an unpaid sale beyond the credit left (300) asks
+    ''' first, and No sells nothing.
+    ''' </summary>
+    <Fact>
+    Sub FichasCartaoPeloNomeEAvisoDeLimiteDeCredito()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Forms.FrmAccessoSist.e_limite_cred = 1
+        Dim vistos As New List(Of String)
+        Try
+            Fichas(
+                Sub(f)
+                    f.Btn_limpa_cartao.PerformClick()
+                    f.fr_cliente_cartao_6.Text = f.fr_cliente_cartao_6.GetItemText(f.fr_cliente_cartao_6.Items(0))
+                    Assert.Equal("Aninha-Ana  -  7", f.fr_cliente_cartao_6.Text)
+                    Evento(f.fr_cliente_cartao_6, "OnLeave", EventArgs.Empty)
+                    Assert.Equal("7|300,00", f.fr_cartao_cliente_6.Text & "|" & f.TxtLimiteCred.Text)
+                    f.fr_quantidade_cartao_6.Text = "400"
+                    Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                    vistos = Dialogos(Sub() f.Bt_confirma_6.PerformClick(), DialogResult.No)
+                End Sub)
+        Finally
+            Forms.FrmAccessoSist.e_limite_cred = 0
+        End Try
+        Assert.Contains(vistos, Function(v) v.Contains("está insuficiente. Continuar?"))
+        Assert.Equal("0", Linhas("SELECT COUNT(*) FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
+End Class
