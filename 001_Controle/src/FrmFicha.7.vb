@@ -235,14 +235,17 @@ Partial Public Class FrmFicha
             fr_saldo_6.Text = saldo_6
             fr_rake_6.Text = rake_6
             Rake5129 = rake_6
+            dbTrans.Commit()
         Catch ex As Exception
             Exit Sub
+        Finally
+            ' The connection opened above goes back on every way out, so the timer's passes do
+            ' not pile up open connections.
+            dbConnection.Close()
         End Try
 
         ' Reached only when the Try completes; every earlier Exit Sub also skips the report and
         ' the rake deductions below.
-        dbTrans.Commit()
-
         Relatorio_vendas()
 
         ' True for every positive CodigoEmp, whatever CodEmpSyvoVo holds.

@@ -645,3 +645,23 @@ Partial Public Class VendasTests
         Assert.Equal("0", Linhas("SELECT COUNT(*) FROM movimento WHERE mo_cx_id = 61"))
     End Sub
 End Class
+
+Partial Public Class VendasTests
+    ''' <summary>The sheet's periodic closing (Timer1) gives back the connection it opens: twenty ticks leave no more open.</summary>
+    <Fact>
+    Sub FichasFechamentoPeriodicoDevolveAConexao()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Dim conexoes = Function() CInt(Ambiente.Sql(Banco, "SELECT COUNT(*) FROM information_schema.PROCESSLIST WHERE DB = DATABASE()").Rows(0)(0))
+        Dim antes = 0, depois = 0
+        Fichas(
+            Sub(f)
+                antes = conexoes()
+                For i = 1 To 20
+                    Evento(f.Timer1, "OnTick", EventArgs.Empty)
+                Next
+                depois = conexoes()
+            End Sub)
+        Assert.InRange(depois - antes, -5, 2)
+    End Sub
+End Class
