@@ -13,7 +13,7 @@ Partial Public Class VendasTests
         If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
         Forms.FrmAccessoSist.Hide()
         Ambiente.Sql(Banco, "DELETE FROM movimento; DELETE FROM cartao; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM relatorio_caixa; " &
-                     "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
+                     "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM tipospagamentos WHERE tp_id >= 10; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
                      "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (61, '2032-03-01', 'A'); " &
                      "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_limite_credito) VALUES ('111', 'Ana', 'Aninha', 500); " &
                      "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61); DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10)")
@@ -94,12 +94,12 @@ Partial Public Class VendasTests
                 f.TxtAbreviacao.Text = "px"
                 f.RdbSaida.Checked = True
                 f.BtnEditar.PerformClick()
-                Assert.Equal("10|Pix|px|-1|1", Linhas("SELECT tp_id, tp_descricao, tp_signo, tp_diminiur_no_cx, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Assert.Equal("Pix|px|-1|1", Linhas("SELECT tp_descricao, tp_signo, tp_diminiur_no_cx, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
                 Grade(f.Dgv_listado, "OnCellClick", 0, 9)
                 Assert.Equal("Pix", f.Txt_nome.Text)
                 f.Chk_Ativo.Checked = False
                 f.BtnEditar.PerformClick()
-                Assert.Equal("10|Pix|0", Linhas("SELECT tp_id, tp_descricao, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Assert.Equal("Pix|0", Linhas("SELECT tp_descricao, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
                 Grade(f.Dgv_listado, "OnCellClick", 0, 9)
                 Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes)
             End Sub)
@@ -663,5 +663,36 @@ Partial Public Class VendasTests
                 depois = conexoes()
             End Sub)
         Assert.InRange(depois - antes, -5, 2)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Nothing in use is deleted: a printer a group prints on, a group with subgroups, a payment type with movements.</summary>
+    <Fact>
+    Sub CadastrosEmUsoNaoSaoExcluidos()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (3, 'Bar', 'PDF'); INSERT INTO grupo_produtos (gr_codigo, gr_nome, gr_imp_codigo) VALUES (5, 'Bebidas', 3); " &
+                     "INSERT INTO subgrupo_produtos (sgp_codigo, spg_gp_codigo, spg_nome) VALUES (8, 5, 'Cervejas'); INSERT INTO tipospagamentos (tp_id, tp_descricao, tp_ativo) VALUES (10, 'Pix', 1); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cx_id, mo_tipo_pag) VALUES (7, 61, 10)")
+        Dim vistos As New List(Of String)
+        NaTela(Of Controle.Frm_impressoras)(Sub() Forms.FrmMenuPrincipal.ImpressorasToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_Impressoras, "OnCellClick", 0, 0)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes))
+            End Sub)
+        NaTela(Of Controle.Frm_Grupo)(Sub() Forms.FrmMenuPrincipal.GRUPOSESUBGRUPOSToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_Grupos, "OnCellClick", 0, 0)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar_grupo.PerformClick(), DialogResult.Yes))
+            End Sub)
+        NaTela(Of Controle.FrmTiposPagamentos)(Sub() Forms.FrmMenuPrincipal.ToolStripMenuItem3.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_listado, "OnCellClick", 0, 9)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes))
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("possui produtos/grupos associados"))
+        Assert.Contains(vistos, Function(v) v.Contains("O Grupo : Bebidas-5 tem Transações"))
+        Assert.Contains(vistos, Function(v) v.Contains("O TIPO PAGAMENTO : Pix-10 tem Transações"))
+        Assert.Equal("1|1|1", Linhas("SELECT (SELECT COUNT(*) FROM impressora), (SELECT COUNT(*) FROM grupo_produtos), (SELECT COUNT(*) FROM tipospagamentos WHERE tp_id = 10)"))
     End Sub
 End Class
