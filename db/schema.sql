@@ -767,3 +767,6 @@ ALTER TABLE movimento MODIFY COLUMN mo_permanencia VARCHAR(20) DEFAULT NULL;
 -- A closing row (material code 0) is printed by its material name: the receipts of FrmFicha,
 -- FrmVendasBar, FrmFechamento and FrmTorneio tell a closing by the name FECHAMENTO.
 UPDATE material SET ma_nome = 'FECHAMENTO' WHERE ma_codmat = 0;
+-- A tournament is linked to a ranking once: the pair is a key (the link's rewrite deletes and
+-- inserts pair by pair on two connections, which without a key lock each other's rows).
+ALTER TABLE torneio_ranking ADD UNIQUE KEY IF NOT EXISTS trk_par (trk_rk_id, trk_tr_id);
