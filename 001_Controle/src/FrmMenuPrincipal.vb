@@ -931,7 +931,6 @@ Public Class FrmMenuPrincipal
             connection.Close()
 
 
-            connection.Open()
             Me.Text = "EconomiC Poker Clube - " & FrmAccessoSist.Version.Text & " - COMPILAR : " & date_today_compilar & _
         "  |  LICENÇA : " & Nome_empresa & "  |  " & Nome_tela
             ' When para_timer is 1, the refresh stops after the title is copied and skips the

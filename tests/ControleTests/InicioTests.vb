@@ -21,14 +21,20 @@ Public Class InicioTests
         Dim ini = File.ReadAllLines("mysql.ini")
         File.WriteAllLines("ServDef.ini", {"", "127.0.0.1", "1", "", "SERVIDOR"})
 
+        Controle.My.MyProject.Forms.FrmAccessoSist = Nothing ' a program's start: no login form loaded yet
         File.Delete("mysql.ini")
-        Dim login = New Inicio().FormInicial()
-        Assert.Same(Controle.My.MyProject.Forms.FrmAccessoSist, login)
-        Dim vistos = Ambiente.ResponderDialogos(Sub() login.Show())
-        Assert.Contains(vistos, Function(v) v.Contains("Caminho Banco Dados"))
-        login.Close()
+        Dim login As Form
+        Try
+            login = New Inicio().FormInicial()
+            Assert.Same(Controle.My.MyProject.Forms.FrmAccessoSist, login)
+            Dim vistos = Ambiente.ResponderDialogos(Sub() login.Show())
+            Assert.Contains(vistos, Function(v) v.Contains("Caminho Banco Dados"))
+            login.Close()
+        Finally
+            File.WriteAllLines("mysql.ini", ini)
+        End Try
 
-        File.WriteAllLines("mysql.ini", ini)
+        Controle.My.MyProject.Forms.FrmAccessoSist = Nothing
         login = New Inicio().FormInicial()
         Ambiente.ResponderDialogos(Sub() login.Show())
         Assert.True(login.Visible)
