@@ -9,10 +9,10 @@ Public Class LoginMenuTests
     Implements IDisposable
     Private Const Banco As String = "teste_controle"
 
-    ''' <summary>Each test leaves the login and the menu hidden, as after closing the session.</summary>
+    ''' <summary>Each test leaves the menu hidden and a login not yet loaded, as at the program's start.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Forms.FrmMenuPrincipal.Hide()
-        Forms.FrmAccessoSist.Hide()
+        Forms.FrmAccessoSist.Dispose()
     End Sub
 
     ''' <summary>Connected as the login connects; company 7001 (no licence date); ana may see clients and reports, bia everything.</summary>
