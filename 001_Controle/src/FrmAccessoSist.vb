@@ -85,6 +85,13 @@ Public Class FrmAccessoSist
         End If
 
         lblTipoComputador.Text = Nothing
+        ' Mono takes the shortcut keys of a hidden menu (Ctrl+M server, Ctrl+L licence, Alt+D, F5) only from
+        ' items added to it with their keys already set.
+        For Each menu As MenuStrip In {MenuStrip1, MenuStrip2}
+            Dim itens = menu.Items.Cast(Of ToolStripItem).ToArray()
+            menu.Items.Clear()
+            menu.Items.AddRange(itens)
+        Next
 
         FrmClientes.Close()
         Frm_espera.Show()

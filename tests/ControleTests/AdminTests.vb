@@ -70,10 +70,14 @@ Public Class AdminTests
         Assert.Contains("FrmADMIN", vistos)
     End Sub
 
-    ''' <summary>Ctrl+L: a serial that is no serial, or an expired one, is refused and the licence date stays.</summary>
+    ''' <summary>Ctrl+L on the login: a serial that is no serial, or an expired one, is refused and the licence date stays.</summary>
     <Fact>
     Sub LicencaManualRecusaSerialInvalidaOuVencida()
         Conectar()
+        Dim login = Forms.FrmAccessoSist
+        LoginMenuTests.Dialogos(Sub() login.Show())
+        Dim tecla = Message.Create(login.Fr_senha_2.Handle, &H100, New IntPtr(Keys.L), IntPtr.Zero)
+        Dim ctrlL As Action = Sub() GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(login, {tecla, Keys.Control Or Keys.L})
         Dim empresa As String = Nothing
         Dim serial As Func(Of String, Action(Of Controle.FrmLicencaManual)) =
             Function(texto) Sub(l)
@@ -82,8 +86,8 @@ Public Class AdminTests
                                 LoginMenuTests.Disparar(l.BTN_CONFIRMAR, "OnClick")
                             End Sub
 
-        Dim vistos = LoginMenuTests.NaTela(Sub() Forms.FrmAccessoSist.LICENCAMANUALToolStripMenuItem.PerformClick(), serial("123-abc"),
-                                           serial(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("01/01/2020 <> 01/01/2020"))))
+        Dim vistos = LoginMenuTests.NaTela(ctrlL, serial("123-abc"), serial(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("01/01/2020 <> 01/01/2020"))))
+        login.Dispose()
 
         Assert.Equal("7001-", empresa)
         Assert.StartsWith("MessageBoxForm: SERIAL INCORECTA. / MessageBoxForm: SERIAL vencida.", vistos)
