@@ -70,6 +70,28 @@ Public Class AdminTests
         Assert.Contains("FrmADMIN", vistos)
     End Sub
 
+    ''' <summary>
+    ''' A new station (no mysql.ini, ServDef.ini or EcPC.ini) starts the company's registration, which needs the
+    ''' licence server: it can't be had, so the program ends, leaving no settings behind.
+    ''' </summary>
+    <Fact>
+    Sub NovaEstacaoSemServidorDeLicencaTermina()
+        Dim pasta = Path.Combine(Path.GetTempPath(), "estacao-nova-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(pasta)
+        Dim inicio As New ProcessStartInfo("mono", """" & Path.GetFullPath("Controle.exe") & """") With {.UseShellExecute = False, .WorkingDirectory = pasta}
+        inicio.EnvironmentVariables("HOME") = pasta
+
+        Using programa = Process.Start(inicio)
+            Dim terminou = programa.WaitForExit(60000)
+            If Not terminou Then programa.Kill()
+            Assert.True(terminou)
+            Assert.Equal(0, programa.ExitCode)
+        End Using
+
+        Assert.Empty(Directory.GetFiles(pasta, "*.ini", SearchOption.AllDirectories))
+        Directory.Delete(pasta, True)
+    End Sub
+
     ''' <summary>Ctrl+L on the login: a serial that is no serial, or an expired one, is refused and the licence date stays.</summary>
     <Fact>
     Sub LicencaManualRecusaSerialInvalidaOuVencida()

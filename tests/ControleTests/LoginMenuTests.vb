@@ -157,6 +157,7 @@ Public Class LoginMenuTests
 
         Assert.False(Forms.FrmMenuPrincipal.Visible)
         Assert.True(Forms.FrmAccessoSist.Visible)
+        Assert.Equal("217", Valor("SELECT GROUP_CONCAT(numero_versao) FROM versao"))
         Assert.Equal("0", Valor("SELECT us_connectado FROM usuario WHERE us_usuario = 'bia'"))
     End Sub
 
