@@ -116,8 +116,13 @@ Public Class LoginMenuTests
     Sub EntrarAbreMenuComPermissoesECaixaDoDia()
         Conectar()
         Forms.FrmMenuPrincipal.Dispose()
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        ' The day's register gets today's date in any culture, not only pt-BR.
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
 
         Dim vistos = Entrar("ana", "12")
+
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
 
         Dim menu = Forms.FrmMenuPrincipal
         Assert.Contains("O sistema incluiu o caixa de hoje", vistos)
