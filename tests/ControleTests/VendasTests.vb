@@ -7,18 +7,20 @@ Imports Controle.My.MyProject
 Partial Public Class VendasTests
     Private Const Banco As String = "teste_controle"
 
-    ''' <summary>Behind the login: the database, a master cashier with every screen, an open register (id 61).</summary>
+    ''' <summary>Behind the login: the database, a master cashier, the company (7001, 10% service fee), an open register (id 61), Ana's card 7.</summary>
     Private Shared Sub Entrar()
         Ambiente.Preparar(Banco)
         If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
         Forms.FrmAccessoSist.Hide()
         Ambiente.Sql(Banco, "DELETE FROM movimento; DELETE FROM cartao; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM relatorio_caixa; " &
-                     "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
+                     "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM tipospagamentos WHERE tp_id >= 10; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
                      "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (61, '2032-03-01', 'A'); " &
                      "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_limite_credito) VALUES ('111', 'Ana', 'Aninha', 500); " &
-                     "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61)")
+                     "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61); DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10)")
         Controle.USUARIO = "caixa1"
         Controle.us_master = 1
+        Controle.CodigoEmp = "7001"
+        Forms.FrmAccessoSist.codigo_empresa = 7001
         Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
     End Sub
 
@@ -92,12 +94,12 @@ Partial Public Class VendasTests
                 f.TxtAbreviacao.Text = "px"
                 f.RdbSaida.Checked = True
                 f.BtnEditar.PerformClick()
-                Assert.Equal("10|Pix|px|-1|1", Linhas("SELECT tp_id, tp_descricao, tp_signo, tp_diminiur_no_cx, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Assert.Equal("Pix|px|-1|1", Linhas("SELECT tp_descricao, tp_signo, tp_diminiur_no_cx, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
                 Grade(f.Dgv_listado, "OnCellClick", 0, 9)
                 Assert.Equal("Pix", f.Txt_nome.Text)
                 f.Chk_Ativo.Checked = False
                 f.BtnEditar.PerformClick()
-                Assert.Equal("10|Pix|0", Linhas("SELECT tp_id, tp_descricao, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Assert.Equal("Pix|0", Linhas("SELECT tp_descricao, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
                 Grade(f.Dgv_listado, "OnCellClick", 0, 9)
                 Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes)
             End Sub)
@@ -386,9 +388,8 @@ Partial Public Class VendasTests
     <Fact>
     Sub BarFechaContaComTaxaEDescontoEImprime()
         Entrar()
-        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6); " &
                      "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (7, '111', 61, 21, 'M', 2, 8, 'A'), (7, '111', 61, 22, 'M', 1, 6, 'A')")
-        Forms.FrmAccessoSist.codigo_empresa = 7001
         Dim conta As String = Nothing
         Bar(
             Sub(f)
@@ -413,9 +414,8 @@ Partial Public Class VendasTests
     <Fact>
     Sub BarAlteraSoOItemClicadoETaxaDoCartaoDigitado()
         Entrar()
-        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10); INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
                      "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor) VALUES (7, '111', 61, 21, 'M', 1, 8), (7, '111', 61, 21, 'M', 1, 8)")
-        Forms.FrmAccessoSist.codigo_empresa = 7001
         Bar(
             Sub(f)
                 Cartao(f, "7")
@@ -427,5 +427,272 @@ Partial Public Class VendasTests
                 Assert.Equal("35,20", f.fr_tot_ger_4.Text)
             End Sub)
         Assert.Equal("3,00;1,00", Linhas("SELECT mo_quantidade FROM movimento WHERE mo_cartao = 7 ORDER BY mo_id"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    Private Shared Sub Fichas(acao As Action(Of Controle.FrmFicha))
+        NaTela(Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(), acao)
+    End Sub
+
+    ''' <summary>Types a card number and leaves the box, as the cashier opens a player's sheet.</summary>
+    Private Shared Sub Cartao(f As Controle.FrmFicha, numero As String)
+        f.fr_cartao_cliente_6.Text = numero
+        Evento(f.fr_cartao_cliente_6, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Ana's 200 chips of register 60 (28/02/2032), still open.</summary>
+    Private Const DividaAnterior As String = "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (60, '2032-02-28', 'F'); INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (9, '111', 60); " &
+        "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) VALUES (9, '111', 60, 4, 'F', 200, 1, 'A'); "
+
+    ''' <summary>
+    ''' Menu MOVIMENTOS › FICHAS: a card typed in shows the player's chip debt of an earlier register and the credit
+    ''' left (limit 500 less that debt); Confirmar sells 100 chips paid in cash ('F') and prints the CONSUMO FICHAS receipt.
+    ''' </summary>
+    <Fact>
+    Sub FichasCartaoDividaCreditoEVendaImpressa()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Forms.FrmMenuPrincipal.e_imprimir = 1
+        Dim recibo As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Assert.Equal({"Ana Cta.de : 200,00 Dt: 28/02/2032", "Ana Total geral: 200,00"}, f.fr_cliente_cartao_6.Items.Cast(Of String))
+                Assert.Equal("300,00", f.TxtLimiteCred.Text)
+                f.fr_quantidade_cartao_6.Text = "100"
+                Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                f.CbxPagoForma.SelectedIndex = f.CbxPagoForma.FindStringExact("Dinheiro")
+                recibo = Impressos(Sub() f.Bt_confirma_6.PerformClick())
+            End Sub)
+        Assert.Equal("4|100,00|1,00|100,00|F|1|Dinheiro", Linhas("SELECT mo_codmat, mo_quantidade, mo_valor, mo_pago, mo_status, mo_tipo_pag, mo_tipo_pagamento FROM movimento WHERE mo_cx_id = 61"))
+        Assert.Matches("CONSUMO FICHAS[\s\S]*Cliente: 7[\s\S]*Ana[\s\S]*CASH GAME +100 ?din", recibo)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    Private Const VendaDe300 As String = "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status, mo_data) VALUES (7, '111', 61, 4, 'F', 300, 1, 'A', '2032-03-01 21:00:00'); "
+
+    ''' <summary>The sheet's list menu Deletar removes a sale for the master user only, and logs it (LogExclusaoTransac).</summary>
+    <Fact>
+    Sub FichasExcluirVendaSoMasterComLog()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300 & "DELETE FROM log_exclusao")
+        Dim vistos As New List(Of String)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                For Each master In {0, 1}
+                    Controle.us_master = master
+                    Evento(f.DataGridView9, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)))
+                    vistos.AddRange(Dialogos(Sub() f.DeletarToolStripMenuItem.PerformClick(), DialogResult.Yes))
+                    Assert.Equal(1 - master, CInt(Ambiente.Sql(Banco, "SELECT COUNT(*) FROM movimento WHERE mo_cx_id = 61").Rows(0)(0)))
+                Next
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("Você não é autorizado"))
+        Assert.Equal("F|111|caixa1|CASH GAME|300,00", Linhas("SELECT lg_modudo, lg_cliente, lg_usuario, lg_tipotransac, lg_quantidade FROM log_exclusao"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' FECHAR CONTA: 300 chips owed; the money typed pays them off (nothing left to pay); paid by vale, the closing
+    ''' row holds the vale, the card's rows become 'V' and the VALE slip prints.
+    ''' </summary>
+    <Fact>
+    Sub FichasFecharContaComVale()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Dim vale As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Assert.Equal("-300|Pagar", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Vale")
+                f.fr_valor_6.Text = "300"
+                Assert.Equal("0|Receber", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
+                vale = Impressos(Sub() f.Bt_fecha_6.PerformClick())
+            End Sub)
+        Assert.Equal("0|0,00|300,00|300,00|3|Vale|V;4|300,00|0,00|0,00|0||V", Linhas("SELECT mo_codmat, mo_quantidade, mo_pago, mo_vale, mo_tipo_pag, mo_tipo_pagamento, mo_status FROM movimento WHERE mo_cx_id = 61 ORDER BY mo_codmat"))
+        Assert.Matches("VALE[\s\S]*Vale de +- 300[\s\S]*Cliente: 7-Ana", vale)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' An earlier register's debt picked from the player's list is paid in this register: the payment row goes to that
+    ''' register and card (received here, mo_cx_id_fichas), and the old sale is settled.
+    ''' </summary>
+    <Fact>
+    Sub FichasPagarDividaDeCaixaAnterior()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                f.fr_cliente_cartao_6.SelectedIndex = 0
+                Dialogos(Sub() Evento(f.fr_cliente_cartao_6, "OnSelectionChangeCommitted", EventArgs.Empty), DialogResult.Yes)
+                f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Dinheiro")
+                f.fr_valor_6.Text = "200"
+                Assert.Equal("0", f.fr_troco_6.Text)
+                f.Bt_fecha_6.PerformClick()
+            End Sub)
+        Assert.Equal("9|60|61|0|200,00|1|F;9|60|0|4|0,00|0|F", Linhas("SELECT mo_cartao, mo_cx_id, mo_cx_id_fichas, mo_codmat, mo_pago, mo_tipo_pag, mo_status FROM movimento ORDER BY mo_codmat"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Imprimir prints the card's statement: the sale, the closing that paid part of it, and what is left.</summary>
+    <Fact>
+    Sub FichasImprimirExtratoDoCartao()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300 & "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_tipo_pag, mo_status, mo_data) VALUES (7, '111', 61, 0, 'F', 0, 1, 100, 1, 'A', '2032-03-01 23:00:00')")
+        Dim extrato As String = Nothing
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                extrato = Impressos(Sub() f.BtnImprimir.PerformClick())
+            End Sub)
+        Assert.Matches("CONSUMO FICHAS[\s\S]*Cliente: 7[\s\S]*21:00:00 +CASH GAME +300[\s\S]*23:00:00 FECHAMENTO +100[\s\S]*SALDO +200[\s\S]*TOTAL DA COMPRA +300[\s\S]*TOTAL PAGO +100[\s\S]*DIVIDA +200", extrato)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>The Caixa/JP/Bar/Bônus boxes write the register's relatorio_caixa rows and come off the rake shown.</summary>
+    <Fact>
+    Sub FichasRetiradasDoRakeEmRelatorioCaixa()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Fichas(
+            Sub(f)
+                Assert.Equal("300", f.fr_rake_6.Text)
+                f.TxtCaixa.Text = "100"
+                f.TxtJackPote.Text = "50"
+                f.TxtBar.Text = "30"
+                f.TxtBonus.Text = "20"
+                Evento(f.TxtBonus, "OnLeave", EventArgs.Empty)
+                Assert.Equal("100", f.fr_rake_6.Text)
+            End Sub)
+        Assert.Equal("CX|-100,00|caixa1|1;JP|50,00|caixa1|1;BAR|-30,00|caixa1|1;BÔNUS|-20,00|caixa1|1", Linhas("SELECT rc_descricao, rc_valor, rc_usuario, rc_manual FROM relatorio_caixa WHERE rc_cx_id = 61 AND rc_ma_status = 'F' ORDER BY rc_id"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A note typed in the Observação cell of a movement is saved to it.</summary>
+    <Fact>
+    Sub FichasObservacaoDoMovimento()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Dim g = f.DataGridView9
+                Dim coluna = g.Columns("Observação").Index
+                Evento(g, "OnCellBeginEdit", New DataGridViewCellCancelEventArgs(coluna, 0))
+                g(coluna, 0).Value = "paga amanhã"
+                Evento(g, "OnCellEndEdit", New DataGridViewCellEventArgs(coluna, 0))
+            End Sub)
+        Assert.Equal("paga amanhã", Linhas("SELECT mo_observacao FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Relação Jogadores lists the register's cash-game players to Excel; the résumé button writes the day's résumé (Ana owes 300).</summary>
+    <Fact>
+    Sub FichasRelacaoDeJogadoresEResumoDoDiaEmExcel()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        For Each arquivo In {"relacao_Jogadores_cashgame.xls", "caixa.xls"}
+            IO.File.Delete(arquivo)
+        Next
+        Fichas(
+            Sub(f)
+                NaTela(Of Controle.Frm_Excel)(Sub() f.Btn_RJ.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
+                f.Button1.PerformClick()
+            End Sub)
+        Assert.Equal("7|111|Aninha-Ana|03/01/2032 21:00:00", IO.File.ReadAllLines("relacao_Jogadores_cashgame.xls")(4).Replace(vbTab, "|"))
+        Assert.Contains(IO.File.ReadAllLines("caixa.xls"), Function(l) l.StartsWith("PENDENCIAS JOGADORES" & vbTab & "-300" & vbTab))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' A card found by the player's name; with the credit check on, an unpaid sale beyond the credit left (300) asks
+    ''' first, and No sells nothing.
+    ''' </summary>
+    <Fact>
+    Sub FichasCartaoPeloNomeEAvisoDeLimiteDeCredito()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Forms.FrmAccessoSist.e_limite_cred = 1
+        Dim vistos As New List(Of String)
+        Try
+            Fichas(
+                Sub(f)
+                    f.Btn_limpa_cartao.PerformClick()
+                    f.fr_cliente_cartao_6.Text = f.fr_cliente_cartao_6.GetItemText(f.fr_cliente_cartao_6.Items(0))
+                    Assert.Equal("Aninha-Ana  -  7", f.fr_cliente_cartao_6.Text)
+                    Evento(f.fr_cliente_cartao_6, "OnLeave", EventArgs.Empty)
+                    Assert.Equal("7|300,00", f.fr_cartao_cliente_6.Text & "|" & f.TxtLimiteCred.Text)
+                    f.fr_quantidade_cartao_6.Text = "400"
+                    Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                    vistos = Dialogos(Sub() f.Bt_confirma_6.PerformClick(), DialogResult.No)
+                End Sub)
+        Finally
+            Forms.FrmAccessoSist.e_limite_cred = 0
+        End Try
+        Assert.Contains(vistos, Function(v) v.Contains("está insuficiente. Continuar?"))
+        Assert.Equal("0", Linhas("SELECT COUNT(*) FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>The sheet's periodic closing (Timer1) gives back the connection it opens: twenty ticks leave no more open.</summary>
+    <Fact>
+    Sub FichasFechamentoPeriodicoDevolveAConexao()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Dim conexoes = Function() CInt(Ambiente.Sql(Banco, "SELECT COUNT(*) FROM information_schema.PROCESSLIST WHERE DB = DATABASE()").Rows(0)(0))
+        Dim antes = 0, depois = 0
+        Fichas(
+            Sub(f)
+                antes = conexoes()
+                For i = 1 To 20
+                    Evento(f.Timer1, "OnTick", EventArgs.Empty)
+                Next
+                depois = conexoes()
+            End Sub)
+        Assert.InRange(depois - antes, -5, 2)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Nothing in use is deleted: a printer a group prints on, a group with subgroups, a payment type with movements.</summary>
+    <Fact>
+    Sub CadastrosEmUsoNaoSaoExcluidos()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (3, 'Bar', 'PDF'); INSERT INTO grupo_produtos (gr_codigo, gr_nome, gr_imp_codigo) VALUES (5, 'Bebidas', 3); " &
+                     "INSERT INTO subgrupo_produtos (sgp_codigo, spg_gp_codigo, spg_nome) VALUES (8, 5, 'Cervejas'); INSERT INTO tipospagamentos (tp_id, tp_descricao, tp_ativo) VALUES (10, 'Pix', 1); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cx_id, mo_tipo_pag) VALUES (7, 61, 10)")
+        Dim vistos As New List(Of String)
+        NaTela(Of Controle.Frm_impressoras)(Sub() Forms.FrmMenuPrincipal.ImpressorasToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_Impressoras, "OnCellClick", 0, 0)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes))
+            End Sub)
+        NaTela(Of Controle.Frm_Grupo)(Sub() Forms.FrmMenuPrincipal.GRUPOSESUBGRUPOSToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_Grupos, "OnCellClick", 0, 0)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar_grupo.PerformClick(), DialogResult.Yes))
+            End Sub)
+        NaTela(Of Controle.FrmTiposPagamentos)(Sub() Forms.FrmMenuPrincipal.ToolStripMenuItem3.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_listado, "OnCellClick", 0, 9)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes))
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("possui produtos/grupos associados"))
+        Assert.Contains(vistos, Function(v) v.Contains("O Grupo : Bebidas-5 tem Transações"))
+        Assert.Contains(vistos, Function(v) v.Contains("O TIPO PAGAMENTO : Pix-10 tem Transações"))
+        Assert.Equal("1|1|1", Linhas("SELECT (SELECT COUNT(*) FROM impressora), (SELECT COUNT(*) FROM grupo_produtos), (SELECT COUNT(*) FROM tipospagamentos WHERE tp_id = 10)"))
     End Sub
 End Class
