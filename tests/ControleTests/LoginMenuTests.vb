@@ -9,10 +9,10 @@ Public Class LoginMenuTests
     Implements IDisposable
     Private Const Banco As String = "teste_controle"
 
-    ''' <summary>Each test leaves the login and the menu hidden, as after closing the session.</summary>
+    ''' <summary>Each test leaves the menu hidden and a login not yet loaded, as at the program's start.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Forms.FrmMenuPrincipal.Hide()
-        Forms.FrmAccessoSist.Hide()
+        Forms.FrmAccessoSist.Dispose()
     End Sub
 
     ''' <summary>Connected as the login connects; company 7001 (no licence date); ana may see clients and reports, bia everything.</summary>
@@ -116,8 +116,13 @@ Public Class LoginMenuTests
     Sub EntrarAbreMenuComPermissoesECaixaDoDia()
         Conectar()
         Forms.FrmMenuPrincipal.Dispose()
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        ' The day's register gets today's date in any culture, not only pt-BR.
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
 
         Dim vistos = Entrar("ana", "12")
+
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
 
         Dim menu = Forms.FrmMenuPrincipal
         Assert.Contains("O sistema incluiu o caixa de hoje", vistos)
@@ -157,6 +162,7 @@ Public Class LoginMenuTests
 
         Assert.False(Forms.FrmMenuPrincipal.Visible)
         Assert.True(Forms.FrmAccessoSist.Visible)
+        Assert.Equal("217", Valor("SELECT GROUP_CONCAT(numero_versao) FROM versao"))
         Assert.Equal("0", Valor("SELECT us_connectado FROM usuario WHERE us_usuario = 'bia'"))
     End Sub
 
