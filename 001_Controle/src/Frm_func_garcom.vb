@@ -635,8 +635,8 @@ Public Class Frm_func_garcom
         cmdTEMP.Parameters.AddWithValue("@busca", "%" & Txt_Buscar.Text & "%")
         dataadapter = New MySqlDataAdapter(cmdTEMP)
         dataadapter.Fill(DataSet1, "func_garcom")
-        Dgv_Funcionarios.DataSource = DataSet1
-        Dgv_Funcionarios.DataMember = "func_garcom"
+        ' Bound to the table itself: Mono's grid, bound to a DataSet and a member, fails when bound again.
+        Dgv_Funcionarios.DataSource = DataSet1.Tables("func_garcom")
         connection.Close()
         LoadGarcomRecord()
     End Sub

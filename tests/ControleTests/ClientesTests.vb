@@ -114,9 +114,10 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
-    ''' <summary>Clicks row <paramref name="linha"/> of the client grid, as the user does to load a client.</summary>
-    Friend Shared Sub Clicar(f As FrmClientes, linha As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DgvClientes, {New DataGridViewCellEventArgs(1, linha)})
+    ''' <summary>Clicks row <paramref name="linha"/> of a grid, as the user does to load its record.</summary>
+    Friend Shared Sub Clicar(grade As DataGridView, linha As Integer)
+        Responder(Sub() grade.Focus())
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grade, {New DataGridViewCellEventArgs(1, linha)})
     End Sub
 
     ''' <summary>
@@ -146,7 +147,7 @@ Public Class ClientesTests
             Assert.Equal($"{caixa}|150.50|caixa1", Valor("SELECT ra_cx_id, ra_valor_assoc, ra_usuario FROM relatorio_associados WHERE ra_cpf='334'"))
             Assert.Equal(4, f.DgvClientes.RowCount)
 
-            Clicar(f, 3)
+            Clicar(f.DgvClientes, 3)
             Assert.Equal("Davi Souza", f.fr_nome.Text)
             f.fr_apelido.Text = "Davizinho"
             Assert.Empty(Responder(Sub() f.BtnEditar.PerformClick()))
@@ -168,12 +169,12 @@ Public Class ClientesTests
                      $"INSERT INTO movimento (mo_cpf, mo_cx_id, mo_cartao, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor) VALUES ('222', {caixa}, 0, 1, 'M', 'A', 1, 10)")
         Try
             For linha = 0 To 1
-                Clicar(f, linha)
+                Clicar(f.DgvClientes, linha)
                 Dim vistos = Responder(Sub() f.BtnDeletar.PerformClick())
                 Assert.Equal(1, vistos.Count)
                 Assert.StartsWith("ERRO: Cliente possui transaçoes para deleta-lo", vistos(0))
             Next
-            Clicar(f, 2)
+            Clicar(f.DgvClientes, 2)
             Dim confirmar = Responder(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes)
             Assert.EndsWith("Excluir o cliente  Carla Dias Carlinha-333 Tem Certeza?", confirmar.Single())
             Assert.Equal("111,222", Valor("SELECT GROUP_CONCAT(cl_cpf ORDER BY cl_cpf) FROM cliente"))
@@ -189,7 +190,7 @@ Public Class ClientesTests
     Sub NaoPodeEntrarENaoPodeSairGravamNoCliente()
         Dim f = Abrir()
         Ambiente.Sql(Banco, "UPDATE cliente SET cl_pode_sair=1 WHERE cl_cpf='222'")
-        Clicar(f, 1)
+        Clicar(f.DgvClientes, 1)
         Assert.True(f.ChkNaoPodeSair.Checked)
         Assert.False(f.ChkNaoPodeEntrar.Checked)
         Assert.Equal("0|1", Valor("SELECT cl_pode_entrar, cl_pode_sair FROM cliente WHERE cl_cpf='222'"))
@@ -312,16 +313,16 @@ Public Class ClientesTests
                 Todos(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.Combine(PastaFotoCliente, "ana.png")
                 DirectCast(d.AcceptButton, Button).PerformClick()
             End Sub
-        Clicar(f, 0)
+        Clicar(f.DgvClientes, 0)
         Responder(Sub() f.Btn_BuscarFoto.PerformClick(), escolher)
         Assert.NotNull(f.PicFoto.Image)
         Assert.Empty(Responder(Sub() f.BtnEditar.PerformClick()))
         Assert.Equal("ana.png", Valor("SELECT cl_foto FROM cliente WHERE cl_cpf='111'"))
         Assert.Null(f.PicFoto.Image)
-        Clicar(f, 0)
+        Clicar(f.DgvClientes, 0)
         Assert.NotNull(f.PicFoto.Image)
 
-        Clicar(f, 1)
+        Clicar(f.DgvClientes, 1)
         Responder(Sub() f.Btn_Foto.PerformClick(), "BtnCapturar")
         Responder(Sub() f.BtnEditar.PerformClick())
         Dim foto = Valor("SELECT cl_foto FROM cliente WHERE cl_cpf='222'")
