@@ -35,14 +35,18 @@ Public Class TorneioTests
     End Function
 
     ''' <summary>Raises a control's event through its own On... method (as a click or an edit does).</summary>
-    Friend Shared Sub Evento(c As Control, metodo As String, args As EventArgs)
+    Friend Shared Sub Evento(c As Object, metodo As String, args As EventArgs)
         Dim m = c.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).
             First(Function(x) x.Name = metodo AndAlso x.GetParameters().Length = 1 AndAlso x.GetParameters()(0).ParameterType.IsInstanceOfType(args))
-        m.Invoke(c, {args})
+        Try
+            m.Invoke(c, {args})
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
     End Sub
 
     ''' <summary>Runs <paramref name="acao"/>; each modal dialog it opens is answered by the button
-    ''' whose text is the next of <paramref name="botoes"/> ("": Yes, or OK when it has no Yes). Returns the texts seen.</summary>
+    ''' whose text is the next of <paramref name="botoes"/> ("": Yes, or OK when it has no Yes; "=x": x typed, then OK). Returns the texts seen.</summary>
     Friend Shared Function Responder(acao As Action, ParamArray botoes As String()) As List(Of String)
         Dim vistos As New List(Of String)
         Dim fila As New Queue(Of String)(botoes)
@@ -58,6 +62,12 @@ Public Class TorneioTests
                         espera = 0
                         vistos.Add(f.Text & ": " & Textos(f))
                         Dim texto = If(fila.Count > 0, fila.Dequeue(), "")
+                        If texto.StartsWith("=") Then
+                            For Each caixa In Todos(f).OfType(Of TextBox)
+                                caixa.Text = texto.Substring(1)
+                            Next
+                            texto = "OK"
+                        End If
                         Dim botoesDoForm = Todos(f).OfType(Of Button).ToList()
                         Dim botao = If(botoesDoForm.FirstOrDefault(Function(b) b.Text = texto), botoesDoForm.FirstOrDefault(Function(b) texto = "" AndAlso (b.Text = "Yes" OrElse b.Text = "OK")))
                         If botao IsNot Nothing Then botao.PerformClick() Else f.DialogResult = DialogResult.Yes

@@ -21,7 +21,7 @@ Public Class VendaTorneioTests
         Controle.My.MyProject.Forms.FrmAccessoSist.usuario_2 = "caixa1"
         MetodoConexao.USUARIO = "caixa1"
         Ambiente.Sql(Banco, $"DELETE FROM torneio; DELETE FROM rebuy; DELETE FROM fichas_torneio; DELETE FROM ultimo_sorteio; DELETE FROM movimento WHERE mo_ma_status='T';" &
-            $"DELETE FROM material WHERE ma_status='T' AND ma_codmat>0; DELETE FROM cartao WHERE ca_cx_id={cx}; DELETE FROM cliente WHERE cl_cpf IN ('901','902');" &
+            $"DELETE FROM material WHERE ma_status='T' AND ma_codmat>0; DELETE FROM cartao WHERE ca_cx_id={cx}; DELETE FROM cliente WHERE cl_cpf IN ('901','902','903','904'); DELETE FROM relatorio_associados WHERE ra_cpf IN ('901','902');" &
             "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_fechado, tr_qtd_entrada, tr_entrada, tr_fichas_entrada, tr_valor_entrada, tr_rebuy, tr_qtd_rebuy, tr_addon, tr_fichas_addon, tr_valor_addon," &
             " tr_start_by, tr_qtd_fichas_start_by, tr_valor_start_by, tr_reentrada, tr_qtd_fichas_reentrada, tr_valor_reentrada, tr_reentrada_ate_nivel, tr_sorteio_automatico, tr_mesas_com, tr_qtd_mesas, tr_mesa_de, tr_mesa_ate," &
             " tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora) VALUES" &
@@ -207,6 +207,45 @@ Public Class VendaTorneioTests
 
         Dim ana = f.Dgvtorneios.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Cartao").Value) = "21")
         Assert.Equal("100,00|1", CDec(ana.Cells("Total").Value).ToString("N2") & "|" & CStr(ana.Cells("Entrada").Value))
+        f.Close()
+    End Sub
+    ''' <summary>Relação Jogadores: the players go to the spreadsheet, by table and seat or, with chips, by chip count.</summary>
+    <Theory>
+    <InlineData(False, "relacao_Jogadores.xls", "Mesa|Posição|Jogador|Documento|Cidade|Cartão|Qtd. Ficha")>
+    <InlineData(True, "relacao_Jogadores_ComFichas.xls", "Colocação|Jogador|Documento|Cidade|Cartão|Mesa|Posição|Qtd. Ficha")>
+    Sub RelacaoDeJogadoresVaiParaAPlanilha(comFichas As Boolean, nome As String, cabecalho As String)
+        Dim f = Abrir()
+        For Each c In {21, 22}
+            Cartao(f, c)
+            Vender(f, "Entrada")
+        Next
+        Ambiente.Sql(Banco, "UPDATE fichas_torneio SET ft_qtdfichas = IF(ft_cartao=22, 30000, 12000) WHERE ft_torneio_id=20")
+        Dim arquivo = Path.Combine(Environment.CurrentDirectory, nome)
+        File.Delete(arquivo)
+        f.Chk_ComFichas.Checked = comFichas
+
+        Responder(Sub() f.Btn_RJ.PerformClick(), "Gerar .xls")
+
+        Dim linhas = File.ReadAllLines(arquivo).Select(Function(l) l.Split(ControlChars.Tab)).ToList()
+        Dim topo = linhas.FindIndex(Function(l) l(0) = cabecalho.Split("|"c)(0))
+        Assert.Equal(cabecalho, String.Join("|", linhas(topo).Take(cabecalho.Split("|"c).Length)))
+        Dim jogadores = linhas.Skip(topo + 1).Select(Function(l) l(Array.IndexOf(cabecalho.Split("|"c), "Jogador"))).ToList()
+        Dim ordem = If(comFichas, "ft_qtdfichas DESC", "ft_colocacao, ft_posicao")
+        Assert.Equal(Valor($"SELECT GROUP_CONCAT(cl_nome ORDER BY {ordem}) FROM fichas_torneio, cliente WHERE ft_torneio_id=20 AND cl_cpf=ft_cpf"), String.Join(",", jogadores))
+        f.Close()
+    End Sub
+    ''' <summary>Chip-count reports (their buttons are hidden in the designer): the request row for the report
+    ''' program is written; the report program (ireport) is an outside program that is not here, so starting it fails.</summary>
+    <Theory>
+    <InlineData("BtnPreChipCount", "controle8")>
+    <InlineData("BtnChipCount", "controle7")>
+    Sub ChipCountPedeORelatorioAoProgramaDeRelatorios(botao As String, relatorio As String)
+        Dim f = Abrir()
+        Ambiente.Sql(Banco, "DELETE FROM releconomic")
+        Assert.Throws(Of ComponentModel.Win32Exception)(Sub() Evento(Ctl(Of Button)(f, botao), "OnClick", EventArgs.Empty))
+        Dim cx = Controle.My.MyProject.Forms.FrmMenuPrincipal.caixa_id
+        Assert.Equal($"{relatorio}|20|{cx}|logo.png|{relatorio}.pdf|{Today:yyyyMMdd}",
+                     Valor("SELECT sql_nom_rel, sql_par1_rel, sql_par2_rel, sql_par48_rel, sql_pasta_pdf_rel, sql_dat_rel FROM releconomic"))
         f.Close()
     End Sub
 End Class
