@@ -14,22 +14,48 @@ Public Module Ambiente
     Public ReadOnly Usuario As String = If(Environment.GetEnvironmentVariable("POKER_DB_USER"), "poker")
     Public ReadOnly Senha As String = If(Environment.GetEnvironmentVariable("POKER_DB_PASS"), "poker")
     Private preparado As String
+    Private classePreparada As Type
 
-    ''' <summary>Drops and creates database <paramref name="banco"/> from the schema, writes mysql.ini, once per run.</summary>
+    ''' <summary>
+    ''' Makes database <paramref name="banco"/> from the schema and writes mysql.ini. Each test class starts on
+    ''' it as the schema leaves it: when a test of another class asks, its tables are laid anew in place (the
+    ''' program's connections stay on it).
+    ''' </summary>
     Public Sub Preparar(banco As String)
-        If preparado = banco Then Exit Sub
+        Dim classe As Type = ClasseDoTeste()
+        If preparado = banco AndAlso classe Is classePreparada Then Exit Sub
         Dim nome As String = Proprio(banco)
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
         Using con As New MySqlConnection($"Server={Servidor};Port=3306;Uid={Usuario};Pwd={Senha};Character Set=utf8;Allow User Variables=True")
             con.Open()
-            Executar(con, $"DROP DATABASE IF EXISTS `{nome}`; CREATE DATABASE `{nome}` CHARACTER SET utf8; USE `{nome}`;")
+            If preparado = banco Then
+                Executar(con, $"USE `{nome}`; SET SESSION lock_wait_timeout = 20; SET FOREIGN_KEY_CHECKS = 0;")
+                Dim objetos As New DataTable
+                Using adaptador As New MySqlDataAdapter($"SELECT table_name, table_type FROM information_schema.tables WHERE table_schema = '{nome}'", con)
+                    adaptador.Fill(objetos)
+                End Using
+                For Each objeto As DataRow In objetos.Rows
+                    Executar(con, $"DROP {If(CStr(objeto(1)) = "VIEW", "VIEW", "TABLE")} `{objeto(0)}`")
+                Next
+            Else
+                Executar(con, $"DROP DATABASE IF EXISTS `{nome}`; CREATE DATABASE `{nome}` CHARACTER SET utf8; USE `{nome}`;")
+            End If
             Dim script As New MySqlScript(con, File.ReadAllText(Path.Combine(RaizDoProjeto(), "db", "schema.sql")))
             script.Execute()
         End Using
         File.WriteAllLines("mysql.ini", {"SERVIDOR=" & Servidor, "USUARIO=" & Usuario, "SENHA=" & Senha,
                                          "MYCAMINHO=" & nome, "URL=www.google.com", "URL=www.google.com"})
         preparado = banco
+        classePreparada = classe
     End Sub
+
+    Private Function ClasseDoTeste() As Type
+        For Each quadro In New StackTrace().GetFrames()
+            Dim metodo = quadro.GetMethod()
+            If metodo IsNot Nothing AndAlso metodo.IsDefined(GetType(FactAttribute), True) Then Return metodo.DeclaringType
+        Next
+        Return Nothing
+    End Function
 
     ''' <summary>Runs SQL on the test database (to arrange rows or read results).</summary>
     Public Function Sql(banco As String, texto As String) As DataTable
