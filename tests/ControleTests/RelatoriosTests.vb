@@ -196,7 +196,7 @@ Public Class RelatoriosTests
         Entrar()
         Marco()
         Dim antes = IO.Directory.GetFiles("/tmp/poker-pdf")
-        Using relogio As New Timer With {.Interval = 200}
+        Using relogio As New Timer With {.Interval = 20}
             AddHandler relogio.Tick,
                 Sub()
                     Dim previa = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault()
