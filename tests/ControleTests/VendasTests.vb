@@ -13,7 +13,7 @@ Partial Public Class VendasTests
         If Not Controle.ConectarLocal Then Controle.MysqlLocalConexao()
         Forms.FrmAccessoSist.Hide()
         Ambiente.Sql(Banco, "DELETE FROM movimento; DELETE FROM cartao; DELETE FROM cliente; DELETE FROM caixa; DELETE FROM relatorio_caixa; " &
-                     "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
+                     "DELETE FROM material WHERE ma_codmat > 4; DELETE FROM tipospagamentos WHERE tp_id >= 10; DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
                      "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (61, '2032-03-01', 'A'); " &
                      "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido, cl_limite_credito) VALUES ('111', 'Ana', 'Aninha', 500); " &
                      "INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (7, '111', 61); DELETE FROM empresas; INSERT INTO empresas (codigo, e_vendataxa) VALUES (7001, 10)")
@@ -94,12 +94,12 @@ Partial Public Class VendasTests
                 f.TxtAbreviacao.Text = "px"
                 f.RdbSaida.Checked = True
                 f.BtnEditar.PerformClick()
-                Assert.Equal("10|Pix|px|-1|1", Linhas("SELECT tp_id, tp_descricao, tp_signo, tp_diminiur_no_cx, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Assert.Equal("Pix|px|-1|1", Linhas("SELECT tp_descricao, tp_signo, tp_diminiur_no_cx, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
                 Grade(f.Dgv_listado, "OnCellClick", 0, 9)
                 Assert.Equal("Pix", f.Txt_nome.Text)
                 f.Chk_Ativo.Checked = False
                 f.BtnEditar.PerformClick()
-                Assert.Equal("10|Pix|0", Linhas("SELECT tp_id, tp_descricao, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
+                Assert.Equal("Pix|0", Linhas("SELECT tp_descricao, tp_ativo FROM tipospagamentos WHERE tp_id >= 10"))
                 Grade(f.Dgv_listado, "OnCellClick", 0, 9)
                 Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes)
             End Sub)
@@ -574,5 +574,125 @@ Partial Public Class VendasTests
                 Assert.Equal("100", f.fr_rake_6.Text)
             End Sub)
         Assert.Equal("CX|-100,00|caixa1|1;JP|50,00|caixa1|1;BAR|-30,00|caixa1|1;BÔNUS|-20,00|caixa1|1", Linhas("SELECT rc_descricao, rc_valor, rc_usuario, rc_manual FROM relatorio_caixa WHERE rc_cx_id = 61 AND rc_ma_status = 'F' ORDER BY rc_id"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>A note typed in the Observação cell of a movement is saved to it.</summary>
+    <Fact>
+    Sub FichasObservacaoDoMovimento()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                Dim g = f.DataGridView9
+                Dim coluna = g.Columns("Observação").Index
+                Evento(g, "OnCellBeginEdit", New DataGridViewCellCancelEventArgs(coluna, 0))
+                g(coluna, 0).Value = "paga amanhã"
+                Evento(g, "OnCellEndEdit", New DataGridViewCellEventArgs(coluna, 0))
+            End Sub)
+        Assert.Equal("paga amanhã", Linhas("SELECT mo_observacao FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Relação Jogadores lists the register's cash-game players to Excel; the résumé button writes the day's résumé (Ana owes 300).</summary>
+    <Fact>
+    Sub FichasRelacaoDeJogadoresEResumoDoDiaEmExcel()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        For Each arquivo In {"relacao_Jogadores_cashgame.xls", "caixa.xls"}
+            IO.File.Delete(arquivo)
+        Next
+        Fichas(
+            Sub(f)
+                NaTela(Of Controle.Frm_Excel)(Sub() f.Btn_RJ.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
+                f.Button1.PerformClick()
+            End Sub)
+        Assert.Equal("7|111|Aninha-Ana|03/01/2032 21:00:00", IO.File.ReadAllLines("relacao_Jogadores_cashgame.xls")(4).Replace(vbTab, "|"))
+        Assert.Contains(IO.File.ReadAllLines("caixa.xls"), Function(l) l.StartsWith("PENDENCIAS JOGADORES" & vbTab & "-300" & vbTab))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>
+    ''' A card found by the player's name; with the credit check on, an unpaid sale beyond the credit left (300) asks
+    ''' first, and No sells nothing.
+    ''' </summary>
+    <Fact>
+    Sub FichasCartaoPeloNomeEAvisoDeLimiteDeCredito()
+        Entrar()
+        Ambiente.Sql(Banco, DividaAnterior)
+        Forms.FrmAccessoSist.e_limite_cred = 1
+        Dim vistos As New List(Of String)
+        Try
+            Fichas(
+                Sub(f)
+                    f.Btn_limpa_cartao.PerformClick()
+                    f.fr_cliente_cartao_6.Text = f.fr_cliente_cartao_6.GetItemText(f.fr_cliente_cartao_6.Items(0))
+                    Assert.Equal("Aninha-Ana  -  7", f.fr_cliente_cartao_6.Text)
+                    Evento(f.fr_cliente_cartao_6, "OnLeave", EventArgs.Empty)
+                    Assert.Equal("7|300,00", f.fr_cartao_cliente_6.Text & "|" & f.TxtLimiteCred.Text)
+                    f.fr_quantidade_cartao_6.Text = "400"
+                    Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                    vistos = Dialogos(Sub() f.Bt_confirma_6.PerformClick(), DialogResult.No)
+                End Sub)
+        Finally
+            Forms.FrmAccessoSist.e_limite_cred = 0
+        End Try
+        Assert.Contains(vistos, Function(v) v.Contains("está insuficiente. Continuar?"))
+        Assert.Equal("0", Linhas("SELECT COUNT(*) FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>The sheet's periodic closing (Timer1) gives back the connection it opens: twenty ticks leave no more open.</summary>
+    <Fact>
+    Sub FichasFechamentoPeriodicoDevolveAConexao()
+        Entrar()
+        Ambiente.Sql(Banco, VendaDe300)
+        Dim conexoes = Function() CInt(Ambiente.Sql(Banco, "SELECT COUNT(*) FROM information_schema.PROCESSLIST WHERE DB = DATABASE()").Rows(0)(0))
+        Dim antes = 0, depois = 0
+        Fichas(
+            Sub(f)
+                antes = conexoes()
+                For i = 1 To 20
+                    Evento(f.Timer1, "OnTick", EventArgs.Empty)
+                Next
+                depois = conexoes()
+            End Sub)
+        Assert.InRange(depois - antes, -5, 2)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
+    ''' <summary>Nothing in use is deleted: a printer a group prints on, a group with subgroups, a payment type with movements.</summary>
+    <Fact>
+    Sub CadastrosEmUsoNaoSaoExcluidos()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (3, 'Bar', 'PDF'); INSERT INTO grupo_produtos (gr_codigo, gr_nome, gr_imp_codigo) VALUES (5, 'Bebidas', 3); " &
+                     "INSERT INTO subgrupo_produtos (sgp_codigo, spg_gp_codigo, spg_nome) VALUES (8, 5, 'Cervejas'); INSERT INTO tipospagamentos (tp_id, tp_descricao, tp_ativo) VALUES (10, 'Pix', 1); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cx_id, mo_tipo_pag) VALUES (7, 61, 10)")
+        Dim vistos As New List(Of String)
+        NaTela(Of Controle.Frm_impressoras)(Sub() Forms.FrmMenuPrincipal.ImpressorasToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_Impressoras, "OnCellClick", 0, 0)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes))
+            End Sub)
+        NaTela(Of Controle.Frm_Grupo)(Sub() Forms.FrmMenuPrincipal.GRUPOSESUBGRUPOSToolStripMenuItem.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_Grupos, "OnCellClick", 0, 0)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar_grupo.PerformClick(), DialogResult.Yes))
+            End Sub)
+        NaTela(Of Controle.FrmTiposPagamentos)(Sub() Forms.FrmMenuPrincipal.ToolStripMenuItem3.PerformClick(),
+            Sub(f)
+                Grade(f.Dgv_listado, "OnCellClick", 0, 9)
+                vistos.AddRange(Dialogos(Sub() f.BtnDeletar.PerformClick(), DialogResult.Yes))
+            End Sub)
+        Assert.Contains(vistos, Function(v) v.Contains("possui produtos/grupos associados"))
+        Assert.Contains(vistos, Function(v) v.Contains("O Grupo : Bebidas-5 tem Transações"))
+        Assert.Contains(vistos, Function(v) v.Contains("O TIPO PAGAMENTO : Pix-10 tem Transações"))
+        Assert.Equal("1|1|1", Linhas("SELECT (SELECT COUNT(*) FROM impressora), (SELECT COUNT(*) FROM grupo_produtos), (SELECT COUNT(*) FROM tipospagamentos WHERE tp_id = 10)"))
     End Sub
 End Class
