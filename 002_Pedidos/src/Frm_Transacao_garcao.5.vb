@@ -69,6 +69,7 @@ Partial Public Class Frm_Transacao_garcao
         End If
 
         Try
+            If Dgv_Novo_pedidos.CurrentRow.IsNewRow = False Then FrmImprimir.Dgv_Imprimir.Rows.RemoveAt(Dgv_Novo_pedidos.CurrentRow.Index)
             If Dgv_Novo_pedidos.CurrentRow.IsNewRow = False Then Dgv_Novo_pedidos.Rows.Remove(Dgv_Novo_pedidos.CurrentRow)
         Catch ex As Exception
             Exit Sub

@@ -59,10 +59,14 @@ Public Class PedidoTestes
         Ambiente.Sql(Banco, "INSERT INTO movimento (mo_cartao, mo_codmat, mo_quantidade, mo_valor, mo_cpf, mo_cx_id, mo_ma_status, mo_numero_pedido, mo_numero_garcom) VALUES (8, 3, 1, 22, '222', 1, 'M', 4, 2)")
         NoCartao("8")
         Escolher("Bebidas", "Cervejas", "Chopp")
+        Escolher("Bebidas", "Refrigerantes", "Coca-Cola")
         Escolher("Lanches", "", "X-Burger")
+        ' A line deleted before the save is neither saved nor printed.
+        Terminal.Dgv_Novo_pedidos.CurrentCell = Terminal.Dgv_Novo_pedidos(0, 1)
+        ResponderDialogos(Sub() Terminal.DeletarToolStripMenuItem.PerformClick(), DialogResult.Yes)
         Dim desde = Now
         Dim avisos As List(Of String) = Nothing
-        Dim bilhete = Bilhetes(Sub() avisos = Responder(Sub() Clicar(Terminal.Btn_Salvar_novo_pedido), DialogResult.Yes)).Single()
+        Dim bilhete = Bilhetes(Sub() avisos = Responder(Sub() Terminal.Btn_Salvar_novo_pedido.PerformClick(), DialogResult.Yes)).Single(Function(b) b.Contains("(8) Maria Souza"))
         Assert.Equal("Pedidos: Deseja imprimir?", avisos(0))
         Dim linhas = Ambiente.Sql(Banco, "SELECT mo_codmat, mo_quantidade, mo_valor, mo_cpf, mo_cx_id, mo_ma_status, mo_numero_garcom, mo_data FROM movimento WHERE mo_cartao = 8 AND mo_numero_pedido = 5 ORDER BY mo_id").Rows
         Assert.Equal({"1|1.00|8.50|222|1|M|1", "3|1.00|22.00|222|1|M|1"},
@@ -76,6 +80,7 @@ Public Class PedidoTestes
         Assert.DoesNotContain("Souza - 8", bilhete)
         Assert.Matches("1\s+Chopp\s+R\$ 8,50", bilhete)
         Assert.DoesNotContain("X-Burger", bilhete)
+        Assert.DoesNotContain("Coca-Cola", bilhete)
         Assert.Contains("Garçom : Zeca - 1", bilhete)
 
         ' Only products without a printer: saved without the question.
