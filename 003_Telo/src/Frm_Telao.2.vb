@@ -56,6 +56,7 @@ Partial Public Class Frm_Telao
         If LogOK <> "OK " & Now.ToString("dd-MM-yyyy") Then
 
             MetodoTravaSiste.AutentificacaoValidacao()
+            Frm_espera.Close()
         End If
 
 

@@ -27,7 +27,7 @@ Public Class InicioTests
 
     ''' <summary>
     ''' Without today's login the start runs the licence check; a company row with no licence date
-    ''' locks: the lock screen shows instead of the settings window.
+    ''' locks: the lock screen shows instead of the settings window, and the check's wait window is closed.
     ''' </summary>
     <Fact>
     Sub LicencaSemDataTravaMostraTelaTrava()
@@ -38,6 +38,7 @@ Public Class InicioTests
             Assert.True(Telão.My.MyProject.Forms.FrmTelaTrava.Visible)
             Assert.True(Telão.My.MyProject.Forms.FrmTelaTrava.PanelBloqueio.Visible)
             Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is Telão.Frm_Configuracaoes))
+            Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is Telão.Frm_espera))
         Finally
             Ambiente.Sql(Banco, "DELETE FROM empresas")
         End Try
