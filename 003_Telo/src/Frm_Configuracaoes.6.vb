@@ -67,8 +67,8 @@ Partial Public Class Frm_Configuracaoes
                 MsgBox(ex.Message)
                 Exit Sub
             End Try
-            ' The counters are cleared before reading, so a tournament with no row shows zeros
-            ' instead of the previous tournament's figures.
+            ' The counters are cleared before reading, so a tournament with no movement (the aggregate's
+            ' one row of NULLs, skipped below) shows zeros instead of the previous tournament's figures.
             tr_fichas_entrada = 0
             tr_fichas_rebuy = 0
             tr_fichas_addon = 0
@@ -83,7 +83,7 @@ Partial Public Class Frm_Configuracaoes
             qtd_jog_eliminado = 0
 
 
-            If rd.Read Then
+            If rd.Read AndAlso IsDBNull(rd("tr_fichas_entrada")) = False Then
                 tr_fichas_entrada = rd("tr_fichas_entrada")
                 tr_fichas_rebuy = rd("tr_fichas_rebuy")
                 tr_fichas_addon = rd("tr_fichas_addon")

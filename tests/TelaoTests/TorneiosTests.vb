@@ -16,6 +16,17 @@ Public Class TorneiosTests
         Assert.Equal("320,00", tela.lbl_Premio.Text)
     End Sub
 
+    ''' <summary>A tournament of the open register with no entries yet shows zeros.</summary>
+    <Fact>
+    Sub TorneioSemMovimentoMostraZeros()
+        TorneioSistema("DELETE FROM movimento")
+        Dim tela = Abrir()
+        SelecionarSistema()
+        Assert.Equal("0-0-0", tela.Lbl_Entradas.Text)
+        Assert.Equal("0", tela.Lbl_tot_fichas.Text)
+        Assert.Equal("0", tela.lbl_jog_activo.Text)
+    End Sub
+
     ''' <summary>A manual tournament's totals are the ones typed for it in telao_tr_manual.</summary>
     <Fact>
     Sub TorneioManualMostraTotaisDigitados()
