@@ -392,8 +392,10 @@ Partial Public Class FrmRanking
 
         Dim colum As Integer = 0
         Dim rk_id As Integer = 0
-        linha = Dgv_torneio_ranking.CurrentCell.RowIndex
-        colum = Dgv_torneio_ranking.CurrentCell.ColumnIndex
+        linha = e.RowIndex
+        colum = e.ColumnIndex
+        ' Mono raises this before the grid's new row holds the picked tournament: run it again once it does.
+        If Dgv_torneio_ranking.Rows(linha).IsNewRow Then BeginInvoke(New Action(Sub() Dgv_torneio_ranking_CellEndEdit(sender, e))) : Exit Sub
 
 
         Try

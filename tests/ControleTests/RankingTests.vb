@@ -24,6 +24,16 @@ Public Class RankingTests
         NaGrade(f.dgv_ranking, "CellClick", 1, f.dgv_ranking.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = nome).Index)
     End Sub
 
+    ''' <summary>Picks <paramref name="item"/> in the combo of the grid's empty last row and clicks on to another cell, as the user does.</summary>
+    Private Shared Sub EscolherNaLinhaNova(g As DataGridView, item As String)
+        g.CurrentCell = g(0, g.NewRowIndex)
+        g.BeginEdit(True)
+        Dim combo = CType(g.EditingControl, ComboBox)
+        combo.SelectedIndex = combo.Items.IndexOf(item)
+        g.CurrentCell = g(0, 0)
+        Application.DoEvents()
+    End Sub
+
     Private Shared Function Linhas(sql As String) As String
         Return String.Join(" ; ", Ambiente.Sql(Banco, sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
     End Function
@@ -83,8 +93,8 @@ Public Class RankingTests
     End Sub
 
     ''' <summary>
-    ''' A tournament picked in the ranking's tournament grid is linked; its unlink button removes the link and the
-    ''' points the ranking gave in that tournament, leaving the others'.
+    ''' A tournament picked in the ranking's tournament grid is linked; one picked again is told and kept once; its unlink
+    ''' button removes the link and the points the ranking gave in that tournament, leaving the others'.
     ''' </summary>
     <Fact>
     Sub TorneioVinculaEDesvincula()
@@ -94,9 +104,10 @@ Public Class RankingTests
                 "INSERT INTO torneio_ranking VALUES (5, 4); INSERT INTO jogadores_ranking VALUES ('111', 50, 5, 3), ('111', 40, 5, 4), ('111', 30, 6, 3)")
         NoRanking(Sub(f)
                       Escolher(f, "Liga")
-                      f.Dgv_torneio_ranking.Rows.Add("Abril   10/04/2024  -  3")
-                      NaGrade(f.Dgv_torneio_ranking, "CellEndEdit", 0, 1)
+                      EscolherNaLinhaNova(f.Dgv_torneio_ranking, "Abril   10/04/2024  -  3")
                       Assert.Equal("5,3 ; 5,4", Linhas("SELECT * FROM torneio_ranking ORDER BY trk_tr_id"))
+                      Dim vistos = Dialogos(Sub() EscolherNaLinhaNova(f.Dgv_torneio_ranking, "Maio   10/05/2024  -  4"))
+                      Assert.Equal({"O torneio      4   já está vínculado con o ranking   5"}, vistos)
                       Escolher(f, "Liga")
                       Assert.Equal({"Maio   10/05/2024  -  4", "Abril   10/04/2024  -  3"}, f.Dgv_torneio_ranking.Rows.Cast(Of DataGridViewRow).Take(2).Select(Function(r) CStr(r.Cells(0).Value)))
                       NaGrade(f.Dgv_torneio_ranking, "CellContentClick", 1, 1)
