@@ -990,6 +990,9 @@ Public Class Frm_Controle_Estoque
         Dim somar_qtd As Integer = 0
         Dim somar_valor_item As Integer = 0
 
+        ' Under Mono the edit's end sends the focus to CBO_ce_documento and back to the grid; that Leave would read
+        ' the document again and rebuild this grid while the edit is still ending. load_ holds it off until then.
+        load_ = 1 : BeginInvoke(New Action(Sub() load_ = 0))
         DGV_row = Me.DGV_items.CurrentCell.RowIndex
         DGV_item_data = Me.DGV_items.CurrentCell.ColumnIndex
         Try

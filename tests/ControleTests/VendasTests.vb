@@ -246,10 +246,31 @@ Partial Public Class VendasTests
         NaTela(Sub() Forms.FrmMenuPrincipal.ControleEstoqueToolStripMenuItem.PerformClick(), acao)
     End Sub
 
-    ''' <summary>Types a document number and leaves the box, as the user starts or opens a document.</summary>
+    ''' <summary>Types a document number and leaves the box for the items grid, as the user starts or opens a document.</summary>
     Private Shared Sub Documento(f As Controle.Frm_Controle_Estoque, numero As String)
+        f.CBO_ce_documento.Focus()
         f.CBO_ce_documento.Text = numero
-        Evento(f.CBO_ce_documento, "OnLeave", EventArgs.Empty)
+        f.DGV_items.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Types a line into the items grid as the user does: the product picked in the empty last row's combo, then
+    ''' quantity, unit value and tax each typed into its cell and left.
+    ''' </summary>
+    Private Shared Sub Lancar(g As DataGridView, produto As String, ParamArray valores() As String)
+        g.CurrentCell = g(0, g.NewRowIndex)
+        Dim linha = g.CurrentCell.RowIndex
+        g.BeginEdit(True)
+        Dim combo = CType(g.EditingControl, ComboBox)
+        combo.SelectedIndex = combo.Items.IndexOf(produto)
+        For c = 0 To valores.Length - 1
+            g.CurrentCell = g(c + 2, linha)
+            Application.DoEvents()
+            g.BeginEdit(True)
+            g.EditingControl.Text = valores(c)
+        Next
+        g.EndEdit()
+        Application.DoEvents()
     End Sub
 
     ''' <summary>
@@ -267,14 +288,14 @@ Partial Public Class VendasTests
                 f.RDb_entrada.Checked = True
                 f.DTP_Data.Value = New Date(2032, 3, 1)
                 f.Txt_Valor_total.Text = "31,00"
-                f.DGV_items.Rows.Add("Agua-21", Nothing, 10, 2D, 1D)
-                f.DGV_items.Rows.Add("Suco-22", Nothing, 4, 2.5D, 0D)
+                Lancar(f.DGV_items, "Agua-21", "10", "2,00", "1,00")
+                Lancar(f.DGV_items, "Suco-22", "4", "2,50", "0")
                 f.Btn_Confirmar.PerformClick()
                 Assert.Equal("3,00;2,50", Linhas("SELECT ma_compra FROM material WHERE ma_codmat > 20"))
                 Documento(f, "NF11")
                 f.RDB_saida.Checked = True
                 f.DTP_Data.Value = New Date(2032, 4, 1)
-                f.DGV_items.Rows.Add("Agua-21", Nothing, 3, 0D, 0D)
+                Lancar(f.DGV_items, "Agua-21", "3")
                 Dialogos(Sub() f.Btn_Confirmar.PerformClick(), DialogResult.Yes)
                 Assert.Equal("NF10|1|01/03/2032 00:00:00|31,00;NF11|2|01/04/2032 00:00:00|0,00", Linhas("SELECT ce_documento, ce_e_s, ce_data, ce_valor_total FROM controle_estoque ORDER BY 1"))
                 Assert.Equal("NF10|1|21|10|2,00|1,00|1;NF10|2|22|4|2,50|0,00|1;NF11|1|21|3|0,00|0,00|2",
