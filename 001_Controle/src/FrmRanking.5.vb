@@ -394,8 +394,8 @@ Partial Public Class FrmRanking
         Dim rk_id As Integer = 0
         linha = e.RowIndex
         colum = e.ColumnIndex
-        ' Mono raises this before the grid's new row holds the picked tournament: run it again once it does.
-        If Dgv_torneio_ranking.Rows(linha).IsNewRow Then BeginInvoke(New Action(Sub() Dgv_torneio_ranking_CellEndEdit(sender, e))) : Exit Sub
+        ' Mono raises this before the grid's new row holds the picked tournament: run it again, once, when it does.
+        If Dgv_torneio_ranking.Rows(linha).IsNewRow AndAlso sender IsNot Nothing Then BeginInvoke(New Action(Sub() Dgv_torneio_ranking_CellEndEdit(Nothing, e))) : Exit Sub
 
 
         Try
