@@ -93,6 +93,9 @@ Partial Public Class FrmRelatorios
             Frm_espera.Close()
         End If
 
+        ' Maximized needs a window manager; without one the form would keep its design size and the grid no height.
+        Me.WindowState = FormWindowState.Normal
+        Me.Bounds = Screen.PrimaryScreen.WorkingArea
 
     End Sub
 

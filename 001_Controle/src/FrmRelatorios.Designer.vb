@@ -240,7 +240,7 @@ Partial Class FrmRelatorios
         Me.DataGridView12.ContextMenuStrip = Me.ContextMenuStrip1
         Me.DataGridView12.EnableHeadersVisualStyles = False
         Me.DataGridView12.GridColor = System.Drawing.Color.Black
-        Me.DataGridView12.Location = New System.Drawing.Point(7, 96)
+        Me.DataGridView12.Location = New System.Drawing.Point(3, 3)
         Me.DataGridView12.MultiSelect = False
         Me.DataGridView12.Name = "DataGridView12"
         Me.DataGridView12.ReadOnly = True
@@ -258,7 +258,7 @@ Partial Class FrmRelatorios
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.DataGridView12.RowsDefaultCellStyle = DataGridViewCellStyle2
         Me.DataGridView12.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.DataGridView12.Size = New System.Drawing.Size(938, 0)
+        Me.DataGridView12.Size = New System.Drawing.Size(942, 40)
         Me.DataGridView12.TabIndex = 10084
         '
         'ContextMenuStrip1

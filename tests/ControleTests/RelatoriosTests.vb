@@ -162,7 +162,7 @@ Public Class RelatoriosTests
                                    End Sub)
         Assert.Empty(vistos)
     End Sub
-    ''' <summary>Gerar Excel: each report's export writes its workbook (here the stand-in's text, "|" for a cell break) in the working folder.</summary>
+    ''' <summary>Gerar Excel on the right-click menu of the grid showing the rows: each report's export writes its workbook (here the stand-in's text, "|" for a cell break) in the working folder.</summary>
     <Theory>
     <InlineData("fr_bar_9", "relatorio_Bar.xls", "10-Cerveja|03-11-2024|1|10,5|10,5")>
     <InlineData("fr_ficha_9", "relatorio_Fichas.xls", "TOTAL PAGO|R$ 120,00")>
@@ -185,7 +185,10 @@ Public Class RelatoriosTests
         IO.File.Delete(arquivo)
         Dim vistos = NosRelatorios(Sub(f)
                                        Confirmar(f, opcoes)
-                                       NaTela(Of Controle.Frm_Excel)(Sub() f.RelatorioSToolStripMenuItem.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
+                                       Dim g = f.DataGridView12
+                                       Assert.True(g.Visible AndAlso g.DisplayedRowCount(False) > 0 AndAlso g.Parent.ClientRectangle.Contains(g.Bounds), "grade sem linhas à vista: " & g.Bounds.ToString())
+                                       Dim item = g.ContextMenuStrip.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Gerar Excel")
+                                       NaTela(Of Controle.Frm_Excel)(Sub() item.PerformClick(), Sub(x) x.Btn_gerar_excel.PerformClick())
                                    End Sub)
         Assert.Contains(linha.Replace("|", vbTab), IO.File.ReadAllText(arquivo))
         Assert.Empty(vistos)
