@@ -111,10 +111,9 @@ Partial Public Class FrmClientes
 #Disable Warning IDE1006 ' Estilos de Nomenclatura
     Private Sub Btn_vincular_cartaoes_Click(sender As Object, e As EventArgs) Handles Btn_Vincular_cartao.Click
 #Enable Warning IDE1006 ' Estilos de Nomenclatura
-        ' Timers and local connections are stopped before this form is disposed.
+        ' Timers and local connections are stopped before this form is closed.
         Call Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         ' Disposing the default instance makes the next reference create a new one, so the target
         ' screen opens with fresh state.
@@ -138,9 +137,9 @@ Partial Public Class FrmClientes
             FrmVincularCartao.Location = New Point(0, 0)
             Exit Try
         End Try
-        ' The wait form is closed first because ShowDialog blocks until the target screen closes.
+        ' The wait form is closed first; ShowDialog runs from the menu once this screen's modal loop has ended.
         Frm_espera.Close()
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
     End Sub
 
 #Disable Warning IDE1006 ' Estilos de Nomenclatura
@@ -148,12 +147,11 @@ Partial Public Class FrmClientes
 #Enable Warning IDE1006 ' Estilos de Nomenclatura
         Call Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
         Frm_espera.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
     End Sub
 
 #Disable Warning IDE1006 ' Estilos de Nomenclatura
@@ -161,35 +159,32 @@ Partial Public Class FrmClientes
 #Enable Warning IDE1006 ' Estilos de Nomenclatura
         Call Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
         Frm_espera.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
 #Disable Warning IDE1006 ' Estilos de Nomenclatura
     Private Sub Btn_Fichas_Click(sender As Object, e As EventArgs) Handles Btn_Fichas.Click
 #Enable Warning IDE1006 ' Estilos de Nomenclatura
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFicha.Dispose()
         FrmFicha.Close()
         Frm_espera.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
     End Sub
 #Disable Warning IDE1006 ' Estilos de Nomenclatura
     Private Sub Btn_Cartaoes_abertos_Click(sender As Object, e As EventArgs) Handles Btn_Cartaoes_abertos.Click
 #Enable Warning IDE1006 ' Estilos de Nomenclatura
         Call Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFechamento.Dispose()
         FrmFechamento.Close()
         Frm_espera.Close()
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
     ''' <summary>
     ''' Keeps one relatorio_associados row per cpf, date and user: it inserts when none exists and

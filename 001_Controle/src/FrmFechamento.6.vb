@@ -243,38 +243,35 @@ Partial Public Class FrmFechamento
     End Sub
 #Region "menu touch"
     ''' <summary>
-    ''' Each menu button stops timers, closes local connections and disposes this form. It then
-    ''' disposes the target's default instance so ShowDialog builds a fresh one. ShowDialog blocks
-    ''' until that form closes.
+    ''' Each menu button stops timers, closes local connections and closes this form. It then
+    ''' disposes the target's default instance so ShowDialog builds a fresh one. ShowDialog runs
+    ''' from the menu once this form's modal loop has ended.
     ''' </summary>
     Private Sub Btn_torneio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_torneios.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Dispose()
         Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
         Frm_espera.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
 
     End Sub
     Private Sub Btn_incluir_torneio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_incluir_torneio.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Dispose()
         Close()
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
         Frm_espera.Close()
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
 
     End Sub
     Private Sub Btn_Vincular_cartao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Vincular_cartao.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Dispose()
         Close()
         Try
             FrmVincularCartao.Size = SystemInformation.PrimaryMonitorSize
@@ -300,55 +297,51 @@ Partial Public Class FrmFechamento
         FrmVincularCartao.Dispose()
         FrmVincularCartao.Close()
         Frm_espera.Close()
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
 
     End Sub
     Private Sub Btn_Bar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Bar.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Dispose()
         Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
         Frm_espera.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
 
     End Sub
     Private Sub Btn_Cliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Cliente.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Dispose()
         Close()
         FrmClientes.Dispose()
         FrmClientes.Close()
         Frm_espera.Close()
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
 
     End Sub
     Private Sub Btn_ranking_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ranking.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Dispose()
         Close()
         FrmRanking.Dispose()
         FrmRanking.Close()
         Frm_espera.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
 
     End Sub
     Private Sub Btn_Fichas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Fichas.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Dispose()
         Close()
         FrmFicha.Dispose()
         FrmFicha.Close()
         Frm_espera.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
 
     End Sub
 #End Region

@@ -8,38 +8,35 @@ Partial Public Class FrmFicha
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Timers and local connections are stopped before this form is disposed. The target's default
+    ''' Timers and local connections are stopped before this form is closed. The target's default
     ''' instance is disposed first so ShowDialog opens a new instance of it.
     ''' </summary>
     Private Sub Btn_incluir_torneio_Click(sender As Object, e As EventArgs) Handles Btn_incluir_torneio.Click
         Timers_desabilitados()
         Timer3.Enabled = False
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
         Frm_espera.Close()
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_torneios_Click(sender As Object, e As EventArgs) Handles Btn_torneios.Click
         Timers_desabilitados()
         Timer3.Enabled = False
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
         Frm_espera.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_Vincular_cartao_Click(sender As Object, e As EventArgs) Handles Btn_Vincular_cartao.Click
         Timers_desabilitados()
         Timer3.Enabled = False
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         Try
             FrmVincularCartao.Size = SystemInformation.PrimaryMonitorSize
@@ -61,31 +58,29 @@ Partial Public Class FrmFicha
         FrmVincularCartao.Dispose()
         FrmVincularCartao.Close()
         Frm_espera.Close()
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
     End Sub
 
     Private Sub Btn_Cartaoes_abertos_Click(sender As Object, e As EventArgs) Handles Btn_Cartaoes_abertos.Click
         Timers_desabilitados()
         Timer3.Enabled = False
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFechamento.Dispose()
         FrmFechamento.Close()
         Frm_espera.Close()
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
 
     Private Sub Btn_ranking_Click(sender As Object, e As EventArgs) Handles Btn_ranking.Click
         Timers_desabilitados()
         FecharLocalConexoes()
         Timer3.Enabled = False
-        Me.Dispose()
         Me.Close()
         FrmRanking.Dispose()
         FrmRanking.Close()
         Frm_espera.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
     End Sub
 
     ''' <summary>

@@ -597,43 +597,40 @@ Partial Public Class FrmFicha
         Timer3.Enabled = True
     End Sub
     ''' <summary>
-    ''' This form is disposed before FrmClientes is shown modally; disposing the default instance
+    ''' This form is closed before FrmClientes is shown modally; disposing the default instance
     ''' first makes ShowDialog open a fresh one.
     ''' </summary>
     Private Sub Btn_Cliente_Click(sender As Object, e As EventArgs) Handles Btn_Cliente.Click
         Timers_desabilitados()
         Timer3.Enabled = False
         FecharLocalConexoes()
-        Dispose()
         Me.Close()
         FrmClientes.Dispose()
         FrmClientes.Close()
         Frm_espera.Close()
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
     End Sub
 
     Private Sub Btn_Produtos_Click(sender As Object, e As EventArgs) Handles Btn_Produtos.Click
         Timers_desabilitados()
         Timer3.Enabled = False
         FecharLocalConexoes()
-        Dispose()
         Me.Close()
         FrmProdutos.Dispose()
         FrmProdutos.Close()
         Frm_espera.Close()
-        FrmProdutos.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmProdutos.ShowDialog()))
     End Sub
 
     Private Sub Btn_Bar_Click(sender As Object, e As EventArgs) Handles Btn_Bar.Click
         Timers_desabilitados()
         Timer3.Enabled = False
         FecharLocalConexoes()
-        Dispose()
         Me.Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
         Frm_espera.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
 
     End Sub
 

@@ -5,32 +5,30 @@ Partial Public Class FrmIncluirTorneio
 #Region "Menu superior"
     ''' <summary>
     ''' Every shortcut button follows the same steps: stop this form's timers, close its
-    ''' connections, dispose this form, then dispose the target's default instance. Because that
+    ''' connections, close this form, then dispose the target's default instance. Because that
     ''' instance was disposed, ShowDialog opens a fresh copy of the target form.
     ''' </summary>
     Private Sub Btn_Cliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Cliente.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmClientes.Dispose()
         FrmClientes.Close()
         Frm_espera.Close()
         'inicia uma nova janela 
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
 
     End Sub
     Private Sub Btn_Produtos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Produtos.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmProdutos.Dispose()
         FrmProdutos.Close()
         Frm_espera.Close()
-        FrmProdutos.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmProdutos.ShowDialog()))
 
     End Sub
 
@@ -38,7 +36,6 @@ Partial Public Class FrmIncluirTorneio
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVincularCartao.Dispose()
         FrmVincularCartao.Close()
@@ -73,19 +70,18 @@ Partial Public Class FrmIncluirTorneio
 
         End Try
         Frm_espera.Close()
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
 
     End Sub
     Private Sub Btn_Bar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Bar.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
         Frm_espera.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
 
     End Sub
 
@@ -93,36 +89,33 @@ Partial Public Class FrmIncluirTorneio
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
         Frm_espera.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
 
     End Sub
     Private Sub Btn_Cartaoes_abertos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Cartaoes_abertos.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFechamento.Dispose()
         FrmFechamento.Close()
         Frm_espera.Close()
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
 
     End Sub
     Private Sub Btn_ranking_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_ranking.Click
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmRanking.Dispose()
         FrmRanking.Close()
         Frm_espera.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
 
 
     End Sub
@@ -130,12 +123,11 @@ Partial Public Class FrmIncluirTorneio
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFicha.Dispose()
         FrmFicha.Close()
         Frm_espera.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
 
 
     End Sub
@@ -143,12 +135,11 @@ Partial Public Class FrmIncluirTorneio
 
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmRelatorios.Dispose()
         FrmRelatorios.Close()
         Frm_espera.Close()
-        FrmRelatorios.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRelatorios.ShowDialog()))
 
     End Sub
 

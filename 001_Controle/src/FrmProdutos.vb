@@ -1138,32 +1138,31 @@ Public Class FrmProdutos
         connection3.Close()
     End Sub
     ''' <summary>
-    ''' Closes this screen's connections and disposes it before opening the target. Disposing the
-    ''' target's default instance first makes ShowDialog create a fresh instance. The other
-    ''' navigation buttons follow the same steps.
+    ''' Closes this screen's connections and the screen itself; the menu opens the target once this
+    ''' screen's modal loop has ended, since under Mono a modal loop whose form is disposed while it
+    ''' runs (this screen, or one a later jump comes back to) never ends. Disposing the target's
+    ''' default instance first makes ShowDialog create a fresh instance. The other navigation
+    ''' buttons follow the same steps.
     ''' </summary>
     Private Sub Btn_Cliente_Click(sender As Object, e As EventArgs) Handles Btn_Cliente.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmClientes.Dispose()
         FrmClientes.Close()
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
     End Sub
     Private Sub Btn_Bar_Click(sender As Object, e As EventArgs) Handles Btn_Bar.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
     End Sub
     Private Sub Btn_Vincular_cartao_Click(sender As Object, e As EventArgs) Handles Btn_Vincular_cartao.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVincularCartao.Dispose()
         FrmVincularCartao.Close()
@@ -1183,45 +1182,41 @@ Public Class FrmProdutos
             FrmVincularCartao.WindowState = FormWindowState.Maximized
             FrmVincularCartao.Location = New Point(0, 0)
         End Try
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
     End Sub
     Private Sub Btn_incluir_torneio_Click(sender As Object, e As EventArgs) Handles Btn_incluir_torneio.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_controle_estoque_Click(sender As Object, e As EventArgs) Handles Btn_controle_estoque.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         Frm_Controle_Estoque.Dispose()
         Frm_Controle_Estoque.Close()
-        Frm_Controle_Estoque.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() Frm_Controle_Estoque.ShowDialog()))
     End Sub
 
     Private Sub Btn_Grupos_Click(sender As Object, e As EventArgs) Handles Btn_Grupos.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         Frm_Grupo.Dispose()
         Frm_Grupo.Close()
-        Frm_Grupo.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() Frm_Grupo.ShowDialog()))
     End Sub
     Private Sub Btn_torneios_Click(sender As Object, e As EventArgs) Handles Btn_torneios.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
     Private Sub Btn_Tutorial_Click(sender As Object, e As EventArgs) Handles Btn_Tutorial.Click
         MODULO = "BAR"
@@ -1230,30 +1225,27 @@ Public Class FrmProdutos
     Private Sub Btn_Fichas_Click(sender As Object, e As EventArgs) Handles Btn_Fichas.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFicha.Dispose()
         FrmFicha.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
     End Sub
     Private Sub Btn_Cartaoes_abertos_Click(sender As Object, e As EventArgs) Handles Btn_Cartaoes_abertos.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFechamento.Dispose()
         FrmFechamento.Close()
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
 
     Private Sub Btn_ranking_Click(sender As Object, e As EventArgs) Handles Btn_ranking.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmRanking.Dispose()
         FrmRanking.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
     End Sub
 
 End Class

@@ -58,34 +58,31 @@ Partial Public Class FrmRanking
     End Sub
 
     ''' <summary>
-    ''' The current form is disposed, then the target form's default instance; using a disposed
+    ''' The current form is closed, then the target form's default instance disposed; using a disposed
     ''' default instance creates a new one, so ShowDialog opens a freshly initialised form. The
     ''' other navigation buttons follow the same order.
     ''' </summary>
     Private Sub Btn_Cliente_Click(sender As Object, e As EventArgs) Handles Btn_Cliente.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmClientes.Dispose()
         FrmClientes.Close()
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
     End Sub
 
     Private Sub Btn_Bar_Click(sender As Object, e As EventArgs) Handles Btn_Bar.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
     End Sub
 
     Private Sub Btn_Vincular_cartao_Click(sender As Object, e As EventArgs) Handles Btn_Vincular_cartao.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVincularCartao.Dispose()
         FrmVincularCartao.Close()
@@ -119,7 +116,7 @@ Partial Public Class FrmRanking
             FrmVincularCartao.Location = New Point(0, 0)
         End Try
 
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
 
 
     End Sub
@@ -127,21 +124,19 @@ Partial Public Class FrmRanking
     Private Sub Btn_incluir_torneio_Click(sender As Object, e As EventArgs) Handles Btn_incluir_torneio.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_Fichas_Click(sender As Object, e As EventArgs) Handles Btn_Fichas.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFicha.Dispose()
         FrmFicha.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
     End Sub
 
     ''' <summary>
@@ -155,21 +150,19 @@ Partial Public Class FrmRanking
     Private Sub Btn_torneios_Click(sender As Object, e As EventArgs) Handles Btn_torneios.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_Cartaoes_abertos_Click(sender As Object, e As EventArgs) Handles Btn_Cartaoes_abertos.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFechamento.Dispose()
         FrmFechamento.Close()
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
 
 
@@ -402,11 +395,10 @@ Partial Public Class FrmRanking
     Private Sub Btn_Relatorios_Click(sender As Object, e As EventArgs) Handles Btn_Relatorios.Click
         Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmRelatorios.Dispose()
         FrmRelatorios.Close()
-        FrmRelatorios.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRelatorios.ShowDialog()))
     End Sub
   
     ''' <summary>

@@ -113,33 +113,30 @@ Partial Public Class FrmRelatorios
     Private Sub Btn_incluir_torneio_Click(sender As Object, e As EventArgs) Handles Btn_incluir_torneio.Click
         Call Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         ' Disposing the default form instance makes the next ShowDialog create a fresh form rather
         ' than reuse the old one.
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_torneios_Click(sender As Object, e As EventArgs) Handles Btn_torneios.Click
         Call Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_ranking_Click(sender As Object, e As EventArgs) Handles Btn_ranking.Click
         Call Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmRanking.Dispose()
         FrmRanking.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
     End Sub
 
     Private Sub Relatorio_torneios()

@@ -733,9 +733,9 @@ Partial Public Class FrmTorneio
 
 
     ''' <summary>
-    ''' Each navigation button stops timers, closes connections and disposes this form. It then
+    ''' Each navigation button stops timers, closes connections and closes this form. It then
     ''' disposes the target form's default instance, so ShowDialog opens a new one. ShowDialog
-    ''' blocks until that screen closes.
+    ''' runs from the menu once this screen's modal loop has ended.
     ''' </summary>
     Private Sub Btn_Bar_Click(sender As Object, e As EventArgs) Handles Btn_Bar.Click
 
@@ -743,7 +743,6 @@ Partial Public Class FrmTorneio
         Timers_desabilitados()
         FecharLocalConexoes()
 
-        Dispose()
         Me.Close()
 
         FrmVendasBar.Dispose()
@@ -751,7 +750,7 @@ Partial Public Class FrmTorneio
 
 
         Frm_espera.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
 
     End Sub
 
@@ -760,7 +759,6 @@ Partial Public Class FrmTorneio
         Timers_desabilitados()
         FecharLocalConexoes()
 
-        Dispose()
         Me.Close()
 
         FrmClientes.Dispose()
@@ -768,7 +766,7 @@ Partial Public Class FrmTorneio
 
 
         Frm_espera.Close()
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
 
     End Sub
 
@@ -777,7 +775,6 @@ Partial Public Class FrmTorneio
         Timers_desabilitados()
         FecharLocalConexoes()
 
-        Dispose()
         Me.Close()
 
         FrmFicha.Dispose()
@@ -785,7 +782,7 @@ Partial Public Class FrmTorneio
 
 
         Frm_espera.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
 
     End Sub
 
@@ -794,7 +791,6 @@ Partial Public Class FrmTorneio
         Timers_desabilitados()
         FecharLocalConexoes()
 
-        Dispose()
         Me.Close()
 
         Frm_espera.Close()
@@ -802,7 +798,7 @@ Partial Public Class FrmTorneio
         FrmFechamento.Dispose()
         FrmFechamento.Close()
 
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
 
     End Sub
 
@@ -811,7 +807,6 @@ Partial Public Class FrmTorneio
         Timers_desabilitados()
         FecharLocalConexoes()
 
-        Dispose()
         Me.Close()
 
 
@@ -851,7 +846,7 @@ Partial Public Class FrmTorneio
 
         Frm_espera.Close()
 
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
 
     End Sub
 
@@ -861,7 +856,6 @@ Partial Public Class FrmTorneio
         Timers_desabilitados()
         FecharLocalConexoes()
 
-        Dispose()
         Me.Close()
 
         Frm_espera.Close()
@@ -869,7 +863,7 @@ Partial Public Class FrmTorneio
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
 
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
 
     End Sub
 
@@ -879,7 +873,6 @@ Partial Public Class FrmTorneio
         Timers_desabilitados()
         FecharLocalConexoes()
 
-        Dispose()
         Me.Close()
 
 
@@ -887,7 +880,7 @@ Partial Public Class FrmTorneio
         FrmRanking.Close()
 
         Frm_espera.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
 
     End Sub
 

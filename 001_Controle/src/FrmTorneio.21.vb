@@ -7,11 +7,10 @@ Partial Public Class FrmTorneio
 
     Private Sub Btn_Relatorios_Click(sender As Object, e As EventArgs) Handles Btn_Relatorios.Click
 
-        ' Timers and local connections are shut down before this form is disposed and the reports
+        ' Timers and local connections are shut down before this form is closed and the reports
         ' screen takes over.
         ModuloDesabilitar_timers.Timers_desabilitados()
         MetodoConexao.FecharLocalConexoes()
-        Dispose()
         Close()
         ' FrmRelatorios is the default form instance, so disposing it makes the next access below
         ' build a new instance, and the reports screen always opens fresh.
@@ -19,9 +18,9 @@ Partial Public Class FrmTorneio
         FrmRelatorios.Close()
         Frm_espera.Close()
 
-        ' Any exception from the reports dialog is swallowed, so nothing is shown if it fails.
+        ' Any exception while the reports dialog is handed to the menu is swallowed.
         Try
-            FrmRelatorios.ShowDialog()
+            FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRelatorios.ShowDialog()))
 
         Catch ex As Exception
 

@@ -428,31 +428,28 @@ Partial Public Class FrmUsuarios
 
 #Region "NAVEGAÇÃO"
     ''' <summary>
-    ''' Closes this screen's connections and disposes it before opening the target, as the other
+    ''' Closes this screen's connections and closes it before opening the target, as the other
     ''' module screens do.
     ''' </summary>
     Private Sub Btn_Cliente_Click(sender As Object, e As EventArgs) Handles Btn_Cliente.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmClientes.Dispose()
         FrmClientes.Close()
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
     End Sub
     Private Sub Btn_Bar_Click(sender As Object, e As EventArgs) Handles Btn_Bar.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
     End Sub
     Private Sub Btn_Vincular_cartao_Click(sender As Object, e As EventArgs) Handles Btn_Vincular_cartao.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVincularCartao.Dispose()
         FrmVincularCartao.Close()
@@ -472,52 +469,47 @@ Partial Public Class FrmUsuarios
             FrmVincularCartao.WindowState = FormWindowState.Maximized
             FrmVincularCartao.Location = New Point(0, 0)
         End Try
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
     End Sub
     Private Sub Btn_incluir_torneio_Click(sender As Object, e As EventArgs) Handles Btn_incluir_torneio.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
     Private Sub Btn_Fichas_Click(sender As Object, e As EventArgs) Handles Btn_Fichas.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFicha.Dispose()
         FrmFicha.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
     End Sub
     Private Sub Btn_Cartaoes_abertos_Click(sender As Object, e As EventArgs) Handles Btn_Cartaoes_abertos.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFechamento.Dispose()
         FrmFechamento.Close()
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
     Private Sub Btn_torneios_Click(sender As Object, e As EventArgs) Handles Btn_torneios.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
     Private Sub Btn_ranking_Click(sender As Object, e As EventArgs) Handles Btn_ranking.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmRanking.Dispose()
         FrmRanking.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
     End Sub
 #End Region
 End Class

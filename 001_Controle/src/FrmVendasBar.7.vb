@@ -556,20 +556,19 @@ termina_select:
 
 
     ''' <summary>
-    ''' Timers are stopped and local connections closed before this form is disposed. ShowDialog
-    ''' then blocks until the groups screen closes.
+    ''' Timers are stopped and local connections closed before this form is closed. ShowDialog
+    ''' then runs from the menu once this form's modal loop has ended.
     ''' </summary>
     Private Sub Btn_Grupos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Grupos.Click
 
         Timers_desabilitados() 'para os timers
         FecharLocalConexoes()
 
-        Dispose()
         Close()
         Frm_Grupo.Dispose()
         Frm_Grupo.Close()
         Frm_espera.Close()
-        Frm_Grupo.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() Frm_Grupo.ShowDialog()))
     End Sub
 
     ''' <summary>

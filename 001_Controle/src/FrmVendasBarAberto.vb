@@ -526,35 +526,32 @@ Partial Public Class FrmVendasBar
     End Sub
 
     ''' <summary>
-    ''' This form is disposed and the target default instance is disposed too, so ShowDialog opens a
-    ''' freshly created instance. The call blocks until that screen closes.
+    ''' This form is closed and the target default instance is disposed, so ShowDialog opens a
+    ''' freshly created instance, from the menu once this form's modal loop has ended.
     ''' </summary>
     Private Sub Btn_Cliente_Click(sender As Object, e As EventArgs) Handles Btn_Cliente.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmClientes.Dispose()
         FrmClientes.Close()
         Frm_espera.Close()
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
     End Sub
 
     Private Sub Btn_Produtos_Click(sender As Object, e As EventArgs) Handles Btn_Produtos.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmProdutos.Dispose()
         FrmProdutos.Close()
         Frm_espera.Close()
-        FrmProdutos.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmProdutos.ShowDialog()))
     End Sub
 
     Private Sub Btn_Vincular_cartao_Click(sender As Object, e As EventArgs) Handles Btn_Vincular_cartao.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVincularCartao.Dispose()
         FrmVincularCartao.Close()
@@ -582,7 +579,7 @@ Partial Public Class FrmVendasBar
         Frm_espera.Close()
         Try
             ' Any exception from the dialog is discarded.
-            FrmVincularCartao.ShowDialog()
+            FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
         Catch ex As Exception
 
         End Try
@@ -592,67 +589,61 @@ Partial Public Class FrmVendasBar
     Private Sub Btn_incluir_torneio_Click(sender As Object, e As EventArgs) Handles Btn_incluir_torneio.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
         Frm_espera.Close()
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_torneios_Click(sender As Object, e As EventArgs) Handles Btn_torneios.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmTorneio.Dispose()
         FrmTorneio.Close()
         Frm_espera.Close()
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_Fichas_Click(sender As Object, e As EventArgs) Handles Btn_Fichas.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFicha.Dispose()
         FrmFicha.Close()
         Frm_espera.Close()
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
     End Sub
 
     Private Sub Btn_Cartaoes_abertos_Click(sender As Object, e As EventArgs) Handles Btn_Cartaoes_abertos.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmFechamento.Dispose()
         FrmFechamento.Close()
         Frm_espera.Close()
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
 
     Private Sub Btn_ranking_Click(sender As Object, e As EventArgs) Handles Btn_ranking.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmRanking.Dispose()
         FrmRanking.Close()
         Frm_espera.Close()
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
     End Sub
 
     Private Sub Btn_controle_estoque_Click(sender As Object, e As EventArgs) Handles Btn_controle_estoque.Click
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         Frm_Controle_Estoque.Dispose()
         Frm_Controle_Estoque.Close()
         Frm_espera.Close()
-        Frm_Controle_Estoque.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() Frm_Controle_Estoque.ShowDialog()))
     End Sub
     Private Sub Buscar_cliente()
 

@@ -1406,7 +1406,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmClientes.Dispose()
@@ -1415,7 +1414,7 @@ Public Class Frm_Controle_Estoque
 
         ' Disposing the default instance first makes ShowDialog open a fresh form, with none of
         ' its earlier state.
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
     End Sub
 
     Private Sub Btn_Produtos_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Produtos.Click
@@ -1423,14 +1422,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmProdutos.Dispose()
         FrmProdutos.Close()
         Frm_espera.Close()
 
-        FrmProdutos.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmProdutos.ShowDialog()))
     End Sub
 
     Private Sub Btn_ranking_Click(sender As System.Object, e As System.EventArgs) Handles Btn_ranking.Click
@@ -1438,14 +1436,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmRanking.Dispose()
         FrmRanking.Close()
         Frm_espera.Close()
 
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
     End Sub
 
     Private Sub Btn_Vincular_cartao_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Vincular_cartao.Click
@@ -1454,7 +1451,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         Try
@@ -1478,7 +1474,7 @@ Public Class Frm_Controle_Estoque
 
         Frm_espera.Close()
 
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
     End Sub
 
     Private Sub Btn_Bar_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Bar.Click
@@ -1486,14 +1482,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
         Frm_espera.Close()
 
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
     End Sub
 
     Private Sub Btn_incluir_torneio_Click(sender As System.Object, e As System.EventArgs) Handles Btn_incluir_torneio.Click
@@ -1501,14 +1496,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
         Frm_espera.Close()
 
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_torneios_Click(sender As System.Object, e As System.EventArgs) Handles Btn_torneios.Click
@@ -1516,7 +1510,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmTorneio.Dispose()
@@ -1524,7 +1517,7 @@ Public Class Frm_Controle_Estoque
 
         Frm_espera.Close()
 
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_Fichas_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Fichas.Click
@@ -1532,7 +1525,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmFicha.Dispose()
@@ -1540,7 +1532,7 @@ Public Class Frm_Controle_Estoque
 
         Frm_espera.Close()
 
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
     End Sub
 
     Private Sub Btn_Cartaoes_abertos_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Cartaoes_abertos.Click
@@ -1548,14 +1540,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmFechamento.Dispose()
         FrmFechamento.Close()
         Frm_espera.Close()
 
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
 
     Private Sub Txt_Valor_total_Click(sender As Object, e As EventArgs) Handles Txt_Valor_total.Click

@@ -690,37 +690,34 @@ Public Class Frm_Grupo
     Private Sub Btn_Bar_Click(sender As Object, e As EventArgs) Handles Btn_Bar.Click
         Call Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
         Frm_espera.Close()
         ' Disposing the default instance before ShowDialog makes the next reference create a new
-        ' one, so the target screen opens fresh; this screen is disposed first and its local
-        ' connections closed.
-        FrmVendasBar.ShowDialog()
+        ' one, so the target screen opens fresh; this screen and its local connections are closed
+        ' first.
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
     End Sub
 
     Private Sub Btn_Produtos_Click(sender As Object, e As EventArgs) Handles Btn_Produtos.Click
         Call Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         FrmProdutos.Dispose()
         FrmProdutos.Close()
         Frm_espera.Close()
-        FrmProdutos.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmProdutos.ShowDialog()))
     End Sub
 
     Private Sub Btn_controle_estoque_Click(sender As Object, e As EventArgs) Handles Btn_controle_estoque.Click
         Call Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         Frm_Controle_Estoque.Dispose()
         Frm_Controle_Estoque.Close()
         Frm_espera.Close()
-        Frm_Controle_Estoque.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() Frm_Controle_Estoque.ShowDialog()))
     End Sub
 
     Private Sub Txt_Codigo_TextChanged(sender As Object, e As EventArgs) Handles Txt_Codigo.TextChanged
@@ -750,12 +747,11 @@ Public Class Frm_Grupo
     Private Sub BtnImprimir_Click(sender As Object, e As EventArgs) Handles BtnImprimir.Click
         Call Timers_desabilitados()
         Call FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         Frm_impressoras.Dispose()
         Frm_impressoras.Close()
         Frm_espera.Close()
-        Frm_impressoras.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() Frm_impressoras.ShowDialog()))
     End Sub
 
     Private Sub Cbo_gr_imp_codigo_Leave(sender As Object, e As EventArgs) Handles Cbo_gr_imp_codigo.Leave

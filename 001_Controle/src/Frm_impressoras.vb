@@ -332,16 +332,15 @@ Public Class Frm_impressoras
         Frm_Bloqueo.ShowDialog()
     End Sub
     Private Sub Btn_Grupos_Click(sender As Object, e As EventArgs) Handles Btn_Grupos.Click
-        ' Timers and local connections are stopped, and this form is released, before the group
+        ' Timers and local connections are stopped, and this form is closed, before the group
         ' screen opens modally.
         Timers_desabilitados()
         FecharLocalConexoes()
-        Me.Dispose()
         Me.Close()
         Frm_Grupo.Dispose()
         Frm_Grupo.Close()
         Frm_espera.Close()
-        Frm_Grupo.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() Frm_Grupo.ShowDialog()))
     End Sub
     Private Sub ListaDeImpressoraInstalada()
         Try

@@ -281,4 +281,54 @@ Public Class LoginMenuTests
         login.LerLogUsuario()
         Assert.Equal("Teal", login.name_cor)
     End Sub
+
+    ''' <summary>
+    ''' The side-bar jumps (issue 20): Grup. on PRODUTOS, opened by the menu, closes PRODUTOS and shows GRUPOS, whose
+    ''' Produtos jumps back to a fresh PRODUTOS; once that is closed every modal loop has ended and the menu answers.
+    ''' </summary>
+    <Fact>
+    Sub SaltosDaBarraLateralAbremODestinoEFecham()
+        Conectar()
+        Entrar("bia", "34")
+        Dim menu = Forms.FrmMenuPrincipal
+        Dim vistas As New List(Of String)
+        Dim erros As New List(Of String)
+        Dim erro As Threading.ThreadExceptionEventHandler = Sub(o, e) erros.Add(e.Exception.Message)
+        AddHandler System.Windows.Forms.Application.ThreadException, erro
+        Using relogio As New Timer With {.Interval = 150}, guarda As New Timer With {.Interval = 20000}
+            ' Each new set of open screens is noted; the jump of the first two is pressed, the last is closed. A jump is
+            ' pressed while the screen's own loop dispatches a message (a paint), as a user's click is.
+            AddHandler relogio.Tick,
+                Sub()
+                    Dim telas = System.Windows.Forms.Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                    Dim nomes = String.Join("+", telas.Select(Function(f) f.Name))
+                    If nomes = "" OrElse nomes = vistas.LastOrDefault() Then Exit Sub
+                    vistas.Add(nomes)
+                    Dim tela = telas.Last()
+                    Dim salto = If(vistas.Count = 1, TryCast(tela, Controle.FrmProdutos)?.Btn_Grupos, TryCast(tela, Controle.Frm_Grupo)?.Btn_Produtos)
+                    If salto Is Nothing Then tela.Close() : Exit Sub
+                    Dim clique As PaintEventHandler = Nothing
+                    clique = Sub()
+                                 RemoveHandler tela.Paint, clique
+                                 salto.PerformClick()
+                             End Sub
+                    AddHandler tela.Paint, clique
+                    tela.Invalidate()
+                End Sub
+            ' A modal loop that never ends would hang the run: it is broken off as this test's failure.
+            AddHandler guarda.Tick, Sub() Throw New TimeoutException("a modal loop never ended: " & String.Join(" / ", erros))
+            relogio.Start()
+            guarda.Start()
+            Try
+                menu.ProdutosToolStripMenuItem.PerformClick()
+                Esperar()
+            Finally
+                RemoveHandler System.Windows.Forms.Application.ThreadException, erro
+            End Try
+        End Using
+
+        Assert.Empty(erros)
+        Assert.Equal("FrmProdutos / Frm_Grupo / FrmProdutos", String.Join(" / ", vistas))
+        Assert.True(menu.Enabled)
+    End Sub
 End Class
