@@ -1409,7 +1409,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmClientes.Dispose()
@@ -1418,7 +1417,7 @@ Public Class Frm_Controle_Estoque
 
         ' Disposing the default instance first makes ShowDialog open a fresh form, with none of
         ' its earlier state.
-        FrmClientes.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmClientes.ShowDialog()))
     End Sub
 
     Private Sub Btn_Produtos_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Produtos.Click
@@ -1426,14 +1425,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmProdutos.Dispose()
         FrmProdutos.Close()
         Frm_espera.Close()
 
-        FrmProdutos.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmProdutos.ShowDialog()))
     End Sub
 
     Private Sub Btn_ranking_Click(sender As System.Object, e As System.EventArgs) Handles Btn_ranking.Click
@@ -1441,14 +1439,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmRanking.Dispose()
         FrmRanking.Close()
         Frm_espera.Close()
 
-        FrmRanking.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmRanking.ShowDialog()))
     End Sub
 
     Private Sub Btn_Vincular_cartao_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Vincular_cartao.Click
@@ -1457,7 +1454,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         Try
@@ -1481,7 +1477,7 @@ Public Class Frm_Controle_Estoque
 
         Frm_espera.Close()
 
-        FrmVincularCartao.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
     End Sub
 
     Private Sub Btn_Bar_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Bar.Click
@@ -1489,14 +1485,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmVendasBar.Dispose()
         FrmVendasBar.Close()
         Frm_espera.Close()
 
-        FrmVendasBar.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVendasBar.ShowDialog()))
     End Sub
 
     Private Sub Btn_incluir_torneio_Click(sender As System.Object, e As System.EventArgs) Handles Btn_incluir_torneio.Click
@@ -1504,14 +1499,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmIncluirTorneio.Dispose()
         FrmIncluirTorneio.Close()
         Frm_espera.Close()
 
-        FrmIncluirTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmIncluirTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_torneios_Click(sender As System.Object, e As System.EventArgs) Handles Btn_torneios.Click
@@ -1519,7 +1513,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmTorneio.Dispose()
@@ -1527,7 +1520,7 @@ Public Class Frm_Controle_Estoque
 
         Frm_espera.Close()
 
-        FrmTorneio.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmTorneio.ShowDialog()))
     End Sub
 
     Private Sub Btn_Fichas_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Fichas.Click
@@ -1535,7 +1528,6 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmFicha.Dispose()
@@ -1543,7 +1535,7 @@ Public Class Frm_Controle_Estoque
 
         Frm_espera.Close()
 
-        FrmFicha.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFicha.ShowDialog()))
     End Sub
 
     Private Sub Btn_Cartaoes_abertos_Click(sender As System.Object, e As System.EventArgs) Handles Btn_Cartaoes_abertos.Click
@@ -1551,14 +1543,13 @@ Public Class Frm_Controle_Estoque
 
         Call FecharLocalConexoes()
 
-        Me.Dispose()
         Me.Close()
 
         FrmFechamento.Dispose()
         FrmFechamento.Close()
         Frm_espera.Close()
 
-        FrmFechamento.ShowDialog()
+        FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmFechamento.ShowDialog()))
     End Sub
 
     Private Sub Txt_Valor_total_Click(sender As Object, e As EventArgs) Handles Txt_Valor_total.Click
