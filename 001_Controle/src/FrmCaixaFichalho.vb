@@ -90,6 +90,9 @@ Public Class FrmCaixaFichalho
 
     Private Sub FrmCaixaFichalho_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         MetodoConexao.USUARIO = usuario_caixa
+        ' The next opening makes the dealer grid's window again, and Mono then binds its columns anew
+        ' (after the button columns): it sizes by cells only once CarregarFichasDevol has its columns in.
+        DgvDevolucaoDealer.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
     End Sub
 
     ''' <summary>

@@ -28,6 +28,8 @@ Public Class CaixaTests
     ''' </summary>
     Private Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
         Dim erro As Exception = Nothing
+        Dim falha As Threading.ThreadExceptionEventHandler = Sub(o, e) erro = e.Exception
+        AddHandler System.Windows.Forms.Application.ThreadException, falha
         Using relogio As New Timer With {.Interval = 200}
             AddHandler relogio.Tick,
                 Sub()
@@ -44,6 +46,7 @@ Public Class CaixaTests
             relogio.Start()
             abrir()
         End Using
+        RemoveHandler System.Windows.Forms.Application.ThreadException, falha
         If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
     End Sub
 
@@ -371,27 +374,36 @@ Public Class CaixaTests
     End Sub
 
     ''' <summary>
-    ''' Chip counts (FrmFicha's Fichário): a count is entered and saved for the fichário, a dealer's return
-    ''' is entered and comes back as returned chips, the totals follow; the cashier's name is kept.
+    ''' Chip counts (MOVIMENTOS › FICHAS, Fichário): a count is entered and saved for the fichário, a dealer's return
+    ''' is entered and comes back as returned chips, the totals follow; opened again, the saved counts show; the
+    ''' cashier's name is kept.
     ''' </summary>
     <Fact>
     Sub FichalhoContagemEDevolucaoPorDealer()
         Fichalho()
-        NaTela(Of Controle.FrmCaixaFichalho)(
-            Sub() Forms.FrmCaixaFichalho.ShowDialog(),
-            Sub(f)
-                Dim g = f.DgvListado
-                Editar(g, 1, g.RowCount - 1, "FICHAS")
-                Editar(g, 2, g.RowCount - 2, "100")
-                Editar(g, 3, g.RowCount - 2, "10")
-                Dim d = f.DgvDevolucaoDealer
-                Editar(d, 1, d.RowCount - 1, "Joao")
-                d.CurrentCell = d("BtnAdd", 0)
-                Disparar(d, "OnCellContentClick", New DataGridViewCellEventArgs(4, 0))
-                Editar(d, 4, 0, "8")
-                f.Btn_atualizar.PerformClick()
-                Assert.Equal("25,00|8,00", g(2, 0).Value & "|" & g(6, 0).Value)
-                Assert.Equal("50|2.000|8", f.LBL_QTD.Text & "|" & f.LblValTot.Text & "|" & f.LBL_DEVOLVER.Text)
+        NaTela(Of Controle.FrmFicha)(
+            Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(),
+            Sub(ficha)
+                NaTela(Of Controle.FrmCaixaFichalho)(
+                    Sub() ficha.BTN_FICHALHO.PerformClick(),
+                    Sub(f)
+                        Dim g = f.DgvListado
+                        Editar(g, 1, g.RowCount - 1, "FICHAS")
+                        Editar(g, 2, g.RowCount - 2, "100")
+                        Editar(g, 3, g.RowCount - 2, "10")
+                        Dim d = f.DgvDevolucaoDealer
+                        Editar(d, 1, d.RowCount - 1, "Joao")
+                        d.CurrentCell = d("BtnAdd", 0)
+                        Disparar(d, "OnCellContentClick", New DataGridViewCellEventArgs(4, 0))
+                        Editar(d, 4, 0, "8")
+                        f.Btn_atualizar.PerformClick()
+                        Assert.Equal("25,00|8,00", g(2, 0).Value & "|" & g(6, 0).Value)
+                        Assert.Equal("50|2.000|8", f.LBL_QTD.Text & "|" & f.LblValTot.Text & "|" & f.LBL_DEVOLVER.Text)
+                    End Sub)
+                Dim vistos = Dialogos(Sub() ficha.BTN_FICHALHO.PerformClick())
+                Dim outra = Forms.FrmCaixaFichalho
+                Assert.Equal("Joao|50|8", outra.DgvDevolucaoDealer(1, 0).Value & "|" & outra.LBL_QTD.Text & "|" & outra.LBL_DEVOLVER.Text)
+                Assert.Single(vistos)
             End Sub)
         Assert.Equal("25,00|40|Mesa1;100,00|10|Mesa1", Linhas("SELECT fi_valor, fi_qtd, fi_usuario FROM fichalho ORDER BY fi_valor"))
         Assert.Equal("Joao|Mesa1|25,00|8,00", Linhas("SELECT fd_nome, fd_usuario, ifd_valor, fd_devol FROM fichas_devol_por_dealer JOIN itens_fichas_devol_por_dealer ON ifd_fd_id = fd_id"))
