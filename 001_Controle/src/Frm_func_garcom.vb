@@ -46,6 +46,9 @@ Public Class Frm_func_garcom
         toolTip1.SetToolTip(BtnNovo, "Adicionar Garçom")
         toolTip1.SetToolTip(BtnEditar, "Salvar")
         toolTip1.SetToolTip(BtnDeletar, "Deletar")
+        ' Mono's TextBox has an edit menu of its own, opened on a right click in place of the box's
+        ' ContextMenuStrip: without it the password box's right click opens Mostrar senha.
+        Txt_fc_senha.ContextMenu = Nothing
         Timers_desabilitados()
         Me.BackColor = FrmAccessoSist.BackColor
         Me.Lbl_Tititulo.BackColor = FrmAccessoSist.BackColor

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Controle
 
 ''' <summary>
@@ -63,7 +64,10 @@ Public Class GarconsTests
         ClientesTests.Responder(Sub() f.Close())
     End Sub
 
-    ''' <summary>Mostrar senha shows the waiter's password only after the default password is given.</summary>
+    ''' <summary>
+    ''' Mostrar senha, in the password box's right-click menu, shows the waiter's password only after the default
+    ''' password is given.
+    ''' </summary>
     <Fact>
     Sub MostrarSenhaSoComSenhaPadrao()
         Dim f = Abrir()
@@ -73,10 +77,20 @@ Public Class GarconsTests
                 DirectCast(d, Frm_Senha_padrao_1229).Txt_senha_padrao.Text = senha
                 DirectCast(d, Frm_Senha_padrao_1229).BtnConfirmar.PerformClick()
             End Sub)
+        ' The right button pressed and let go on the box, as Mono's window delivers it; then the menu's item. Mono's
+        ' own edit menu, where it opens instead, holds the thread until it closes: a message queued first closes it.
+        Dim mostrar = Sub()
+                          f.BeginInvoke(New MethodInvoker(Sub() GetType(ContextMenu).GetMethod("Hide", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(GetType(TextBox).GetField("menu", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f.Txt_fc_senha), Nothing)))
+                          For Each msg In {&H204, &H205}
+                              GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.Txt_fc_senha, {Message.Create(f.Txt_fc_senha.Handle, msg, New IntPtr(2), New IntPtr(&HA000A))})
+                          Next
+                          Assert.True(f.CMSMostraSenha.Visible)
+                          f.MostrarSenhaToolStripMenuItem.PerformClick()
+                      End Sub
 
-        ClientesTests.Responder(Sub() f.MostrarSenhaToolStripMenuItem.PerformClick(), digitar("1111"))
+        ClientesTests.Responder(mostrar, digitar("1111"))
         Assert.True(f.Txt_fc_senha.UseSystemPasswordChar)
-        ClientesTests.Responder(Sub() f.MostrarSenhaToolStripMenuItem.PerformClick(), digitar("1229"))
+        ClientesTests.Responder(mostrar, digitar("1229"))
         Assert.False(f.Txt_fc_senha.UseSystemPasswordChar)
         Assert.Equal("1234", f.Txt_fc_senha.Text)
         ClientesTests.Responder(Sub() f.Close())
