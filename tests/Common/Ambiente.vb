@@ -111,6 +111,34 @@ Public Module Ambiente
         Return vistos
     End Function
 
+    ''' <summary>
+    ''' Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/>
+    ''' on it once shown, then closes it. Errors inside, also those the form's own events throw, come back out.
+    ''' </summary>
+    Public Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
+        Dim erro As Exception = Nothing
+        Dim falha As Threading.ThreadExceptionEventHandler = Sub(o, e) erro = e.Exception
+        AddHandler System.Windows.Forms.Application.ThreadException, falha
+        Using relogio As New Timer With {.Interval = 200}
+            AddHandler relogio.Tick,
+                Sub()
+                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                    If f Is Nothing Then Exit Sub
+                    relogio.Stop()
+                    Try
+                        acao(f)
+                    Catch ex As Exception
+                        erro = ex
+                    End Try
+                    f.Close()
+                End Sub
+            relogio.Start()
+            abrir()
+        End Using
+        RemoveHandler System.Windows.Forms.Application.ThreadException, falha
+        If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
+    End Sub
+
     Private Function TextosDe(c As Control) As IEnumerable(Of String)
         Dim textos As New List(Of String)
         For Each filho As Control In c.Controls

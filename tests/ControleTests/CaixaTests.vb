@@ -23,34 +23,6 @@ Public Class CaixaTests
     End Sub
 
     ''' <summary>
-    ''' Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/>
-    ''' on it once shown, then closes it. Errors inside come back out.
-    ''' </summary>
-    Private Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
-        Dim erro As Exception = Nothing
-        Dim falha As Threading.ThreadExceptionEventHandler = Sub(o, e) erro = e.Exception
-        AddHandler System.Windows.Forms.Application.ThreadException, falha
-        Using relogio As New Timer With {.Interval = 200}
-            AddHandler relogio.Tick,
-                Sub()
-                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                    If f Is Nothing Then Exit Sub
-                    relogio.Stop()
-                    Try
-                        acao(f)
-                    Catch ex As Exception
-                        erro = ex
-                    End Try
-                    f.Close()
-                End Sub
-            relogio.Start()
-            abrir()
-        End Using
-        RemoveHandler System.Windows.Forms.Application.ThreadException, falha
-        If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
-    End Sub
-
-    ''' <summary>
     ''' Runs <paramref name="acao"/> answering each dialog it opens (MsgBox, InputBox) with <paramref name="resposta"/>,
     ''' typing <paramref name="texto"/> into an InputBox; returns the dialogs' texts.
     ''' </summary>

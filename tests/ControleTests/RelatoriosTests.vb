@@ -17,31 +17,6 @@ Public MustInherit Class TelasDeRelatorio
         Controle.MetodoTravaSiste.CodigoEmp = CStr(empresa)
     End Sub
 
-    ''' <summary>
-    ''' Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/>
-    ''' on it once shown, then closes it. Errors inside come back out.
-    ''' </summary>
-    Protected Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
-        Dim erro As Exception = Nothing
-        Using relogio As New Timer With {.Interval = 200}
-            AddHandler relogio.Tick,
-                Sub()
-                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                    If f Is Nothing Then Exit Sub
-                    relogio.Stop()
-                    Try
-                        acao(f)
-                    Catch ex As Exception
-                        erro = ex
-                    End Try
-                    f.Close()
-                End Sub
-            relogio.Start()
-            abrir()
-        End Using
-        If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
-    End Sub
-
     ''' <summary>Raises a grid's event as a user's click or edit on cell (<paramref name="coluna"/>, <paramref name="linha"/>) does.</summary>
     Protected Shared Sub NaGrade(grade As DataGridView, evento As String, coluna As Integer, linha As Integer)
         grade.CurrentCell = grade(coluna, linha)

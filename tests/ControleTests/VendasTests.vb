@@ -24,31 +24,6 @@ Partial Public Class VendasTests
         Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
     End Sub
 
-    ''' <summary>Opens a form as the program does (<paramref name="abrir"/> shows it modal), runs <paramref name="acao"/> on it, closes it.</summary>
-    Private Shared Sub NaTela(Of T As Form)(abrir As Action, acao As Action(Of T))
-        Dim erro As Exception = Nothing
-        Dim falha As Threading.ThreadExceptionEventHandler = Sub(o, e) erro = e.Exception
-        AddHandler System.Windows.Forms.Application.ThreadException, falha
-        Using relogio As New Timer With {.Interval = 200}
-            AddHandler relogio.Tick,
-                Sub()
-                    Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                    If f Is Nothing Then Exit Sub
-                    relogio.Stop()
-                    Try
-                        acao(f)
-                    Catch ex As Exception
-                        erro = ex
-                    End Try
-                    f.Close()
-                End Sub
-            relogio.Start()
-            abrir()
-        End Using
-        RemoveHandler System.Windows.Forms.Application.ThreadException, falha
-        If erro IsNot Nothing Then Throw New Exception("Na tela " & GetType(T).Name, erro)
-    End Sub
-
     ''' <summary>Runs <paramref name="acao"/> answering the dialogs it opens with <paramref name="resposta"/>; returns their texts.</summary>
     Private Shared Function Dialogos(acao As Action, Optional resposta As DialogResult = DialogResult.OK, Optional texto As String = Nothing) As List(Of String)
         Dim antes = Application.OpenForms.Cast(Of Form).ToList()
