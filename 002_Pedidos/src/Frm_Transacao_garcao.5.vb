@@ -345,6 +345,8 @@ Partial Public Class Frm_Transacao_garcao
         Dim _Preco As Decimal = Nothing
         Dim Total As Decimal = Nothing
         Imp_endere_red = Nothing
+        ' The print grid also holds the lines of the order being made: kept aside and put back after the reprint.
+        Dim LinhasPedidoAtual = FrmImprimir.Dgv_Imprimir.Rows.Cast(Of DataGridViewRow).Select(Function(Linha) Linha.Cells.Cast(Of DataGridViewCell).Select(Function(Celula) Celula.Value).ToArray()).ToList()
 
         Try
             FrmImprimir.Dgv_Imprimir.Rows.Clear()
@@ -365,6 +367,10 @@ Partial Public Class Frm_Transacao_garcao
         Next
         ImprimirAnterior = True
         FrmImprimir.ShowDialog()
+        FrmImprimir.Dgv_Imprimir.Rows.Clear()
+        For Each Linha In LinhasPedidoAtual
+            FrmImprimir.Dgv_Imprimir.Rows.Add(Linha)
+        Next
 
     End Sub
 

@@ -106,10 +106,18 @@ Public Class PedidoTestes
         Assert.Equal(1, Ambiente.Sql(Banco, "SELECT * FROM movimento WHERE mo_cartao = 9").Rows.Count)
         Assert.Equal({"Chopp"}, produtos())
 
+        ' A new order picked before and after the reprint: the reprint prints only the listed lines,
+        ' the order's ticket only the order's lines.
+        Escolher("Bebidas", "Refrigerantes", "Coca-Cola")
         Dim bilhete = Bilhetes(Sub() Responder(Sub() Clicar(Terminal.BtnImprimir))).Single()
         Assert.Contains("(9) Carlinha - Carla Dias", bilhete)
         Assert.Matches("2\s+Chopp\s+R\$ 8,50", bilhete)
         Assert.DoesNotContain("Coca-Cola", bilhete)
+        Escolher("Bebidas", "Cervejas", "Chopp")
+        bilhete = Bilhetes(Sub() Responder(Sub() Terminal.Btn_Salvar_novo_pedido.PerformClick(), DialogResult.Yes)).Single()
+        Assert.Matches("1\s+Coca-Cola\s+R\$ 6,00", bilhete)
+        Assert.Matches("1\s+Chopp\s+R\$ 8,50", bilhete)
+        Assert.DoesNotMatch("2\s+Chopp", bilhete)
     End Sub
 
     <Fact>
