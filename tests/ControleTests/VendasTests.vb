@@ -230,7 +230,7 @@ Partial Public Class VendasTests
 
     ''' <summary>
     ''' Types a line into the items grid as the user does: the product picked in the empty last row's combo, then
-    ''' quantity, unit value and tax each typed into its cell and left.
+    ''' quantity, unit value and tax each typed into its cell and left, the last with Enter (onto the empty row).
     ''' </summary>
     Private Shared Sub Lancar(g As DataGridView, produto As String, ParamArray valores() As String)
         g.CurrentCell = g(0, g.NewRowIndex)
@@ -244,7 +244,7 @@ Partial Public Class VendasTests
             g.BeginEdit(True)
             g.EditingControl.Text = valores(c)
         Next
-        g.EndEdit()
+        Evento(g, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Enter))
         Application.DoEvents()
     End Sub
 
