@@ -190,6 +190,7 @@ Partial Public Class FrmRanking
             Ler_Ranking_id()
             PanelRankinranking.Visible = True
             Buscar_ranking_ranking()
+            Load_ranking_rankingRecord()
         Else
             Buscar_torneios_ranking()
         End If

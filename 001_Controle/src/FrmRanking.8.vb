@@ -163,8 +163,10 @@ Partial Public Class FrmRanking
         DR1 = Nothing
         Dim coluna = 0
         Dim Buscar_nome_torneio = 0
-        linha = Dgv_ranking_ranking.CurrentCell.RowIndex
-        coluna = Dgv_ranking_ranking.CurrentCell.ColumnIndex
+        linha = e.RowIndex
+        coluna = e.ColumnIndex
+        ' Mono raises this before the grid's new row holds the picked ranking: run it again, once, when it does.
+        If Dgv_ranking_ranking.Rows(linha).IsNewRow AndAlso sender IsNot Nothing Then BeginInvoke(New Action(Sub() Dgv_ranking_ranking_CellEndEdit(Nothing, e))) : Exit Sub
         Try
             ' The cell holds text like "Liga-12"; index 1 is the linked ranking id ("12"). A value
             ' without "-" or an empty cell throws here and the edit is dropped without a message.
@@ -251,7 +253,7 @@ Partial Public Class FrmRanking
             connection.Open()
             ' The grid and counter are reloaded so the removed link disappears from view.
             Buscar_ranking_ranking()
-            Load_Torneio_RankingRecord()
+            Load_ranking_rankingRecord()
         End If
     End Sub
     Private Sub ChkRankingGeral_CheckedChanged(sender As Object, e As EventArgs) Handles ChkRankingGeral.CheckedChanged

@@ -24,13 +24,13 @@ Public Class RankingTests
         NaGrade(f.dgv_ranking, "CellClick", 1, f.dgv_ranking.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = nome).Index)
     End Sub
 
-    ''' <summary>Picks <paramref name="item"/> in the combo of the grid's empty last row and clicks on to another cell, as the user does.</summary>
+    ''' <summary>Picks <paramref name="item"/> in the combo of the grid's empty last row and ends the edit, as the user's Enter does.</summary>
     Private Shared Sub EscolherNaLinhaNova(g As DataGridView, item As String)
         g.CurrentCell = g(0, g.NewRowIndex)
         g.BeginEdit(True)
         Dim combo = CType(g.EditingControl, ComboBox)
         combo.SelectedIndex = combo.Items.IndexOf(item)
-        g.CurrentCell = g(0, 0)
+        g.EndEdit()
         Application.DoEvents()
     End Sub
 
@@ -118,12 +118,13 @@ Public Class RankingTests
 
     ''' <summary>
     ''' Company 5129: a ranking duplicated under a new name takes its weights along; a general ranking is made
-    ''' of rankings picked in its grid (ranking_ranking), and their unlink button removes them.
+    ''' of rankings picked in its grid (ranking_ranking), one picked again is told and kept once, and their unlink
+    ''' button removes them; the panel's count follows.
     ''' </summary>
     <Fact>
     Sub Ranking5129DuplicaEJuntaRankingsNumGeral()
         Entrar(5129)
-        Arrumar("INSERT INTO ranking (rk_id, rk_nome, rk_fac_man) VALUES (5, 'Liga', 1); " &
+        Arrumar("INSERT INTO ranking (rk_id, rk_nome, rk_fac_man) VALUES (5, 'Liga', 1), (6, 'Copa', 0); " &
                 "INSERT INTO factores_jp_ranking (fjpr_id, fjpr_tr_id, fjpr_fmj1, fjpr_fmp) VALUES (1, 5, 1, 100), (2, 5, 2, 80)")
         NoRanking(Sub(f)
                       Escolher(f, "Liga")
@@ -134,12 +135,15 @@ Public Class RankingTests
                       f.Btn_confirmar.PerformClick()
                       Escolher(f, "Geral")
                       Assert.True(f.PanelRankinranking.Visible)
-                      f.Dgv_ranking_ranking.Rows.Add("Liga  -  5")
-                      NaGrade(f.Dgv_ranking_ranking, "CellEndEdit", 0, 0)
-                      Assert.Equal("5", Linhas("SELECT r.rk_id FROM ranking_ranking r JOIN ranking g ON g.rk_id = r.trk_rk_id AND g.rk_geral = 1"))
+                      EscolherNaLinhaNova(f.Dgv_ranking_ranking, "Liga  -  5")
+                      EscolherNaLinhaNova(f.Dgv_ranking_ranking, "Copa  -  6")
+                      Assert.Equal("5 ; 6", Linhas("SELECT r.rk_id FROM ranking_ranking r JOIN ranking g ON g.rk_id = r.trk_rk_id AND g.rk_geral = 1 ORDER BY r.rk_id"))
+                      Dim vistos = Dialogos(Sub() EscolherNaLinhaNova(f.Dgv_ranking_ranking, "Liga  -  5"))
+                      Assert.Contains("O Ranking      5   já está vínculado con o ranking", vistos.Single())
                       NaGrade(f.Dgv_ranking_ranking, "CellContentClick", 1, 0)
+                      Assert.Equal("1", f.Label28.Text)
                   End Sub)
-        Assert.Equal("", Linhas("SELECT * FROM ranking_ranking"))
+        Assert.Equal("6", Linhas("SELECT rk_id FROM ranking_ranking"))
     End Sub
 
     ''' <summary>
