@@ -502,6 +502,7 @@ Partial Public Class FrmRelatorios
             With DataGridView12
                 .AutoGenerateColumns = True
                 .DataSource = dt
+                .AutoResizeColumns()
             End With
             DataGridView12.ReadOnly = True
             command.Dispose()

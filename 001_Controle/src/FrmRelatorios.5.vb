@@ -136,6 +136,7 @@ Partial Public Class FrmRelatorios
             With Me.DataGridView12
                 .AutoGenerateColumns = True
                 .DataSource = Tabela10
+                .AutoResizeColumns()
             End With
 
             ' The column lookup returns Nothing when the query has no such column, as the summary

@@ -134,6 +134,10 @@ Public Class RelatoriosTests
                                        Assert.StartsWith(primeira, Linha(f.DataGridView12, 0))
                                        Dim caixas = If(opcoes.StartsWith("fr_") OrElse opcoes = "Chk_movimentacao", {f.fr_total_ger_9, f.fr_total_pag_9, f.Txt_Total_Desconto}, {f.Txt_Total_Cta})
                                        Assert.Equal(totais, String.Join(" ", caixas.Select(Function(c) c.Text)))
+                                       ' A grid bound to the query's rows (Bar, Ficha, Resumo, Histórico) fits each column to its longest value, as its AllCells asks.
+                                       For Each coluna In f.DataGridView12.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso f.DataGridView12.DataSource IsNot Nothing)
+                                           Assert.True(coluna.Width >= f.DataGridView12.Rows.Cast(Of DataGridViewRow).Max(Function(r) r.Cells(coluna.Index).PreferredSize.Width), coluna.Name & " mais estreita que seus valores: " & coluna.Width)
+                                       Next
                                    End Sub)
         Assert.Empty(vistos)
     End Sub
