@@ -354,7 +354,9 @@ Public Class Frm_Controle_Estoque
     Private Sub Ler_controle_estoque_itens()
 
         If Pass = False Then
-            DGV_items.CancelEdit() ' Mono keeps a new row left current (Enter after a line) "being added" past Columns.Clear, and then never shows a new row again
+            ' Mono keeps a new row left current (Enter after a line) "being added" past Columns.Clear, and then
+            ' never shows a new row again: the pending edit is cancelled first.
+            DGV_items.CancelEdit()
             ' DataSource must be cleared first: Rows.Clear throws while the grid is bound.
             DGV_items.DataSource = Nothing
             DGV_items.Columns.Clear()

@@ -267,18 +267,7 @@ Public Class TorneioTests
     ''' <summary>Opens a screen from its menu item (it is shown modal), reads it and closes it.</summary>
     Friend Shared Function PeloMenu(Of T As Form)(item As ToolStripMenuItem, ler As Func(Of T, String)) As String
         Dim lido As String = Nothing
-        Using relogio As New Timer With {.Interval = 200}
-            AddHandler relogio.Tick,
-                Sub()
-                    Dim tela = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                    If tela Is Nothing Then Exit Sub
-                    relogio.Stop()
-                    lido = ler(tela)
-                    tela.Close()
-                End Sub
-            relogio.Start()
-            item.PerformClick()
-        End Using
+        NaTela(Of T)(Sub() item.PerformClick(), Sub(tela) lido = ler(tela))
         Return lido
     End Function
 
