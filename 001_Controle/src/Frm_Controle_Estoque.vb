@@ -1603,6 +1603,9 @@ Public Class Frm_Controle_Estoque
 
         Dim LerTodosDocumentos_estoque As DataSet
 
+        ' As in Ler_controle_estoque_itens: a typed line's new row is left "being added" past Columns.Clear.
+        DGV_items.CancelEdit()
+
         Try
             DGV_items.Columns.Clear()
         Catch ex As Exception

@@ -250,7 +250,8 @@ Partial Public Class VendasTests
 
     ''' <summary>
     ''' Menu ESTOQUE: an entry document with two lines (the product's cost becomes unit price plus tax), an exit
-    ''' document; one line deleted; the documents of a date range; a document deleted with its lines.
+    ''' document; one line deleted; a line left unsaved, the list refreshed and the next document typed anew; the
+    ''' documents of a date range; a document deleted with its lines.
     ''' </summary>
     <Fact>
     Sub EstoqueDocumentosEntradaSaidaItensEConsulta()
@@ -279,6 +280,17 @@ Partial Public Class VendasTests
                 Evento(f.DGV_items, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 1, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0)))
                 f.DeletarToolStripMenuItem.PerformClick()
                 Assert.Equal("NF10|1|21", Linhas("SELECT dce_documento, dce_item, dce_codmat FROM controle_estoque_itens WHERE dce_documento = 'NF10'"))
+                Documento(f, "NF12")
+                Lancar(f.DGV_items, "Suco-22", "5")
+                f.Btn_atualizar.PerformClick()
+                Assert.Equal("2", f.lbl_Count_registros.Text)
+                f.BtnNovo.PerformClick()
+                Documento(f, "NF13")
+                f.RDb_entrada.Checked = True
+                f.DTP_Data.Value = New Date(2032, 5, 1)
+                Lancar(f.DGV_items, "Suco-22", "2")
+                Dialogos(Sub() f.Btn_Confirmar.PerformClick(), DialogResult.Yes)
+                Assert.Equal("NF13|1|22|2", Linhas("SELECT dce_documento, dce_item, dce_codmat, dce_quantidade FROM controle_estoque_itens WHERE dce_documento > 'NF11'"))
                 f.dtDE.Value = New Date(2032, 3, 25)
                 f.dtAte.Value = New Date(2032, 4, 2)
                 f.btnConsultar.PerformClick()
@@ -286,7 +298,7 @@ Partial Public Class VendasTests
                 Documento(f, "NF11")
                 Dialogos(Sub() f.Btn_deletar.PerformClick(), DialogResult.Yes)
             End Sub)
-        Assert.Equal("NF10|NF10", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
+        Assert.Equal("NF10,NF13|NF10,NF13", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento ORDER BY 1) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento ORDER BY 1) FROM controle_estoque_itens)"))
     End Sub
 End Class
 
