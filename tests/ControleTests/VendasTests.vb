@@ -287,7 +287,6 @@ Partial Public Class VendasTests
                 f.BtnNovo.PerformClick()
                 Documento(f, "NF13")
                 f.RDb_entrada.Checked = True
-                f.DTP_Data.Value = New Date(2032, 5, 1)
                 Lancar(f.DGV_items, "Suco-22", "2")
                 Dialogos(Sub() f.Btn_Confirmar.PerformClick(), DialogResult.Yes)
                 Assert.Equal("NF13|1|22|2", Linhas("SELECT dce_documento, dce_item, dce_codmat, dce_quantidade FROM controle_estoque_itens WHERE dce_documento > 'NF11'"))
