@@ -106,6 +106,8 @@ Public Class Fichario_cliente
             MyReadercaixa = cmd.ExecuteReader()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "JalnoTro - CAIXA FICHALHO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            cmd.Dispose()
+            connection3.Close()
             Exit Sub
         End Try
         FrmCaixaFichalho.QTD_FICHAS = 0
@@ -118,6 +120,10 @@ Public Class Fichario_cliente
             FrmCaixaFichalho.TIPO_FICHAS(FrmCaixaFichalho.QTD_FICHAS) = valor_fic
             FrmCaixaFichalho.QTD_FICHAS += 1
         End While
+        FrmCaixaFichalho.TIPO_FICHAS(FrmCaixaFichalho.QTD_FICHAS) = 0
+        MyReadercaixa.Close()
+        cmd.Dispose()
+        connection3.Close()
     End Sub
     Private Sub GravarDealerNome(ByVal Nome As String, ByVal CxId As Integer, ByVal ALTER As Boolean)
 
@@ -265,7 +271,10 @@ Public Class Fichario_cliente
         ifd_id = dgv_filhasusuario.Rows(DgvDealerRowsEdit).Cells("ifd_id").Value
         ifd_fd_id = dgv_filhasusuario.Rows(DgvDealerRowsEdit).Cells("ifd_fd_id").Value
         ifd_valor = dgv_filhasusuario.Rows(DgvDealerRowsEdit).Cells("FICHAS VALOR").Value
-        fd_devol = dgv_filhasusuario.Rows(DgvDealerRowsEdit).Cells("DEVOL").Value
+        fd_devol = 0
+        If Not IsDBNull(dgv_filhasusuario.Rows(DgvDealerRowsEdit).Cells("DEVOL").Value) Then
+            fd_devol = dgv_filhasusuario.Rows(DgvDealerRowsEdit).Cells("DEVOL").Value
+        End If
         Dim command1 As MySqlCommand = connection.CreateCommand
         connection.Close()
         connection.Open()
@@ -291,10 +300,12 @@ Public Class Fichario_cliente
         connection.Close()
         DEVOL_CLIENTES = 0
         For I As Integer = 0 To dgv_filhasusuario.RowCount - 1
-            If Not IsDBNull("FICHAS VALOR") Then
+            ifd_valor = 0
+            fd_devol = 0
+            If Not IsDBNull(dgv_filhasusuario.Rows(I).Cells("FICHAS VALOR").Value) Then
                 ifd_valor = dgv_filhasusuario.Rows(I).Cells("FICHAS VALOR").Value
             End If
-            If Not IsDBNull("DEVOL") Then
+            If Not IsDBNull(dgv_filhasusuario.Rows(I).Cells("DEVOL").Value) Then
                 fd_devol = dgv_filhasusuario.Rows(I).Cells("DEVOL").Value
             End If
             ' The total is the sum of chip value times chips returned. For example, 3 chips of 25
