@@ -429,6 +429,7 @@ Public Class FrmAccessoSist
                         If erroSQL <> "already exists" Then
                             If erroSQL <> "doesn't exist" Then
                                 If erroSQL <> "Duplicate column name" Then
+                                    Throw
                                 End If
                             End If
                         End If
@@ -451,7 +452,7 @@ Public Class FrmAccessoSist
                         connection.Open()
                         Dim senhaUSU = "teste"
                         Dim USU As String = "teste"
-                        cmd1.CommandText = "INSERT INTO usuario (us_usuario, us_senha, us_tela1, us_tela2, us_tela3, us_tela4, us_tela5, us_tela6, us_tela7, us_tela8, us_tela9, us_tela10, us_tela11, us_tela13, us_tela14,us_tela15) VALUES(@Usuario, @Senha,1,1,1,1, 1,1,1,1, 1,1,1, 1,1,1 )"
+                        cmd1.CommandText = "INSERT INTO usuario (us_usuario, us_senha, us_tela1, us_tela2, us_tela3, us_tela4, us_tela5, us_tela6, us_tela7, us_tela8, us_tela9, us_tela10, us_tela11, us_tela13, us_tela14,us_tela15) SELECT @Usuario, @Senha,1,1,1,1, 1,1,1,1, 1,1,1, 1,1,1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM usuario)"
 
                         cmd1.Parameters.Add("@Usuario", MySqlDbType.VarChar, 100)
                         cmd1.Parameters.Add("@Senha", MySqlDbType.VarChar, 150)
@@ -704,7 +705,7 @@ Public Class FrmAccessoSist
                 caminho = Nothing
                 caminho = Environment.CurrentDirectory
                 caminho = caminho & "\EconomiCPokerClube.exe"
-                Dim hora As String = "start ' "
+                Dim hora As String = "start """" ""'"" "
                 caminho = Replace(hora, "'", caminho, 1, -1)
                 Dim arq As New System.IO.FileStream("Sistema.bat", IO.FileMode.Create)
 
@@ -733,6 +734,7 @@ Public Class FrmAccessoSist
             End
         End If
         Dim aux As String = Nothing
+        texto = ""
         Dim arqLeitor As New System.IO.StreamReader("versao.txt")
 
         Do While Not arqLeitor.EndOfStream

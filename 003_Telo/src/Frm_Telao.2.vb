@@ -204,6 +204,7 @@ Partial Public Class Frm_Telao
             End
         End If
 
+        texto = ""
         TextFile = System.IO.File.OpenText("versao_telao.txt")
         Dim linha_versao As Integer = 0
 
