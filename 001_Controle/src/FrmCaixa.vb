@@ -846,9 +846,9 @@ Public Class FrmCaixa
                             ' The tournament id, card and CPF come from the line's hidden columns.
                             ' A prize line keeps its link to the player only while those columns
                             ' round-trip through relatorio_caixa.
-                            TrCmd12.CommandText = "UPDATE fichas_torneio SET ft_premio=@ft_premio  where ft_cx_id = " & FrmMenuPrincipal.caixa_id & " And ft_torneio_id=" & rc_tr_id & " And  ft_cartao=" & rc_cartao & " AND  ft_cpf=@ft_cpf,rc_usuario =@rc_usuario"
+                            TrCmd12.CommandText = "UPDATE fichas_torneio SET ft_premio=@ft_premio  where ft_cx_id = " & FrmMenuPrincipal.caixa_id & " And ft_torneio_id=" & rc_tr_id & " And  ft_cartao=" & rc_cartao & " AND  ft_cpf=@ft_cpf"
                             TrCmd12.Parameters.Add("@ft_premio", MySqlDbType.Decimal)
-                            TrCmd12.Parameters("@ft_premio").Value = rc_valor
+                            TrCmd12.Parameters("@ft_premio").Value = CDec(vr_priz)
                             TrCmd12.Parameters.AddWithValue("@ft_cpf", If(rc_cpf, ""))
                             TrCmd12.Parameters.AddWithValue("@rc_usuario", USUARIO)
                             Try
@@ -856,7 +856,7 @@ Public Class FrmCaixa
                             Catch ex As Exception
                                 TrCmd12.Parameters.Clear()
                                 TrCmd12.Dispose()
-                                DR12.Dispose()
+                                If DR12 IsNot Nothing Then DR12.Dispose()
                                 connection6.Close()
                                 MsgBox(ex.Message)
                                 mostrar = ex.Message & " " & TrCmd12.CommandText
@@ -1646,7 +1646,7 @@ Public Class FrmCaixa
                         ValorLiquido += DataGridView100.Rows(i).Cells(1).Value
                     Catch ex As Exception
 
-                        ValorLiquido = 1
+                        ' A value that cannot be added is left out of the net total.
 
                     End Try
                 End If
@@ -1658,7 +1658,7 @@ Public Class FrmCaixa
                         ValorLiquido += DataGridView100.Rows(i).Cells(1).Value
                     Catch ex As Exception
 
-                        ValorLiquido = 0
+                        ' A value that cannot be added is left out of the net total.
 
                     End Try
                 End If
@@ -1671,6 +1671,7 @@ Public Class FrmCaixa
     Private Sub DataGridView100_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView100.EditingControlShowing
         If TypeOf e.Control Is TextBox Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress
             AddHandler tb.KeyPress, AddressOf Tb_KeyPress
         End If
     End Sub

@@ -759,6 +759,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
     Private Sub DgvListado_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DgvListado.EditingControlShowing
         If TypeOf e.Control Is TextBox Then
             Dim Tb As TextBox = TryCast(e.Control, TextBox)
+            RemoveHandler Tb.KeyPress, AddressOf Tb_KeyPress
             AddHandler Tb.KeyPress, AddressOf Tb_KeyPress
         End If
 

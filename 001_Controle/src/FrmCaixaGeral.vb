@@ -714,6 +714,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
     Private Sub DgvListado_EditingControlShowing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DgvListado.EditingControlShowing
         If TypeOf e.Control Is TextBox Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress
             AddHandler tb.KeyPress, AddressOf Tb_KeyPress
         End If
     End Sub

@@ -78,6 +78,7 @@ Partial Public Class FrmRanking
         Dim tb As TextBox = TryCast(e.Control, TextBox)
         'Verifica se o controle foi carregado corretamento
         If tb IsNot Nothing Then
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress
             'Adiciona um manipulador de eventos ao controle KeyPress
             AddHandler tb.KeyPress, New KeyPressEventHandler(AddressOf Tb_KeyPress)
         End If

@@ -1564,6 +1564,7 @@ Public Class Frm_Controle_Estoque
     Private Sub DGV_items_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DGV_items.EditingControlShowing
         If TypeOf e.Control Is TextBox Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress
             AddHandler tb.KeyPress, New KeyPressEventHandler(AddressOf Tb_KeyPress)
         End If
     End Sub

@@ -440,6 +440,7 @@ Partial Public Class Frm_Configuracaoes
     Private Sub Dgv_Niveis_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles Dgv_Niveis.EditingControlShowing
         If TypeOf e.Control Is TextBox Then
             Dim cellTextBox As TextBox = TryCast(e.Control, TextBox)
+            RemoveHandler cellTextBox.KeyPress, AddressOf Tb_KeyPressEstrutura
             ' Adds an editing control event handler to the TextBox control. 
             AddHandler cellTextBox.KeyPress, AddressOf Tb_KeyPressEstrutura
         End If
