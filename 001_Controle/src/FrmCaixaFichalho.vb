@@ -196,6 +196,7 @@ Public Class FrmCaixaFichalho
             ' a time, so the per-chip sum runs on connection5.
             Dim objCmd1 As MySqlCommand = MetodoConexao.connection5.CreateCommand
             Dim RConfig1 As MySqlDataReader = Nothing
+            Dim fd_devol_dealer As Decimal = 0
             MetodoConexao.connection5.Close()
             MetodoConexao.connection5.Open()
             Try
@@ -213,7 +214,8 @@ Public Class FrmCaixaFichalho
                         ' The shown Devolvidos is the stored fi_devolver plus the dealer sum.
                         ' Example: stored 0, with dealers returning 20 and 15 of chip 100, shows
                         ' 35.
-                        fi_devolver += RConfig1.Item("fd_devol")
+                        fd_devol_dealer = RConfig1.Item("fd_devol")
+                        fi_devolver += fd_devol_dealer
                     End If
                 End If
                 MetodoConexao.connection5.Close()
@@ -223,8 +225,10 @@ Public Class FrmCaixaFichalho
             ' Example: chip 25 with Qtd 40 gives 1,000.
             Dim fi_total As Decimal = fi_valor * fi_qtd
             ' Values must follow the designer column order ID, Nome, Valor, Qtd, Total, Sair,
-            ' Devolver, ClmDgDelBtnDeletar. fi_tipo lands in the button column.
-            DgvListado.Rows.Add(fi_id, fi_nome, fi_valor, fi_qtd, fi_total, fi_sair, fi_devolver, fi_tipo)
+            ' Devolver, ClmDgDelBtnDeletar. fi_tipo lands in the button column and is kept in its Tag.
+            Dim fi_linha As Integer = DgvListado.Rows.Add(fi_id, fi_nome, fi_valor, fi_qtd, fi_total, fi_sair, fi_devolver, fi_tipo)
+            DgvListado.Rows(fi_linha).Cells("Devolver").Tag = fd_devol_dealer
+            DgvListado.Rows(fi_linha).Cells(7).Tag = fi_tipo
         End While
         MetodoConexao.connection3.Close()
         DgvListado.Columns("ID").Visible = False
@@ -255,24 +259,24 @@ Public Class FrmCaixaFichalho
         cmd = MetodoConexao.connection.CreateCommand()
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()
+        transaction = MetodoConexao.connection.BeginTransaction()
+        cmd.Transaction = transaction
 
         ' Saving replaces every row of this session and cashier: delete here, then reinsert the
-        ' grid. The delete runs before the transaction below, so a rollback there does not bring
-        ' the deleted rows back.
+        ' grid. The delete runs in the same transaction as the inserts below, so a rollback there
+        ' brings the deleted rows back.
         cmd.CommandText = "DELETE FROM fichalho WHERE fi_cx_id=" & CAIX_ID & " AND fi_usuario=@usuario"
         cmd.Parameters.AddWithValue("@usuario", MetodoConexao.USUARIO)
         Try
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "EconomiC Poker Clube - GRAVAR FICHALHO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            transaction.Rollback()
             Exit Sub
         End Try
 
         ' Commits the cell being edited so the loop reads the typed value.
         DgvListado.EndEdit()
-        MetodoConexao.connection.Close()
-        MetodoConexao.connection.Open()
-        transaction = MetodoConexao.connection.BeginTransaction()
         Try
             ' Count - 2 skips the empty new-row placeholder at the end of the grid.
             For f = 0 To DgvListado.Rows.Count - 2
@@ -301,8 +305,9 @@ Public Class FrmCaixaFichalho
                     End Try
                     fi_sair = DgvListado.Rows(f).Cells("Sair").Value
                     fi_devolver = DgvListado.Rows(f).Cells("Devolver").Value
+                    If DgvListado.Rows(f).Cells("Devolver").Tag IsNot Nothing Then fi_devolver -= CDec(DgvListado.Rows(f).Cells("Devolver").Tag)
                     Try
-                        fi_tipo = DgvListado.Rows(f).Cells("manual").Value
+                        fi_tipo = DgvListado.Rows(f).Cells(7).Tag
                     Catch ex As Exception
                     End Try
 
@@ -329,7 +334,7 @@ Public Class FrmCaixaFichalho
                 End If
             Next
             transaction.Commit()
-        Catch ex As MySqlException
+        Catch ex As Exception
             MessageBox.Show(ex.Message, "EconomiC Poker Clube - GRAVAR FICHALHO", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Try
                 transaction.Rollback()
@@ -364,22 +369,22 @@ Public Class FrmCaixaFichalho
         Dim Total_Devolver_Valor As Decimal = 0.00
         ' RowCount includes the new-row placeholder; its empty cells convert to 0 and add nothing.
         For I = 0 To DgvListado.RowCount - 1
-            If IsDBNull("Qtd") = False Then
+            If IsDBNull(DgvListado.Rows(I).Cells("Qtd").Value) = False Then
                 Total_Qtd += DgvListado.Rows(I).Cells("Qtd").Value
             End If
-            If IsDBNull("Valor") = False Then
+            If IsDBNull(DgvListado.Rows(I).Cells("Valor").Value) = False Then
                 Total_Valor += DgvListado.Rows(I).Cells("Valor").Value
             End If
-            If IsDBNull("Total") = False Then
+            If IsDBNull(DgvListado.Rows(I).Cells("Total").Value) = False Then
                 Total_Total += DgvListado.Rows(I).Cells("Total").Value
             End If
-            If IsDBNull("Sair") = False Then
+            If IsDBNull(DgvListado.Rows(I).Cells("Sair").Value) = False Then
                 Total_Sair += DgvListado.Rows(I).Cells("Sair").Value
             End If
-            If IsDBNull("Devolver") = False Then
+            If IsDBNull(DgvListado.Rows(I).Cells("Devolver").Value) = False Then
                 Total_Devolver += DgvListado.Rows(I).Cells("Devolver").Value
                 If DgvListado.Rows(I).Cells("Devolver").Value > 0 Then
-                    If IsDBNull("Valor") = False Then
+                    If IsDBNull(DgvListado.Rows(I).Cells("Valor").Value) = False Then
                         Try
                             Total_Devolver_Valor += DgvListado.Rows(I).Cells("Valor").Value * DgvListado.Rows(I).Cells("Devolver").Value
                         Catch ex As Exception
@@ -507,12 +512,13 @@ Public Class FrmCaixaFichalho
 
     ''' <summary>
     ''' DgvPremio_EditingControlShowing also handles this event, and the grid reuses its TextBox
-    ''' editor. So every edit adds one more Tb_KeyPress and one more Tb_KeyPress1 handler to the
-    ''' same control.
+    ''' editor. So each handler removes its own KeyPress handler before adding it again, keeping
+    ''' one Tb_KeyPress and one Tb_KeyPress1 on the control.
     ''' </summary>
     Private Sub DgvListado_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DgvListado.EditingControlShowing
         Dim tb As TextBox = TryCast(e.Control, TextBox)
         If tb IsNot Nothing Then
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress
             AddHandler tb.KeyPress, AddressOf Tb_KeyPress
         End If
     End Sub
@@ -611,8 +617,8 @@ Public Class FrmCaixaFichalho
     End Sub
 
     ''' <summary>
-    ''' Inserts a dealer (ALTER False) or renames one (ALTER True) for this session and cashier. It
-    ''' then adds one item row per chip type in TIPO_FICHAS.
+    ''' Inserts a dealer (ALTER False) or renames one (ALTER True) for this session and cashier. A
+    ''' new dealer then gets one item row per chip type in TIPO_FICHAS.
     ''' </summary>
     Private Sub GravarDealerNome(ByVal Nome As String, ByVal CxId As Integer, ByVal ALTER As Boolean)
         Dim cmd As MySqlCommand = MetodoConexao.connection.CreateCommand()
@@ -628,8 +634,8 @@ Public Class FrmCaixaFichalho
                     " (fd_nome,fd_usuario ,fd_cx_id )" & _
                     "VALUES ( @nome ,@usuario ," & CxId & " )"
         Else
-            ' fd_id here is the form field set by the last + or Deletar click in the dealer grid,
-            ' not a parameter.
+            ' fd_id here is the form field, set from the renamed row before this call, not a
+            ' parameter.
             cmd.CommandText = "UPDATE fichas_devol_por_dealer SET fd_nome =@nome WHERE fd_usuario=@usuario AND fd_id =" & fd_id & " AND fd_cx_id=" & CxId
         End If
         cmd.Parameters.AddWithValue("@nome", Nome)
@@ -664,6 +670,7 @@ Public Class FrmCaixaFichalho
             MsgBox(msgerr)
             Exit Sub
         End Try
+        If ALTER = True Then Exit Sub
         QTD_FICHAS = 0
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()
@@ -833,7 +840,10 @@ Public Class FrmCaixaFichalho
                         ALTER = False
                         ' A new row has no fd_id, so aux stays 0 and the name is inserted; an
                         ' existing row is renamed.
-                        If aux > 0 Then ALTER = True
+                        If aux > 0 Then
+                            ALTER = True
+                            fd_id = aux
+                        End If
                         Call GravarDealerNome(DgvDevolucaoDealer.Rows(DgvDealerRowsEdit).Cells("DEALER").Value, CAIX_ID, ALTER)
                         Call CarregarFichasDevol(CAIX_ID)
                     Catch ex As Exception
@@ -1035,7 +1045,7 @@ Public Class FrmCaixaFichalho
         Try
             For a = 0 To DgvDevolucaoDealer.Rows.Count - 2
                 Try
-                    TOTVAL += DgvDevolucaoDealer.Rows(a).Cells("VALOR").Value
+                    TOTVAL += DgvDevolucaoDealer.Rows(a).Cells("DEVOL").Value
                 Catch ex As Exception
                 End Try
             Next
@@ -1092,6 +1102,7 @@ Public Class FrmCaixaFichalho
     Private Sub DgvPremio_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DgvListado.EditingControlShowing
         Dim tb As TextBox = TryCast(e.Control, TextBox)
         If tb IsNot Nothing Then
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress1
             AddHandler tb.KeyPress, AddressOf Tb_KeyPress1
         End If
     End Sub
