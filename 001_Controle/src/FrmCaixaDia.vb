@@ -1384,7 +1384,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
         End Try
 
 
-        ' i never changes, so the loop ends only through Exit While when Read returns False.
+        ' i never changes, so the loop ends only through Exit While, when Read returns False or fails.
         While Not i > 0
             Try
                 If Qread1.Read Then
@@ -1428,6 +1428,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
 
             Catch ex As MySqlException
                 MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
 
             End Try

@@ -1101,6 +1101,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
                 End If
             Catch myerror As MySql.Data.MySqlClient.MySqlException
                 System.Windows.Forms.MessageBox.Show(myerror.Message, "", System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
 
             End Try
