@@ -99,6 +99,7 @@ Partial Public Class FrmClientes
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "EconomiC Poker", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Exit Sub
         End Try
 
         With DgvClientes
@@ -204,6 +205,7 @@ Partial Public Class FrmClientes
 
         Try
             While rdr.Read
+                cpf = Nothing
                 If IsDBNull(rdr("Documento")) = False Then
                     cpf = rdr("Documento")
                 End If
@@ -223,7 +225,7 @@ Partial Public Class FrmClientes
 
                             ' The flag is cleared only once today is strictly later than join date
                             ' plus 30; on day 30 itself the member stays associated.
-                            If DataBAgora > DataBTabela_int Then
+                            If DataBAgora > DataBTabela_int AndAlso cpf IsNot Nothing Then
                                 Dim Sql_Ass_Mesada As String
 
                                 Sql_Ass_Mesada = "UPDATE cliente SET cl_estado=0 WHERE cl_cpf=@cpf "
@@ -245,6 +247,9 @@ Partial Public Class FrmClientes
         Catch ex As MySqlException
             transaction.Rollback()
 
+        Finally
+            rdr.Close()
+            cmd.Dispose()
         End Try
     End Sub
     Private Sub Limpa_dados()
