@@ -8,8 +8,10 @@ Partial Public Class FrmClientes
     Private Sub Enviar()
         If email_para <> "" And nome_para <> "" Then
 
+            Dim adicionado As Boolean = False
             Try
                 email.To.Add(New MailAddress(email_para))
+                adicionado = True
             Catch ex As Exception
 
             End Try
@@ -27,6 +29,8 @@ Partial Public Class FrmClientes
             Try
                 email.From = New MailAddress(fr_email_de.Text, "")
             Catch ex As Exception
+                If adicionado Then email.To.RemoveAt(email.To.Count - 1)
+                MsgBox("Endereço do remetente não é válido")
                 Exit Sub
             End Try
 
@@ -56,6 +60,9 @@ Partial Public Class FrmClientes
         End Try
         ' Clearing runs whether or not Send succeeded, so the next batch always starts with no
         ' recipients and no attachments.
+        For Each anexo As Attachment In email.Attachments
+            anexo.Dispose()
+        Next
         email.Attachments.Clear()
         email.To.Clear()
         acumula = 0
@@ -145,6 +152,7 @@ Partial Public Class FrmClientes
                 DTP_Data_Assiado.Value = Now
             End If
             estado = 1
+            DTP_Data_Assiado.Visible = True
 
 
             LblValorAssoc.Visible = True
