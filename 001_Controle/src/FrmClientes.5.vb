@@ -223,7 +223,7 @@ Partial Public Class FrmClientes
         Dim ok As Boolean
         ' ok is never assigned and stays False, so this condition is true exactly when the address
         ' does NOT match the pattern.
-        If ok = Regex.IsMatch(fr_email.Text, "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,4}|[0-9]{1,3})(\]?)$", RegexOptions.IgnoreCase) Then
+        If ok = Regex.IsMatch(fr_email.Text, "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,}|[0-9]{1,3})(\]?)$", RegexOptions.IgnoreCase) Then
             MsgBox("e-mail não é válido; Exemplo: fulano@correio.example", vbInformation, "ERRO")
             fr_email.Text = ""
         End If

@@ -32,7 +32,7 @@ Partial Public Class FrmClientes
 
         Dim aq_iCheck As Boolean = False
 
-        If Trim(fr_email.Text) <> Nothing And aq_iCheck = Regex.IsMatch(fr_email.Text, "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,4}|[0-9]{1,3})(\]?)$", RegexOptions.IgnoreCase) Then
+        If Trim(fr_email.Text) <> Nothing And aq_iCheck = Regex.IsMatch(fr_email.Text, "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,}|[0-9]{1,3})(\]?)$", RegexOptions.IgnoreCase) Then
             MsgBox("e-mail não é válido; Exemplo: fulano@email.example", MsgBoxStyle.Information, "ERRO")
             fr_email.Focus()
             NaoLimp = True
@@ -62,6 +62,8 @@ Partial Public Class FrmClientes
             cpf = TxtDocumento.Text
             If Not Trim(DocumentOrg) = Nothing AndAlso Not DocumentOrg = cpf Then
                 MsgBox("Este cartão está sendo usando pelo outro cliente.Não pode ser usado.", MsgBoxStyle.Information, "ERRO")
+                readerCartao.Close()
+                connection.Close()
                 Exit Sub
             End If
             connection.Close()
