@@ -231,7 +231,9 @@ Partial Public Class FrmClientes
         If TxtValorAssoc.Text = "" Then
             TxtValorAssoc.Text = "0,00"
         End If
-        TxtValorAssoc.Text = CStr(Format(CDec(TxtValorAssoc.Text), "N2"))
+        Dim valor As Decimal
+        If Not Decimal.TryParse(TxtValorAssoc.Text, valor) Then valor = 0
+        TxtValorAssoc.Text = CStr(Format(valor, "N2"))
     End Sub
 
     Private Sub TxtValorAssoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtValorAssoc.Click

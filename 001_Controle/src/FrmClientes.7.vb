@@ -204,6 +204,7 @@ Partial Public Class FrmClientes
             consulta = Comand_Querry.ExecuteReader
         Catch ex As Exception
             ' If the lookup fails, nothing is inserted or updated.
+            MsgBox(ex.Message)
             Exit Sub
         End Try
 
@@ -452,9 +453,11 @@ Partial Public Class FrmClientes
         If TXT_Limite_credito.Text = "" Then
             TXT_Limite_credito.Text = "0,00"
         End If
-        ' CDec parses in the current culture, so "0,00" assumes comma decimals. There "1234,5" is
+        ' The value parses in the current culture, so "0,00" assumes comma decimals. There "1234,5" is
         ' shown as "1.234,50", and that text parses again on a later leave.
-        TXT_Limite_credito.Text = Format(CDec(TXT_Limite_credito.Text), "N2")
+        Dim valor As Decimal
+        If Not Decimal.TryParse(TXT_Limite_credito.Text, valor) Then valor = 0
+        TXT_Limite_credito.Text = Format(valor, "N2")
         BtnEditar.Focus()
     End Sub
     ''' <summary>
@@ -569,6 +572,7 @@ Partial Public Class FrmClientes
                         ' Answering No keeps the flag set, so leaving the field again repeats the
                         ' check.
                         If response = MsgBoxResult.No Then
+                            e.Cancel = True
                             TxtDocumento.Focus()
                             TxtDocumento.SelectAll()
                             TxtDocumentoEdit = True
@@ -615,7 +619,9 @@ Partial Public Class FrmClientes
             Dim ArquivoFisico As String = System.IO.Path.GetFileName(local)
             cl_foto = ArquivoFisico
             ' Image.FromFile keeps the file locked until the image is disposed.
+            Dim antiga As System.Drawing.Image = PicFoto.Image
             PicFoto.Image = System.Drawing.Image.FromFile(local)
+            If antiga IsNot Nothing Then antiga.Dispose()
         End If
     End Sub
 
@@ -624,7 +630,9 @@ Partial Public Class FrmClientes
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_LimpaFoto.Click
+        Dim antiga As System.Drawing.Image = PicFoto.Image
         PicFoto.Image = Nothing
+        If antiga IsNot Nothing Then antiga.Dispose()
         cl_foto = Nothing
     End Sub
 End Class
