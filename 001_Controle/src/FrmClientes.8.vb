@@ -103,9 +103,13 @@ Partial Public Class FrmClientes
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        importa_site()
-        ' This message appears even when rows were skipped because of swallowed errors.
-        MsgBox("Terminado de importar cadastros")
+        Try
+            importa_site()
+            ' This message appears only when reading the site rows ended without an error.
+            MsgBox("Terminado de importar cadastros")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
     End Sub
     Private Sub Grava_imp()
 
@@ -116,20 +120,22 @@ Partial Public Class FrmClientes
             Exit Sub
         End If
 
-        ' Double quotes are stripped from every field. The i_ fields keep the previous row's value
-        ' when the site column is NULL, so a NULL column repeats the earlier row's data.
+        ' Double quotes are stripped from every field. The i_ fields are empty when the site
+        ' column is NULL.
         nome = i_nome.Replace(Chr(34), "")
         email_cli = i_email.Replace(Chr(34), "")
         cpf = i_cpf.Replace(Chr(34), "")
 
         telefone = i_tel.Replace(Chr(34), "")
         datanasc = i_nasc.Replace(Chr(34), "")
-        ' Expects datanasc as yyyy-MM-dd (at least 10 characters). A shorter value throws, which
-        ' ends the whole import loop of the current site table.
-        Dim dia As String = datanasc.Substring(8, 2)
-        Dim mes As String = datanasc.Substring(5, 2)
-        Dim ano As String = datanasc.Substring(0, 4)
-        datanasc = ano & "-" & mes & "-" & dia
+        ' Expects datanasc as yyyy-MM-dd (at least 10 characters). An empty value, from a NULL
+        ' birthdate, is left empty.
+        If datanasc.Length >= 10 Then
+            Dim dia As String = datanasc.Substring(8, 2)
+            Dim mes As String = datanasc.Substring(5, 2)
+            Dim ano As String = datanasc.Substring(0, 4)
+            datanasc = ano & "-" & mes & "-" & dia
+        End If
 
         uf = i_estado.Replace(Chr(34), "")
         cidade = i_cidade.Replace(Chr(34), "")
@@ -219,14 +225,17 @@ Partial Public Class FrmClientes
         ' A local string: the session's ConnectionString keeps naming the local database.
         Dim ConnectionString As String = "Uid=<user>;Pwd=<password>;Database=cgprs;Server=db.example;Port=3306;Connect Timeout=28800;Command Timeout=288000; Character Set=utf8;Convert Zero Datetime=True"
         connectionsite = New MySqlConnection(ConnectionString)
-        connectionsite.Open()
-        importa_site1()
-        ' The reader from importa_site1 is never closed, so reopening the connection frees it for
-        ' the second query.
-        connectionsite.Close()
-        connectionsite.Open()
-        importa_site2()
-        connectionsite.Close()
+        Try
+            connectionsite.Open()
+            importa_site1()
+            ' The reader from importa_site1 is never closed, so reopening the connection frees it for
+            ' the second query.
+            connectionsite.Close()
+            connectionsite.Open()
+            importa_site2()
+        Finally
+            connectionsite.Close()
+        End Try
         RefrescarDatos()
     End Sub
 
@@ -243,11 +252,18 @@ Partial Public Class FrmClientes
         command.Parameters.AddWithValue("@data", data)
 
 
-        ' Query errors here are not caught. Errors raised while reading rows are swallowed, and
-        ' the remaining rows are skipped.
+        ' Query errors here are not caught. Errors raised while reading rows are passed on to the
+        ' caller.
         Reader = command.ExecuteReader
         Try
             While Reader.Read
+                i_nome = ""
+                i_email = ""
+                i_cpf = ""
+                i_tel = ""
+                i_nasc = ""
+                i_cidade = ""
+                i_apelido = ""
                 If Not (IsDBNull(Reader("name"))) Then
                     i_nome = CStr(Reader("name")).ToUpper
                 End If
@@ -276,6 +292,7 @@ Partial Public Class FrmClientes
 
             End While
         Catch ex As Exception
+            Throw
         End Try
 
 
@@ -298,6 +315,13 @@ Partial Public Class FrmClientes
         Reader = command.ExecuteReader
         Try
             While Reader.Read
+                i_nome = ""
+                i_email = ""
+                i_cpf = ""
+                i_tel = ""
+                i_nasc = ""
+                i_cidade = ""
+                i_apelido = ""
                 If Not (IsDBNull(Reader("name"))) Then
                     i_nome = CStr(Reader("name")).ToUpper
                 End If
@@ -324,7 +348,7 @@ Partial Public Class FrmClientes
 
             End While
         Catch ex As Exception
-
+            Throw
         End Try
 
 
