@@ -47,6 +47,7 @@ Public Class FrmCriarTorneioComParam
             cmd.Dispose()
             cmd = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -58,6 +59,9 @@ Public Class FrmCriarTorneioComParam
         ' The item text ends with " - " and the tr_id, as built by the query in
         ' Busca_todos_torneio, so index 1 after the split is the id.
         Dim VarArray = Split(fr_torneio_10.Text, " - ")
+        If UBound(VarArray) < 1 Then
+            Exit Sub
+        End If
         Dim idTorneio As String = Trim(VarArray(1))
 
         Dim NDias As String = NUP_Dias.Value.ToString
