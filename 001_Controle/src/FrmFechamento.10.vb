@@ -99,7 +99,7 @@ Partial Public Class FrmFechamento
             Filtro = Nothing
 
             If Trim(TxtSearch.Text) <> Nothing Then
-                Filtro = " And cl_nome Like @busca OR cl_apelido LIKE @busca and mo_quantidade <> null and mo_cpf = cl_cpf "
+                Filtro = " And (cl_nome Like @busca OR cl_apelido LIKE @busca) and mo_quantidade is not null and mo_cpf = cl_cpf "
                 cmd.Parameters.AddWithValue("@busca", "%" & TxtSearch.Text & "%")
             End If
 
@@ -206,7 +206,7 @@ Partial Public Class FrmFechamento
         Filtro = Nothing
 
         If Trim(TxtSearch.Text) <> Nothing Then
-            Filtro = " And cl_nome Like @busca OR cl_apelido LIKE @busca and ra_cpf = cl_cpf "
+            Filtro = " And (cl_nome Like @busca OR cl_apelido LIKE @busca) and ra_cpf = cl_cpf "
             cmd2.Parameters.AddWithValue("@busca", "%" & TxtSearch.Text & "%")
         End If
 
@@ -305,7 +305,7 @@ Partial Public Class FrmFechamento
             Filtro = Nothing
 
             If Trim(TxtSearch.Text) <> Nothing Then
-                Filtro = " And cl_nome Like @busca OR cl_apelido LIKE @busca  and rac_cpf = cl_cpf "
+                Filtro = " And (cl_nome Like @busca OR cl_apelido LIKE @busca)  and rac_cpf = cl_cpf "
                 cmd2.Parameters.AddWithValue("@busca", "%" & TxtSearch.Text & "%")
             End If
 
