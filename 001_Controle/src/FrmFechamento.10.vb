@@ -182,7 +182,7 @@ Partial Public Class FrmFechamento
             cmd.Dispose()
             cmd = Nothing
         Catch ex As Exception
-
+            MsgBox(ex.Message)
             Exit Sub
 
         End Try

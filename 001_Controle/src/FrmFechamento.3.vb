@@ -217,7 +217,7 @@ Partial Public Class FrmFechamento
             ' becomes "%ana%". It is only appended to the all-customers query; a card lookup
             ' ignores it.
             If Trim(TxtSearch.Text) <> Nothing Then
-                Filtro = " And cl_nome Like @busca OR cl_apelido LIKE @busca and mo_quantidade <> null and mo_cpf = cl_cpf "
+                Filtro = " And (cl_nome Like @busca OR cl_apelido LIKE @busca) and mo_quantidade is not null and mo_cpf = cl_cpf "
                 command.Parameters.AddWithValue("@busca", "%" & TxtSearch.Text & "%")
             End If
 
@@ -311,6 +311,7 @@ Partial Public Class FrmFechamento
             command.Dispose()
             command = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
         End Try
         ' Reached only when the main query succeeded; both reports append to the same grid after
@@ -338,7 +339,7 @@ Partial Public Class FrmFechamento
 
         Filtro = Nothing
         If Trim(TxtSearch.Text) <> Nothing Then
-            Filtro = " And cl_nome Like @busca OR cl_apelido LIKE @busca  and ra_cpf = cl_cpf "
+            Filtro = " And (cl_nome Like @busca OR cl_apelido LIKE @busca)  and ra_cpf = cl_cpf "
             command.Parameters.AddWithValue("@busca", "%" & TxtSearch.Text & "%")
         End If
 
@@ -435,7 +436,7 @@ Partial Public Class FrmFechamento
 
         Filtro = Nothing
         If Trim(TxtSearch.Text) <> Nothing Then
-            Filtro = " And cl_nome Like @busca OR cl_apelido LIKE @busca  and rac_cpf = cl_cpf "
+            Filtro = " And (cl_nome Like @busca OR cl_apelido LIKE @busca)  and rac_cpf = cl_cpf "
             command.Parameters.AddWithValue("@busca", "%" & TxtSearch.Text & "%")
         End If
 
