@@ -158,7 +158,7 @@ Partial Public Class FrmFechamento
 
     Private Sub Fr_dinheiro_4_Leave(sender As Object, e As EventArgs) Handles fr_dinheiro_4.Leave
 
-        If (Trim(fr_dinheiro_4.Text) = Nothing) Then
+        If (Trim(fr_dinheiro_4.Text) = Nothing) OrElse Not IsNumeric(fr_dinheiro_4.Text) Then
             fr_dinheiro_4.Text = "0,00"
         End If
         ' N2 rounds to two decimals with group separators. Example: "1234,5" becomes "1.234,50"
@@ -169,7 +169,7 @@ Partial Public Class FrmFechamento
 
     Private Sub Txt_desc_Leave(sender As Object, e As EventArgs) Handles Txt_desc.Leave
 
-        If (Trim(Txt_desc.Text) = Nothing) Then
+        If (Trim(Txt_desc.Text) = Nothing) OrElse Not IsNumeric(Txt_desc.Text) Then
             Txt_desc.Text = "0,00"
         End If
         Txt_desc.Text = Format(CDec(Txt_desc.Text), "N2")
@@ -295,6 +295,10 @@ Partial Public Class FrmFechamento
         If fr_devolvidas_6.Text = "" Then
             fr_devolvidas_6.Text = "0"
         End If
+        Dim valorDig As Decimal
+        If Not Decimal.TryParse(fr_dinheiro_4.Text, valorDig) OrElse Not Decimal.TryParse(Txt_desc.Text, valorDig) Then
+            Exit Sub
+        End If
 
         dinheiro = CDec(fr_dinheiro_4.Text)   'SE O DINHEIRO É MAIOR QE A CONTA ++> TROCO  
         fr_tot_ger = CDec(fr_tot_ger_4.Text)
@@ -361,7 +365,7 @@ Partial Public Class FrmFechamento
 
         End If
         connection.Close()
-        TxtValorCartaoCobrado.Text = (fr_dinheiro_4.Text * (PercenCartao / 100))
+        TxtValorCartaoCobrado.Text = Format(CDec(fr_dinheiro_4.Text) + (fr_dinheiro_4.Text * (PercenCartao / 100)), "N2")
     End Sub
     ''' <summary>
     ''' Troco_4 writes default text into these same boxes, which raises this handler again. It
@@ -403,6 +407,8 @@ Partial Public Class FrmFechamento
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
+            Exit Sub
         End Try
 
 
@@ -428,23 +434,27 @@ Partial Public Class FrmFechamento
         e.Graphics.DrawString(ln, varfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (coluna - fSize.Width)), linha)
         linha = linha + 20
         coluna = 90
+        varfont.Dispose()
         varfont = New Drawing.Font("Tahoma", 12, FontStyle.Bold)
         ln = "CONSUMO TORNEIO"
         fSize = e.Graphics.MeasureString(ln, varfont)
         e.Graphics.DrawString(ln, varfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (coluna - fSize.Width)), linha)
         linha = linha + 20
         coluna = 90
+        varfont.Dispose()
         varfont = New Drawing.Font("Tahoma", 12, FontStyle.Bold)
         ln = FrmMenuPrincipal.Nome_empresa
         fSize = e.Graphics.MeasureString(ln, varfont)
         e.Graphics.DrawString(ln, varfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (coluna - fSize.Width)), linha)
         linha = linha + 25
         ln = "Cliente: " + numero + " -" + nome
+        varfont.Dispose()
         varfont = New Drawing.Font("Tahoma", 12)
         fSize = e.Graphics.MeasureString(ln, varfont)
         e.Graphics.DrawString(ln, varfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (coluna - fSize.Width)), linha)
         linha = linha + 30
 
+        varfont.Dispose()
         varfont = New Drawing.Font("Tahoma", 12)
 
         Dim conta_nome_material As String = ""
@@ -456,7 +466,7 @@ Partial Public Class FrmFechamento
         coluna = 100
         linha = linha + 25
         ' These are declared outside the loop, so a NULL column keeps the value read for the
-        ' previous row.
+        ' previous row. The paid amount is reset for each row.
         Dim valor_ As Decimal = 0
         Dim entregue_ As Decimal = 0
 
@@ -468,7 +478,7 @@ Partial Public Class FrmFechamento
         Dim cod_entrada As Integer = 0
         Dim cod_rebuy As Integer = 0
         Dim cod_add As Integer = 0
-        ' The loop ends only when Read returns False, which also prints the final total.
+        ' The loop ends when Read returns False, which also prints the final total, or on a read error.
         While fim_loop = 0
 
             Try
@@ -489,6 +499,7 @@ Partial Public Class FrmFechamento
 
                     End If
 
+                    entregue_ = 0
                     If Not (IsDBNull(reader("mo_pago"))) Then
 
                         entregue_ = reader("mo_pago")
@@ -630,6 +641,7 @@ Partial Public Class FrmFechamento
 
 
                 MsgBox("Error: " & myerror.ToString)
+                Exit While
 
 
             Finally
@@ -640,9 +652,11 @@ Partial Public Class FrmFechamento
         End While
 
         ln = "Obrigado pela presença"
+        varfont.Dispose()
         varfont = New Drawing.Font("Tahoma", 12, FontStyle.Bold)
         fSize = e.Graphics.MeasureString(ln, varfont)
         e.Graphics.DrawString(ln, varfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (coluna - fSize.Width)), linha)
+        varfont.Dispose()
         linha = linha + 20
         Dim Nomelogo As String = Nothing
 
@@ -654,7 +668,9 @@ Partial Public Class FrmFechamento
 
         Dim largura_logo As Integer = 75
         Dim alt_logo As Integer = 50
-        e.Graphics.DrawImage(Image.FromFile(Nomelogo), coluna, linha, largura_logo, alt_logo)
+        Using logo As Image = Image.FromFile(Nomelogo)
+            e.Graphics.DrawImage(logo, coluna, linha, largura_logo, alt_logo)
+        End Using
 
         e.Graphics.Flush()
         ' The shared connection is left open for code that runs after printing.
