@@ -75,6 +75,7 @@ Partial Public Class FrmFechamento
         'nome da tela de fichas
         myText = "FICHAS"
         myFont = New Font("Tahoma", 12, FontStyle.Bold)
+        myTextSize = e.Graphics.MeasureString(myText, myFont)
         e.Graphics.DrawString(myText, myFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (posicaoX - myTextSize.Width)), posicaoY)
         myFont = New Font("Tahoma", 12)
 
@@ -88,8 +89,8 @@ Partial Public Class FrmFechamento
         While (interrupt = 0)
 
             Try
-                ' The loop ends only when Read returns False; that branch prints the closing SALDO
-                ' TOTAL before leaving.
+                ' The loop ends when Read returns False, where that branch prints the closing SALDO
+                ' TOTAL before leaving, or after a database error has been shown.
                 If reader.Read() Then
                     Dim material As Integer = 0
 
@@ -160,6 +161,7 @@ Partial Public Class FrmFechamento
                 End If
             Catch ex As MySql.Data.MySqlClient.MySqlException
                 MsgBox("Error: " & ex.ToString)
+                interrupt = 1
             Finally
             End Try
         End While
@@ -179,7 +181,9 @@ Partial Public Class FrmFechamento
             img = img & "\logo_empresa\logo_impressão\logo.png"
             Dim largura = 75
             Dim altura = 50
-            e.Graphics.DrawImage(Image.FromFile(img), posicaoX, posicaoY, largura, altura)
+            Using imagemLogo As Image = Image.FromFile(img)
+                e.Graphics.DrawImage(imagemLogo, posicaoX, posicaoY, largura, altura)
+            End Using
             e.Graphics.Flush()
         Catch ex As Exception
 
@@ -203,16 +207,19 @@ Partial Public Class FrmFechamento
         ' fr_devolvidas_6.
         If Lbl_tipo_despesa.Text = "FECHAMENTO DO BAR" Then
             mo_ma_status = "M"
+            fr_dinheiro_4.Enabled = True
             fr_devolvidas_6.Enabled = False
             Txt_desc.Enabled = True
             Btn_Imprimir.Enabled = True
         ElseIf Lbl_tipo_despesa.Text = "FECHAMENTO DO TORNEIO" Then
             mo_ma_status = "T"
+            fr_dinheiro_4.Enabled = True
             fr_devolvidas_6.Enabled = False
             Txt_desc.Enabled = False
             Btn_Imprimir.Enabled = True
         ElseIf Lbl_tipo_despesa.Text = "FECHAMENTO DA FICHA" Then
             mo_ma_status = "F"
+            fr_dinheiro_4.Enabled = True
             fr_devolvidas_6.Enabled = True
             Txt_desc.Enabled = False
             Btn_Imprimir.Enabled = True
@@ -318,6 +325,7 @@ Partial Public Class FrmFechamento
                         If Not (IsDBNull(reader("Valor"))) Then
                             material = reader("Valor")
                         End If
+                        atepago = 0
                         If Not (IsDBNull(reader("mo_pago"))) Then
                             atepago = reader("mo_pago")
                         End If
@@ -386,6 +394,7 @@ Partial Public Class FrmFechamento
 
                 Catch ex As MySql.Data.MySqlClient.MySqlException
                     MsgBox("Error: " & ex.ToString)
+                    i = 1
                 Finally
                 End Try
 
@@ -407,7 +416,9 @@ Partial Public Class FrmFechamento
                 img = img & "\logo_empresa\logo_impressão\logo.png"
                 Dim largura = 75
                 Dim altura = 50
-                e.Graphics.DrawImage(Image.FromFile(img), posicaoX, posicaoY, largura, altura)
+                Using imagemLogo As Image = Image.FromFile(img)
+                    e.Graphics.DrawImage(imagemLogo, posicaoX, posicaoY, largura, altura)
+                End Using
             Catch ex As Exception
 
             End Try
@@ -463,7 +474,7 @@ Partial Public Class FrmFechamento
         FrmAccessoSist.Timer2.Enabled = False
 
         'para armazenar o valor dentro da variavel
-        If fr_dinheiro_4.Text = "0,00" Then
+        If fr_dinheiro_4.Text = "0,00" OrElse Not IsNumeric(fr_dinheiro_4.Text) Then
             dinheiro = 0
         Else
             dinheiro = CDec(fr_dinheiro_4.Text)
@@ -474,11 +485,13 @@ Partial Public Class FrmFechamento
         ' double-click (mo_ma_status set).
         If dinheiro = 0 Then
             MsgBox("Nenhum valor informado. Para efetuar o fechamento, favor inserir valores.", MsgBoxStyle.Exclamation)
+            FrmAccessoSist.Timer2.Enabled = True
             Exit Sub
         End If
         'se mo_ma_status igual a null sair da sub e avisar que preciso clicar duas vezes no codigo que quero definir fechamento sobre a figura do fechamento no datagrid
         If mo_ma_status = "" Then
             MsgBox("Para efetuar o fechamento, clicar duas vezes sobre a despesa", MsgBoxStyle.Exclamation)
+            FrmAccessoSist.Timer2.Enabled = True
             Exit Sub
         End If
 
