@@ -22,7 +22,7 @@ Partial Public Class FrmFechamento
         Dim desc As Decimal = 0
         Venda = 1
         saida = 0
-        If CDbl(fr_troco.Text) < 0 Then
+        If fr_troco.Text <> "" AndAlso CDbl(fr_troco.Text) < 0 Then
             ' A negative change marks the movement "A". Otherwise mo_status keeps the value it
             ' already had.
             mo_status = "A"
@@ -273,6 +273,8 @@ Partial Public Class FrmFechamento
         Timers_desabilitados()
         FecharLocalConexoes()
         Close()
+        FrmVincularCartao.Dispose()
+        FrmVincularCartao.Close()
         Try
             FrmVincularCartao.Size = SystemInformation.PrimaryMonitorSize
             FrmVincularCartao.WindowState = FormWindowState.Normal
@@ -294,8 +296,6 @@ Partial Public Class FrmFechamento
             FrmVincularCartao.WindowState = FormWindowState.Maximized
             FrmVincularCartao.Location = New Point(0, 0)
         End Try
-        FrmVincularCartao.Dispose()
-        FrmVincularCartao.Close()
         Frm_espera.Close()
         FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
 

@@ -1459,6 +1459,10 @@ Public Class Frm_Controle_Estoque
 
         Me.Close()
 
+        FrmVincularCartao.Dispose()
+
+        FrmVincularCartao.Close()
+
         Try
             FrmVincularCartao.Size = SystemInformation.PrimaryMonitorSize
             FrmVincularCartao.WindowState = FormWindowState.Normal
@@ -1474,10 +1478,6 @@ Public Class Frm_Controle_Estoque
             FrmVincularCartao.WindowState = FormWindowState.Maximized
             FrmVincularCartao.Location = New Point(0, 0)
         End Try
-        FrmVincularCartao.Dispose()
-
-        FrmVincularCartao.Close()
-
         Frm_espera.Close()
 
         FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
