@@ -410,8 +410,9 @@ Partial Public Class FrmFechamento
                         ValorTotal = resp.Item("Valor")
                     End If
 
-                    ' valorPagoMat and garcom_id are overwritten only when the column is not null.
-                    ' A null keeps the previous row's value.
+                    ' valorPagoMat is reset for each row. garcom_id is overwritten only when the
+                    ' column is not null; a null keeps the previous row's value.
+                    valorPagoMat = 0
                     If Not IsDBNull(resp.Item("mo_pago")) Then
                         valorPagoMat = resp.Item("mo_pago")
                     End If

@@ -103,7 +103,7 @@ Partial Public Class FrmFechamento
         DistY += 25
 
         ' These values live outside the loop, so a NULL column keeps the previous row's value;
-        ' only hora, valor_bonificado and gratuito are reset per row.
+        ' only Pago, hora, valor_bonificado and gratuito are reset per row.
         Dim valor As Decimal = Nothing
         Dim Pago As Decimal = Nothing
         Dim TipoPag As Integer = Nothing
@@ -128,6 +128,7 @@ Partial Public Class FrmFechamento
                         valor = Dr("Valor")
                     End If
 
+                    Pago = 0
                     If IsDBNull(Dr("mo_pago")) = False Then
                         Pago = Dr("mo_pago")
 
@@ -168,9 +169,9 @@ Partial Public Class FrmFechamento
                     hora = ""
 
                     If IsDBNull(Dr("Data")) = False Then
-                        ' This takes the second space-separated part of Data, so it depends on the
-                        ' date converting to text with a space before the time.
-                        hora = Split(Dr("Data"), " ")(1)
+                        ' This takes the second space-separated part of Data in the general ("G")
+                        ' format, which writes the time after a space even at midnight.
+                        hora = Split(Format(CDate(Dr("Data")), "G"), " ")(1)
 
                     End If
 
@@ -290,6 +291,7 @@ Partial Public Class FrmFechamento
 
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit While
             Finally
 
             End Try
@@ -318,7 +320,9 @@ Partial Public Class FrmFechamento
 
         ' DistX is used here as an absolute page coordinate with no margin offset, and the logo is
         ' scaled to 75×50.
-        e.Graphics.DrawImage(System.Drawing.Image.FromFile(filename), DistX, DistY, logowidth, LogoHeight)
+        Using logo As System.Drawing.Image = System.Drawing.Image.FromFile(filename)
+            e.Graphics.DrawImage(logo, DistX, DistY, logowidth, LogoHeight)
+        End Using
         e.Graphics.Flush()
 
         connection.Close()

@@ -121,10 +121,9 @@ Partial Public Class FrmFechamento
                     ' material name.
                     nomemat = reader("Nome")
                     data = ""
-                    ' This keeps the text after the first space of the converted date; a value
-                    ' with no space leaves index 1 out of range, which the MySqlException handler
-                    ' does not catch.
-                    data = Split(reader("Data"), " ")(1)
+                    ' This keeps the time part of the date in the general ("G") format, which
+                    ' writes it after a space even at midnight.
+                    data = Split(Format(CDate(reader("Data")), "G"), " ")(1)
                     tipo_pag = reader("mo_tipo_pag")
                     Dim TIPO_PAG_END As String = " np"
                     BUSCAR_TIPO_PAG_ID("tp_id=" & tipo_pag & " ")

@@ -212,9 +212,9 @@ Partial Public Class FrmTorneio
 
                     data_api = ""
                     If Not IsDBNull(reader.Item("Data")) = True Then
-                        ' This assumes the date text has a space before the time and keeps only
-                        ' the time part.
-                        data_api = Split(reader.Item("Data"), " ")(1)
+                        ' The general ("G") format writes the time after a space, even at midnight;
+                        ' only the time part is kept.
+                        data_api = Split(Format(CDate(reader.Item("Data")), "G"), " ")(1)
                     End If
 
                     mo_mo_valor_gratuito = 0
