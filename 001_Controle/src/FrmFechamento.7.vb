@@ -511,6 +511,7 @@ Partial Public Class FrmFechamento
                 End If
             Catch mysqlerro As MySqlException
                 MsgBox("Error: " & mysqlerro.ToString())
+                Exit While
             Finally
 
             End Try
@@ -535,7 +536,9 @@ Partial Public Class FrmFechamento
             ' The logo is scaled to 75 × 50 at the item column's PosX.
             Dim LargText As Integer = 75
             Dim AltText As Integer = 50
-            e.Graphics.DrawImage(Image.FromFile(imagepath), PosX, PosY, LargText, AltText)
+            Using logo As Image = Image.FromFile(imagepath)
+                e.Graphics.DrawImage(logo, PosX, PosY, LargText, AltText)
+            End Using
         Catch ex As Exception
         End Try
 

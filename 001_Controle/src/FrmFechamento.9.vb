@@ -83,6 +83,7 @@ Partial Public Class FrmFechamento
 
         linha = "FICHAS"
         FontReceipt = New Font("Tahoma", 12, FontStyle.Bold)
+        size = e.Graphics.MeasureString(linha, FontReceipt)
         e.Graphics.DrawString(linha, FontReceipt, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (pos_x - size.Width)), pos_y)
         FontReceipt = New Font("Tahoma", 12)
         pos_x = 100
@@ -99,7 +100,7 @@ Partial Public Class FrmFechamento
         soma_saldo_div = Nothing
         Dim nome_fechamento_res As String = Nothing
         ' sair is never set, so this loop ends only through an Exit While once the reader has no
-        ' more rows.
+        ' more rows or a read fails.
         While sair = Nothing
 
             Try
@@ -268,8 +269,9 @@ Partial Public Class FrmFechamento
                     End If
                 End If
             Catch myerror As MySqlException
-                ' The error is shown and the loop tries the next Read.
+                ' The error is shown and reading stops.
                 MsgBox("Error: " & myerror.ToString())
+                Exit While
             End Try
         End While
 
@@ -287,7 +289,9 @@ Partial Public Class FrmFechamento
             Local += "\logo_empresa\logo_impressão\logo.png"
             Dim tam_x As Integer = 75
             Dim tam_y As Integer = 50
-            e.Graphics.DrawImage(Image.FromFile(Local), pos_x, pos_y, tam_x, tam_y)
+            Using logo As Image = Image.FromFile(Local)
+                e.Graphics.DrawImage(logo, pos_x, pos_y, tam_x, tam_y)
+            End Using
             e.Graphics.Flush()
         Catch ex As Exception
         End Try
