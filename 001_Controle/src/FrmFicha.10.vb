@@ -38,6 +38,8 @@ Partial Public Class FrmFicha
         Timer3.Enabled = False
         FecharLocalConexoes()
         Me.Close()
+        FrmVincularCartao.Dispose()
+        FrmVincularCartao.Close()
         Try
             FrmVincularCartao.Size = SystemInformation.PrimaryMonitorSize
             FrmVincularCartao.WindowState = FormWindowState.Normal
@@ -55,8 +57,6 @@ Partial Public Class FrmFicha
             FrmVincularCartao.WindowState = FormWindowState.Maximized
             FrmVincularCartao.Location = New Point(0, 0)
         End Try
-        FrmVincularCartao.Dispose()
-        FrmVincularCartao.Close()
         Frm_espera.Close()
         FrmMenuPrincipal.BeginInvoke(New MethodInvoker(Sub() FrmVincularCartao.ShowDialog()))
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class FrmFicha
         ' PEGANDO O ULTIMO MOVIMENTO
         mo_permanencia = "00:00:00"
         If fr_cartao_cliente_6.Text <> Nothing Then
-            querry = "WHERE mo_codmat=4 and mo_cx_id=" & caixa_id & " and mo_cartao= @mo_cartao limit 1"
+            querry = "WHERE mo_codmat=4 and mo_cx_id=" & caixa_id & " and mo_cartao= @mo_cartao order by mo_id desc limit 1"
             ' The parameter stays on the command, so the later SELECT that reuses this command and
             ' this WHERE text still finds @mo_cartao.
             Cmd_buscar_promo.Parameters.AddWithValue("@mo_cartao", fr_cartao_cliente_6.Text)
@@ -241,6 +241,7 @@ Partial Public Class FrmFicha
             Cmd_buscar_consulta.Dispose()
             Cmd_buscar_consulta = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message)
             Exit Sub
         End Try
         fr_cliente_cartao_6.DroppedDown = True
@@ -469,6 +470,9 @@ Partial Public Class FrmFicha
 
     Private Sub CbxPagoForma_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CbxPagoForma.SelectedIndexChanged
         SelectTipoPagoNaHora()
+        If CDec(TxtValorCartaoCobrado.Text) = 0 Then
+            TxtValorCartaoCobrado.Text = Val
+        End If
         ' Payment type 9 is refused for immediate payment and is only accepted at closing, so both
         ' the type and the choice are cleared.
         If TipoPagID = 9 Then
