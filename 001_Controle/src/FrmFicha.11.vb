@@ -151,7 +151,7 @@ Partial Public Class FrmFicha
         Catch ex As Exception
             MsgBox(ex.Message)
             cmd10.Dispose()
-            reader.Dispose()
+            If reader IsNot Nothing Then reader.Dispose()
             connection5.Close()
             Exit Sub
         End Try
@@ -176,7 +176,7 @@ Partial Public Class FrmFicha
         Catch ex As Exception
             MsgBox(ex.Message)
             cmd11.Dispose()
-            reader2.Dispose()
+            If reader2 IsNot Nothing Then reader2.Dispose()
             connection5.Close()
             Exit Sub
         End Try
@@ -201,7 +201,7 @@ Partial Public Class FrmFicha
         Catch ex As Exception
             MsgBox(ex.Message)
             cmd12.Dispose()
-            reader3.Dispose()
+            If reader3 IsNot Nothing Then reader3.Dispose()
             connection5.Close()
             Exit Sub
         End Try
@@ -268,7 +268,9 @@ Partial Public Class FrmFicha
             CMD1 = Nothing
 
         Catch ex As Exception
-            ' On failure the combos are left unbound and nothing is shown.
+            ' On failure the combos are left unbound and the error is shown.
+            connection1.Close()
+            MessageBox.Show(ex.Message, "Atlas Clube", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 
@@ -297,6 +299,8 @@ Partial Public Class FrmFicha
             CMD1 = Nothing
 
         Catch ex As Exception
+            connection1.Close()
+            MessageBox.Show(ex.Message, "Atlas Clube", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 
@@ -352,6 +356,7 @@ Partial Public Class FrmFicha
                 cmd4.ExecuteNonQuery()
                 connection4.Close()
             Catch ex As Exception
+                connection4.Close()
                 MessageBox.Show(ex.Message, "Atlas Clube", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End Try
@@ -448,6 +453,7 @@ Partial Public Class FrmFicha
                 cmd4.ExecuteNonQuery()
                 connection4.Close()
             Catch ex As Exception
+                connection4.Close()
                 MessageBox.Show(ex.Message, "Atlas Clube", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End Try
