@@ -73,6 +73,7 @@ Partial Public Class FrmFicha
             End If
             If ConectarLocal = False Then
                 Me.Close()
+                Exit Sub
             End If
             Timer2.Enabled = True
 
@@ -287,6 +288,7 @@ Partial Public Class FrmFicha
             somar_comanda_movimento_Devol = somar_comanda_movimento_Devol + CDec(Reader122("Devol"))
 
         End While
+        Reader122.Close()
         ' Debt = quantity - (paid + returned - received). For example, quantity 500, paid 200,
         ' received 100 and returned 150 give saldo 50, adjusted paid 250 and debt 250.
         saldo = somar_comanda_movimento_Devol - somar_comanda_movimento_Receb
@@ -380,8 +382,10 @@ Partial Public Class FrmFicha
             Dim dwidth As Integer = 75
             Dim dheight As Integer = 50
 
-            e.Graphics.DrawImage(System.Drawing.Image.FromFile(caminho_arq), _
-                                 ls_posicao_x, ls_posicao_y, dwidth, dheight)
+            Using logo As System.Drawing.Image = System.Drawing.Image.FromFile(caminho_arq)
+                e.Graphics.DrawImage(logo, _
+                                     ls_posicao_x, ls_posicao_y, dwidth, dheight)
+            End Using
 
 
             e.Graphics.RotateTransform(270)
