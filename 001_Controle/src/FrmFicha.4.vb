@@ -402,7 +402,7 @@ Partial Public Class FrmFicha
             Dim Pago_pg As Decimal = 0
 
             If Trim(fr_valor_6.Text) <> Nothing Then
-                valor_pg = fr_valor_6.Text
+                Decimal.TryParse(fr_valor_6.Text, valor_pg)
             End If
             If Trim(fr_devolvidas_6.Text) <> Nothing Then
                 Devol_pg = fr_devolvidas_6.Text
@@ -422,7 +422,8 @@ Partial Public Class FrmFicha
         End If
         ' The payment method can be chosen only while the value is 0. Any amount entered clears
         ' the choice and locks the combo.
-        If fr_valor_6.Text > 0 Then
+        Dim valor_lido As Decimal = 0
+        If Decimal.TryParse(fr_valor_6.Text, valor_lido) AndAlso valor_lido > 0 Then
             CbxPagoForma.Enabled = False
             CbxPagoForma.Text = Nothing
         Else
@@ -482,10 +483,17 @@ Partial Public Class FrmFicha
 
     Private Sub DataGridView8_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView8.CellClick
 
+        Dim lc_timer3 As Boolean = Timer3.Enabled
+        Dim lc_timer_vendas As Boolean = Timer_Atualizar_vendas.Enabled
         Timer3.Enabled = False
         Timer_Atualizar_vendas.Enabled = False
 
         Try
+            If e.RowIndex < 0 Then
+                Timer3.Enabled = lc_timer3
+                Timer_Atualizar_vendas.Enabled = lc_timer_vendas
+                Exit Try
+            End If
             ' The amount kept in total comes from the grid's "Pago" column.
             numero = DataGridView8.Rows(e.RowIndex).Cells("Cartao").Value
             total = CStr(DataGridView8.Rows(e.RowIndex).Cells("Pago").Value)
@@ -569,6 +577,9 @@ Partial Public Class FrmFicha
             LoadRecord1()
 
         Catch myerror As Exception
+            MessageBox.Show(myerror.Message(), "Gestão de Fichas", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Timer3.Enabled = lc_timer3
+            Timer_Atualizar_vendas.Enabled = lc_timer_vendas
         End Try
 
         ' This runs even when the card lookup failed or threw.

@@ -603,7 +603,7 @@ Partial Public Class FrmFicha
         fr_tot_ger = CDec(fr_tot_ger_6.Text)
 
         If Trim(fr_valor_6.Text) <> Nothing Then
-            valor_devendo = CDec(fr_valor_6.Text)
+            Decimal.TryParse(fr_valor_6.Text, valor_devendo)
         End If
 
         If Trim(fr_devolvidas_6.Text) <> Nothing Then
@@ -626,16 +626,16 @@ Partial Public Class FrmFicha
             lbl_troco.Text = "Receber"
         End If
 
-        ' Fills an empty amount with zero so the CDec conversions below have a value.
+        ' Fills an empty amount with zero.
         If fr_valor_6.Text = Nothing Then fr_valor_6.Text = Decimal.Zero
 
         'Seta o valor cobrado do cartao
         If tipo_pag = 2 Or tipo_pag = 5 Then
             ' For tipo_pag 2 or 5, PercenCartao percent is added. A value of 100 at 5 percent
             ' shows 105.00.
-            TxtValorCartaoCobrado.Text = Format(CDbl(CDec(fr_valor_6.Text) + CDbl(fr_valor_6.Text) * (PercenCartao / 100)), "N2")
+            TxtValorCartaoCobrado.Text = Format(CDbl(valor_devendo + valor_devendo * (PercenCartao / 100)), "N2")
         Else
-            TxtValorCartaoCobrado.Text = Format(CDec(fr_valor_6.Text), "N2")
+            TxtValorCartaoCobrado.Text = Format(valor_devendo, "N2")
         End If
 
     End Sub
