@@ -84,7 +84,7 @@ Partial Public Class FrmFicha
             caixa_identificacao = 0
             altera_ficha = 0
 
-            DataGridView9.DataSource = myReader3
+            DataGridView9.DataSource = Nothing
 
             fr_tot_pag_6.Text = "0"
 
@@ -271,9 +271,9 @@ Partial Public Class FrmFicha
         Dim myReader3 As MySqlDataReader = Nothing
 
         Try
-            ' Runs on both Enter and Leave. If no number follows the first hyphen, CLng fails and
+            ' Runs on both Enter and Leave. If no number follows the last hyphen, CLng fails and
             ' the handler exits without reading prices.
-            codmat = CLng(Split(fr_nome_mat_cartao_6.Text, "-")(1))
+            codmat = CLng(Mid(fr_nome_mat_cartao_6.Text, InStrRev(fr_nome_mat_cartao_6.Text, "-") + 1))
         Catch ex As Exception
             Exit Sub
 
@@ -558,8 +558,9 @@ Partial Public Class FrmFicha
             End If
         End If
 
+        ' The total keeps its cents because Troco_6 reads it back from the text.
+        fr_tot_ger_6.Text = fr_tot_ger
         ' Convert.ToInt32 on a Decimal rounds half to even, so 2.5 shows as 2 and 3.5 as 4.
-        fr_tot_ger_6.Text = Convert.ToInt32(fr_tot_ger)
         fr_tot_pag_6.Text = Convert.ToInt32(fr_tot_pag)
         fr_tot_dev_6.Text = Convert.ToInt32(fr_tot_dev)
         fr_tot_rec_6.Text = Convert.ToInt32(fr_tot_rec)

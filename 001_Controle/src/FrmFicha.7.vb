@@ -100,9 +100,9 @@ Partial Public Class FrmFicha
                     num_cart = CInt(CStr(DataGridView8.Rows(i).Cells("Cartao").Value))
                     comando.CommandText = "UPDATE movimento SET mo_permanencia_vendicido=@permanencia where mo_codmat=@codmat and mo_cx_id=" & caixa_id & " And mo_cartao=" & num_cart & ""
                     comando.Parameters.AddWithValue("@permanencia", PERMANC)
-                    ' The material combo text must contain "-"; without it Split(...)(1) throws
-                    ' outside the inner Try and the outer Catch ends the whole closing.
-                    comando.Parameters.AddWithValue("@codmat", Trim(Split(fr_nome_mat_cartao_6.Text, "-")(1)))
+                    ' The material code is the number after the combo's last "-"; text that gives no
+                    ' number makes CLng throw outside the inner Try and the outer Catch ends the closing.
+                    comando.Parameters.AddWithValue("@codmat", CLng(Mid(fr_nome_mat_cartao_6.Text, InStrRev(fr_nome_mat_cartao_6.Text, "-") + 1)))
                     Try
                         comando.ExecuteNonQuery()
                     Catch ex As Exception
@@ -124,7 +124,7 @@ Partial Public Class FrmFicha
                     PERMANC = Split(interval.ToString, ".")(0)
                     comando.CommandText = "UPDATE movimento SET mo_permanencia_vendicido=@permanencia where mo_codmat=@codmat and mo_cx_id=" & caixa_id & " And mo_cartao=" & num_cart & ""
                     comando.Parameters.AddWithValue("@permanencia", PERMANC)
-                    comando.Parameters.AddWithValue("@codmat", Trim(Split(fr_nome_mat_cartao_6.Text, "-")(1)))
+                    comando.Parameters.AddWithValue("@codmat", CLng(Mid(fr_nome_mat_cartao_6.Text, InStrRev(fr_nome_mat_cartao_6.Text, "-") + 1)))
                     Try
                         comando.ExecuteNonQuery()
                     Catch ex As Exception
@@ -385,9 +385,9 @@ Partial Public Class FrmFicha
             Exit Sub
         End If
 
-        ' Takes everything from two characters after the first "-": "Ficha - 12" gives InStr 7,
+        ' Takes everything from two characters after the last "-": "Ficha - 12" gives InStrRev 7,
         ' start 9, codmat 12.
-        codmat = Mid(mat, InStr(1, mat, "-") + 2, Len(mat))
+        codmat = Mid(mat, InStrRev(mat, "-") + 2, Len(mat))
         Call Ler_material()
         ' Overrides the ma_venda price Ler_material just loaded, so @venda is 1 for every insert
         ' and update below.
