@@ -145,8 +145,8 @@ Partial Public Class FrmFicha
             connection.Close()
             Exit Sub
         End Try
-        ' rebuy_fichas is a form field and is not reset here. With no rebuy row it keeps the value
-        ' from the previous call.
+        ' rebuy_fichas is a form field and is reset here. With no rebuy row it stays 0.
+        rebuy_fichas = 0
         If reader3.Read() Then
             rebuy_fichas = reader3.Item("re_fichas")
             rebuy_valor = reader3.Item("re_valor")
@@ -207,6 +207,7 @@ Partial Public Class FrmFicha
                     End If
                 Catch mysql_Exc As MySqlException
                     MsgBox("Error: " & mysql_Exc.ToString)
+                    Exit While
                 Finally
                 End Try
             End While
@@ -304,7 +305,7 @@ Partial Public Class FrmFicha
                 reader6 = cmd6.ExecuteReader
             Catch mysql_ex As Exception
                 MsgBox(mysql_ex.Message)
-                connection.Close()
+                connection1.Close()
                 Exit Sub
             End Try
             If reader6.Read() Then
@@ -325,7 +326,7 @@ Partial Public Class FrmFicha
                 reader6 = cmd6.ExecuteReader
             Catch mysql_ex As Exception
                 MsgBox(mysql_ex.Message)
-                connection.Close()
+                connection1.Close()
                 Exit Sub
             End Try
             If reader6.Read() Then

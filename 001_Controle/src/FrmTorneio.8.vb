@@ -313,7 +313,7 @@ Partial Public Class FrmTorneio
                     End If
                 Catch myerror As MySql.Data.MySqlClient.MySqlException
                     MsgBox("Error: " & myerror.ToString)
-
+                    Exit While
                 Finally
                 End Try
             End While
