@@ -82,6 +82,8 @@ Partial Public Class FrmFicha
 
         If us_master = 0 Then
             MsgBox("Você não é autorizado")
+            Timers_true()
+            Timer3.Enabled = True
             Exit Sub
         End If
 
@@ -118,7 +120,8 @@ Partial Public Class FrmFicha
         Catch myerror As Exception
             MsgBox(myerror.Message)
             connection.Close()
-
+            Timers_true()
+            Timer3.Enabled = True
             Exit Sub
         End Try
         ' The log entry is written only after the delete returned without an exception. A failed
@@ -423,6 +426,7 @@ Partial Public Class FrmFicha
                 End If
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit Do
             Finally
 
             End Try
@@ -442,7 +446,9 @@ Partial Public Class FrmFicha
             Dim intWidth As Integer = 75
             Dim intHeight As Integer = 50
             ' The logo is placed at x itself, without the margin offset used for the text.
-            e.Graphics.DrawImage(Image.FromFile(strLogo), x, y, intWidth, intHeight)
+            Using imgLogo As Image = Image.FromFile(strLogo)
+                e.Graphics.DrawImage(imgLogo, x, y, intWidth, intHeight)
+            End Using
             e.Graphics.Flush()
 
         Catch q As Exception
