@@ -106,9 +106,10 @@ Partial Public Class FrmFicha
         ' Type 9 needs a non-zero value, and Inclui_fecha_6 takes its amount from
         ' TxtValorCartaoCobrado instead.
         If tipo_pag = 9 Then
-            If CDec(fr_valor_6.Text) = 0 Then
+            If dinheiro = 0 Then
                 MsgBox("Valor Fec. não pode ser zerado.", MsgBoxStyle.Information)
                 fr_valor_6.Focus()
+                Timers_true()
                 Exit Sub
             End If
         Else
@@ -156,6 +157,10 @@ Partial Public Class FrmFicha
             ' Writes the closing movement row, and prints the voucher slip when the payment is
             ' "Vale", before the card's open rows are updated below.
             Ver_fechamento_6()
+            If Not fecha_6_gravado Then
+                Timers_true()
+                Exit Sub
+            End If
 
             Dim cmd As MySqlCommand = connection.CreateCommand
             Dim reader As MySqlDataReader = Nothing
@@ -175,6 +180,7 @@ Partial Public Class FrmFicha
             Catch myerror As Exception
                 MsgBox(myerror.Message)
                 connection.Close()
+                Timers_true()
                 Exit Sub
             End Try
 
@@ -256,8 +262,11 @@ Partial Public Class FrmFicha
 
     End Sub
 
+    Private fecha_6_gravado As Boolean = False
+
     Private Sub Ver_fechamento_6()
 
+        fecha_6_gravado = False
         Dim cmd As MySqlCommand = connection.CreateCommand
         Dim reader As MySqlDataReader = Nothing
 
@@ -400,6 +409,7 @@ Partial Public Class FrmFicha
 
         Try
             reader = cmd.ExecuteReader
+            fecha_6_gravado = True
         Catch myerror As Exception
             MsgBox(myerror.Message)
             Exit Sub
@@ -466,6 +476,7 @@ Partial Public Class FrmFicha
                               ypos)
 
         ypos += 40
+        font.Dispose()
         font = New Font("Tahoma", 12)
         ' CInt rounds the voucher to a whole number on the slip.
         str = "Vale de  - " & CInt(vale_6)
@@ -482,6 +493,7 @@ Partial Public Class FrmFicha
 
         ypos += 20
         str = "Cliente: " & numero & "-" & nome
+        font.Dispose()
         font = New Font("Tahoma", 10)
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
@@ -499,9 +511,12 @@ Partial Public Class FrmFicha
         ' The logo is read relative to the working directory; Image.FromFile throws if the file is
         ' absent. The path is joined with the system's separator, which the image loader needs
         ' (Mono's does not read Windows paths).
-        e.Graphics.DrawImage(Image.FromFile(caminho), pageWidth, ypos, largura, altura)
+        Using logo As Image = Image.FromFile(caminho)
+            e.Graphics.DrawImage(logo, pageWidth, ypos, largura, altura)
+        End Using
         e.Graphics.RotateTransform(270)
         e.Graphics.Flush()
+        font.Dispose()
 
     End Sub
     ' ««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««««« '
