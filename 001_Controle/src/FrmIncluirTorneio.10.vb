@@ -95,12 +95,13 @@ Partial Public Class FrmIncluirTorneio
             'ENTÃO SERÁ APLICADO A FUNÇÃO SPLIT PARA DELE RETIRAR O ID DO MEIO : FT-[2]-23/07/2017
             Try
                 ' Text without "-" gives a one-element array, so index 1 throws. The whole text is
-                ' then tried as the id. If that fails too, torneio_id_x stays 0.
+                ' then tried as the id. If that fails too, the handler returns.
                 torneio_id_x = Split(Fr_torneio_10.Text, "-")(1)
             Catch ex As Exception
                 Try
                     torneio_id_x = Fr_torneio_10.Text
                 Catch ex0 As Exception
+                    Return
                 End Try
             End Try
 
@@ -117,7 +118,7 @@ Partial Public Class FrmIncluirTorneio
             Try
                 readerkk = commandkk.ExecuteReader()
             Catch ex As Exception
-                connection2.Dispose()
+                connection2.Close()
                 commandkk.Dispose()
                 MsgBox(ex.Message)
                 Return
@@ -234,6 +235,7 @@ Partial Public Class FrmIncluirTorneio
             Try
                 torneio_id = Fr_torneio_10.Text
             Catch ex0 As Exception
+                Return
             End Try
         End Try
 
@@ -509,8 +511,8 @@ Partial Public Class FrmIncluirTorneio
             MessageBox.Show(e.Message)
         Finally
 
-            ' connection is disposed on every path, including success.
-            connection.Dispose()
+            ' connection is closed on every path, including success.
+            connection.Close()
         End Try
     End Sub
 
