@@ -32,6 +32,7 @@ Partial Public Class FrmIncluirTorneio
             Reader = Command.ExecuteReader ' executa a leitura está linha da error de transcao
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         If Reader.Read Then
             If Not IsDBNull(Reader("trk_tr_id")) Then
@@ -48,7 +49,8 @@ Partial Public Class FrmIncluirTorneio
                         ' The blank entry row cannot be removed from a DataGridView, so it is
                         ' skipped.
                         If dgv_torneio_ranking.CurrentRow.IsNewRow = False Then
-                            dgv_torneio_ranking.Rows.Remove(dgv_torneio_ranking.CurrentRow)
+                            Dim linhaRemover As DataGridViewRow = dgv_torneio_ranking.CurrentRow
+                            dgv_torneio_ranking.BeginInvoke(New MethodInvoker(Sub() dgv_torneio_ranking.Rows.Remove(linhaRemover)))
                         End If
                     Catch ex As Exception
 
@@ -99,15 +101,15 @@ Partial Public Class FrmIncluirTorneio
                 If dgv_torneio_ranking.Rows(w).Cells("Ranking").Value <> Nothing Then
 
                     id_ranking = Split(dgv_torneio_ranking.Rows(w).Cells("Ranking").Value, "-")(1)
-                    Dim comando1 As MySqlCommand = connection.CreateCommand()
+                    Dim comando1 As MySqlCommand = connection5.CreateCommand()
+                    comando1.Transaction = Transaction
                     connection.Close()
                     connection.Open()
-                    ' The DELETE runs on connection, not inside Transaction, so a Rollback further
-                    ' down does not bring back a row deleted here.
+                    ' The DELETE runs inside Transaction, so a Rollback further down brings back a
+                    ' row deleted here.
                     comando1.CommandText = "DELETE FROM torneio_ranking WHERE trk_rk_id=" & id_ranking & " AND trk_tr_id = " & torneio_id & ""
-                    ' An error on one row is caught here, so the loop goes on to the next row. The
-                    ' outer Catch only sees a MySqlException raised outside this block, such as
-                    ' from Commit.
+                    ' An error on one row is passed on to the outer Catch, which cancels the whole
+                    ' transaction.
                     Try
                         comando1.ExecuteNonQuery()
                         connection.Close()
@@ -115,12 +117,12 @@ Partial Public Class FrmIncluirTorneio
                         Dim Comm = New MySqlCommand(Sql, connection5, Transaction)
                         Comm.ExecuteNonQuery()
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 End If
             Next
             Transaction.Commit() ' condirma a inclusão
-        Catch exp As MySqlException ' na ocorrencia de erro cancela toda a transação
+        Catch exp As Exception ' na ocorrencia de erro cancela toda a transação
             Transaction.Rollback()
         End Try
         connection5.Close()
@@ -137,7 +139,7 @@ Partial Public Class FrmIncluirTorneio
                 If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
                 dgv_torneio_ranking.CurrentCell = dgv_torneio_ranking.Item(e.ColumnIndex, e.RowIndex)
                 linha = dgv_torneio_ranking.CurrentCell.RowIndex
-                id_ranking = dgv_torneio_ranking.Rows(linha).Cells(0).Value.Split("-")
+                id_ranking = Split(dgv_torneio_ranking.Rows(linha).Cells(0).Value, "-")(1)
             End If
         Catch ex As Exception
         End Try
@@ -169,6 +171,7 @@ Partial Public Class FrmIncluirTorneio
             leitor = comando.ExecuteReader ' executa a leitura está linha da error de transcao
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Dim inum1 As Integer = 0
@@ -246,6 +249,7 @@ Partial Public Class FrmIncluirTorneio
         If TypeOf e.Control Is TextBox Then ' verifica se é textBox
 
             Dim tb As TextBox = TryCast(e.Control, TextBox)
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress
             AddHandler tb.KeyPress, AddressOf Tb_KeyPress
         End If
     End Sub
@@ -273,7 +277,9 @@ Partial Public Class FrmIncluirTorneio
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             ' Image.FromFile keeps the file open for as long as the image is in use.
+            Dim imagemAnterior As Image = PicLogo_evento.Image
             PicLogo_evento.Image = Image.FromFile(OpenFileDialog1.FileName)
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             NomeArquivoFoto = (OpenFileDialog1.FileName)
         End If
     End Sub
@@ -361,8 +367,12 @@ Partial Public Class FrmIncluirTorneio
             Txt_perceDealer.Text = 0
         End If
         ' N2 uses the current culture. Under a comma-decimal culture "12,5" becomes "12,50". Text
-        ' that is not a number throws here.
-        Txt_perceDealer.Text = Format(CDec(Txt_perceDealer.Text), "N2")
+        ' that is not a number is reset to zero.
+        Try
+            Txt_perceDealer.Text = Format(CDec(Txt_perceDealer.Text), "N2")
+        Catch ex As Exception
+            Txt_perceDealer.Text = Format(0, "N2")
+        End Try
     End Sub
 
     Private Sub Txt_qtd_jog_por_mesa_Leave(sender As Object, e As EventArgs) Handles Txt_qtd_jog_por_mesa.Leave
@@ -397,7 +407,7 @@ Partial Public Class FrmIncluirTorneio
         End If
     End Sub
     Private Sub CalQtdMesas()
-        If CInt(TxtMesaATE.Text) > 0 And CInt(TxtMesaDE.Text) > 0 Then
+        If CInt(TxtMesaATE.Text) > 0 And CInt(TxtMesaDE.Text) > 0 And CInt(TxtMesaATE.Text) >= CInt(TxtMesaDE.Text) Then
             ' The range is inclusive. Tables 3 to 7 give 7 - 3 + 1 = 5. If either end is 0, the
             ' count is 0.
             Txt_quantidade_mesas.Text = (CInt(TxtMesaATE.Text) - CInt(TxtMesaDE.Text)) + 1
@@ -498,12 +508,12 @@ Partial Public Class FrmIncluirTorneio
             If Trim(TxtRakeEntrada.Text) = Nothing Then
                 TxtRakeEntrada.Text = "0,00"
             End If
+            ' The "0,00" default is written with a comma, the same as the comma separator accepted in
+            ' the grid.
+            TxtRakeEntrada.Text = Format(CDec(TxtRakeEntrada.Text), "N2")
         Catch ex As Exception
             TxtRakeEntrada.Text = "0,00"
         End Try
-        ' The "0,00" default is written with a comma, the same as the comma separator accepted in
-        ' the grid.
-        TxtRakeEntrada.Text = Format(CDec(TxtRakeEntrada.Text), "N2")
     End Sub
 
     Private Sub TxtRakeStartBy_Leave(sender As Object, e As EventArgs) Handles TxtRakeStartBy.Leave
@@ -511,10 +521,10 @@ Partial Public Class FrmIncluirTorneio
             If Trim(TxtRakeStartBy.Text) = Nothing Then
                 TxtRakeStartBy.Text = "0,00"
             End If
+            TxtRakeStartBy.Text = Format(CDec(TxtRakeStartBy.Text), "N2")
         Catch ex As Exception
             TxtRakeStartBy.Text = "0,00"
         End Try
-        TxtRakeStartBy.Text = Format(CDec(TxtRakeStartBy.Text), "N2")
     End Sub
 
     Private Sub TxtRakeReentrada_Leave(sender As Object, e As EventArgs) Handles TxtRakeReentrada.Leave
@@ -522,10 +532,10 @@ Partial Public Class FrmIncluirTorneio
             If Trim(TxtRakeReentrada.Text) = Nothing Then
                 TxtRakeReentrada.Text = "0,00"
             End If
+            TxtRakeReentrada.Text = Format(CDec(TxtRakeReentrada.Text), "N2")
         Catch ex As Exception
             TxtRakeReentrada.Text = "0,00"
         End Try
-        TxtRakeReentrada.Text = Format(CDec(TxtRakeReentrada.Text), "N2")
     End Sub
 
 
