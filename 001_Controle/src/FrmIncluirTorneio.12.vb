@@ -10,12 +10,12 @@ Partial Public Class FrmIncluirTorneio
             If Trim(TxtRakeRebuy.Text) = vbNullString Then
                 TxtRakeRebuy.Text = "0,00"
             End If
+            ' N2 always shows two decimal places, so 5 is shown as 5 with two zero decimals.
+            TxtRakeRebuy.Text = Format(CDec(TxtRakeRebuy.Text), "N2")
 
         Catch ex As Exception
             TxtRakeRebuy.Text = "0,00"
         End Try
-        ' N2 always shows two decimal places, so 5 is shown as 5 with two zero decimals.
-        TxtRakeRebuy.Text = Format(CDec(TxtRakeRebuy.Text), "N2")
 
     End Sub
 
@@ -24,11 +24,11 @@ Partial Public Class FrmIncluirTorneio
             If Trim(TxtRakeAddon.Text) = vbNullString Then
                 TxtRakeAddon.Text = "0,00"
             End If
+            TxtRakeAddon.Text = Format(CDec(TxtRakeAddon.Text), "N2")
 
         Catch ex As Exception
             TxtRakeAddon.Text = "0,00"
         End Try
-        TxtRakeAddon.Text = Format(CDec(TxtRakeAddon.Text), "N2")
     End Sub
 
     ''' <summary>
