@@ -272,7 +272,8 @@ Partial Public Class FrmIncluirTorneio
             ConsultaUsuario = Nothing
 
         Catch ex As Exception
-            ' Any other failure leaves silently and skips clearing and focusing the combo.
+            ' Any other failure shows its message and skips clearing and focusing the combo.
+            MsgBox(ex.Message)
             Exit Sub
         End Try
 
