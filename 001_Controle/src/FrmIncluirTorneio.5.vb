@@ -55,7 +55,7 @@ Partial Public Class FrmIncluirTorneio
 
         ' Only the first row matching tr_id is used. A NULL column in it leaves the matching field
         ' unchanged from any earlier load.
-        If msdr_1.Read() Then
+        If msdr_1 IsNot Nothing AndAlso msdr_1.Read() Then
             If Not IsDBNull(msdr_1.Item("tr_id")) Then
                 ' The id read back from the row replaces the one parsed from the text box; the combo
                 ' keeps the chosen item's text ("name  date - id"), which the other handlers split.
@@ -414,7 +414,7 @@ Partial Public Class FrmIncluirTorneio
             Try
                 Using ms As New MemoryStream(tr_logo_evento)
 
-                    PicLogo_evento.Image = Image.FromStream(ms)
+                    PicLogo_evento.Image = New Bitmap(Image.FromStream(ms))
 
                 End Using
             Catch ex As Exception
@@ -608,9 +608,10 @@ Partial Public Class FrmIncluirTorneio
             msdr_1 = cmmd.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message)
+            msdr_1 = Nothing
         End Try
         Dim jaTem As Integer = 0
-        If msdr_1.Read() Then
+        If msdr_1 IsNot Nothing AndAlso msdr_1.Read() Then
             If Not IsDBNull(msdr_1.Item("Qtd")) Then
                 jaTem = CInt(msdr_1.Item("Qtd"))
             End If
