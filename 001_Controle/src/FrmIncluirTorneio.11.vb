@@ -179,7 +179,7 @@ Partial Public Class FrmIncluirTorneio
 
         Dim Nome1 As String = Nothing
         ' pos never changes, so the loop ends only through Exit While once the reader has no more
-        ' rows.
+        ' rows or a read fails.
         While pos = 0 ' executa enquanto pos for igual a 0
             Try
                 If leitor.Read Then ' lê todas as linhas
@@ -195,6 +195,7 @@ Partial Public Class FrmIncluirTorneio
                 End If
             Catch Exp As MySqlException
                 MsgBox("Error: " & Exp.ToString(), MsgBoxStyle.OkOnly)
+                Exit While
             Finally
             End Try
         End While

@@ -27,8 +27,8 @@ Partial Public Class FrmIncluirTorneio
         comando.Parameters.AddWithValue("@torneio_id", torneio_id)
         READER = comando.ExecuteReader
 
-        ' The loop ends only when Read returns False; a MySqlException is shown in a message box
-        ' and the loop goes on.
+        ' The loop ends when Read returns False; a MySqlException is shown in a message box
+        ' and ends the loop.
         While fim_do_laco = 0
             Try
                 If READER.Read Then
@@ -55,6 +55,7 @@ Partial Public Class FrmIncluirTorneio
                 End If
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit While
             Finally
             End Try
         End While
@@ -233,6 +234,7 @@ Partial Public Class FrmIncluirTorneio
             READER = comando.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
+            fim_do_laco = 1
 
         End Try
 
@@ -262,6 +264,7 @@ Partial Public Class FrmIncluirTorneio
                 End If
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit While
             Finally
             End Try
         End While
@@ -326,6 +329,7 @@ Partial Public Class FrmIncluirTorneio
             READER = comando.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
+            fim_do_laco = 1
 
         End Try
 
@@ -348,6 +352,7 @@ Partial Public Class FrmIncluirTorneio
 
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit While
             Finally
 
             End Try
