@@ -560,6 +560,8 @@ Partial Public Class FrmIncluirTorneio
 
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Erro = True
+                Exit Sub
             End Try
 
 
