@@ -143,6 +143,7 @@ Public Class FrmCaixa
         End If
         If ConectarLocal = False Then
             Me.Close()
+            Exit Sub
         End If
 
         Busca_relaorio()

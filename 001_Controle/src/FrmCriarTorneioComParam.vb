@@ -10,6 +10,7 @@ Public Class FrmCriarTorneioComParam
         ' closes.
         If Not ConectarLocal Then
             Me.Close()
+            Exit Sub
         End If
 
         Busca_todos_torneio()

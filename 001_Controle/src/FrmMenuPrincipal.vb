@@ -138,6 +138,7 @@ Public Class FrmMenuPrincipal
         ' This second check sees whether MysqlLocalConexao actually connected.
         If ConectarLocal = False Then
             Me.Close()
+            Exit Sub
         End If
 
         Nome_empresa_sub()
@@ -191,10 +192,13 @@ Public Class FrmMenuPrincipal
                     FrmVincularCartao.CadastrarTodosClienteNovoCaixa()
                 End If
 
-            Catch myerror As Exception
-                ' Any failure of the insert or of CadastrarTodosClienteNovoCaixa ends here with
-                ' the same duplicate-date message.
+            Catch myerror As MySqlException When myerror.Number = 1062
+                ' cx_data is unique: today's register already exists, closed.
                 MsgBox("Erro já possui um caixa com essa data. Vá em menu principal MOVIMENTOS - VINCULAR CARTÕES")
+            Catch myerror As Exception
+                ' Any other failure of the insert or of CadastrarTodosClienteNovoCaixa ends here and
+                ' shows its own message.
+                MsgBox(myerror.Message)
             End Try
             ' Nothing is read back after the insert. cx_data becomes the text "0", caixa_id keeps
             ' its earlier value, and the title says ERRO 101 until Timer2_Tick queries the open
@@ -975,9 +979,9 @@ Public Class FrmMenuPrincipal
         Catch ex As Exception
         End Try
 
-        ' These lines run after every branch except the para_timer exit, so their values replace
-        ' the states chosen above.
-        FrmVincularCartao.bt_confirmar_3.Enabled = True
+        ' These lines run after every branch except the para_timer exit. Confirm stays enabled
+        ' only while the register is open.
+        FrmVincularCartao.bt_confirmar_3.Enabled = (cx_status = "A")
         FrmVincularCartao.fr_cx_data_3.Enabled = False
         Timer2.Enabled = False
     End Sub
@@ -985,7 +989,11 @@ Public Class FrmMenuPrincipal
     Private Sub TelãoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TelãoToolStripMenuItem.Click
         ' The program is given as a bare file name, so where it is found depends on the working
         ' directory and the system search path.
-        Diagnostics.Process.Start("Telao.exe")
+        Try
+            Diagnostics.Process.Start("Telao.exe")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub ImpressorasToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImpressorasToolStripMenuItem.Click

@@ -65,6 +65,7 @@ Partial Public Class FrmRanking
 
         If ConectarLocal = False Then
             Me.Close()
+            Exit Sub
         End If
 
         caixa_id = FrmMenuPrincipal.caixa_id

@@ -77,6 +77,7 @@ Partial Public Class FrmVendasBar
         ' If the second connection attempt also fails, the form is closed.
         If ConectarLocal = False Then
             Me.Close()
+            Exit Sub
         End If
         Inicio()
         fr_cartao_cliente.Focus()
