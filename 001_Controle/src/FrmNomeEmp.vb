@@ -55,7 +55,7 @@ Public Class FrmNomeEmp
 
         If TxtEmailEmp.Text <> Nothing Then
             Dim ExpRegular As Boolean
-            ExpRegular = System.Text.RegularExpressions.Regex.IsMatch(TxtEmailEmp.Text, "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,4}|[0-9]{1,3})(\]?)$", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            ExpRegular = System.Text.RegularExpressions.Regex.IsMatch(TxtEmailEmp.Text, "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,}|[0-9]{1,3})(\]?)$", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             If ExpRegular = False Then
                 MsgBox("e-mail não é válido; Exemplo: contato@empresa.example", vbInformation, "ERRO")
                 ' Clearing a rejected address makes the required check in BtnOK_Click stop

@@ -270,7 +270,7 @@ Public Class Frm_func_garcom
         Dim emailCorreto As Boolean
 
         emailCorreto = Regex.IsMatch(Txt_email.Text,
-                  "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,4}|[0-9]{1,3})(\]?)$",
+                  "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,}|[0-9]{1,3})(\]?)$",
                    RegexOptions.IgnoreCase)
 
         If emailCorreto = False Then
