@@ -10,7 +10,7 @@ Partial Public Class FrmRanking
     ''' </summary>
     Private Sub Btn_confirmar_Click(sender As Object, e As EventArgs) Handles Btn_confirmar.Click
 
-        If Trim(txt_nome_ranking.Text) = Nothing Or "0" Then
+        If Trim(txt_nome_ranking.Text) = Nothing Or Trim(txt_nome_ranking.Text) = "0" Then
             MsgBox("Nome ranking não pode ser branco", MsgBoxStyle.Information, "ERRO")
             txt_nome_ranking.Focus()
             Exit Sub
@@ -95,7 +95,7 @@ Partial Public Class FrmRanking
     ''' Deletes the ranking after confirmation, unless tournaments or sub-rankings still link to it.
     ''' </summary>
     Private Sub BtnEliminar_Click(sender As Object, e As EventArgs) Handles Btn_deletar.Click
-        If Trim(txt_nome_ranking.Text) = Nothing Or "0" Then
+        If Trim(txt_nome_ranking.Text) = Nothing Or Trim(txt_nome_ranking.Text) = "0" Then
             MsgBox("Por favor indica o Ranking que quer eliminar", MsgBoxStyle.Information, "ERRO")
             txt_nome_ranking.Focus()
             Exit Sub
@@ -392,6 +392,7 @@ Partial Public Class FrmRanking
                         End If
                     Catch ex As MySqlException
                         MsgBox("Error: " & ex.ToString)
+                        Exit While
                     Finally
                     End Try
                 End While
@@ -400,11 +401,10 @@ Partial Public Class FrmRanking
             If Rdb_Usar_Sim.Checked = False Then
                 If fact_manu = 1 Then
                     Dgv_FMJ.Rows.Clear()
-                    Dgv_FMJ.Rows.Add()
-                    Dgv_FMJ.Rows.Add()
+                    Dgv_FMP.Rows.Clear()
                     connection.Close()
                     connection.Open()
-                    cmd.CommandText = "SELECT * from factores_jp_ranking "
+                    cmd.CommandText = "SELECT * from factores_jp_ranking where fjpr_tr_id = " & id_ranking
                     DR = cmd.ExecuteReader()
                     Dim r = 0
                     Dim v = 0
@@ -424,11 +424,11 @@ Partial Public Class FrmRanking
                                 p2 = DR("fjpr_fmp2")
                                 p3 = DR("fjpr_fmpp")
                                 With Dgv_FMJ.Rows
-                                    .Add(New Object() {m1, m2, m3})
+                                    .Add(New Object() {m1, m2, m3, DR("fjpr_id")})
                                     .ToString()
                                 End With
                                 With Dgv_FMP.Rows
-                                    .Add(New Object() {p1, p2, p3})
+                                    .Add(New Object() {p1, p2, p3, DR("fjpr_id")})
                                     .ToString()
                                 End With
                             Else
@@ -436,13 +436,12 @@ Partial Public Class FrmRanking
                             End If
                         Catch ex As MySqlException
                             MsgBox("Error: " & ex.ToString)
-
+                            Exit While
                         Finally
                         End Try
                     End While
 
-                End If
-
+                Else
                 Try
                     Dgv_FMJ.Rows.Clear()
                     Dgv_FMJ.Rows.Add()
@@ -470,6 +469,7 @@ Partial Public Class FrmRanking
                 Catch ex As Exception
 
                 End Try
+                End If
             End If
         End If
         If rk_geral = 1 Then
