@@ -440,6 +440,8 @@ Partial Public Class FrmRanking
             Try
                 dataReader = comando.ExecuteReader()
             Catch ex As Exception
+                MsgBox(ex.Message)
+                Return
             End Try
 
         Catch myerror As MySqlException
@@ -455,9 +457,9 @@ Partial Public Class FrmRanking
     End Sub
 
     ''' <summary>
-    ''' Replaces every factor row of the current ranking. The old rows are deleted first on
-    ''' connection, outside the transaction. Only the inserts run inside the transaction on
-    ''' connection5, so a rollback does not bring the deleted rows back.
+    ''' Replaces every factor row of the current ranking. The old rows are deleted and the new
+    ''' rows inserted inside one transaction on connection5, so a rollback brings the deleted
+    ''' rows back.
     ''' </summary>
     Private Sub ExecuteSqlTransaction_Registrar_factores()
         Dim comando As MySqlCommand = MetodoConexao.connection.CreateCommand
@@ -476,10 +478,6 @@ Partial Public Class FrmRanking
         End If
         If quant > 0 Then
             MetodoConexao.connection.Close()
-            MetodoConexao.connection.Open()
-            comando.CommandText = "DELETE FROM factores_jp_ranking WHERE fjpr_tr_id = '" & id_ranking & "' "
-            dataReader = comando.ExecuteReader()
-            MetodoConexao.connection.Close()
 
         End If
 
@@ -493,8 +491,8 @@ Partial Public Class FrmRanking
         MetodoConexao.connection5.Open()
         ' Enlist connection in a local transaction
         comando.Connection = MetodoConexao.connection5
-        comando.Transaction = sqlTrans
         sqlTrans = MetodoConexao.connection5.BeginTransaction()
+        comando.Transaction = sqlTrans
 
 
         ' The parameters are added once and reused by every insert; only their values change per
@@ -521,6 +519,10 @@ Partial Public Class FrmRanking
         'atualiza as query para atualizar os factores fmj e fmp e fmpp do ranking selecionado 
         fm_id = 1
         Try
+            If quant > 0 Then
+                comando.CommandText = "DELETE FROM factores_jp_ranking WHERE fjpr_tr_id = '" & id_ranking & "' "
+                comando.ExecuteNonQuery()
+            End If
 
             ' Loops to the larger last index of the two grids. With 4 pool rows (tamgf 3) and 6
             ' player rows (tamgfm 5), i runs 0 to 5, and rows 4 and 5 reuse the pool values read
@@ -568,8 +570,9 @@ Partial Public Class FrmRanking
 
             'executa a Transaction Commit que confirma que todos as Querys foram executadas
             sqlTrans.Commit()
-        Catch myerror As MySqlException
+        Catch myerror As Exception
             sqlTrans.Rollback()
+            MsgBox("Error: " & myerror.Message)
         End Try
 
         MetodoConexao.connection5.Close()
@@ -612,17 +615,16 @@ Partial Public Class FrmRanking
                 Me.Dgv_FMP.Rows.Add(pt_fmjs(1), pt_fmjs(2), pt_fmjs(3))
 
                 Me.Dgv_FMP.Rows.ToString()
-                ' Every new row is stepped from the value in row 0, column 0, since i2 and cont
-                ' stay 0. With fmp2 100, fmp1_p 0 and fmp2_p 50, row 0 runs from 100 to 150. Row 1
-                ' starts at 100 + 100 + 50 = 250, with its upper bound at 150 + 100 + 50 = 300.
-                pt_fmjs(1) += Dgv_FMP.Rows(i2).Cells(cont).Value + fmp2_p
-                pt_fmjs(2) += Dgv_FMP.Rows(i2).Cells(cont).Value + fmp2_p
+                ' Every new range is stepped by fmp2_p, so it starts fmp1_p past the end of the
+                ' one before. With fmp2 100, fmp1_p 0 and fmp2_p 50, row 0 runs from 100 to 150
+                ' and row 1 from 150 to 200. The points are stepped from the value in row 0,
+                ' column 0, since i2 and cont stay 0.
+                pt_fmjs(1) += fmp2_p
+                pt_fmjs(2) += fmp2_p
                 If pt_fmjs(1) > 10500 Then
-                    ' Past 10500 the upper bound and points are set from strings. These convert
-                    ' with the current culture and read as 99999 and 2 only where the comma is the
-                    ' decimal separator.
-                    pt_fmjs(2) = "99999,00000"
-                    pt_fmjs(3) = "2,00000"
+                    ' Past 10500 the upper bound is set to 99999 and the points to 2.
+                    pt_fmjs(2) = 99999D
+                    pt_fmjs(3) = 2D
                 Else
                     pt_fmjs(3) += Dgv_FMP.Rows(i2).Cells(cont).Value + fmp_pp
                 End If

@@ -48,21 +48,19 @@ Partial Public Class FrmRanking
                 End With
 
 
-                ' l and k stay 0, so each step adds the first cell of the first row. For example,
-                ' with fmj2 = 1, fmj1_p = 0.5 and fmj2_p = 0.5, fm(1) goes from 1.5 to 1.5 + 1.5 +
-                ' 0.5 = 3.5.
-                fm(1) += Dgv_FMJ.Rows(l).Cells(k).Value + fmj2_p
-                fm(2) += Dgv_FMJ.Rows(l).Cells(k).Value + fmj2_p
+                ' Each step adds fmj2_p, so a range starts fmj1_p past the end of the one before.
+                ' For example, with fmj2 = 1, fmj1_p = 0.5 and fmj2_p = 0.5, fm(1) goes from 1.5
+                ' to 2.
+                fm(1) += fmj2_p
+                fm(2) += fmj2_p
 
 
                 ' Once fm(1) passes 120, fm(2) and fm(3) are pinned to fixed values on every later
                 ' step and fm(3) stops growing.
                 If fm(1) > 120 Then
 
-                    ' The string is converted to Decimal by the current culture, which must read
-                    ' the comma as the decimal separator.
-                    fm(2) = "99999,00000"
-                    fm(3) = "2,20000"
+                    fm(2) = 99999D
+                    fm(3) = 2.2D
 
                 Else
 
