@@ -31,7 +31,7 @@ Partial Public Class FrmRanking
 
             Next
 
-            ' Any exception ends the fill without a message, and the rows added before it stay in
+            ' Any exception ends the fill with a message, and the rows added before it stay in
             ' the grid.
             For N As Integer = 0 To 150
 
@@ -70,7 +70,7 @@ Partial Public Class FrmRanking
 
                 If fm(1) > 130 Then
 
-                    Dgv_FMP.Rows.RemoveAt(fm(1))
+                    Exit For
 
                 End If
 
@@ -78,7 +78,7 @@ Partial Public Class FrmRanking
 
 
         Catch ex As Exception
-
+            MsgBox("Error: " & ex.ToString, MsgBoxStyle.OkOnly, Nothing)
         End Try
 
         ' This loop runs for j = 0 and j = 1 only. When all three base factors are zero, the grid
@@ -152,12 +152,14 @@ Partial Public Class FrmRanking
         fm(2) = Dgv_FMJ.Rows(col_dgv2).Cells(1).Value
         fm(3) = Dgv_FMJ.Rows(col_dgv2).Cells(2).Value
 
-        ' If Dgv_FMP has no row at this index, the Catch leaves the remaining fmTempo entries at
+        ' If Dgv_FMP has no row for this record, the Catch leaves the remaining fmTempo entries at
         ' 0, so the pot factors are saved as zero.
         Try
-            fmTempo(1) = Dgv_FMP.Rows(col_dgv2).Cells(0).Value
-            fmTempo(2) = Dgv_FMP.Rows(col_dgv2).Cells(1).Value
-            fmTempo(3) = Dgv_FMP.Rows(col_dgv2).Cells(2).Value
+            Dim lin_fmp As Integer = Linha_Par(Dgv_FMP, Dgv_FMJ.Rows(col_dgv2).Cells(3).Value, col_dgv2)
+            fmTempo(1) = Dgv_FMP.Rows(lin_fmp).Cells(0).Value
+            fmTempo(2) = Dgv_FMP.Rows(lin_fmp).Cells(1).Value
+            fmTempo(3) = Dgv_FMP.Rows(lin_fmp).Cells(2).Value
+            max_id2 = Dgv_FMP.Rows(lin_fmp).Cells(3).Value
         Catch ex As Exception
 
         End Try
@@ -176,7 +178,7 @@ Partial Public Class FrmRanking
             'checagem de numero para apagar
             Try
 
-                If Dgv_FMP.Rows(col_dgv2).Cells(0).Value = 0 And Dgv_FMP.Rows(col_dgv2).Cells(1).Value = 0 And Dgv_FMP.Rows(col_dgv2).Cells(2).Value = 0 Then
+                If fmTempo(1) = 0 And fmTempo(2) = 0 And fmTempo(3) = 0 Then
 
                     cmd.CommandText = "DELETE FROM factores_jp_ranking WHERE fjpr_tr_id = @tr_id AND fjpr_id= @fjpr_id"
                 Else
@@ -188,7 +190,7 @@ Partial Public Class FrmRanking
 
             Catch ex As Exception
 
-                ' A missing pot row makes the comparison throw, and the record is then deleted.
+                ' A missing pot row leaves fmTempo at 0, and the record is then deleted.
                 cmd.CommandText = "DELETE FROM factores_jp_ranking WHERE fjpr_tr_id = @tr_id And fjpr_id= @fjpr_id"
             End Try
 
@@ -210,24 +212,13 @@ Partial Public Class FrmRanking
 
             connection.Open()
 
-            ' The id comes from the row position plus one, so row 0 maps to fjpr_id 1.
-            max_id2 = col_dgv2 + 1
-
-            If (Dgv_FMP.RowCount - 1) > (Dgv_FMJ.RowCount - 1) Then
-                If max_id2 = 0 Then
-                    max_id2 = max_id + 1
-                End If
-
-
-            Else
-                If max_id2 = 0 Then
-                    max_id2 = max_id
-                End If
-
-            End If
+            ' The id comes from column 3 of the row. A new row takes the id of the pot row paired
+            ' with it, or the next id when that row has none.
+            If Dgv_FMJ.Rows(col_dgv2).Cells(3).Value <> 0 Then max_id2 = Dgv_FMJ.Rows(col_dgv2).Cells(3).Value
+            If max_id2 = 0 Then max_id2 = max_id + 1
 
             ' Deleting and then inserting with the same fjpr_id replaces any record with that id
-            ' in this ranking. For example, editing grid row 2 writes fjpr_id 3.
+            ' in this ranking. For example, editing the row with id 3 writes fjpr_id 3.
             cmd.Parameters.AddWithValue("@fjpr_id", max_id2)
             cmd.CommandText = "DELETE FROM factores_jp_ranking WHERE fjpr_tr_id = @tr_id And fjpr_id= @fjpr_id"
 
@@ -303,9 +294,11 @@ Partial Public Class FrmRanking
         ' The player grid may be shorter than the pot grid, and a missing row leaves the fm
         ' entries at 0.
         Try
-            fm(1) = Dgv_FMJ.Rows(col_dgv2).Cells(0).Value
-            fm(2) = Dgv_FMJ.Rows(col_dgv2).Cells(1).Value
-            fm(3) = Dgv_FMJ.Rows(col_dgv2).Cells(2).Value
+            Dim lin_fmj As Integer = Linha_Par(Dgv_FMJ, Dgv_FMP.Rows(col_dgv2).Cells(3).Value, col_dgv2)
+            fm(1) = Dgv_FMJ.Rows(lin_fmj).Cells(0).Value
+            fm(2) = Dgv_FMJ.Rows(lin_fmj).Cells(1).Value
+            fm(3) = Dgv_FMJ.Rows(lin_fmj).Cells(2).Value
+            max_id2 = Dgv_FMJ.Rows(lin_fmj).Cells(3).Value
         Catch ex As Exception
 
         End Try
@@ -332,7 +325,7 @@ Partial Public Class FrmRanking
             'checagem de numero para apagar
             Try
 
-                If Dgv_FMJ.Rows(col_dgv2).Cells(0).Value = 0 And Dgv_FMJ.Rows(col_dgv2).Cells(1).Value = 0 And Dgv_FMJ.Rows(col_dgv2).Cells(2).Value = 0 Then
+                If fm(1) = 0 And fm(2) = 0 And fm(3) = 0 Then
 
                     cmd.CommandText = "DELETE FROM factores_jp_ranking WHERE fjpr_tr_id = @tr_id AND fjpr_id= @fjpr_id"
                 Else
@@ -365,19 +358,8 @@ Partial Public Class FrmRanking
 
             connection.Open()
 
-            max_id2 = col_dgv2 + 1
-
-            If (Dgv_FMP.RowCount - 1) > (Dgv_FMJ.RowCount - 1) Then
-
-                If max_id2 = 0 Then
-                    max_id2 = max_id + 1
-                End If
-            Else
-                If max_id2 = 0 Then
-                    max_id2 = max_id
-                End If
-
-            End If
+            If Dgv_FMP.Rows(col_dgv2).Cells(3).Value <> 0 Then max_id2 = Dgv_FMP.Rows(col_dgv2).Cells(3).Value
+            If max_id2 = 0 Then max_id2 = max_id + 1
             cmd.Parameters.AddWithValue("@fjpr_id", max_id2)
             cmd.CommandText = "DELETE FROM factores_jp_ranking WHERE fjpr_tr_id = @tr_id And fjpr_id= @fjpr_id"
 
@@ -542,8 +524,9 @@ Partial Public Class FrmRanking
 
                 End If
             Catch ex As MySqlException
-                ' A MySqlException is shown and the loop goes on to the next Read.
+                ' A MySqlException is shown and the loop ends.
                 MsgBox("Error: " & ex.ToString, MsgBoxStyle.OkOnly, Nothing)
+                Exit While
             Finally
             End Try
 
@@ -573,6 +556,15 @@ Partial Public Class FrmRanking
 
     End Sub
 
+    Private Function Linha_Par(ByVal dgv As System.Windows.Forms.DataGridView, ByVal id As Object, ByVal linha As Integer) As Integer
+        'procura a linha com o mesmo id na coluna 3
+        If id Is Nothing OrElse IsDBNull(id) Then Return linha
+        For Each r As System.Windows.Forms.DataGridViewRow In dgv.Rows
+            If Not r.IsNewRow AndAlso id.Equals(r.Cells(3).Value) Then Return r.Index
+        Next
+        Return -1
+    End Function
+
     Private Sub Calpercentagem()
 
         ' Each box must hold numeric text. Empty or non-numeric text makes the conversion to
@@ -589,9 +581,9 @@ Partial Public Class FrmRanking
         ' The nine percentages are summed as integers and the total is kept as text. For example,
         ' 50 + 30 + 20 gives "100".
         ToPerc = Val(p1 + p2 + p3 + p4 + p5 + p6 + p7 + p8 + p9) 'calcula a percentagem no boxe de percentagem 
-        ' This returns for CodEmpSyvoVo or any positive codigo_empresa, so the 100% check and
-        ' the total display run only when codigo_empresa is zero or less.
-        If FrmMenuPrincipal.codigo_empresa = CodEmpSyvoVo Or FrmMenuPrincipal.codigo_empresa > 0 Then Return
+        ' This returns for CodEmpSyvoVo, so the 100% check and the total display run for the
+        ' other companies.
+        If FrmMenuPrincipal.codigo_empresa = CodEmpSyvoVo Then Return
         If FrmMenuPrincipal.codigo_empresa = CodEmpPeltelinPokerClube Then
             Return
 
