@@ -227,6 +227,7 @@ Partial Public Class FrmRanking
             ' The grid's last row is never inserted. With 4 grid rows, inserts run for rows 0 to 2
             ' with fvpb_id 1 to 3, and the sub returns here before the grid is cleared.
             If x = DGV_VPB.RowCount - 1 Then
+                connection.Close()
                 Exit Sub
             End If
 
@@ -384,6 +385,7 @@ Partial Public Class FrmRanking
                 End If
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit Do
             Finally
             End Try
         Loop
@@ -491,6 +493,8 @@ Partial Public Class FrmRanking
                     End If
                 End If
             Else
+                registro.Close()
+                connection.Close()
                 Exit Sub
             End If
         Loop
@@ -584,6 +588,7 @@ Partial Public Class FrmRanking
 
 
             Catch myerror As Exception
+                MsgBox(myerror.Message)
                 Exit Sub
             End Try
 
@@ -592,6 +597,9 @@ Partial Public Class FrmRanking
                 Try
                     registro3 = cmd3.ExecuteReader()
                 Catch myerror As Exception
+                    MsgBox(myerror.Message)
+                    connection3.Close()
+                    Return
                 End Try
             Catch myerror As MySqlException
                 MsgBox(myerror.Message)
@@ -599,7 +607,7 @@ Partial Public Class FrmRanking
             Finally
 
             End Try
-            connection.Close()
+            connection3.Close()
             Buscar_ranking_ranking()
         Else
             Importacao_do_ranking()
