@@ -63,10 +63,16 @@ Partial Public Class FrmRelatorios
         'Jogadores
         Dim Filtro_cpf As String = Nothing
         ' Combo entries are "name nickname  - cpf" (see Busca_cliente_todos), so element 1 of the
-        ' split is the CPF; typed text without that separator makes the index throw. The @cpf
-        ' value itself is bound in Ver_caixa_aberto_cliente, which splits the combo again.
+        ' split is the CPF; typed text without that separator asks the user to check the name. The
+        ' @cpf value itself is bound in Ver_caixa_aberto_cliente, which splits the combo again.
         If Trim(Cbo_clientes.Text) <> Nothing Then
-            Dim direita As String = Split(Cbo_clientes.Text, "  - ")(1)
+            Dim direita As String = Nothing
+            Try
+                direita = Split(Cbo_clientes.Text, "  - ")(1)
+            Catch ex As Exception
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End Try
             ' Inserted straight after "where", so it ends with AND to chain onto the join
             ' conditions; when no customer is chosen, Nothing adds no text.
             Filtro_cpf = "cl_cpf=@cpf AND "
@@ -90,7 +96,7 @@ Partial Public Class FrmRelatorios
                       "sum((mo_quantidade*mo_valor) - mo_pago - mo_devolvidas) as Saldo, " &
                       "cl_nome as Cliente,mo_id,mo_ma_status,  mo_status as A_F " &
                       "FROM(movimento, Caixa, cliente, material) where " & Filtro_cpf & " mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_ma_status in (" & tipo_rel & ") and mo_status <> 'F' and cx_data >= @dataini and cx_data <= @datafim " &
-                      "and ma_codmat=mo_codmat group by mo_cpf,mo_ma_status,mo_cx_id,mo_codmat "
+                      "and ma_codmat=mo_codmat and ma_status=mo_ma_status group by mo_cpf,mo_ma_status,mo_cx_id,mo_codmat "
             Else
                 'Imprime o relatório só de totais
                 Sql = "SELECT mo_cartao as Cartao, DATE_FORMAT(cx_data,'%d-%m-%Y') as Data, mo_ma_status as Tipo, " &
@@ -159,7 +165,7 @@ Partial Public Class FrmRelatorios
                 'Imprime o relatório só de totais
 
                 Sql = Sql & " SELECT mo_cartao as Cartao, DATE_FORMAT(cx_data,'%d-%m-%Y') as Data, mo_ma_status as Tipo, " &
-                      "cast(sum(mo_quantidade*mo_valor)-mo_valor_gratuito as decimal(10,2)) as Total, " &
+                      "cast(sum(mo_quantidade*mo_valor-mo_valor_gratuito) as decimal(10,2)) as Total, " &
                       "cast(sum(mo_pago) as decimal(10,2)) as Pago, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, " &
                       "sum((mo_quantidade*mo_valor)-mo_valor_gratuito - mo_pago - mo_devolvidas) as Saldo, " &
                       "cl_nome as Cliente, mo_status as A_F " &
@@ -208,7 +214,7 @@ Partial Public Class FrmRelatorios
         ' Bound as yyyy-mm-dd to compare with cx_data; the range includes both ends.
         msconta3.Parameters.AddWithValue("@dataini", ano_ini & "-" & mes_ini & "-" & dia_ini)
         msconta3.Parameters.AddWithValue("@datafim", ano_fim & "-" & mes_fim & "-" & dia_fim)
-        ' The loop ends only through Exit While when Read returns no more rows.
+        ' The loop ends only through Exit While, when Read returns no more rows or fails.
         Teste9 = False
 
         Try
@@ -296,6 +302,7 @@ Partial Public Class FrmRelatorios
 
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
 
             End Try
@@ -527,6 +534,7 @@ Partial Public Class FrmRelatorios
                 msreader1 = msconta1.ExecuteReader
             Catch E As Exception
                 MsgBox(E.Message)
+                Exit Sub
             End Try
             Dim DATA_ult_fecha As String = Nothing
             While msreader1.Read

@@ -612,8 +612,8 @@ Partial Public Class FrmRelatorios
         ' with no date limit. Total divida = quantity*value - (paid+returned+discount) - free
         ' value, e.g. 2*50 - (60+0+10) - 0 = 30.
         cmd.CommandText = "Select ca_numero As Cartão, if((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,cl_nome) as Cliente, mo_ma_status As Despesa" _
-      + ", max(cx_data) As Data, cast(sum(mo_quantidade*mo_valor)-mo_valor_gratuito as decimal(10,2)) as 'Total Consumido'" _
-      + ", cast(sum((mo_quantidade*mo_valor)-(mo_pago+mo_devolvidas+mo_desc))-mo_valor_gratuito As Decimal(10,2)) As 'Total divida',mo_cpf,mo_cx_id" _
+      + ", max(cx_data) As Data, cast(sum(mo_quantidade*mo_valor-mo_valor_gratuito) as decimal(10,2)) as 'Total Consumido'" _
+      + ", cast(sum((mo_quantidade*mo_valor)-(mo_pago+mo_devolvidas+mo_desc)-mo_valor_gratuito) As Decimal(10,2)) As 'Total divida',mo_cpf,mo_cx_id" _
       + " FROM(movimento, material, cliente,cartao,caixa) where  mo_cpf = @documento " _
       + " and cx_id=mo_cx_id and ca_cpf=mo_cpf and ca_cx_id=mo_cx_id  and mo_codmat = ma_codmat" _
       + " and ma_status = mo_ma_status and mo_cpf = cl_cpf and mo_status = 'A' " _
