@@ -168,6 +168,7 @@ Partial Public Class FrmRelatorios
                 End If
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
 
 
@@ -349,13 +350,13 @@ Partial Public Class FrmRelatorios
             ' Cash
 
             If Trim(Sql) <> Nothing Then
-                ' UNION removes duplicate rows, so rows equal in all six columns are shown once.
+                ' UNION ALL keeps every row, including rows equal in all six columns.
                 ' With a single module checked there is no UNION and every row is kept.
-                Sql += " UNION "
+                Sql += " UNION ALL "
             End If
             ' Every SELECT in the union must return the same six columns in the same order. UNION
             ' matches columns by position, and ORDER BY uses the aliases of the first SELECT.
-            Sql += " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento, ma_nome as Consumo, (mo_pago+mo_quantidade) as Valor" _
+            Sql += " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento, ma_nome as Consumo, (mo_quantidade*mo_valor) as Valor" _
                   + " FROM (movimento,Caixa,material,cliente)" _
                   + " WHERE " + Condicao + "  mo_cx_id = cx_id AND mo_codmat=4 AND ma_codmat=mo_codmat" _
                   + " AND cx_data >= '" + ano_ini + "-" + mes_ini + "-" + dia_ini + "'" _
@@ -370,7 +371,7 @@ Partial Public Class FrmRelatorios
 
             ' TORNEIO 
             If Trim(Sql) <> Nothing Then
-                Sql += " UNION "
+                Sql += " UNION ALL "
             End If
             ' The tournament is found by matching tr_id to mo_codmat. The value excludes the free
             ' part (mo_valor_gratuito).
@@ -546,6 +547,7 @@ Partial Public Class FrmRelatorios
                 End If
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
 
 
@@ -683,6 +685,9 @@ Partial Public Class FrmRelatorios
             MessageBox.Show(ex.ToString)
 
         End Try
+
+        ppd.Dispose()
+        pd.Dispose()
 
         Bt_confirma_9_Click(sender, e)
 
