@@ -34,6 +34,7 @@ Partial Public Class FrmRelatorios
         Dim FontGrandtotal As Font = New Font("Arial", 12, FontStyle.Bold)
         Dim FontRodape As Font = New Font("Arial", 8)
         Dim FontTexto As Font = New Font("Arial", 9)
+        Try
         Dim LinhasporPagina As Integer = 0
         Dim LinhasImpressas As Integer = 0
         Dim StringNomecliente As String = Nothing
@@ -137,7 +138,9 @@ Partial Public Class FrmRelatorios
                     ' that file is missing there. The path is joined with the system's separator,
                     ' which the image loader needs (Mono's does not read Windows paths). Tamanho is
                     ' never measured, so its width is 0 and the logo sits at X + 250.
-                    e.Graphics.DrawImage(Image.FromFile(ls_logo_cabecalho), e.MarginBounds.X + CInt(0.5 * (500.0F - Tamanho.Width)), 15, 150, 150)
+                    Using logo_impressao As Image = Image.FromFile(ls_logo_cabecalho)
+                        e.Graphics.DrawImage(logo_impressao, e.MarginBounds.X + CInt(0.5 * (500.0F - Tamanho.Width)), 15, 150, 150)
+                    End Using
                     'Titulo
                     Dim titulo_empresa As Font = New Font("Tahoma", 16)
 
@@ -235,8 +238,9 @@ Partial Public Class FrmRelatorios
             End While
 
             ' After the loop, StringNomecliente holds the next row's client. If there is no next
-            ' row, it still holds the last printed client and the Else branch runs.
-            If Mesmo = False And StringNomecliente <> ClienteAnt Then
+            ' row, it still holds the last printed client, so reaching the last row also closes
+            ' the client when no single client is chosen.
+            If Mesmo = False And (StringNomecliente <> ClienteAnt Or (lP >= TotalLinhaGeral And Me.Cbo_clientes.Text = Nothing)) Then
 
                 LinhasporPagina = LinhasporPagina + 1
                 FimCardNomes = IniciarCabeçalho + (LinhasporPagina * FontTexto.GetHeight(e.Graphics))
@@ -310,6 +314,15 @@ Partial Public Class FrmRelatorios
 
         End If
 
+        Finally
+            lapis.Dispose()
+            FontTitulo.Dispose()
+            FontRelatorio.Dispose()
+            FontGrandtotal.Dispose()
+            FontRodape.Dispose()
+            FontTexto.Dispose()
+        End Try
+
 
 
     End Sub
@@ -349,7 +362,7 @@ Partial Public Class FrmRelatorios
         comando.CommandText = "DELETE FROM jogadores_ranking where jr_rk_id=" & int_pos_id_ranking & " "
 
         Try
-            comando.BeginExecuteNonQuery()
+            comando.ExecuteNonQuery()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             'falha na atualização 
