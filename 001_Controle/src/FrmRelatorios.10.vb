@@ -474,11 +474,12 @@ Partial Public Class FrmRelatorios
         Dim Filtro_cpf As String = Nothing
         If Trim(Cbo_clientes.Text) <> Nothing Then
             Dim direita As String = Nothing
-            ' Here a combo text without the "  - " separator ends the report quietly instead of
-            ' throwing.
+            ' Here a combo text without the "  - " separator ends the report with a message
+            ' instead of throwing.
             Try
                 direita = Split(Cbo_clientes.Text, "  - ")(1)
             Catch ex As Exception
+                MsgBox("Favor verificar o nome na lista.")
                 Exit Sub
             End Try
             ' Starts with AND because it follows the cl_estado condition.

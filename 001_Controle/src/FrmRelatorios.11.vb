@@ -71,9 +71,13 @@ Partial Public Class FrmRelatorios
         Dim ClienteCondicao As String = Nothing
 
         ' The combo text must be "name  - cpf" with two spaces before the dash. Without that
-        ' separator ClienteNome(1) throws.
+        ' separator the user is asked to check the name.
         If Trim(Cbo_clientes.Text) <> Nothing Then
             Dim ClienteNome() As String = Split(Cbo_clientes.Text, "  - ")
+            If ClienteNome.Length < 2 Then
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End If
             Dim Cliente_cpf As String = Trim(ClienteNome(1))
             ' Ends in " AND " so it can be put directly before the join conditions. When no client
             ' is chosen it stays Nothing and adds nothing to the query.
@@ -325,6 +329,10 @@ Partial Public Class FrmRelatorios
         Dim Condicao As String = Nothing
         If Trim(Cbo_clientes.Text) <> Nothing Then
             Dim Nome() As String = Split(Cbo_clientes.Text, "  - ")
+            If Nome.Length < 2 Then
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End If
             Dim cpf As String = Trim(Nome(1))
             ' Escaped because the cpf is written into the SQL text instead of being passed as a
             ' parameter.

@@ -25,7 +25,11 @@ Partial Public Class FrmRelatorios
         If Trim(Cbo_clientes.Text) <> Nothing Then
             PartsCliente = Split(Cbo_clientes.Text, Seperador)
             ' The combo text must contain "  - " with the CPF right after it. Without the
-            ' separator, Split returns one part and index 1 throws.
+            ' separator, Split returns one part and the user is asked to check the name.
+            If PartsCliente.Length < 2 Then
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End If
             cpf = PartsCliente(1)
             cmd.Parameters.AddWithValue("@cpf", Trim(cpf))
             ' From here on, cpf holds the SQL fragment rather than the number. With no client
@@ -41,7 +45,7 @@ Partial Public Class FrmRelatorios
         ' report that parses fr_dataini and fr_datafim must have run first. Both bounds are
         ' inclusive. Grouping also by mo_data gives one row per payment moment, not one per
         ' client.
-        cmd.CommandText = "SELECT cl_nome as 'Nome', mo_ma_status as Tipo, DATE_FORMAT(mo_data,'%d/%m/%Y %H:%i:%s') as Data, mo_tipo_pagamento, cast(sum(mo_pago) as decimal(10,2)) as Pago, mo_valor_cartao_cobrado, mo_cartao as Cartao, cast(sum(mo_quantidade*mo_valor) as decimal(10,2)) as Total, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, sum((mo_quantidade*mo_valor) - mo_pago - mo_devolvidas) as Saldo, cast(sum(mo_vale) As Decimal(10, 2)) As Vale, mo_status as A_F FROM(movimento, Caixa, cliente) where " & cpf & " mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_ma_status in (" & tipo_rel & ") and mo_tipo_pag in (" & mo_tipo_pag & ")  and cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' and cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_pago>0  group by mo_cpf,mo_ma_status,mo_cx_id,mo_tipo_pag,mo_data  order by cl_nome,Data,mo_ma_status,mo_id"
+        cmd.CommandText = "SELECT cl_nome as 'Nome', mo_ma_status as Tipo, DATE_FORMAT(mo_data,'%d/%m/%Y %H:%i:%s') as Data, mo_tipo_pagamento, cast(sum(mo_pago) as decimal(10,2)) as Pago, mo_valor_cartao_cobrado, mo_cartao as Cartao, cast(sum(mo_quantidade*mo_valor) as decimal(10,2)) as Total, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, sum((mo_quantidade*mo_valor) - mo_pago - mo_devolvidas) as Saldo, cast(sum(mo_vale) As Decimal(10, 2)) As Vale, mo_status as A_F FROM(movimento, Caixa, cliente) where " & cpf & " mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_ma_status in (" & tipo_rel & ") and mo_tipo_pag in (" & mo_tipo_pag & ")  and cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' and cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_pago>0  group by mo_cpf,mo_ma_status,mo_cx_id,mo_tipo_pag,mo_data  order by cl_nome,mo_data,mo_ma_status,mo_id"
 
         contador = 0
         Try
@@ -99,7 +103,7 @@ Partial Public Class FrmRelatorios
 
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-
+                Exit Do
             Finally
 
             End Try
@@ -226,8 +230,9 @@ Partial Public Class FrmRelatorios
                 cliente = parts(1)
                 filtro_data = " AND rac_cpf=@cpf "
             Catch ex As Exception
-                ' A client text without the separator ends the report silently, leaving only the
-                ' empty columns.
+                ' A client text without the separator ends the report with a message, leaving only
+                ' the empty columns.
+                MsgBox("Favor verificar o nome na lista.")
                 Exit Sub
             End Try
         End If
@@ -247,6 +252,7 @@ Partial Public Class FrmRelatorios
             dataReader = cmd.ExecuteReader
         Catch myerror As Exception
             MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         Dim data_tmp As String = Nothing
         Dim valor As Decimal = Nothing
@@ -295,6 +301,8 @@ Partial Public Class FrmRelatorios
             cmd.Dispose()
             cmd = Nothing
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            connection1.Close()
             Exit Sub
         End Try
         connection1.Close()
@@ -450,7 +458,7 @@ Partial Public Class FrmRelatorios
 
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-
+                Exit Do
             Finally
 
             End Try

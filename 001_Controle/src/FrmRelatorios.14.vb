@@ -55,7 +55,11 @@ Partial Public Class FrmRelatorios
         ' combo gives no client filter.
         If Trim(Cbo_clientes.Text) <> Nothing Then
             ' The combo text must contain "  - " (two spaces, hyphen, space). The CPF is the piece
-            ' after it. Without the separator, index 1 throws.
+            ' after it. Without the separator, the user is asked to check the name.
+            If UBound(Split(Cbo_clientes.Text, "  - ")) < 1 Then
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End If
             pureCPF = Split(Cbo_clientes.Text, "  - ")(1)
             ' The filter ends in "AND " so it can go in front of the fixed conditions. When it is
             ' Nothing, it concatenates as an empty string.
@@ -274,6 +278,10 @@ Partial Public Class FrmRelatorios
         Txt_Total_Cta.Text = FormatCurrency(0)
         Dim FilialStringMation As String = Nothing
         If Trim(Cbo_clientes.Text) <> Nothing Then
+            If UBound(Split(Cbo_clientes.Text, "  - ")) < 1 Then
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End If
             Dim pureCPF As String = Split(Cbo_clientes.Text, "  - ")(1)
             ' The CPF goes into the text as an escaped literal, because no command or parameter
             ' travels with Sql.

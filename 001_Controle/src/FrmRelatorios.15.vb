@@ -366,6 +366,10 @@ Partial Public Class FrmRelatorios
             idcliente = Nothing
         Else
             Dim BuscarCliente() As String = Split(Cbo_clientes.Text, "  - ")
+            If BuscarCliente.Length < 2 Then
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End If
             Dim Cli0 As String = BuscarCliente(1)
             ' The filter ends with " AND " so it can sit in front of the other conditions. When it
             ' is Nothing it adds nothing, and every client is listed.

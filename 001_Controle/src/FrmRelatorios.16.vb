@@ -456,6 +456,10 @@ Partial Public Class FrmRelatorios
         Dim CPF_Filtro As String = Nothing
         If Trim(Cbo_clientes.Text) <> Nothing Then
             Clientes_CPF = Split(Cbo_clientes.Text, "  - ")
+            If Clientes_CPF.Length < 2 Then
+                MsgBox("Favor verificar o nome na lista.")
+                Exit Sub
+            End If
             Dim CPF As String = Clientes_CPF(1)
             CPF_Filtro = Trim(CPF)
             Sql = "ca_cpf=@cpf AND "
