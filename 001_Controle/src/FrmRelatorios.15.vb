@@ -215,6 +215,7 @@ Partial Public Class FrmRelatorios
 
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Do
             End Try
         Loop
 
@@ -244,7 +245,11 @@ Partial Public Class FrmRelatorios
                     DataGridView12.Rows(DataGridView12.Rows.Count - 1).Cells("Desconto").Style.BackColor = Color.White
                 End If
                 DataGridView12.Rows(DataGridView12.Rows.Count - 1).Cells("Total").Style.BackColor = Color.LightSalmon
-                DataGridView12.Rows(DataGridView12.Rows.Count - 1).Cells("Pago").Style.BackColor = Color.Green
+                If qpago > 0 Then
+                    DataGridView12.Rows(DataGridView12.Rows.Count - 1).Cells("Pago").Style.BackColor = Color.Green
+                ElseIf qpago = 0 Then
+                    DataGridView12.Rows(DataGridView12.Rows.Count - 1).Cells("Pago").Style.BackColor = Color.LightYellow
+                End If
                 If qDevolvidos > 0 Then
                     DataGridView12.Rows(DataGridView12.Rows.Count - 1).Cells("Devolvido").Style.BackColor = Color.LightSalmon
                 Else
@@ -444,9 +449,9 @@ group by cl_cpf,mo_cartao,mo_status,mo_cx_id"
                 ' tournament id.
                 Sql = Sql & " SELECT mo_cartao as Cartao, DATE_FORMAT(cx_data,'%d-%m-%Y') as Data, mo_ma_status as Tipo, IF(TRIM(mo_tipo_compra)<> '', CONCAT(ma_nome ,' (',mo_tipo_compra,')'),ma_nome) as Itens , cast(sum(mo_quantidade*mo_valor)-mo_valor_gratuito as decimal(10,2)) as Total, cast(sum(mo_pago) as decimal(10,2)) as Pago, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, sum((mo_quantidade*mo_valor)-mo_valor_gratuito - mo_pago - mo_devolvidas) as Saldo, cl_nome as Cliente,mo_id, mo_ma_status,  mo_status as A_F FROM(movimento, Caixa, cliente, material,torneio) where " & idcliente & " mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_ma_status in (" & tipo_rel & ") and mo_status <> 'F' and cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' and cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' and ma_codmat=mo_codmat  and ma_status=mo_ma_status  and tr_id=mo_codmat group by mo_cpf,mo_ma_status,mo_cx_id,mo_codmat,mo_tipo_compra,mo_id "
             Else
-                ' mo_valor_gratuito is subtracted once per group, outside the sum. For example,
-                ' two rows of 1 at 50 with 10 free give 90.
-                Sql = Sql & " SELECT mo_cartao as Cartao, DATE_FORMAT(cx_data,'%d-%m-%Y') as Data, mo_ma_status as Tipo, cast(sum(mo_quantidade*mo_valor)-mo_valor_gratuito as decimal(10,2)) as Total, cast(sum(mo_pago) as decimal(10,2)) as Pago, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, sum((mo_quantidade*mo_valor)-mo_valor_gratuito - mo_pago - mo_devolvidas) as Saldo, cl_nome as Cliente, mo_status as A_F FROM(movimento, Caixa, cliente) where " & idcliente & " mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_ma_status in (" & tipo_rel & ") and mo_status <> 'F' and cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' and cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' group by mo_cpf,mo_ma_status,mo_cx_id "
+                ' mo_valor_gratuito is subtracted per row, inside the sum, as Saldo does. For
+                ' example, two rows of 1 at 50 with 10 free each give 80.
+                Sql = Sql & " SELECT mo_cartao as Cartao, DATE_FORMAT(cx_data,'%d-%m-%Y') as Data, mo_ma_status as Tipo, cast(sum(mo_quantidade*mo_valor-mo_valor_gratuito) as decimal(10,2)) as Total, cast(sum(mo_pago) as decimal(10,2)) as Pago, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, sum((mo_quantidade*mo_valor)-mo_valor_gratuito - mo_pago - mo_devolvidas) as Saldo, cl_nome as Cliente, mo_status as A_F FROM(movimento, Caixa, cliente) where " & idcliente & " mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_ma_status in (" & tipo_rel & ") and mo_status <> 'F' and cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' and cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' group by mo_cpf,mo_ma_status,mo_cx_id "
             End If
         End If
 
