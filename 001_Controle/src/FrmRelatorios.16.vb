@@ -133,6 +133,7 @@ Partial Public Class FrmRelatorios
 
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                fim = 1
             Finally
 
             End Try
@@ -412,9 +413,11 @@ Partial Public Class FrmRelatorios
                                     AND mo_tipo_pag <> 9
                                     AND tr_id=mo_codmat
                                     AND mo_entrada=1
+                                    AND tr_id=@tr_id
                                     GROUP BY tr_id
                                     ORDER BY tr_id"
                     command2.Parameters.AddWithValue("@cx_data", cx_data)
+                    command2.Parameters.AddWithValue("@tr_id", tr_id)
                     Reader2 = command2.ExecuteReader
                     If Reader2.Read Then
                         If Not IsDBNull(Reader2("mo_taxa_delear_estado")) Then
@@ -426,17 +429,19 @@ Partial Public Class FrmRelatorios
                     sum_vendas = sum_vendas - (total_jackpot_est_bar * tr_taxa_dealer)
                     jackpot = Format(sum_vendas * per_jp, "N2")
                 Catch ex As Exception
-
+                    MsgBox(ex.Message)
                 End Try
                 Total_jackpot = Total_jackpot + jackpot
 
                 DataGridView12.Rows.Add(tr_id, tr_nome, tr_data, jackpot)
 
             End While
+            Reader.Close()
+            connection.Close()
             Txt_Total_Cta.Text = Format(Total_jackpot, "N2")
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -514,6 +519,7 @@ Partial Public Class FrmRelatorios
             connection.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Casa Modelo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
