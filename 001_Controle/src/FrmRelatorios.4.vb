@@ -469,8 +469,8 @@ Partial Public Class FrmRelatorios
             Frm_espera.Close()
         Else
 
-            ' Any exception from Laco1 or the formatting is swallowed, which leaves the zeroed
-            ' totals set at the start.
+            ' Any exception from Laco1 or the formatting is shown to the user, so zeroed totals
+            ' or a partial grid are not taken for an empty report.
             Try
                 fr_dataini.CustomFormat = "dd-MM-yyyy"
                 fr_datafim.CustomFormat = "dd-MM-yyyy"
@@ -485,7 +485,7 @@ Partial Public Class FrmRelatorios
                 Txt_Total_Desconto.Text = FormatCurrency(Txt_Total_Desconto.Text)
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
 
         End If
