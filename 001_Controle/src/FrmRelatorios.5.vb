@@ -77,10 +77,10 @@ Partial Public Class FrmRelatorios
 
             Else
                 ' The tournament-only, non-summary case is built by Relatorio_torneios. Selcmd7
-                ' stays Nothing here, so executing command9 throws and the outer Catch skips the
-                ' rest of this method.
+                ' stays Nothing here, so the rest of this method is skipped.
                 If tp2 = "Torneio" Then
                     Relatorio_torneios() ' //////////////////////////////////////////////////////////////
+                    Exit Sub
                 Else
                     ' With chips included, rows with mo_codmat 0 and status F are labelled
                     ' "4-Fichas", and grouping is per card and status. The other branch drops
@@ -215,7 +215,7 @@ Partial Public Class FrmRelatorios
             ' Total_geral reuses tipog and the date fields set above, so it must run after them.
             Call Total_geral()
         Catch exx As Exception
-
+            MessageBox.Show(exx.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -304,9 +304,8 @@ Partial Public Class FrmRelatorios
         connection.Open()
 
         If fr_resumo.Checked Then
-            ' Total here is the group's summed quantity times one mo_valor of the group, while the
-            ' grid sums each row's product. The two agree when a group has a single unit price.
-            mc.CommandText = "select DATE_FORMAT(mo_data,'%d-%m-%Y') as data,cast(sum(mo_quantidade)* mo_valor as DECIMAL(10,2)) as Total, " +
+            ' Total here sums each row's quantity times its unit price, as the grid does.
+            mc.CommandText = "select DATE_FORMAT(mo_data,'%d-%m-%Y') as data,cast(sum(mo_quantidade* mo_valor) as DECIMAL(10,2)) as Total, " +
                                                 " sum(mo_Pago) as Pago,sum(mo_desc) As total_desconto " +
                                                 " from movimento,caixa,material " +
                                                 " where mo_codmat = ma_codmat and mo_ma_status in (" + Me.tipog + ")" +
@@ -319,7 +318,7 @@ Partial Public Class FrmRelatorios
         Else
             ' Same filters as the grid query, plus sum(mo_desc) for the discount total, which the
             ' grid does not show.
-            mc.CommandText = "SELECT ma_nome as Nome,cast(sum(mo_quantidade)* mo_valor as DECIMAL(10,2)) as Total," +
+            mc.CommandText = "SELECT ma_nome as Nome,cast(sum(mo_quantidade* mo_valor) as DECIMAL(10,2)) as Total," +
                              "cast(sum(mo_quantidade) as DECIMAL(10,0)) as Quantidade," +
                                        " sum(mo_Pago) as Pago,sum(mo_desc) As total_desconto," +
                                        " sum(mo_devolvidas) as Devol," +
@@ -343,8 +342,8 @@ Partial Public Class FrmRelatorios
         Me.fr_tot_pag = Nothing
         Me.TotalDesconto = Nothing
 
-        ' contador9 never changes, so the loop ends only when Read returns False. A MySqlException
-        ' is shown and the loop tries Read again.
+        ' contador9 never changes, so the loop ends when Read returns False. A MySqlException
+        ' is shown and the loop ends.
         While (contador9 = 0)
             Try
                 If dr6.Read() Then
@@ -363,6 +362,7 @@ Partial Public Class FrmRelatorios
                 End If
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
             End Try
         End While
@@ -392,10 +392,10 @@ Partial Public Class FrmRelatorios
         Else
             tcol_final = columna_final
         End If
-        ' These two assignments replace whatever the branch above produced, so the bordered range
-        ' always ends at column G.
+        ' Columna is reset to "A"; the bordered range ends at column G only when the branch
+        ' above produced no final column.
         Columna = "A"
-        tcol_final = "G"
+        If String.IsNullOrEmpty(tcol_final) Then tcol_final = "G"
 
         With xlWorkSheet
             ' Row 1 plus dgv_rows rows: with 10 grid rows the range is A1:G11.

@@ -409,7 +409,7 @@ Partial Public Class FrmRelatorios
         Dim grand_total_vl_jackpot As Decimal = 0
         Dim grand_quantidade As Integer = 0
 
-        ' fim never changes. The loop ends only through Exit While when Read returns False.
+        ' fim never changes. The loop ends only through Exit While, when Read returns False or fails.
         While fim = 0
             Try
                 i = i + 1
@@ -462,6 +462,7 @@ Partial Public Class FrmRelatorios
                 End If
             Catch ex As MySqlException 'pega as exceções.
                 MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                Exit While
             Finally
             End Try
         End While
@@ -563,6 +564,7 @@ Partial Public Class FrmRelatorios
                 End If
             Catch ex As MySqlException 'pega as exceções.
                 MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                Exit While
             Finally
             End Try
         End While
