@@ -45,9 +45,10 @@ Partial Public Class FrmRelatorios
             cmd.Dispose()
             cmd = Nothing
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
-        ' Both boxes are enabled even when the ranking load failed inside the Try.
+        ' Both boxes are enabled only when the ranking load succeeded inside the Try.
         Cbo_torneios.Enabled = True
         Cbo_jogadores.Enabled = True
     End Sub
@@ -289,7 +290,7 @@ Partial Public Class FrmRelatorios
     Sub Relatorio_Produtos_entrada_e_saida()
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()
-        tipog = Nothing
+        tipog = "NULL"
         ' tipog is placed inside the IN (...) of the sales query. It selects status 'M' when
         ' Chk_movimentacao is checked.
         If Chk_movimentacao.Checked = True Then
@@ -582,9 +583,9 @@ Partial Public Class FrmRelatorios
         End Try
 
 
-        If rd.Read Then
-            If IsDBNull(rd("Pago")) = False Then total_pago = rd("Pago")
-        End If
+        While rd.Read
+            If IsDBNull(rd("Pago")) = False Then total_pago = total_pago + rd("Pago")
+        End While
         With fr_total_pag_9
             ' The paid total is shown only when no product is chosen, because the code-0 payment
             ' rows are not tied to a product.
@@ -606,9 +607,9 @@ Partial Public Class FrmRelatorios
             Exit Sub
         End Try
 
-        If rd.Read Then
-            If IsDBNull(rd("total_desconto")) = False Then total_desconto = rd("total_desconto")
-        End If
+        While rd.Read
+            If IsDBNull(rd("total_desconto")) = False Then total_desconto = total_desconto + rd("total_desconto")
+        End While
         With Txt_Total_Desconto
             .Text = total_desconto
         End With
