@@ -30,6 +30,7 @@ Partial Public Class FrmRelatorios
             ' If the query fails, the grid is left as it was, including the computed-totals
             ' fallback.
             MsgBox(ex.Message)
+            connection4.Close()
             Exit Sub
         End Try
 
@@ -44,15 +45,17 @@ Partial Public Class FrmRelatorios
         While read_efetuado = 0
             If reader.Read = True Then
 
-                ' These are form-level fields, so a DBNull column keeps the value from the
-                ' previous row or the previous call.
+                ' These are form-level fields, so a DBNull column resets them for this row.
                 If Not IsDBNull(reader.Item("Descripção")) Then
                     Descripcao = reader.Item("Descripção")
+                Else
+                    Descripcao = String.Empty
                 End If
                 If Not IsDBNull(reader.Item("Valores")) Then
-                    ' CInt rounds half to even before the result is stored as Decimal. For
-                    ' example, 10.50 becomes 10 and 11.50 becomes 12.
-                    Valores = CInt(reader.Item("Valores"))
+                    ' CDec keeps the cents when the result is stored as Decimal.
+                    Valores = CDec(reader.Item("Valores"))
+                Else
+                    Valores = 0
                 End If
 
 
@@ -73,6 +76,7 @@ Partial Public Class FrmRelatorios
                 Exit While
             End If
         End While
+        reader.Close()
         ' This is recomputed because the loop sets the label only when a row was read. With no
         ' rows it would stay Nothing.
         STATUS_CAIXA = Nothing
