@@ -441,7 +441,7 @@ Partial Public Class FrmRelatorios
         connection5.Open()
         command.CommandText = Nothing
         command.CommandText = "SELECT sum(mo_quantidade*mo_compra) as Despesas FROM movimento,material WHERE mo_cx_id=" & Caixa _
-                            & " And mo_codmat>0 AND mo_ma_status='M' " _
+                            & " And mo_codmat>0 AND mo_codmat = ma_codmat AND ma_status = mo_ma_status AND mo_ma_status='M' " _
                             & " GROUP BY mo_codmat"
         Try
             Reader = command.ExecuteReader
