@@ -255,6 +255,7 @@ Public Class FrmTiposPagamentos
             Chk_Ativo.Checked = False
             Limpa_variaveis()
             Limpa_objetos()
+            Exit Sub
         End If
         Mostrar_dados()
     End Sub
