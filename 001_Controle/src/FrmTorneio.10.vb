@@ -93,12 +93,13 @@ Partial Public Class FrmTorneio
             Exit Sub
         End Try
 
+        cpf = Nothing
         Try
             If reader.Read Then
 
                 If Not IsDBNull(reader("ca_cpf")) Then
 
-                    ' When no card row matches, cpf keeps the value the field already held.
+                    ' When no card row matches, cpf stays empty for this card.
                     cpf = reader("ca_cpf")
                 End If
 
@@ -433,7 +434,11 @@ Partial Public Class FrmTorneio
 
             Else
 
-                valor_fr_dinheiro_5 = fr_dinheiro_5.Text
+                Try
+                    valor_fr_dinheiro_5 = fr_dinheiro_5.Text
+                Catch ex As Exception
+                    valor_fr_dinheiro_5 = 0
+                End Try
 
             End If
 
@@ -510,7 +515,7 @@ Partial Public Class FrmTorneio
 
         ' cont holds cards whose offer was already declined, with 0 marking the first unused slot.
         ' A card already listed gets no prompt.
-        While con <= num_max_car
+        While con < num_max_car
 
             If cont(con) = Me.Fr_cartao_cliente_5.Text Then
                 Exit Sub
@@ -559,9 +564,9 @@ Partial Public Class FrmTorneio
 
                 Alteracao = InputBox("Deseja associar o cliente : " & Nome_cliente & " na data do caixa  " & FrmMenuPrincipal.cx_data & " ? Se deseja associar, verifique ou edite o valor abaixo e confirme. Caso contrário, cancele a operação.", , Alteracao, 200, 200)
 
-                ' An empty reply, which includes Cancel, counts as declining. Any other text is
-                ' converted to Decimal, and non-numeric text raises a conversion error.
-                If Trim(Alteracao) <> Nothing Then
+                ' An empty reply, which includes Cancel, counts as declining. Numeric text is
+                ' converted to Decimal, and non-numeric text also counts as declining.
+                If Trim(Alteracao) <> Nothing AndAlso IsNumeric(Alteracao) Then
 
                     cl_associado_valor = Alteracao
 
@@ -633,7 +638,7 @@ Partial Public Class FrmTorneio
             mensagem = ""
 
             Alteracao = InputBox("Deseja associar o cliente : " & Nome_cliente & " na data do caixa  " & FrmMenuPrincipal.cx_data & "? Se deseja associar, verifique ou edite o valor abaixo e confirme. Caso contrário, cancele a operação.", , Alteracao, 200, 200)
-            If Trim(Alteracao) <> Nothing Then
+            If Trim(Alteracao) <> Nothing AndAlso IsNumeric(Alteracao) Then
                 cl_associado_valor = Alteracao
                 Re_associado()
                 Estado_associado_do_cliente()

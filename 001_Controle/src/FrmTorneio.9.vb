@@ -383,7 +383,7 @@ Partial Public Class FrmTorneio
         ' format.
         fr_tot_ger = CDec(fr_tot_ger_5.Text)
         Dim fr_tot_dinheiro As Decimal
-        If Trim(fr_dinheiro_5.Text) = Nothing Then
+        If Trim(fr_dinheiro_5.Text) = Nothing OrElse Not IsNumeric(fr_dinheiro_5.Text) Then
             fr_tot_dinheiro = 0
         Else
             fr_tot_dinheiro = CDec(fr_dinheiro_5.Text)
@@ -403,9 +403,9 @@ Partial Public Class FrmTorneio
         ' Payment types 2 and 5 add the card surcharge. For example, 200 at PercenCartao 5 shows
         ' 210,00. Other types show the amount unchanged.
         If tipo_pag = 2 Or tipo_pag = 5 Then
-            TxtValorCartaoCobrado.Text = Format(CDbl(fr_dinheiro_5.Text) + CDbl(fr_dinheiro_5.Text * (PercenCartao / 100)), "N2")
+            TxtValorCartaoCobrado.Text = Format(CDbl(fr_tot_dinheiro) + CDbl(fr_tot_dinheiro * (PercenCartao / 100)), "N2")
         Else
-            TxtValorCartaoCobrado.Text = Format(CDbl(fr_dinheiro_5.Text), "N2")
+            TxtValorCartaoCobrado.Text = Format(CDbl(fr_tot_dinheiro), "N2")
         End If
 
 
