@@ -18,6 +18,7 @@ Partial Public Class FrmTorneio
         qtd_rebuy_prg = 0
         qtd_rebuy_prg_comp = 0
         qtd_rebuy_prg_fica = 0
+        qtd_rebuy_duplo_comp = 0
 
         ' A connection accepts one open reader at a time and the earlier reader is left open, so
         ' the connection is reopened before each query.
@@ -72,8 +73,8 @@ Partial Public Class FrmTorneio
             If IsDBNull(reader.Item("qtd_rebuy_prg_comp")) = False Then
                 qtd_rebuy_prg_comp = reader.Item("qtd_rebuy_prg_comp")
             End If
-            ' qtd_rebuy_duplo_comp is not reset at the top of this method. When the player has no
-            ' matching rows, SUM returns NULL and the value from the previous call is kept.
+            ' qtd_rebuy_duplo_comp is reset at the top of this method. When the player has no
+            ' matching rows, SUM returns NULL and it stays 0.
             If IsDBNull(reader.Item("qtd_rebuy_duplo_comp")) = False Then
                 qtd_rebuy_duplo_comp = reader.Item("qtd_rebuy_duplo_comp")
 
@@ -171,27 +172,28 @@ Partial Public Class FrmTorneio
 
             End If
         Catch ex As Exception
+            MsgBox("Error: " & ex.Message)
+            Return
         End Try
 
-        ' If the outer Try fails or tr_qtd_entrada is NULL, both counts stay 0. Then 0 = 0 matches
-        ' the limit tests below, and every entry type sets altera_torneio to 9.
+        ' If tr_qtd_entrada is NULL, the limit stays 0. Then the limit tests below match, and
+        ' every entry type sets altera_torneio to 9.
         qtd_entrada_prg_fica = qtd_entrada_prg - qtd_entrada_prg_comp
 
-        ' The limit is tested with equality only. A count above the limit falls through to the
-        ' negative remainder branch, which shows the double rebuy message instead.
-        If CbxTipoCompra.Text = "Entrada rebuy" And qtd_entrada_prg_comp = qtd_entrada_prg Then
+        ' The limit is tested with >=, so a count at or above the limit blocks the entry.
+        If CbxTipoCompra.Text = "Entrada rebuy" And qtd_entrada_prg_comp >= qtd_entrada_prg Then
             MsgBox("Cliente já adquiriu quantidade máximas de entradas.Seleccione outra opção.", MsgBoxStyle.Information, "ERRO")
             altera_torneio = 9
         Else
-            If CbxTipoCompra.Text = "Entrada Jackpot" And qtd_entrada_prg_comp = qtd_entrada_prg Then
+            If CbxTipoCompra.Text = "Entrada Jackpot" And qtd_entrada_prg_comp >= qtd_entrada_prg Then
                 MsgBox("Cliente já adquiriu quantidade máximas de entradas.Seleccione outra opção.", MsgBoxStyle.Information, "ERRO")
                 altera_torneio = 9
             Else
-                If CbxTipoCompra.Text = "Entrada Jackpot rebuy" And qtd_entrada_prg_comp = qtd_entrada_prg Then
+                If CbxTipoCompra.Text = "Entrada Jackpot rebuy" And qtd_entrada_prg_comp >= qtd_entrada_prg Then
                     MsgBox("Cliente já adquiriu quantidade máximas de entradas.Seleccione outra opção.", MsgBoxStyle.Information, "ERRO")
                     altera_torneio = 9
                 Else
-                    If CbxTipoCompra.Text = "Entrada" And qtd_entrada_prg_comp = qtd_entrada_prg Then
+                    If CbxTipoCompra.Text = "Entrada" And qtd_entrada_prg_comp >= qtd_entrada_prg Then
                         MsgBox("Cliente já adquiriu quantidade máximas de entradas.Seleccione outra opção.", MsgBoxStyle.Information, "ERRO")
                         altera_torneio = 9
                     Else
@@ -444,9 +446,8 @@ Partial Public Class FrmTorneio
                         End If
                     End If
                 End If
-                ' From the second double rebuy on, the fallback path adds the associate, dealer
-                ' and time bonuses but not courtesy. The configured-amount path adds associate,
-                ' time and courtesy but not dealer.
+                ' From the second double rebuy on, both paths add the associate, dealer, time
+                ' and courtesy bonuses.
                 If qtd_fichas = 0 Then
                     qtd_fichas = fichas_rebuy_10
                     If Chk_estado.Checked = True Then
@@ -467,10 +468,16 @@ Partial Public Class FrmTorneio
                             qtd_fichas = qtd_fichas + tr_time_chip_rebuy
                         End If
                     End If
+                    If Chk_cortesia.Checked = True Then
+                        qtd_fichas = qtd_fichas + tr_bonus_cortesia_rebuy
+                    End If
                 Else
 
                     If Chk_estado.Checked = True Then
                         qtd_fichas = qtd_fichas + tr_bonus_fichas_assoc_rebuy
+                    End If
+                    If Chk_taxa_dealer.Checked = True Then
+                        qtd_fichas = qtd_fichas + tr_bonus_fichas_dealer_rebuy
                     End If
 
                     If HoraFinalBonus = True Then
@@ -599,12 +606,12 @@ Partial Public Class FrmTorneio
     End Sub
 
     Private Sub Fr_dinheiro_5_Leave(sender As Object, e As EventArgs) Handles fr_dinheiro_5.Leave
-        ' In a VB string comparison, Nothing equals an empty string, so blank or whitespace-only
-        ' text becomes "0,00".
-        If Trim(fr_dinheiro_5.Text) = Nothing Then
+        ' In a VB string comparison, Nothing equals an empty string, so blank, whitespace-only
+        ' or non-numeric text becomes "0,00".
+        If Trim(fr_dinheiro_5.Text) = Nothing OrElse Not IsNumeric(fr_dinheiro_5.Text) Then
             fr_dinheiro_5.Text = "0,00"
         End If
-        ' CDbl parses with the current culture, and non-numeric text throws. N2 formats to two
+        ' CDbl parses with the current culture. N2 formats to two
         ' decimals with group separators.
         fr_dinheiro_5.Text = Format(CDbl(fr_dinheiro_5.Text), "N2")
     End Sub
