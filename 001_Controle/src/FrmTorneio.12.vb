@@ -149,11 +149,11 @@ Partial Public Class FrmTorneio
                 tipo_entrada = ""
                 tipo_entrada = "Entrada"
 
-                ' The discount valdesc is subtracted only while the current time's text sorts
-                ' before datadesc's text.
+                ' The discount valdesc is subtracted only while the current time is earlier
+                ' than datadesc.
                 Dim var_hoje As String = DateTime.Now
 
-                If var_hoje.ToString < datadesc.ToString Then
+                If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = valor_entrada_10 - valdesc
                 Else
                     venda = valor_entrada_10
@@ -202,13 +202,10 @@ Partial Public Class FrmTorneio
                 tipo_entrada = ""
                 tipo_entrada = "Entrada rebuy"
                 Dim var_hoje As String = DateTime.Now
-                If var_hoje.ToString < datadesc.ToString Then
+                If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = (valor_entrada_10 + valor_rebuy_10) - valdesc
                 Else
                     venda = valor_entrada_10 + valor_rebuy_10
-                End If
-                If Chk_taxa_dealer.Checked = True Then
-                    venda = venda + taxa_dealer_10
                 End If
 
                 mo_garantidos = garantidos_10
@@ -226,13 +223,10 @@ Partial Public Class FrmTorneio
                 tipo_entrada = ""
                 tipo_entrada = CbxTipoCompra.Text
                 Dim var_hoje As String = DateTime.Now
-                If var_hoje.ToString < datadesc.ToString Then
+                If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = (valor_entrada_10 + tr_valor_start_by) - valdesc
                 Else
                     venda = valor_entrada_10 + tr_valor_start_by
-                End If
-                If Chk_taxa_dealer.Checked = True Then
-                    venda = venda + taxa_dealer_10
                 End If
 
                 mo_garantidos = garantidos_10
@@ -251,13 +245,10 @@ Partial Public Class FrmTorneio
                 tipo_entrada = ""
                 tipo_entrada = CbxTipoCompra.Text
                 Dim var_hoje As String = DateTime.Now
-                If var_hoje.ToString < datadesc.ToString Then
+                If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = (valor_entrada_10 + tr_valor_start_by + valor_rebuy_10) - valdesc
                 Else
                     venda = valor_entrada_10 + tr_valor_start_by + valor_rebuy_10
-                End If
-                If Chk_taxa_dealer.Checked = True Then
-                    venda = venda + taxa_dealer_10
                 End If
 
                 mo_garantidos = garantidos_10
@@ -427,7 +418,7 @@ mult:
                             entrada_grava = 1
                             nome_tipo = "Entrada"
                             Dim var_hoje As String = DateTime.Now
-                            If var_hoje.ToString < datadesc.ToString Then
+                            If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                                 venda = valor_entrada_10 - valdesc
                             Else
                                 venda = valor_entrada_10
@@ -463,10 +454,14 @@ mult:
                         If CbxTipoCompra.Text = "Entrada" Then
                             mo_tipo_compra = "Entrada"
                             rebuy_grava = 0
+                            start_by_grava = 0
+                            If var_pag > 0 Then
+                                valor_pag = valor_pag - tr_valor_start_by
+                            End If
                             entrada_grava = 1
                             nome_tipo = "Entrada"
                             Dim var_hoje As String = DateTime.Now
-                            If var_hoje.ToString < datadesc.ToString Then
+                            If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                                 venda = valor_entrada_10 - valdesc
                             Else
                                 venda = valor_entrada_10
@@ -607,6 +602,10 @@ mult:
                             addon_grava = 1
                             nome_tipo = "AddOn"
                             venda = valor_addon_10
+                            mo_taxa_delear_estado = 0
+                            If tipo_pag <> 0 Then
+                                valor_pag = venda
+                            End If
                             If ok = 0 Then
                                 ok = 1
                             End If
