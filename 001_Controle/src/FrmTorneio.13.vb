@@ -236,16 +236,16 @@ Partial Public Class FrmTorneio
                         Exit Sub
                     End If
                 End If
-                If tr_data.ToString < tr_entrada_atehora.ToString Then
-                    If tr_entrada_atehora.ToString < Now.ToString Then 'Compara se hora de entrada é menor que o horario actual.
+                If tr_entrada_atehora <> Nothing AndAlso CDate(tr_data) < CDate(tr_entrada_atehora) Then
+                    If CDate(tr_entrada_atehora) < Now Then 'Compara se hora de entrada é menor que o horario actual.
                         MsgBox("Venda negada. Já passou a hora de venda de Entrada.", vbCritical + vbOKOnly, "Venda de Torneio.")
                         Exit Sub
                     End If
                 End If
             End If
             If CbxTipoCompra.Text = "Reentrada" Then
-                If tr_data.ToString < tr_reentrada_atehora.ToString Then
-                    If tr_reentrada_atehora.ToString < Now.ToString Then 'Compara se hora de reentrada é menor que o horario actual.
+                If tr_reentrada_atehora <> Nothing AndAlso CDate(tr_data) < CDate(tr_reentrada_atehora) Then
+                    If CDate(tr_reentrada_atehora) < Now Then 'Compara se hora de reentrada é menor que o horario actual.
                         MsgBox("Venda negada. Já passou a hora de venda de Reentrada.", vbCritical + vbOKOnly, "Venda de Torneio.")
                         Exit Sub
                     End If
