@@ -33,6 +33,7 @@ Partial Public Class FrmTorneio
 
         topmargin = 30 ' Reset the top margin
         leftmargin = 70 ' Reset the left margin
+        myfont.Dispose()
         myfont = New Font("Tahoma", 12, FontStyle.Bold)
         ' When an event logo is present, the rest of the ticket starts 150 units lower. A failed
         ' draw is ignored so the ticket still prints.
@@ -52,6 +53,7 @@ Partial Public Class FrmTorneio
         leftmargin = 90
         topmargin = topmargin + 20
 
+        myfont.Dispose()
         myfont = New Font("Tahoma", 14, FontStyle.Bold)
         myString = nomemat
         textSize = e.Graphics.MeasureString(myString, myfont)
@@ -60,6 +62,7 @@ Partial Public Class FrmTorneio
         ' MarginBounds.X.
         e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
 
+        myfont.Dispose()
         myfont = New Font("Tahoma", 12, FontStyle.Bold)
         topmargin = topmargin + 20
 
@@ -130,12 +133,14 @@ Partial Public Class FrmTorneio
         e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
         topmargin = topmargin + 30
 
+        myfont.Dispose()
         myfont = New Font("Tahoma", 11)
         myString = nome
         textSize = e.Graphics.MeasureString(myString, myfont)
         e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
         topmargin = topmargin + 20
 
+        myfont.Dispose()
         myfont = New Font("Tahoma", 11)
         myString = "Doc. " & cpf
         textSize = e.Graphics.MeasureString(myString, myfont)
@@ -162,6 +167,7 @@ Partial Public Class FrmTorneio
             myString = "Valor: R$ " & Txt_ver_precio_tipovenda.Text
         End If
 
+        myfont.Dispose()
         myfont = New Font("Tahoma", 12)
         textSize = e.Graphics.MeasureString(myString, myfont)
         e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
@@ -173,6 +179,7 @@ Partial Public Class FrmTorneio
         textSize = e.Graphics.MeasureString(myString, myfont)
         e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
         topmargin = topmargin + 8
+        myfont.Dispose()
         myfont = New Font("Tahoma", 12)
         myString = "_____________________"
         textSize = e.Graphics.MeasureString(myString, myfont)
@@ -181,17 +188,20 @@ Partial Public Class FrmTorneio
         If MesaJog > 0 And PosicaoJog > 0 Then
 
             topmargin = topmargin + 20
+            myfont.Dispose()
             myfont = New Font("Tahoma", 11)
             myString = "Mesa       Posição"
             textSize = e.Graphics.MeasureString(myString, myfont)
             e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
             topmargin = topmargin + 15
+            myfont.Dispose()
             myfont = New Font("Tahoma", 20, FontStyle.Bold)
             myString = MesaJog & "       " & PosicaoJog
             textSize = e.Graphics.MeasureString(myString, myfont)
             ' The extra 15 moves the large seat line's centre 7.5 units left before rounding.
             e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - 15 - textSize.Width)), topmargin)
             topmargin = topmargin + 15
+            myfont.Dispose()
             myfont = New Font("Tahoma", 12)
             myString = "_____________________"
             textSize = e.Graphics.MeasureString(myString, myfont)
@@ -218,6 +228,7 @@ Partial Public Class FrmTorneio
             myString = "Pagamento: " & pag
         End If
 
+        myfont.Dispose()
         myfont = New Font("Tahoma", 10)
         textSize = e.Graphics.MeasureString(myString, myfont)
         e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
@@ -231,6 +242,7 @@ Partial Public Class FrmTorneio
         myString = Date.Now
 
 
+        myfont.Dispose()
         myfont = New Font("Tahoma", 7)
         textSize = e.Graphics.MeasureString(myString, myfont)
         e.Graphics.DrawString(myString, myfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (leftmargin - textSize.Width)), topmargin)
@@ -246,13 +258,16 @@ Partial Public Class FrmTorneio
 
             Dim w As Integer = 70
             Dim h As Integer = 70
-            e.Graphics.DrawImage(Image.FromFile(imageSrc), leftmargin, topmargin, w, h)
+            Using img As Image = Image.FromFile(imageSrc)
+                e.Graphics.DrawImage(img, leftmargin, topmargin, w, h)
+            End Using
         Catch ex As Exception
 
         End Try
 
         e.Graphics.RotateTransform(270)
         e.Graphics.Flush()
+        myfont.Dispose()
 
     End Sub
 
@@ -397,8 +412,8 @@ Partial Public Class FrmTorneio
 
         connection.Close()
         connection.Open()
-        ' The linked relatorio_acaosocial row is deleted before the movimento row. An error only
-        ' shows a message, and the second delete still runs.
+        ' The linked relatorio_acaosocial row is deleted before the movimento row. An error shows
+        ' a message and stops before the second delete.
         comando.CommandText = "delete FROM relatorio_acaosocial where rac_id = @rac_id ;"
         comando.Parameters.AddWithValue("@rac_id", rac_id)
         Try
@@ -406,6 +421,10 @@ Partial Public Class FrmTorneio
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
+            Call Timers_true()
+            deletar_as = 0
+            Exit Sub
         End Try
         connection.Close()
         connection.Close()
@@ -433,14 +452,16 @@ Partial Public Class FrmTorneio
         CbxPagoForma.Text = Nothing 'localiza no combo  a ser alterado ou excluido
 
         Totalizar_torneio()
-        ' When Compra_tor is 0, only the open-sale lists are reloaded and the method returns here.
+        ' When Compra_tor is 0, only the open-sale lists are reloaded, the timers resume and the
+        ' method returns here.
         If Compra_tor = 0 Then
 
             Busca_vendas_abertas_cliente_5()
             Busca_vendas_abertas_5()
             Format_Rows_5()
 
-
+            Call Timers_true()
+            deletar_as = 0
             Exit Sub
         End If
 
@@ -478,8 +499,7 @@ Partial Public Class FrmTorneio
 
     End Sub
     Sub Timers_true()
-        Timer1.Enabled = False
-        Timer2.Enabled = False
+        Timer1.Enabled = True
 
     End Sub
     ''' <summary>
@@ -500,9 +520,10 @@ Partial Public Class FrmTorneio
         Call Timers_false()
 
         Try
-            ' Print errors are discarded, and the timers are resumed either way.
+            ' Print errors are shown, and the timers are resumed either way.
             PrintDocument3.Print()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         Call Timers_true()
