@@ -73,6 +73,7 @@ Partial Public Class FrmTorneio
         ypos += 20
         width = 90
 
+        prodFont.Dispose()
         prodFont = New Font("Tahoma", 12, FontStyle.Bold)
         texto = "CONSUMO TORNEIO"
         'tamanho e do texto alinhado no centro 
@@ -82,6 +83,7 @@ Partial Public Class FrmTorneio
         ypos += 20
         width = 90
 
+        prodFont.Dispose()
         prodFont = New Font("Tahoma", 12, FontStyle.Bold)
 
         texto = FrmMenuPrincipal.Nome_empresa
@@ -95,6 +97,7 @@ Partial Public Class FrmTorneio
 
         texto = "Cliente: " & numero
 
+        prodFont.Dispose()
         prodFont = New Font("Tahoma", 12)
         'tamanho e do texto alinhado no centro 
         prodFormatArea = e.Graphics.MeasureString(texto, prodFont) 'tamano
@@ -105,6 +108,7 @@ Partial Public Class FrmTorneio
 
         texto = nome
 
+        prodFont.Dispose()
         prodFont = New Font("Tahoma", 12)
 
         'tamanho e do texto alinhado no centro 
@@ -112,6 +116,7 @@ Partial Public Class FrmTorneio
         e.Graphics.DrawString(texto, prodFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (width - prodFormatArea.Width)), ypos)
 
         ypos += 30
+        prodFont.Dispose()
         prodFont = New Font("Tahoma", 12)
 
         Dim nomemat1 As String
@@ -365,6 +370,7 @@ Partial Public Class FrmTorneio
 
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString())
+                flag = 1
             Finally
             End Try
 
@@ -373,6 +379,7 @@ Partial Public Class FrmTorneio
 
         texto = "Obrigado pela presença"
 
+        prodFont.Dispose()
         prodFont = New Font("Tahoma", 12, FontStyle.Bold)
         'tamanho e do texto alinhado no centro 
         prodFormatArea = e.Graphics.MeasureString(texto, prodFont) 'tamano
@@ -389,7 +396,10 @@ Partial Public Class FrmTorneio
         Dim imageWidth As Integer = 75
         Dim imageHeight As Integer = 50
 
-        e.Graphics.DrawImage(Image.FromFile(Path), width, ypos, imageWidth, imageHeight)
+        Using logo As Image = Image.FromFile(Path)
+            e.Graphics.DrawImage(logo, width, ypos, imageWidth, imageHeight)
+        End Using
+        prodFont.Dispose()
 
 
         e.Graphics.Flush()
