@@ -14,6 +14,7 @@ Partial Public Class FrmTorneio
             MsgBox("numero não pode estar em branco")
             atualisar_as = 0
             Timers_true()
+            Exit Sub
         End If
 
         If Trim(fr_dinheiro_5.Text) = Nothing Then
@@ -26,12 +27,15 @@ Partial Public Class FrmTorneio
         Dim fr_id_mat_cartao_5 As String
         fr_id_mat_cartao_5 = fr_nome_mat_cartao_5.Text
         BUSCAR_TIPO_PAG_ID("tp_descricao='" & MySqlHelper.EscapeString(CbxPagoFech.Text) & "'")
+        tipo_pag = TipoPagID
 
         ' Type 9 needs a non-zero closing value; every other type needs a non-zero cash amount.
         If tipo_pag = 9 Then
             If fr_dinheiro_5.Text = 0 Then
                 MsgBox("Valor Fec. não pode ser zerado.", MsgBoxStyle.Information)
                 Me.fr_dinheiro_5.Focus()
+                Timers_true()
+                atualisar_as = 0
                 Exit Sub
             End If
         Else
@@ -274,6 +278,9 @@ inicio:
         ' Negative change means the client still owes, so the closing stays open.
         If Me.fr_troco_5.Text < 0 Then
             status_mov = "A"
+        End If
+        If tipo_pag = 3 Then
+            status_mov = "V"
         End If
 
         If Trim(fr_dinheiro_5.Text) = Nothing Then
@@ -558,25 +565,28 @@ inicio:
         End Try
         Dim existe_registro As Byte
         existe_registro = 0
-        For i = 0 To Dgvtorneios.RowCount - 1
-            If reader.Read() Then
-                If IsDBNull(reader("mo_cpf")) = False Then
-                    h_cpf = reader("mo_cpf")
-                End If
-                If IsDBNull(reader("cl_nome")) = False Then
-                    h_ma_nome = reader("cl_nome")
-                End If
-                If IsDBNull(reader("mo_cartao")) = False Then
-                    h_ca_numero = reader("mo_cartao")
-                End If
-                If IsDBNull(reader("mo_tipo_pag")) = False Then
-                    h_cliente_tp_pag = CStr(reader("mo_tipo_pag"))
-                End If
+        Dim cartoes_vale As New System.Collections.Generic.List(Of String)
+        While reader.Read()
+            If IsDBNull(reader("mo_cpf")) = False Then
+                h_cpf = reader("mo_cpf")
             End If
-            ' Reader rows are paired with grid rows by position, not by card. Once the reader runs
-            ' out, the last type read stays in h_cliente_tp_pag, so the remaining rows get the
-            ' same colour.
-            existe_registro = h_cliente_tp_pag
+            If IsDBNull(reader("cl_nome")) = False Then
+                h_ma_nome = reader("cl_nome")
+            End If
+            If IsDBNull(reader("mo_cartao")) = False Then
+                h_ca_numero = reader("mo_cartao")
+                cartoes_vale.Add(h_ca_numero)
+            End If
+            If IsDBNull(reader("mo_tipo_pag")) = False Then
+                h_cliente_tp_pag = CStr(reader("mo_tipo_pag"))
+            End If
+        End While
+        For i = 0 To Dgvtorneios.RowCount - 1
+            ' Each grid row is matched by card against the voucher movements read above.
+            existe_registro = 0
+            If cartoes_vale.Contains(CStr(Dgvtorneios.Rows(i).Cells("Cartao").Value)) Then
+                existe_registro = 3
+            End If
             If existe_registro = 3 Then
                 Dgvtorneios.Rows(i).DefaultCellStyle.BackColor = Color.Purple
             End If
