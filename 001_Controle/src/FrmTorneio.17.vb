@@ -78,7 +78,7 @@ Partial Public Class FrmTorneio
                 ' Only status "A" rows add to the balance; chips below count every row.
                 If Type = "A" Then
 
-                    saldo += CInt(Dgvtorneios.Rows(i).Cells("SALDO").Value)
+                    saldo += CDec(Dgvtorneios.Rows(i).Cells("SALDO").Value)
                 End If
                 qtd = qtd + CInt(Dgvtorneios.Rows(i).Cells("FICHAS").Value)
                 ' After the loop codmat holds the last row's TORNEIO. With no rows it keeps its
@@ -147,6 +147,8 @@ Partial Public Class FrmTorneio
 
         Catch myerror As Exception
             MsgBox(myerror.Message)
+            connection.Close()
+            Exit Sub
         End Try
         If Reader.Read Then
 
