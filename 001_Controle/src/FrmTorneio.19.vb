@@ -142,17 +142,6 @@ Partial Public Class FrmTorneio
         ' fichas_torneio and relatorio_caixa commands, and @cpf and @usuario, added later, serve
         ' both relatorio_caixa commands.
         cmd.Parameters.AddWithValue("@torneio", torneio_nome)
-        ' The card's previous row is deleted first, so the insert below leaves one fichas_torneio
-        ' row per card and tournament.
-        cmd.CommandText = "delete from fichas_torneio where ft_torneio_id = @torneio and ft_cartao = " & cartao_numero
-
-        Try
-            reader = cmd.ExecuteReader()
-        Catch myerror As MySqlException
-            MsgBox("Error: " & myerror.Message)
-            Exit Sub
-        End Try
-
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()
         cmd.CommandText = "SELECT * FROM cartao where ca_numero = " & cartao_numero & " and ca_cx_id = " & caixa_id & ";"
@@ -165,8 +154,9 @@ Partial Public Class FrmTorneio
             Exit Sub
         End Try
 
-        ' cpf is a form field and is not cleared here. When the card has no row or ca_cpf is null,
-        ' it keeps the value from the previous lookup.
+        ' cpf is a form field. It is cleared here, so when the card has no row or ca_cpf is null,
+        ' it stays empty.
+        cpf = Nothing
         Try
             If reader.Read Then
                 If Not IsDBNull(reader("ca_cpf")) Then
@@ -207,13 +197,25 @@ Partial Public Class FrmTorneio
         cmd.Parameters.AddWithValue("@usuario", If(MetodoConexao.USUARIO, ""))
         ' In fichas_torneio, ft_colocacao receives the table (Mesa) and ft_valor receives the
         ' placing. The reset handlers and the min(ft_valor) query below depend on this mapping.
-        cmd.CommandText = "INSERT INTO fichas_torneio (ft_torneio_id,ft_cartao,ft_qtdfichas,ft_colocacao,ft_valor,ft_cpf,ft_posicao, ft_premio,ft_cx_id) VALUES(@torneio," & cartao_numero & "," & valor_fichas & "," & mesa & "," & colocacao & ",@cpf," & posicao & " ," & premio & " ," & FrmMenuPrincipal.caixa_id & ");"
+        ' The card's previous row is deleted in the same transaction as the insert, so the insert
+        ' leaves one fichas_torneio row per card and tournament, and a failed insert keeps the old row.
+        Dim transacao As MySqlTransaction = MetodoConexao.connection.BeginTransaction()
+        cmd.Transaction = transacao
+        cmd.CommandText = "delete from fichas_torneio where ft_torneio_id = @torneio and ft_cartao = " & cartao_numero
         Try
-            reader = cmd.ExecuteReader()
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO fichas_torneio (ft_torneio_id,ft_cartao,ft_qtdfichas,ft_colocacao,ft_valor,ft_cpf,ft_posicao, ft_premio,ft_cx_id) VALUES(@torneio," & cartao_numero & "," & valor_fichas & "," & mesa & "," & colocacao & ",@cpf," & posicao & " ," & premio & " ," & FrmMenuPrincipal.caixa_id & ");"
+            cmd.ExecuteNonQuery()
+            transacao.Commit()
         Catch myerror As MySqlException
+            Try
+                transacao.Rollback()
+            Catch
+            End Try
             MsgBox("Error: " & myerror.Message)
             Exit Sub
         Finally
+            cmd.Transaction = Nothing
         End Try
 
         MetodoConexao.connection.Close()
@@ -357,9 +359,12 @@ Partial Public Class FrmTorneio
                 cmd.ExecuteNonQuery()
                 Call Button4_Click(sender, e)
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                MetodoConexao.connection1.Close()
+                Timer3.Enabled = True
+                Exit Sub
             End Try
-            ' Logging runs whether or not the update succeeded, since the Catch above is empty.
+            ' Logging runs only after the update succeeded.
             MetodoConexao.connection1.Close()
             Dim log_comando As String
             log_comando = cmd.CommandText
@@ -390,7 +395,10 @@ Partial Public Class FrmTorneio
                 cmd.ExecuteNonQuery()
                 Call Button4_Click(sender, e)
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                MetodoConexao.connection1.Close()
+                Timer3.Enabled = True
+                Exit Sub
             End Try
             MetodoConexao.connection1.Close()
             Dim log_comando As String

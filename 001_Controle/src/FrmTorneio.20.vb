@@ -125,21 +125,6 @@ Partial Public Class FrmTorneio
 
         End If
 
-        cmd.CommandText = "delete from fichas_torneio where ft_torneio_id = @torneio and ft_cartao = @cartao"
-        cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("@torneio", torneio)
-        cmd.Parameters.AddWithValue("@cartao", cartao)
-
-        Try
-
-            dr = cmd.ExecuteReader()
-
-        Catch ex As MySqlException
-            MsgBox("Error: " & ex.Message)
-            Exit Sub
-
-        End Try
-
         connection.Close()
         connection.Open()
 
@@ -218,9 +203,9 @@ Partial Public Class FrmTorneio
 
         cmd.CommandText = Nothing
 
-        ' The placement goes into ft_valor and the table number into ft_colocacao. Sem_repeticao
-        ' looks for placements in ft_valor, so the two must stay matched.
-        cmd.CommandText = "INSERT INTO fichas_torneio (ft_torneio_id,ft_cartao,ft_qtdfichas,ft_colocacao,ft_valor,ft_cpf,ft_posicao, ft_premio,ft_cx_id) VALUES(@torneio,@cartao,@qtd_fichas,@mesa,@colocacao,@cpf,@posicao ,@premio ,@caixa_id);"
+        ' The card's previous row is deleted in the same transaction as the insert, so a failed
+        ' lookup or insert keeps the old row.
+        cmd.CommandText = "delete from fichas_torneio where ft_torneio_id = @torneio and ft_cartao = @cartao"
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@torneio", torneio)
         cmd.Parameters.AddWithValue("@cartao", cartao)
@@ -231,15 +216,27 @@ Partial Public Class FrmTorneio
         cmd.Parameters.AddWithValue("@posicao", posicao)
         cmd.Parameters.AddWithValue("@premio", premio)
         cmd.Parameters.AddWithValue("@caixa_id", FrmMenuPrincipal.caixa_id)
+        Dim transacao As MySqlTransaction = connection.BeginTransaction()
+        cmd.Transaction = transacao
 
         Try
 
-            dr = cmd.ExecuteReader()
+            cmd.ExecuteNonQuery()
+            ' The placement goes into ft_valor and the table number into ft_colocacao. Sem_repeticao
+            ' looks for placements in ft_valor, so the two must stay matched.
+            cmd.CommandText = "INSERT INTO fichas_torneio (ft_torneio_id,ft_cartao,ft_qtdfichas,ft_colocacao,ft_valor,ft_cpf,ft_posicao, ft_premio,ft_cx_id) VALUES(@torneio,@cartao,@qtd_fichas,@mesa,@colocacao,@cpf,@posicao ,@premio ,@caixa_id);"
+            cmd.ExecuteNonQuery()
+            transacao.Commit()
 
         Catch ex As MySqlException
+            Try
+                transacao.Rollback()
+            Catch
+            End Try
             MsgBox("Error: " & ex.Message)
             Exit Sub
-
+        Finally
+            cmd.Transaction = Nothing
         End Try
 
         connection.Close()
