@@ -140,11 +140,13 @@ Partial Public Class FrmTorneio
         End Try
 
 
+        cpf = Nothing
+
         Try
 
             If dr.Read() Then
 
-                ' cpf is a form field and is only set when the card row has a value. It is reused
+                ' cpf is a form field, cleared above and only set when the card row has a value. It is reused
                 ' below as the CPF for both tables.
                 If Not IsDBNull(dr.Item("ca_cpf")) Then
 
@@ -671,7 +673,7 @@ Partial Public Class FrmTorneio
         Dim texto_busca As String = MySqlHelper.EscapeString(txtSearch.Text)
 
         critical_joga_buscar = Nothing
-        critical_joga_buscar = " And cl_nome Like '%" & texto_busca & "%' OR cl_apelido LIKE '%" & texto_busca & "%' and mo_quantidade <> null and mo_cpf = cl_cpf "
+        critical_joga_buscar = " And (cl_nome Like '%" & texto_busca & "%' OR cl_apelido LIKE '%" & texto_busca & "%') and mo_quantidade is not null and mo_cpf = cl_cpf "
 
         ' Blank search text clears the filter and reformats the rows.
         If Trim(txtSearch.Text) = Nothing Then
