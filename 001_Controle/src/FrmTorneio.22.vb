@@ -43,6 +43,7 @@ Partial Public Class FrmTorneio
         impressao_imagem = Date.Now
         impressao_stringsize = e.Graphics.MeasureString(impressao_imagem, impressao_font)
         e.Graphics.DrawString(impressao_imagem, impressao_font, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (y - impressao_stringsize.Width)), x)
+        impressao_font.Dispose()
 
         x = x + 20
         y = 90
@@ -55,18 +56,21 @@ Partial Public Class FrmTorneio
         x = x + 20
         y = 90
 
+        impressao_font.Dispose()
         impressao_font = New Font("Tahoma", 12, FontStyle.Bold)
         impressao_imagem = FrmMenuPrincipal.Nome_empresa
         impressao_stringsize = e.Graphics.MeasureString(impressao_imagem, impressao_font)
         e.Graphics.DrawString(impressao_imagem, impressao_font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (y - impressao_stringsize.Width)), x)
 
         x = x + 25
+        impressao_font.Dispose()
         impressao_font = New Font("Tahoma", 12)
         impressao_imagem = "Torneio: " & nomemat
         impressao_stringsize = e.Graphics.MeasureString(impressao_imagem, impressao_font)
         e.Graphics.DrawString(impressao_imagem, impressao_font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (y - impressao_stringsize.Width)), x)
 
         x = x + 20
+        impressao_font.Dispose()
         impressao_font = New Font("Tahoma", 12)
         impressao_imagem = "Qtd. de fichas final: " & Dgvtorneios.Rows(linha_fichas).Cells("Fichas").Value
         impressao_stringsize = e.Graphics.MeasureString(impressao_imagem, impressao_font)
@@ -74,15 +78,19 @@ Partial Public Class FrmTorneio
 
         x = x + 30
         impressao_imagem = "Cliente: " & Dgvtorneios.Rows(linha_fichas).Cells("Cartao").Value & " -" & Dgvtorneios.Rows(linha_fichas).Cells("Cliente").Value
+        impressao_font.Dispose()
         impressao_font = New Font("Tahoma", 10)
         impressao_stringsize = e.Graphics.MeasureString(impressao_imagem, impressao_font)
         e.Graphics.DrawString(impressao_imagem, impressao_font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (y - impressao_stringsize.Width)), x)
 
         x = x + 25
+        impressao_font.Dispose()
         impressao_font = New Font("Tahoma", 12)
         impressao_imagem = " Assinatura:_______________ "
         impressao_stringsize = e.Graphics.MeasureString(impressao_imagem, impressao_font)
         e.Graphics.DrawString(impressao_imagem, impressao_font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (y - impressao_stringsize.Width)), x)
+
+        impressao_font.Dispose()
 
         ' After the increments above, x is 30+20+20+25+20+30+25+20 = 190, so the 75x50 logo sits
         ' below the signature line at horizontal 90.
@@ -107,7 +115,9 @@ Partial Public Class FrmTorneio
             impressao_x = 75
             impressao_y = 50
 
-            e.Graphics.DrawImage(Image.FromFile(logo), y, x, impressao_x, impressao_y)
+            Using img As Image = Image.FromFile(logo)
+                e.Graphics.DrawImage(img, y, x, impressao_x, impressao_y)
+            End Using
 
         Catch EX As Exception
         End Try
@@ -267,22 +277,6 @@ Partial Public Class FrmTorneio
 
         caixa_id = FrmMenuPrincipal.caixa_id
 
-        comm.CommandText = Nothing
-        ' Deleting first keeps at most one row per caixa, tournament and 'T' status when saving
-        ' repeatedly. The delete and insert are separate statements, so a failure after this point
-        ' leaves no row.
-        comm.CommandText = "DELETE FROM relatorio_vendas where rvt_cx_id=" & FrmMenuPrincipal.caixa_id & " and rvt_tr_id=" & torneio_id & " and rvt_ma_status='T'"
-
-
-        Try
-            comm.ExecuteNonQuery()
-
-        Catch ex As Exception
-            MsgBox(ex.Message)
-            Exit Sub
-        End Try
-
-
         ' A plain "0" becomes "0-0" so both halves can be split. It is put back at the end only if
         ' the insert succeeds; otherwise the field keeps "0-0".
         If fr_tr_addon.Text = "0" Then
@@ -347,6 +341,21 @@ Partial Public Class FrmTorneio
         comm.Parameters.Add("@rvt_pago", MySqlDbType.Decimal)
         ' Paid is total minus balance: 500 - 120 = 380.
         comm.Parameters("@rvt_pago").Value = CDbl(fr_tr_valor.Text) - CDbl(fr_saldo.Text)
+
+
+        ' Deleting first keeps at most one row per caixa, tournament and 'T' status when saving
+        ' repeatedly. The delete runs only once the insert is built, so a count that does not
+        ' convert keeps the previous row.
+        comm1.CommandText = "DELETE FROM relatorio_vendas where rvt_cx_id=" & FrmMenuPrincipal.caixa_id & " and rvt_tr_id=" & torneio_id & " and rvt_ma_status='T'"
+
+
+        Try
+            comm1.ExecuteNonQuery()
+
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
 
 
         Try
@@ -519,7 +528,7 @@ Partial Public Class FrmTorneio
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
-                rele = comm.CommandText
+                rele = comma.CommandText
 
 
                 ' Single quotes become Chr(34) before the text goes to the log.
@@ -571,7 +580,7 @@ Partial Public Class FrmTorneio
                     ' Unlike the insertion branch, an update error here skips the grid refresh.
                     Exit Sub
                 End Try
-                rele = comm.CommandText
+                rele = comma.CommandText
 
                 rele = Replace(rele, "'", Chr(34))
                 Log_Informacaoe = Nothing
