@@ -4,6 +4,8 @@ Imports System.Drawing.Printing
 Partial Public Class FrmTorneio
     Inherits Form
 
+    Private Shared ReadOnly geradorSorteio As New Random()
+
     Private Sub CadastrarRelatorioAss()
 
         Dim cmd6 As MySqlCommand = connection.CreateCommand()
@@ -57,9 +59,8 @@ Partial Public Class FrmTorneio
             connection.Close()
             connection.Open()
             cmd6.CommandText = Nothing
-            ' The filter includes ra_usuario, so a row saved under another user matches nothing
-            ' here, and no INSERT follows either.
-            cmd6.CommandText = "UPDATE relatorio_associados SET ra_valor_assoc=@cl_associado_valor WHERE ra_cpf=@ra_cpf AND ra_data_associado=@ra_data_associado AND ra_usuario=@ra_usuario"
+            ' The filter matches on member and date only, the same key as the existence check above.
+            cmd6.CommandText = "UPDATE relatorio_associados SET ra_valor_assoc=@cl_associado_valor WHERE ra_cpf=@ra_cpf AND ra_data_associado=@ra_data_associado"
             cmd6.Parameters.AddWithValue("@ra_usuario", USUARIO)
             cmd6.Parameters.Add("@cl_associado_valor", MySqlDbType.Int32)
             cmd6.Parameters("@cl_associado_valor").Value = cl_associado_valor
@@ -124,6 +125,7 @@ Partial Public Class FrmTorneio
     Private Sub Dgvtorneios_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles Dgvtorneios.EditingControlShowing
         If TypeOf (e.Control) Is TextBox Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
+            RemoveHandler tb.KeyPress, AddressOf Tb_KeyPress
             ' Columns 5 and 8 are the chip and prize columns used by the print menu; only these
             ' accept digits alone.
             If Dgvtorneios.CurrentCell.ColumnIndex = 5 Or Dgvtorneios.CurrentCell.ColumnIndex = 8 Then
@@ -162,6 +164,7 @@ Partial Public Class FrmTorneio
         y = y + 20
         larg_pag = 90
 
+        fonte.Dispose()
         fonte = New Font("Tahoma", 12, FontStyle.Bold)
         texto = "Comprovante de pagamento"
         tamanho = e.Graphics.MeasureString(texto, fonte)
@@ -169,18 +172,21 @@ Partial Public Class FrmTorneio
         y = y + 20
         larg_pag = 90
 
+        fonte.Dispose()
         fonte = New Font("Tahoma", 12, FontStyle.Bold)
         texto = FrmMenuPrincipal.Nome_empresa
         tamanho = e.Graphics.MeasureString(texto, fonte)
         e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (larg_pag - tamanho.Width)), y)
         y = y + 25
 
+        fonte.Dispose()
         fonte = New Font("Tahoma", 12, FontStyle.Bold)
         texto = "Torneio: " & nomemat
         tamanho = e.Graphics.MeasureString(texto, fonte)
         e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (larg_pag - tamanho.Width)), y)
         y = y + 30
 
+        fonte.Dispose()
         fonte = New Font("Tahoma", 12)
         ' linha_fichas must already point at the selected row. The print menu sets it before
         ' calling Print.
@@ -192,6 +198,7 @@ Partial Public Class FrmTorneio
         ' The placing line is printed only when Colocação is not "0".
         If Dgvtorneios.Rows(linha_fichas).Cells("Colocação").Value <> "0" Then
 
+            fonte.Dispose()
             fonte = New Font("Tahoma", 12)
             texto = ("Colocação: " & Dgvtorneios.Rows(linha_fichas).Cells("Colocação").Value)
             tamanho = e.Graphics.MeasureString(texto, fonte)
@@ -201,11 +208,13 @@ Partial Public Class FrmTorneio
 
         texto = ("Cliente: " & Dgvtorneios.Rows(linha_fichas).Cells("Cartao").Value & " -" & Dgvtorneios.Rows(linha_fichas).Cells("Cliente").Value)
 
+        fonte.Dispose()
         fonte = New Font("Tahoma", 10)
         tamanho = e.Graphics.MeasureString(texto, fonte)
         e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (larg_pag - tamanho.Width)), y)
         y = y + 25
 
+        fonte.Dispose()
         fonte = New Font("Tahoma", 12)
         texto = (" Assinatura:_______________ ")
 
@@ -224,12 +233,15 @@ Partial Public Class FrmTorneio
             ' The x coordinate is larg_pag itself, 90, measured from the page edge rather than
             ' from MarginBounds. A missing or unreadable logo is skipped and the receipt prints
             ' without it.
-            e.Graphics.DrawImage(Image.FromFile(destinationFile), larg_pag, y, imageWidth, imageHeigth)
+            Using imgLogo As Image = Image.FromFile(destinationFile)
+                e.Graphics.DrawImage(imgLogo, larg_pag, y, imageWidth, imageHeigth)
+            End Using
 
 
         Catch myErro As Exception
         End Try
 
+        fonte.Dispose()
         e.Graphics.RotateTransform(270)
         e.Graphics.Flush()
 
@@ -359,6 +371,7 @@ Partial Public Class FrmTorneio
 
     Public Sub VerificaSeFizEntradaJa()
         CompraEntradaJa = False
+        qtd_entrada_prg_comp = 0
         Try
             Dim cmd16 As MySqlCommand = connection.CreateCommand()
             Dim Reader16 As MySqlDataReader = Nothing
@@ -395,8 +408,8 @@ Partial Public Class FrmTorneio
         Catch myerror As Exception
 
         End Try
-        ' qtd_entrada_prg_comp is not reset in this method, so when the query fails the previous
-        ' count decides. Only a count of exactly 1 sets the flag.
+        ' qtd_entrada_prg_comp is reset at the start, so when the query fails the count is 0.
+        ' Only a count of exactly 1 sets the flag.
         If qtd_entrada_prg_comp = 1 Then
             CompraEntradaJa = True
         End If
@@ -551,7 +564,7 @@ Partial Public Class FrmTorneio
                         TorneioParaSortear = codmat
 
                         If tr_sorteio_randomica = 0 Then
-                            Dim getRandomNumberMesa = New Random()
+                            Dim getRandomNumberMesa = geradorSorteio
                             MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
                             ' The last-table lookup is skipped for the final two seats: with 3
                             ' tables of 9 (27 seats) it runs only while fewer than 25 players are
@@ -560,7 +573,7 @@ Partial Public Class FrmTorneio
                                 VerificarProximaMesaBaseaAultimaMesa()
                             End If
 
-                            Dim getRandomNumberPoosJ = New Random()
+                            Dim getRandomNumberPoosJ = geradorSorteio
                             PosicaoJog = getRandomNumberPoosJ.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
                         Else
                             UltimoPosicao()
@@ -571,6 +584,7 @@ Partial Public Class FrmTorneio
                         SortS = MesaJog & "," & PosicaoJog
                         Try
                             Dim cont_r As Integer = 0
+                            Dim tentativas As Integer = 0
                             ' The loop ends through Exit Do once the table and seat pair is not
                             ' yet in sorteio and either the table is below ProporJogMesa or a
                             ' fresh seat on it is free. The pair is then recorded below however
@@ -579,7 +593,7 @@ Partial Public Class FrmTorneio
                                 If sorteio.Contains(SortS) Then
 
                                     If tr_sorteio_randomica = 0 Then
-                                        Dim getRandomNumberMesa = New Random()
+                                        Dim getRandomNumberMesa = geradorSorteio
                                         MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
                                         If JogJaSortNoTorneio < tot_jog - 2 Then
                                             VerificarProximaMesaBaseaAultimaMesa()
@@ -589,7 +603,7 @@ Partial Public Class FrmTorneio
 
                                     SortS = MesaJog & "," & PosicaoJog
                                     If sorteio.Contains(SortS) Then
-                                        Dim getRandomNumberPoosJ = New Random()
+                                        Dim getRandomNumberPoosJ = geradorSorteio
 
                                         PosicaoJog = getRandomNumberPoosJ.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
                                         SortS = MesaJog & "," & PosicaoJog
@@ -604,12 +618,12 @@ Partial Public Class FrmTorneio
 
                                     If QtdJogMesa = ProporJogMesa Then
 
-                                        Dim getRandomNumberPoosJ = New Random()
+                                        Dim getRandomNumberPoosJ = geradorSorteio
                                         PosicaoJog = getRandomNumberPoosJ.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
                                         SortS = MesaJog & "," & PosicaoJog
                                         If sorteio.Contains(SortS) Then
                                             If tr_sorteio_randomica = 0 Then
-                                                Dim getRandomNumberMesa = New Random()
+                                                Dim getRandomNumberMesa = geradorSorteio
                                                 MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
                                                 If JogJaSortNoTorneio < tot_jog - 2 Then
                                                     VerificarProximaMesaBaseaAultimaMesa()
@@ -627,7 +641,8 @@ Partial Public Class FrmTorneio
                                     cont_r = 0
                                 End If
                                 cont_r += 1
-                            Loop Until cont_r > 1000
+                                tentativas += 1
+                            Loop Until cont_r > 1000 Or tentativas > 1000
                         Catch myerror As Exception
 
                         End Try
