@@ -37,7 +37,7 @@ Partial Public Class FrmTorneio
         End If
         cmd.Dispose()
         dr.Dispose()
-        connection3.Dispose()
+        connection3.Close()
 
         If StrCpf <> Nothing Then
             '*        Sortear número novamente, pois jogador do número sorteado já está jogando no torneio.       *
@@ -254,6 +254,7 @@ Partial Public Class FrmTorneio
         ' after this call.
         VerificarMesali()
     End Sub
+    Private VerificarMesaliPassos As Integer = 0
     Private Sub VerificarMesali()
         '* Buscar Mesa e verificar os jogadores de cada mesa *'
         QtdJogMesa = 0
@@ -261,13 +262,15 @@ Partial Public Class FrmTorneio
         BuscarSiChegouQtdJogPorMesas()
         '******************************************************************************************************************************
 
-        If QtdJogMesa = tr_mesas_com Then
+        If QtdJogMesa = tr_mesas_com AndAlso VerificarMesaliPassos < (tr_mesa_ate - tr_mesa_de) Then
             ' A full table moves on to the next one, wrapping from tr_mesa_ate to tr_mesa_de. The
-            ' recursion stops at the first table whose count differs from tr_mesas_com.
+            ' recursion stops at the first table whose count differs from tr_mesas_com, or once every table has been checked.
             MesaJog += 1
             If MesaJog > tr_mesa_ate Then MesaJog = tr_mesa_de : AtualMesa = tr_mesa_de
 
+            VerificarMesaliPassos += 1
             VerificarMesali()
+            VerificarMesaliPassos -= 1
         End If
         AtualMesa = MesaJog
     End Sub
@@ -307,6 +310,7 @@ Partial Public Class FrmTorneio
     End Sub
     '************************************************ *
     '* Buscar qtd jogadores por mesa, verificando se qtd da mesa já é = a tr_mesas_com, se sim, muda para o próximo*'
+    Private UltimoPosicaoPassos As Integer = 0
     Private Sub UltimoPosicao()
         Dim cmd As MySqlCommand = connection.CreateCommand
         Dim dr As MySqlDataReader = Nothing
@@ -329,13 +333,17 @@ Partial Public Class FrmTorneio
             If Not IsDBNull(dr("POSI")) Then posi = dr("POSI")
         End If
 
-        ' A full table moves to the next one by recursion, with no wrap at tr_mesa_ate here.
-        If posi = tr_mesas_com Then
+        ' A full table moves to the next one by recursion, wrapping from tr_mesa_ate to tr_mesa_de, until every table has been checked.
+        If posi = tr_mesas_com AndAlso UltimoPosicaoPassos < (tr_mesa_ate - tr_mesa_de) Then
             AtualMesa += 1
+            If AtualMesa > tr_mesa_ate Then AtualMesa = tr_mesa_de
+            UltimoPosicaoPassos += 1
             UltimoPosicao()
+            UltimoPosicaoPassos -= 1
+        Else
+            ' The next position is the count plus one, e.g. 4 players at the table give position 5.
+            PosicaoJog = (posi + 1)
         End If
-        ' The next position is the count plus one, e.g. 4 players at the table give position 5.
-        PosicaoJog = (posi + 1)
 
         connection.Close()
     End Sub
@@ -419,7 +427,7 @@ Partial Public Class FrmTorneio
         ' The list prints only when TipoImpresa is 2 after the type dialog closes. ComFichas
         ' chooses ordering by table and seat instead of by ft_valor.
         If TipoImpresa = 2 Then
-            If Trim(txtCount.Text) = "0" Then Exit Sub
+            If Trim(txtCount.Text) = "0" Then Timers_true() : Frm_espera.Close() : Exit Sub
             connection6.Close()
             connection6.Open()
             cmdRJ = connection6.CreateCommand
@@ -441,6 +449,9 @@ Partial Public Class FrmTorneio
                 DRRJ = cmdRJ.ExecuteReader()
             Catch ex As Exception
                 MsgBox(ex.Message)
+                connection6.Close()
+                Timers_true()
+                Frm_espera.Close()
                 Exit Sub
             End Try
 
