@@ -112,7 +112,7 @@ Partial Public Class FrmTorneio
         ' each page continues from the row where the last one stopped.
         While count < linesPerPage AndAlso DRRJ.Read()
 
-            Dim jogador As String = Nothing, documento As String = Nothing, apelido As String = Nothing, cidade As String = Nothing, cartao As String = Nothing, mesa As String = Nothing, posicao As String = Nothing, colocacao As String = Nothing, qtd_ficha As String = Nothing
+            Dim jogador As String = "", documento As String = "", apelido As String = "", cidade As String = "", cartao As String = "", mesa As String = "", posicao As String = "", colocacao As String = "", qtd_ficha As String = ""
 
             Try
 
@@ -256,7 +256,9 @@ Partial Public Class FrmTorneio
                 Dim reducedImageHeight As Integer = 100
 
                 XposCab = 370
-                e.Graphics.DrawImage(Image.FromFile(strImg), XposCab, YposCab, reducedImageWidth, reducedImageHeight)
+                Using imgLogo As Image = Image.FromFile(strImg)
+                    e.Graphics.DrawImage(imgLogo, XposCab, YposCab, reducedImageWidth, reducedImageHeight)
+                End Using
 
             Catch ex As Exception
 
@@ -287,7 +289,7 @@ Partial Public Class FrmTorneio
             numConsult = Command.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
-            connection.Close()
+            connection5.Close()
 
             Exit Sub
         End Try
@@ -333,7 +335,7 @@ Partial Public Class FrmTorneio
             MsgBox(ex.Message)
         End Try
 
-        connection.Close()
+        connection5.Close()
 
     End Sub
 
@@ -592,6 +594,8 @@ Partial Public Class FrmTorneio
         Try
             DR = Command.ExecuteReader
         Catch ex As Exception
+            MsgBox(ex.Message)
+            connection5.Close()
             Exit Sub
         End Try
 
