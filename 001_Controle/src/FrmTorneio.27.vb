@@ -25,11 +25,11 @@ Partial Public Class FrmTorneio
         ' next to each other, which Relacao needs.
         Dim sql As String = "select mo_cartao As Cartao,
                             If ((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,cl_nome) as Cliente,mo_tipo_compra as'Tipo Compra',
-                            If(mo_entrada = 1, count(mo_entrada), 0) as 'Entradas',
-                            If (mo_reentrada = 1, count(mo_reentrada), 0) As 'Re-entrada',
-                            If (mo_start_by = 1, count(mo_start_by), 0) As 'Start_by',
-                            If (mo_rebuy = 1, count(mo_rebuy), 0) As 'Rebuy',
-                            If (mo_addon = 1, count(mo_addon), 0) As 'Addon'
+                            SUM(If(mo_entrada = 1, 1, 0)) as 'Entradas',
+                            SUM(If (mo_reentrada = 1, 1, 0)) As 'Re-entrada',
+                            SUM(If (mo_start_by = 1, 1, 0)) As 'Start_by',
+                            SUM(If (mo_rebuy = 1, 1, 0)) As 'Rebuy',
+                            SUM(If (mo_addon = 1, 1, 0)) As 'Addon'
                             ,'Nova Compra', 'Novo Addon'                    
                              FROM movimento  LEFT JOIN cliente ON cl_cpf= mo_cpf  WHERE mo_cx_id = @caixa_id  AND mo_codmat=@codmat  AND mo_ma_status = 'T'  GROUP BY mo_cartao,mo_tipo_compra  ORDER BY cl_nome,mo_cartao "
 
@@ -46,6 +46,7 @@ Partial Public Class FrmTorneio
             paginaAtual = 1
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            MyConnection.Close()
             Exit Sub
         End Try
 
@@ -269,9 +270,9 @@ Partial Public Class FrmTorneio
         '************************************************************************************************
         '*************************************************************************************************************
         While Leitor.Read
-            ' A row is written only when the player name changes. The empty check skips the first
+            ' A row is written only when the player name changes. The record1 check skips the first
             ' record, and the counts keep adding up across that player's rows.
-            If record <> Leitor.GetString(1) And record <> "" Then
+            If record1 IsNot Nothing And record <> Convert.ToString(Leitor.GetValue(1)) Then
                 linha = linha + 1
 
                 texto = Nothing
@@ -312,7 +313,7 @@ Partial Public Class FrmTorneio
             End If
             ' Each result row is one card and purchase type, so one player can span several rows.
             cpf_cartao = Leitor.GetInt32(0)
-            record = Leitor.GetString(1)
+            record = Convert.ToString(Leitor.GetValue(1))
             record1 = Leitor.GetString(2)
             entrada = entrada + Leitor.GetInt32(3)
             reentrada = reentrada + Leitor.GetInt32(4)
@@ -370,11 +371,13 @@ Partial Public Class FrmTorneio
             ' means No.
             ButtonPressed = MsgBox(Message, Title)
             If ButtonPressed = 7 Then
+                FecharExcel()
                 Exit Sub
             Else
                 Try
                     File.Delete(fileName)
                 Catch
+                    FecharExcel()
                     Exit Sub
                 End Try
             End If
@@ -390,6 +393,16 @@ Partial Public Class FrmTorneio
 
         ' Excel is shown only after the save, and it is left open for the user.
         appExcel.Visible = True
+    End Sub
+
+    Private Sub FecharExcel()
+        xlWorkBook.Close(False)
+        appExcel.Quit()
+        If Marshal.IsComObject(appExcel) Then
+            Marshal.ReleaseComObject(xlWorkSheet)
+            Marshal.ReleaseComObject(xlWorkBook)
+            Marshal.ReleaseComObject(appExcel)
+        End If
     End Sub
 
     ''' <summary>
@@ -435,7 +448,9 @@ Handles PrintDocumentRelacaoJog.PrintPage
         DiretorioCripto = DiretorioCripto & "\logo_empresa\logo_impressão\logo.png"
         ' The logo is loaded from disk on every page. If the file is missing, FromFile throws and
         ' printing stops.
-        e.Graphics.DrawImage(Image.FromFile(DiretorioCripto), 100, 68)
+        Using logo As Image = Image.FromFile(DiretorioCripto)
+            e.Graphics.DrawImage(logo, 100, 68)
+        End Using
         'fim do logo
 
         e.Graphics.DrawString(RelatorioTitulo, fonteRelatorio, Brushes.Black, Margem + 200, 120, New StringFormat)
@@ -449,13 +464,14 @@ Handles PrintDocumentRelacaoJog.PrintPage
         ' line gives 900 / 15 - 9 = 51 rows.
         linhasPorPagina = e.MarginBounds.Height / fonteDiferente.GetHeight(e.Graphics) - 9
 
-        While linhasImpresso < linhasPorPagina AndAlso Leitor.Read()
+        While linhasImpresso < linhasPorPagina
 
             If linhasImpresso = 24 Then
                 'Controlador para sair do loop
                 linhasImpresso = linhasPorPagina + 1
                 Exit While
             End If
+            If Not Leitor.Read() Then Exit While
 
 
             mo_cartao = Leitor.GetInt32(0)
@@ -492,6 +508,12 @@ Handles PrintDocumentRelacaoJog.PrintPage
             e.HasMorePages = False
         End If
 
+        Caneta.Dispose()
+        fonteDados.Dispose()
+        fonteTitulo.Dispose()
+        fonteRelatorio.Dispose()
+        fonteRdp.Dispose()
+        fonteDiferente.Dispose()
     End Sub
 
     'deletar fichas com cartoes iguais a zero

@@ -29,6 +29,9 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property Visible As Boolean
         Public ReadOnly Property Workbooks As New Workbooks(Me)
         Public ReadOnly Property ActiveWindow As New Window
+        Public Sub Quit()
+            Visible = False
+        End Sub
     End Class
 
     Public Class Window
@@ -52,6 +55,8 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub New(app As Application)
             Sheets = New Sheets(New Worksheet(app, "Plan1"))
             Worksheets = Sheets
+        End Sub
+        Public Sub Close(Optional SaveChanges As Object = Nothing)
         End Sub
     End Class
 
