@@ -16,9 +16,13 @@ Partial Public Class FrmTorneio
             If IsDBNull(Dgvtorneios.Rows(e.RowIndex).Cells(0).Value) = False Then
                 numero = Dgvtorneios.Rows(e.RowIndex).Cells(0).Value
 
+            Else
+                numero = 0
             End If
             If IsDBNull(Dgvtorneios.Rows(e.RowIndex).Cells(2).Value) = False Then
                 total = CDbl(Dgvtorneios.Rows(e.RowIndex).Cells(2).Value)
+            Else
+                total = 0
             End If
         Catch ex As Exception
             Dgvtorneios_Cell = False
@@ -26,7 +30,10 @@ Partial Public Class FrmTorneio
             Exit Sub
         End Try
         ' Zero means no card number was taken from the row, so there is nothing to look up.
-        If numero = 0 Then Exit Sub
+        If numero = 0 Then
+            Dgvtorneios_Cell = False
+            Exit Sub
+        End If
         fr_tot_ger_5.Text = total
         Dim vercarta_dupasso As MySqlCommand = connection.CreateCommand
         Dim VerCartao As MySqlDataReader = Nothing
@@ -48,6 +55,7 @@ Partial Public Class FrmTorneio
             VerCartao = vercarta_dupasso.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
+            Dgvtorneios_Cell = False
             Exit Sub
         End Try
         If VerCartao.Read Then
@@ -169,6 +177,7 @@ Partial Public Class FrmTorneio
             VerCartao = vercarta_dupasso.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
+            Dgvtorneios_Cell = False
             Exit Sub
         End Try
         If VerCartao.Read Then
@@ -629,6 +638,8 @@ Partial Public Class FrmTorneio
             Try
                 dt2.Load(vervendas.ExecuteReader)
             Catch ex As Exception
+                MsgBox(ex.Message)
+                connection.Close()
                 Exit Sub
             End Try
             With Dgvtorneios
