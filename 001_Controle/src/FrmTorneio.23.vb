@@ -48,7 +48,7 @@ Partial Public Class FrmTorneio
             cmd6.CommandText = "INSERT INTO relatorio_associados(ra_cpf,ra_cx_id,ra_data_associado,ra_valor_assoc,ra_usuario)" &
             " VALUES (@ra_cpf," & FrmMenuPrincipal.caixa_id & ",@ra_data_associado,@cl_associado_valor,@ra_usuario)"
             cmd6.Parameters.AddWithValue("@ra_usuario", USUARIO)
-            cmd6.Parameters.Add("@cl_associado_valor", MySqlDbType.Int32)
+            cmd6.Parameters.Add("@cl_associado_valor", MySqlDbType.Decimal)
             cmd6.Parameters("@cl_associado_valor").Value = cl_associado_valor
             Try
                 cmd6.ExecuteNonQuery()
@@ -62,7 +62,7 @@ Partial Public Class FrmTorneio
             ' The filter matches on member and date only, the same key as the existence check above.
             cmd6.CommandText = "UPDATE relatorio_associados SET ra_valor_assoc=@cl_associado_valor WHERE ra_cpf=@ra_cpf AND ra_data_associado=@ra_data_associado"
             cmd6.Parameters.AddWithValue("@ra_usuario", USUARIO)
-            cmd6.Parameters.Add("@cl_associado_valor", MySqlDbType.Int32)
+            cmd6.Parameters.Add("@cl_associado_valor", MySqlDbType.Decimal)
             cmd6.Parameters("@cl_associado_valor").Value = cl_associado_valor
 
             Try

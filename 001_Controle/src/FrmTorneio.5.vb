@@ -69,7 +69,10 @@ Partial Public Class FrmTorneio
                 fr_nome_mat_cartao_5.Text = Nothing
             End If
             caixa_id = FrmMenuPrincipal.caixa_id
-            If caixa_id = Nothing Then Exit Sub
+            If caixa_id = Nothing Then
+                MetodoConexao.connection1.Close()
+                Exit Sub
+            End If
             caixa_data = "SELECT cx_data, concat(tr_nome,' - ',tr_id) as nome_cod FROM caixa,torneio where cX_id=" & caixa_id & " and DATE_FORMAT(tr_data,'%Y-%m-%d')=cx_data"
             cmd1.CommandType = CommandType.Text
             cmd1.CommandText = caixa_data
@@ -88,6 +91,7 @@ Partial Public Class FrmTorneio
             cmd1.Dispose()
             cmd1 = Nothing
         Catch ex As Exception
+            MetodoConexao.connection1.Close()
             Exit Sub
         End Try
         MetodoConexao.connection1.Close()
@@ -112,7 +116,7 @@ Partial Public Class FrmTorneio
         MetodoConexao.connection1.Open()
 
         cmdas.CommandText = "update cliente set cl_associado_valor = @cl_associado_valor,cl_associa_data_hora =  '" & ano & "-" & mes & "-" & dia & "',cl_estado = '" & estado & "' where cl_cpf = @cl_cpf"
-        cmdas.Parameters.Add("@cl_associado_valor", MySqlDbType.Int32)
+        cmdas.Parameters.Add("@cl_associado_valor", MySqlDbType.Decimal)
         cmdas.Parameters("@cl_associado_valor").Value = cl_associado_valor
         cmdas.Parameters.AddWithValue("@cl_cpf", cpf)
 
@@ -122,7 +126,8 @@ Partial Public Class FrmTorneio
             MsgBox("Error: " & ex.Message)
             Exit Sub
         Finally
-
+            If rsas IsNot Nothing Then rsas.Close()
+            MetodoConexao.connection1.Close()
         End Try
     End Sub
 
@@ -149,13 +154,15 @@ Partial Public Class FrmTorneio
             MsgBox("Error: " & ex.Message)
             Exit Sub
         Finally
-
+            If rsas IsNot Nothing Then rsas.Close()
+            MetodoConexao.connection1.Close()
         End Try
     End Sub
     Private Sub Fr_cartao_cliente_5_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Fr_cartao_cliente_5.Leave
         Timers_false()
         If exit_sub = 2 Then
             Me.Close()
+            Exit Sub
         End If
         If Trim(Fr_cartao_cliente_5.Text) <> Nothing Then Timer4.Enabled = False
         Ler_cartao()
@@ -273,6 +280,8 @@ Partial Public Class FrmTorneio
                 Chk_estado.Text = "Associado"
             End If
         Else
+            rs.Close()
+            MetodoConexao.connection.Close()
             If msg_re = 1 Then
                 If Trim(Fr_cartao_cliente_5.Text) <> Nothing Then
                     Fr_cartao_cliente_5.Text = Nothing
@@ -360,6 +369,7 @@ Partial Public Class FrmTorneio
             LoadTorneiosRecord()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
         If taxa_dealer_10 = 0.0 Then
