@@ -94,6 +94,7 @@ Partial Public Class FrmTorneio
                 End If
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit While
             Finally
             End Try
         End While
@@ -231,9 +232,10 @@ Partial Public Class FrmTorneio
                 Bt_exclui_5_Click(sender, e)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
-        ' This also runs after any exception above, which is swallowed.
+        ' This does not run after an exception above.
         Format_Rows_5()
         Txt_ver_precio_tipovenda.Text = "0"
         Txt_Qtd_fichas_da_venda.Text = "0"
@@ -438,6 +440,7 @@ Partial Public Class FrmTorneio
                     End If
                 End If
             Catch ex As Exception
+                ja = 0
             End Try
             If estado_cliente_associado = 1 Then
                 ' Changing Checked raises Chk_estado_CheckedChanged, which calls this method
