@@ -283,6 +283,7 @@ Partial Public Class FrmTorneio
                 ' image.
                 Using ms As New MemoryStream(tr_logo_evento)
                     PicLogo_evento.Image = Image.FromStream(ms)
+                    ms.Position = 0
                     tr_logo_eventoImage = Image.FromStream(ms)
                 End Using
             Catch ex As Exception
