@@ -276,7 +276,7 @@ Partial Public Class FrmTorneio
         fr_tot_ger = 0
         fr_tot_pag = 0
         fr_tot_dev = 0
-        fr_tot_rec = 6
+        fr_tot_rec = 0
         fr_troco_5.Text = "0"
         vale = 0
         TotPerDealer = 0
