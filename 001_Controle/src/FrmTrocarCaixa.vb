@@ -27,6 +27,12 @@ Public Class FrmTrocarCaixa
     ''' </summary>
     Private Sub FrmTrocarCaixa_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         FrmMenuPrincipal.TrocarDeCaixaToolStripMenuItem1.BackColor = Color.Transparent
+        connection1.Dispose()
+        connection2.Dispose()
+        connection3.Dispose()
+        connection4.Dispose()
+        connection5.Dispose()
+        connection6.Dispose()
     End Sub
 
     Private Sub FrmTrocarCaixa_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -38,6 +44,7 @@ Public Class FrmTrocarCaixa
         Lbl_Tititulo.BackColor = FrmAccessoSist.BackColor
 
         Me.Text = (FrmMenuPrincipal.Text + " <> TELA  : .:.TROCAR CAIXA.:.")
+        Nome_tela = Me.Text
         Me.BackColor = FrmAccessoSist.BackColor
 
         'Conexão 01
@@ -141,7 +148,7 @@ Public Class FrmTrocarCaixa
             cmdMySelect.Dispose()
             cmdMySelect = Nothing
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -192,6 +199,8 @@ Public Class FrmTrocarCaixa
             cmd0Reader = cmdMySelect.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
+            Exit Sub
         End Try
         ' When no row matches, cx_data keeps its earlier value and the switch below still runs
         ' with the clicked id.
@@ -247,6 +256,7 @@ Public Class FrmTrocarCaixa
             cmd0Reader = cmdMySelect.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message)
+            cx_status = "F"
         End Try
 
         If cx_status = "A" Then

@@ -387,6 +387,8 @@ Partial Public Class FrmVincularCartao
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sala Exemplo",
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+            connection.Close()
+            Exit Sub
         End Try
         If (reader.Read()) Then
             If Not IsDBNull(reader("cx_id")) Then
@@ -498,6 +500,8 @@ Partial Public Class FrmVincularCartao
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Sala Exemplo",
                         MessageBoxButtons.OK, MessageBoxIcon.Error)
+            connection.Close()
+            Exit Sub
         End Try
         If (reader.Read()) Then
             If Not IsDBNull(reader("cx_id")) Then

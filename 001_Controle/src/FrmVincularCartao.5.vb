@@ -32,10 +32,10 @@ Partial Public Class FrmVincularCartao
             DR = command.ExecuteReader
         Catch ex As Exception
             MessageBox.Show(ex.Message, "TorsaZo", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            cx_status = "F"
         End Try
 
-        ' cx_status was set to "A" just above and nothing changes it, so this branch always runs,
-        ' even when the update at 46 failed.
+        ' cx_status stays "A" only when the update above opened the session.
         If cx_status = "A" Then
             caixa_id = cx_id
             MsgBox("Caixa Aberto - Numero:" & caixa_id & " Dia: " & cx_data, MsgBoxStyle.Information)
