@@ -52,6 +52,13 @@ Public Class FrmUsuarios_historic
 
             ' All seven shared connections use the same settings, and the port is fixed at 3306.
             ' Both timeouts are in seconds: 28800 is 8 hours, 288000 is 80 hours.
+            If connection IsNot Nothing Then connection.Close()
+            If connection1 IsNot Nothing Then connection1.Close()
+            If connection2 IsNot Nothing Then connection2.Close()
+            If connection3 IsNot Nothing Then connection3.Close()
+            If connection4 IsNot Nothing Then connection4.Close()
+            If connection5 IsNot Nothing Then connection5.Close()
+            If connection6 IsNot Nothing Then connection6.Close()
             connection = New MySqlConnection("Uid=" & sUsuario & ";Pwd=" & sSenha & ";Database=" & sbase & ";Server=" & sPorta & ";Port=3306;Connect Timeout=28800;Command Timeout=288000;")
             connection.Open()
             connection1 = New MySqlConnection("Uid=" & sUsuario & ";Pwd=" & sSenha & ";Database=" & sbase & ";Server=" & sPorta & ";Port=3306;Connect Timeout=28800;Command Timeout=288000;")
