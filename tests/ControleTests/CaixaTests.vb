@@ -371,6 +371,10 @@ Public Class CaixaTests
                         f.Btn_atualizar.PerformClick()
                         Assert.Equal("25,00|8,00", g(2, 0).Value & "|" & g(6, 0).Value)
                         Assert.Equal("50|2.000|8", f.LBL_QTD.Text & "|" & f.LblValTot.Text & "|" & f.LBL_DEVOLVER.Text)
+                        ' Saved again after the reload: the dealer's return is shown, not stored as the fichário's own.
+                        Editar(g, 3, 1, "10")
+                        f.Btn_atualizar.PerformClick()
+                        Assert.Equal("8,00", g(6, 0).Value)
                     End Sub)
                 Dim vistos = Dialogos(Sub() ficha.BTN_FICHALHO.PerformClick())
                 Dim outra = Forms.FrmCaixaFichalho
