@@ -496,7 +496,31 @@ Public Class CaixaTests
         Assert.Equal("10|M|30,50;10|F|20,00", Linhas("SELECT rc_cx_id, rc_ma_status, rc_valor FROM relatorio_caixa"))
     End Sub
 
-    ''' <summary>A client's membership and social-action dues of the open register are listed and settled with a payment type.</summary>
+    ''' <summary>
+    ''' A tournament vale's receipt (the vales' menu Imprimir, after a right click on its row) prints each movement
+    ''' with its time, also one recorded at midnight.
+    ''' </summary>
+    <Fact>
+    Sub FechamentoImprimeValeDeTorneioComHora()
+        CartaoAberto()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (9, '2031-03-02', 'F'); INSERT IGNORE INTO material (ma_codmat, ma_nome, ma_status) VALUES (3, 'Sit and Go', 'T'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_entrada, mo_vale, mo_tipo_pag, mo_tipo_pagamento, mo_data) VALUES " &
+                     "(6, '111', 9, 3, 'T', 'V', 1, 50, 1, 50, 3, 'Vale', '2031-03-02 00:00:00')")
+        Dim inicio = Now.AddSeconds(-1)
+        Fechamento(
+            Sub(f)
+                f.Cbo_clientes.Text = "Ana Aninha - 111"
+                Disparar(f.Cbo_clientes, "OnLeave", EventArgs.Empty)
+                Disparar(f.DgvListadoVale, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)))
+                f.ImprimirToolStripMenuItem.PerformClick()
+            End Sub)
+        Assert.Matches("00:00:00 +Entrada +R\$ 50", Impresso(inicio, "Cliente: 6"))
+    End Sub
+
+    ''' <summary>
+    ''' A client's membership and social-action dues of the open register are listed and settled with a payment type;
+    ''' searched by the nickname afterwards, the client shows only the debt still open.
+    ''' </summary>
     <Fact>
     Sub FechamentoQuitaAssociadoEAcaoSocial()
         CartaoAberto()
@@ -512,14 +536,16 @@ Public Class CaixaTests
                     f.btnFecharAssociado.PerformClick()
                 Next
                 Assert.Equal("FICHA", String.Join(",", Enumerable.Range(0, f.Dgv_fechamento.RowCount).Select(Function(r) f.Dgv_fechamento(2, r).Value)))
+                f.TxtSearch.Text = "Aninha"
+                Assert.Equal("Aninha-Ana|FICHA", String.Join(",", Enumerable.Range(0, f.Dgv_fechamento.RowCount).Select(Function(r) f.Dgv_fechamento(1, r).Value & "|" & f.Dgv_fechamento(2, r).Value)))
             End Sub)
         Assert.Equal("1|caixa1|2;1|caixa1|2", Linhas("SELECT ra_fechamento, ra_usuario, ra_tipopag FROM relatorio_associados UNION ALL SELECT rac_fechamento, ra_usuario, ra_tipopag FROM relatorio_acaosocial"))
         Assert.Equal("1", Linhas("SELECT cl_pago FROM cliente WHERE cl_cpf = '111'"))
     End Sub
 
     ''' <summary>
-    ''' All registers' open cards (Chk_Todos_Caixa); a part payment keeps the card open with the rest owed,
-    ''' and paying the rest by Vale leaves its rows as vales (status V).
+    ''' All registers' open cards (Chk_Todos_Caixa); a comma alone typed as the amount counts as zero; a part
+    ''' payment keeps the card open with the rest owed, and paying the rest by Vale leaves its rows as vales (status V).
     ''' </summary>
     <Fact>
     Sub FechamentoTodosOsCaixasParcialEVale()
@@ -533,6 +559,10 @@ Public Class CaixaTests
                 Assert.Equal("FICHA|100,00", despesas(f.Dgv_fechamento))
                 f.Chk_Todos_Caixa.Checked = True
                 Assert.Equal("FICHA|100,00;BAR|30,00", despesas(f.Dgv_fechamento))
+                Escolher(f, "BAR")
+                f.fr_dinheiro_4.Text = ","
+                Disparar(f.fr_dinheiro_4, "OnLeave", EventArgs.Empty)
+                Assert.Equal("0,00", f.fr_dinheiro_4.Text)
                 Fechar(f, "BAR", "Dinheiro", "10")
                 Assert.Equal("BAR|20,00", despesas(f.Dgv_fechamento))
                 Fechar(f, "BAR", "Vale", "20")
