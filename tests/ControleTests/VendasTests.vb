@@ -478,6 +478,27 @@ Partial Public Class VendasTests
 End Class
 
 Partial Public Class VendasTests
+    ''' <summary>A chip material whose name holds a hyphen ("SIT-GO - 5" in the list) is sold under its own code.</summary>
+    <Fact>
+    Sub FichasVendaDeMaterialComHifenNoNome()
+        Entrar()
+        Forms.FrmMenuPrincipal.e_imprimir = 0
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (5, 'SIT-GO', 'F', 1)")
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                f.fr_nome_mat_cartao_6.SelectedIndex = f.fr_nome_mat_cartao_6.FindStringExact("SIT-GO - 5")
+                Evento(f.fr_nome_mat_cartao_6, "OnLeave", EventArgs.Empty)
+                f.fr_quantidade_cartao_6.Text = "50"
+                Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                f.CbxPagoForma.SelectedIndex = f.CbxPagoForma.FindStringExact("Dinheiro")
+                f.Bt_confirma_6.PerformClick()
+            End Sub)
+        Assert.Equal("5|50,00|50,00|F", Linhas("SELECT mo_codmat, mo_quantidade, mo_pago, mo_status FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
     Private Const VendaDe300 As String = "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status, mo_data) VALUES (7, '111', 61, 4, 'F', 300, 1, 'A', '2032-03-01 21:00:00'); "
 
     ''' <summary>The sheet's list menu Deletar removes a sale for the master user only, and logs it (LogExclusaoTransac).</summary>
