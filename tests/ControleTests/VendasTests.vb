@@ -524,8 +524,8 @@ End Class
 
 Partial Public Class VendasTests
     ''' <summary>
-    ''' FECHAR CONTA: 300 chips owed; the money typed pays them off (nothing left to pay); paid by vale, the closing
-    ''' row holds the vale, the card's rows become 'V' and the VALE slip prints.
+    ''' FECHAR CONTA: 300 chips owed; the money typed pays them off (nothing left to pay; a lone comma typed first counts
+    ''' as nothing); paid by vale, the closing row holds the vale, the card's rows become 'V' and the VALE slip prints.
     ''' </summary>
     <Fact>
     Sub FichasFecharContaComVale()
@@ -537,6 +537,8 @@ Partial Public Class VendasTests
                 Cartao(f, "7")
                 Assert.Equal("-300|Pagar", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
                 f.CbxPagoFech.SelectedIndex = f.CbxPagoFech.FindStringExact("Vale")
+                f.fr_valor_6.Text = ","
+                Assert.Equal("-300|Pagar", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
                 f.fr_valor_6.Text = "300"
                 Assert.Equal("0|Receber", f.fr_troco_6.Text & "|" & f.lbl_troco.Text)
                 vale = Impressos(Sub() f.Bt_fecha_6.PerformClick())
