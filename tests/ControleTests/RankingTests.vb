@@ -60,6 +60,39 @@ Public Class RankingTests
         Assert.Equal("1,1,100 ; 2,2,80", Linhas("SELECT fjpr_id, CAST(fjpr_fmj1 AS SIGNED), CAST(fjpr_fmp AS SIGNED) FROM factores_jp_ranking f JOIN ranking r ON r.rk_id = f.fjpr_tr_id ORDER BY fjpr_id"))
     End Sub
 
+    ''' <summary>
+    ''' A weight row is saved under its own record, shown in the grid's id column: the first record has only pot weights,
+    ''' so it has no row among the places, and editing the place row of the second record leaves the first as it was.
+    ''' </summary>
+    <Fact>
+    Sub RankingPesoEditadoFicaNoSeuRegistro()
+        Entrar()
+        Arrumar("INSERT INTO ranking (rk_id, rk_nome, rk_fac_man) VALUES (5, 'Liga', 1); " &
+                "INSERT INTO factores_jp_ranking (fjpr_id, fjpr_tr_id, fjpr_fmj1, fjpr_fmp, fjpr_fmp2, fjpr_fmpp) VALUES (1, 5, 0, 0, 1000, 1), (2, 5, 1, 100, 0, 0)")
+        NoRanking(Sub(f)
+                      Escolher(f, "Liga")
+                      f.Dgv_FMJ.Rows(0).Cells(2).Value = 90
+                      NaGrade(f.Dgv_FMJ, "CellEndEdit", 2, 0)
+                  End Sub)
+        Assert.Equal("1,0,0,1000 ; 2,1,90,0", Linhas("SELECT fjpr_id, CAST(fjpr_fmj1 AS SIGNED), CAST(fjpr_fmp AS SIGNED), CAST(fjpr_fmp2 AS SIGNED) FROM factores_jp_ranking ORDER BY fjpr_id"))
+    End Sub
+
+    ''' <summary>
+    ''' A ranking weighed by formula: its bands of players and of pot follow one another, each starting one past the end
+    ''' of the one before, and are saved so.
+    ''' </summary>
+    <Fact>
+    Sub RankingPorFormulaGravaFaixasSeguidas()
+        Entrar()
+        Arrumar("INSERT INTO ranking (rk_id, rk_nome, rk_fac_man, rk_fmj1, rk_fmj2, rk_fmjp, rk_fmj1_p, rk_fmj2_p, rk_fmjp_p, rk_fmp1, rk_fmp2, rk_fmp_p, rk_fmp1_p, rk_fmp2_p, rk_fmp_pp) " &
+                "VALUES (5, 'Liga', 0, 1, 10, 1, 1, 10, 0.1, 100, 1000, 1, 1, 1000, 0.1)")
+        NoRanking(Sub(f)
+                      Escolher(f, "Liga")
+                      f.Btn_confirmar.PerformClick()
+                  End Sub)
+        Assert.Equal("11,20,1001,2000 ; 21,30,2001,3000", Linhas("SELECT CAST(fjpr_fmj1 AS SIGNED), CAST(fjpr_fmj2 AS SIGNED), CAST(fjpr_fmp1 AS SIGNED), CAST(fjpr_fmp2 AS SIGNED) FROM factores_jp_ranking WHERE fjpr_id IN (3, 4) ORDER BY fjpr_id"))
+    End Sub
+
     ''' <summary>Company 385 keeps its ranking's bands of gross pool and their factor in fatores_vpb_385.</summary>
     <Fact>
     Sub Ranking385GravaFaixasDoPoteBruto()
