@@ -206,6 +206,25 @@ Public Class RelatoriosTests
         Assert.Contains("Cliente   : Bia", texto)
         Assert.Matches("11/03/2024 21:00:00 +BAR +Cerveja", texto)
     End Sub
+    ''' <summary>
+    ''' Players' debts (a club without a company code lists them by totals): the free part of each tournament buy-in
+    ''' comes off what the player owes, also when the player bought in twice that day (Bia: 2 × 100, 20 free each, 50 paid,
+    ''' owes 110).
+    ''' </summary>
+    <Fact>
+    Sub DividaDeTorneioDescontaCadaValorGratuito()
+        Entrar(0)
+        Marco()
+        Ambiente.Sql(Banco, "UPDATE movimento SET mo_valor_gratuito = 20 WHERE mo_id = 6; " &
+            "INSERT INTO movimento (mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_data, mo_cartao, mo_status, mo_valor_gratuito) VALUES " &
+            "('222', 901, 20, 'T', 1, 100, 0, '2024-03-10 22:00', 8, 'A', 20)")
+        Dim vistos = NosRelatorios(Sub(f)
+                                       Confirmar(f, "Chk_divida_jogadores,ChkCxTodos")
+                                       Assert.Contains("Bia|10-03-2024|TORNEIO|110,00", f.DataGridView12.Rows.Cast(Of DataGridViewRow).Select(Function(r) Linha(f.DataGridView12, r.Index)))
+                                   End Sub)
+        Assert.Empty(vistos)
+    End Sub
+
     ''' <summary>A cash day's report shows only that day's vouchers: run again, the day without any shows none.</summary>
     <Fact>
     Sub CaixaNaoLevaValesDeOutroDia()
