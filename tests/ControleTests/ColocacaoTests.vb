@@ -94,6 +94,11 @@ Public Class ColocacaoTests
 
         Responder(Sub() Evento(f.Chk_estado, "OnClick", EventArgs.Empty))
         Assert.Equal("0", Valor("SELECT cl_estado FROM cliente WHERE cl_cpf='902'"))
+        ' Associated again the same day by another cashier: the day's row takes the new value.
+        MetodoConexao.USUARIO = "caixa2"
+        Responder(Sub() Evento(f.Chk_estado, "OnClick", EventArgs.Empty), "=45")
+        MetodoConexao.USUARIO = "caixa1"
+        Assert.Equal("45.00", Valor("SELECT GROUP_CONCAT(ra_valor_assoc) FROM relatorio_associados WHERE ra_cpf='902'"))
         f.Close()
     End Sub
 
