@@ -185,6 +185,20 @@ Public Class VendaTorneioTests
         Assert.Equal("100.00", Valor("SELECT GROUP_CONCAT(mo_pago) FROM movimento WHERE mo_tipo_compra='Fechamento' AND mo_ma_status='T'"))
         f.Close()
     End Sub
+    ''' <summary>The open balance under the players grid keeps the cents of an entry priced with cents.</summary>
+    <Fact>
+    Sub SaldoAbertoGuardaOsCentavos()
+        Dim f = Abrir()
+        Ambiente.Sql(Banco, "UPDATE torneio SET tr_valor_entrada=100.75 WHERE tr_id=20")
+        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
+        lista.SelectedIndex = -1
+        Responder(Sub() lista.SelectedIndex = 0)
+        Cartao(f, 21)
+        Vender(f, "Entrada")
+
+        Assert.Equal(100.75D, CDec(f.fr_saldo.Text))
+        f.Close()
+    End Sub
     ''' <summary>The players grid counts the shown tournament's entries only, and takes off every free entry of the
     ''' register (not one row's): Ana's paid entry in "Noite" and free one in "Madrugada".</summary>
     <Fact>
