@@ -103,6 +103,21 @@ Public Class VendaTorneioTests
         Assert.Contains($"Mesa Posição {lugar(0)} {lugar(1)} ", Limpo(recibo))
         f.Close()
     End Sub
+    ''' <summary>An entry with jackpot bought with the dealer fee carries the fee once: entry 100 + fee 10 + jackpot 30.</summary>
+    <Fact>
+    Sub EntradaJackpotComTaxaDoDealerCobraATaxaUmaVez()
+        Dim f = Abrir()
+        Ambiente.Sql(Banco, "UPDATE torneio SET tr_taxa_dealer=10 WHERE tr_id=20")
+        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
+        lista.SelectedIndex = -1
+        Responder(Sub() lista.SelectedIndex = 0)
+        Cartao(f, 21)
+        Assert.True(f.Chk_taxa_dealer.Checked)
+        Vender(f, "Entrada Jackpot")
+
+        Assert.Equal("Entrada Jackpot|140.00|1", Valor("SELECT mo_tipo_compra, mo_valor, mo_taxa_delear_estado FROM movimento WHERE mo_codmat=20 AND mo_ma_status='T'"))
+        f.Close()
+    End Sub
     ''' <summary>Sales the rules refuse write nothing: a closed tournament, a rebuy before the entry, a second entry,
     ''' a rebuy after the add-on.</summary>
     <Theory>
