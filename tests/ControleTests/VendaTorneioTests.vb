@@ -186,6 +186,20 @@ Public Class VendaTorneioTests
         f.Close()
     End Sub
 
+    ''' <summary>Cash typed from its comma on (",50": the field's key filter lets the comma through) shows the change as it goes.</summary>
+    <Fact>
+    Sub DinheiroDigitadoComecandoPelaVirgulaMostraOTroco()
+        Dim f = Abrir()
+        Cartao(f, 21)
+        Vender(f, "Entrada")
+        For Each digitado In {",", ",5", ",50"}
+            f.fr_dinheiro_5.Text = digitado
+        Next
+
+        Assert.Equal(-99.5D, CDec(f.fr_troco_5.Text))
+        f.Close()
+    End Sub
+
     ''' <summary>Closing a card that owes nothing says so and writes no Fechamento row.</summary>
     <Fact>
     Sub FecharContaSemDividaNaoGravaFechamento()
