@@ -102,6 +102,26 @@ Public Class ColocacaoTests
         f.Close()
     End Sub
 
+    ''' <summary>With membership offered when a card is read, a fee with cents is kept to the cent.</summary>
+    <Fact>
+    Sub AssociarAoLerOCartaoGravaOValorComCentavos()
+        Dim f = Abrir()
+        Dim menu = Controle.My.MyProject.Forms.FrmMenuPrincipal
+        Dim empresa = menu.codigo_empresa
+        Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_usar_associado) VALUES (7001, 1)")
+        menu.codigo_empresa = 7001
+        f.Fr_cartao_cliente_5.Text = "22"
+        Dim vistos = Responder(Sub() Evento(f.Fr_cartao_cliente_5, "OnLeave", EventArgs.Empty), "=30,50")
+        menu.codigo_empresa = empresa
+        Ambiente.Sql(Banco, "UPDATE empresas SET e_usar_associado=0")
+
+        Assert.Contains(vistos, Function(v) v.Contains("Deseja associar o cliente"))
+
+        Assert.Equal("1|30.50", Valor("SELECT cl_estado, cl_associado_valor FROM cliente WHERE cl_cpf='902'"))
+        Assert.Equal("30.50", Valor("SELECT ra_valor_assoc FROM relatorio_associados WHERE ra_cpf='902'"))
+        f.Close()
+    End Sub
+
     <Fact>
     Sub AjusteManualDoPoteGravaNoTorneio()
         Dim f = Abrir()
