@@ -110,8 +110,7 @@ Public Class ColocacaoTests
         Dim empresa = menu.codigo_empresa
         Ambiente.Sql(Banco, "DELETE FROM empresas; INSERT INTO empresas (codigo, e_usar_associado) VALUES (7001, 1)")
         menu.codigo_empresa = 7001
-        f.Fr_cartao_cliente_5.Text = "22"
-        Dim vistos = Responder(Sub() Evento(f.Fr_cartao_cliente_5, "OnLeave", EventArgs.Empty), "=30,50")
+        Dim vistos = Cartao(f, 22, "=30,50")
         menu.codigo_empresa = empresa
         Ambiente.Sql(Banco, "UPDATE empresas SET e_usar_associado=0")
 

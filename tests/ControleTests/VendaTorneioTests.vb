@@ -11,8 +11,9 @@ Public Class VendaTorneioTests
     Private Const Banco As String = "teste_controle"
 
     ''' <summary>Tournament 20 "Noite" on the caixa's day (entry 100, three rebuy levels, add-on 40, jackpot 30,
-    ''' re-entry 90, automatic draw on 2 tables of 9); Ana holds card 21, Bia card 22. The screen is open on it.</summary>
-    Friend Shared Function Abrir(Optional fechado As Integer = 0) As FrmTorneio
+    ''' re-entry 90, automatic draw on 2 tables of 9); Ana holds card 21, Bia card 22; <paramref name="ajuste"/> is run
+    ''' after these rows. The screen is open on it.</summary>
+    Friend Shared Function Abrir(Optional fechado As Integer = 0, Optional ajuste As String = Nothing) As FrmTorneio
         Dim cx = Conectar()
         Dim dia = CDate(Ambiente.Sql(Banco, $"SELECT cx_data FROM caixa WHERE cx_id={cx}").Rows(0)(0)).ToString("yyyy-MM-dd")
         Dim menu = Controle.My.MyProject.Forms.FrmMenuPrincipal
@@ -31,6 +32,7 @@ Public Class VendaTorneioTests
             "INSERT INTO rebuy (re_id, re_rebuy, re_fichas, re_valor) VALUES (20, 1, 5000, 50), (20, 2, 5000, 60), (20, 3, 5000, 70);" &
             "INSERT INTO cliente (cl_cpf, cl_nome, cl_limite_credito) VALUES ('901', 'Ana', 500), ('902', 'Bia', 0);" &
             $"INSERT INTO cartao (ca_numero, ca_cpf, ca_cx_id) VALUES (21, '901', {cx}), (22, '902', {cx})")
+        If ajuste IsNot Nothing Then Ambiente.Sql(Banco, ajuste)
         Dim f = Controle.My.MyProject.Forms.FrmTorneio
         Responder(Sub() f.Show())
         ' The list shows the caixa's tournaments; picking one loads it (and the kinds of sale it offers).
@@ -40,10 +42,10 @@ Public Class VendaTorneioTests
         Return f
     End Function
 
-    ''' <summary>Types the card and leaves the field, as the cashier does.</summary>
-    Friend Shared Function Cartao(f As FrmTorneio, numero As Integer) As List(Of String)
+    ''' <summary>Types the card and leaves the field, as the cashier does, answering <paramref name="respostas"/>.</summary>
+    Friend Shared Function Cartao(f As FrmTorneio, numero As Integer, ParamArray respostas As String()) As List(Of String)
         f.Fr_cartao_cliente_5.Text = numero.ToString()
-        Return Responder(Sub() Evento(f.Fr_cartao_cliente_5, "OnLeave", EventArgs.Empty))
+        Return Responder(Sub() Evento(f.Fr_cartao_cliente_5, "OnLeave", EventArgs.Empty), respostas)
     End Function
 
     ''' <summary>Picks the kind of sale (free or not) and confirms it; returns the messages shown.</summary>
@@ -106,11 +108,7 @@ Public Class VendaTorneioTests
     ''' <summary>An entry with jackpot bought with the dealer fee carries the fee once: entry 100 + fee 10 + jackpot 30.</summary>
     <Fact>
     Sub EntradaJackpotComTaxaDoDealerCobraATaxaUmaVez()
-        Dim f = Abrir()
-        Ambiente.Sql(Banco, "UPDATE torneio SET tr_taxa_dealer=10 WHERE tr_id=20")
-        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
-        lista.SelectedIndex = -1
-        Responder(Sub() lista.SelectedIndex = 0)
+        Dim f = Abrir(ajuste:="UPDATE torneio SET tr_taxa_dealer=10 WHERE tr_id=20")
         Cartao(f, 21)
         Assert.True(f.Chk_taxa_dealer.Checked)
         Vender(f, "Entrada Jackpot")
@@ -217,11 +215,7 @@ Public Class VendaTorneioTests
     ''' <summary>The open balance under the players grid keeps the cents of an entry priced with cents.</summary>
     <Fact>
     Sub SaldoAbertoGuardaOsCentavos()
-        Dim f = Abrir()
-        Ambiente.Sql(Banco, "UPDATE torneio SET tr_valor_entrada=100.75 WHERE tr_id=20")
-        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
-        lista.SelectedIndex = -1
-        Responder(Sub() lista.SelectedIndex = 0)
+        Dim f = Abrir(ajuste:="UPDATE torneio SET tr_valor_entrada=100.75 WHERE tr_id=20")
         Cartao(f, 21)
         Vender(f, "Entrada")
 
