@@ -207,6 +207,14 @@ Partial Public Class FrmVendasBar
             buscstr = "'M'"
         End If
 
+        If verifica = 3 Then
+            buscstr = "'T'"
+        End If
+
+        If verifica = 4 Then
+            buscstr = "'F'"
+        End If
+
         ' Outputs are cleared first so text and ids from the previous client never survive a
         ' lookup that finds nothing.
         texto_bar = Nothing
@@ -330,6 +338,7 @@ Partial Public Class FrmVendasBar
             Catch ex As MySqlException
 
                 MsgBox("Error: " & ex.ToString)
+                Exit While
 
             Finally
 
@@ -362,14 +371,14 @@ Partial Public Class FrmVendasBar
     ''' decimals in the current culture, for example "12,5" becomes "12,50".
     ''' </summary>
     Private Sub Txt_desc_TextChanged(sender As Object, e As EventArgs) Handles Txt_desc.Leave
-        If Trim(Txt_desc.Text) = Nothing Then
+        If Trim(Txt_desc.Text) = Nothing OrElse Not IsNumeric(Txt_desc.Text) Then
             Txt_desc.Text = "0,00"
         End If
         Txt_desc.Text = Format(CDec(Txt_desc.Text), "N2")
     End Sub
 
     Private Sub Fr_dinheiro_4_Leave(sender As Object, e As EventArgs) Handles fr_dinheiro_4.Leave
-        If Trim(fr_dinheiro_4.Text) = Nothing Then
+        If Trim(fr_dinheiro_4.Text) = Nothing OrElse Not IsNumeric(fr_dinheiro_4.Text) Then
             fr_dinheiro_4.Text = "0,00"
         End If
         fr_dinheiro_4.Text = Format(CDec(fr_dinheiro_4.Text), "N2")
@@ -439,17 +448,17 @@ Partial Public Class FrmVendasBar
         Dim texto_mat As String
         Dim Str_A As String
         Str_A = fr_nome_mat_cartao.Text
-        ' The code is the text starting two characters after the first "-". For example, "Cerveja
-        ' - 123" has "-" at 9, so Mid starts at 11 and gives "123". With no "-", InStr returns 0
+        ' The code is the text starting two characters after the last "-". For example, "Cerveja
+        ' - 123" has "-" at 9, so Mid starts at 11 and gives "123". With no "-", InStrRev returns 0
         ' and only the first character is dropped.
-        texto_mat = Mid(Str_A, InStr(1, Str_A, "-") + 2, Len(Str_A))
+        texto_mat = Mid(Str_A, InStrRev(Str_A, "-") + 2, Len(Str_A))
 
         If texto_mat = "" Then
             fr_nome_mat_cartao.Text = ""
             Exit Sub
         End If
 
-        If texto_mat.Substring(0, 1) = "1" Or "2" Or "3" Or "4" Or "5" Or "5" Or "6" Or "7" Or "8" Or "9" Then
+        If texto_mat Like "[1-9]*" Then
             Try
                 codmat = Mid(Str_A, InStr(1, Str_A, "-") + 2, Len(Str_A))
 
@@ -528,14 +537,14 @@ Partial Public Class FrmVendasBar
 
         Dim Str_A As String
         Str_A = fr_nome_mat_cartao.Text
-        texto_mat = Mid(Str_A, InStr(1, Str_A, "-") + 2, Len(Str_A))
+        texto_mat = Mid(Str_A, InStrRev(Str_A, "-") + 2, Len(Str_A))
 
         If texto_mat = "" Then
             fr_nome_mat_cartao.Text = ""
             Exit Sub
         End If
 
-        If texto_mat.Substring(0, 1) = "1" Or "2" Or "3" Or "4" Or "5" Or "5" Or "6" Or "7" Or "8" Or "9" Then
+        If texto_mat Like "[1-9]*" Then
 
             Try
                 codmat = Mid(Str_A, InStr(1, Str_A, "-") + 2, Len(Str_A))
