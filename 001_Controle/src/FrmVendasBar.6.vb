@@ -4,8 +4,8 @@ Partial Public Class FrmVendasBar
 
     Private Sub Fr_venda_cartao_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles fr_venda_cartao.Leave
         ' CDec parses with the current culture. The "0,00" literals used throughout assume a comma
-        ' decimal separator, and non-numeric text throws here.
-        If fr_venda_cartao.Text = "" Then
+        ' decimal separator, and non-numeric text is treated as zero here.
+        If fr_venda_cartao.Text = "" OrElse Not IsNumeric(fr_venda_cartao.Text) Then
             fr_venda_cartao.Text = "0,00"
         End If
         fr_venda_cartao.Text = Format(CDec(fr_venda_cartao.Text), "N2")
@@ -214,7 +214,10 @@ Partial Public Class FrmVendasBar
             Exit Sub
         End Try
 
+        Dgvmovimento.DataSource = ds3
         Dgvmovimento.ReadOnly = True
+        Dgvmovimento.Columns("Total").DefaultCellStyle.Format = "c2"
+        Dgvmovimento.Columns("Saldo").DefaultCellStyle.Format = "c2"
         Command3.Dispose()
         Command3 = Nothing
         Ver_fichas_pagas_4()
@@ -359,6 +362,10 @@ Partial Public Class FrmVendasBar
         End If
         If fr_troco_4.Text = "" Then
             fr_troco_4.Text = "0,00"
+        End If
+        ' Cash or discount text that is not a number leaves the previous change in place.
+        If Not IsNumeric(fr_dinheiro_4.Text) Or Not IsNumeric(Txt_desc.Text) Then
+            Exit Sub
         End If
         dinheiro = CDec(fr_dinheiro_4.Text)
         fr_tot_ger = CDec(fr_tot_ger_4.Text)
