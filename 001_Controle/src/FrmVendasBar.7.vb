@@ -37,7 +37,7 @@ Partial Public Class FrmVendasBar
         Dim r, s As Single
         Dim t As Integer = 0
         Dim u As Integer = 0
-        Dim mo_desc As Decimal
+        Static mo_desc As Decimal
         l = 0
         m = 0
         l = 30
@@ -58,6 +58,7 @@ Partial Public Class FrmVendasBar
         myPen = New System.Drawing.Pen(Drawing.Color.Black, 1)
 
         If AtualPage = 0 Then
+            mo_desc = 0
 
             i = CStr(System.DateTime.Now)
             k = e.Graphics.MeasureString(i, j)
@@ -65,6 +66,7 @@ Partial Public Class FrmVendasBar
 
             l = l + 20
             m = 90
+            j.Dispose()
             j = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
             i = "CONSUMO BAR"
             k = e.Graphics.MeasureString(i, j)
@@ -72,6 +74,7 @@ Partial Public Class FrmVendasBar
 
             l = l + 20
             m = 90
+            j.Dispose()
             j = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
             i = FrmMenuPrincipal.Nome_empresa
             k = e.Graphics.MeasureString(i, j)
@@ -80,6 +83,7 @@ Partial Public Class FrmVendasBar
 
             l = l + 30
             i = "Cliente: " & numero & " -" & nome
+            j.Dispose()
             j = New System.Drawing.Font("Tahoma", 10, System.Drawing.FontStyle.Regular)
             k = e.Graphics.MeasureString(i, j)
             e.Graphics.DrawString(i, j, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (m - k.Width)), l)
@@ -108,16 +112,16 @@ Partial Public Class FrmVendasBar
             Try
 
                 If Not IsDBNull(DR("Quantidade")) Then u = Convert.ToInt32(CDec(DR("Quantidade")))
-                Dim valor As Decimal
+                Dim valor As Decimal = 0
                 If Not IsDBNull(DR("Valor")) Then valor = CDec(DR("Valor"))
-                Dim valor_a_pagar As Decimal
+                Dim valor_a_pagar As Decimal = 0
                 If Not IsDBNull(DR("mo_pago")) Then valor_a_pagar = CDec(DR("mo_pago"))
                 ' Each row adds Valor to total and subtracts mo_pago, whichever branch draws it.
                 ' The footer then shows what is left.
                 If Not IsDBNull(DR("Valor")) Then total += CDec(DR("Valor"))
                 If Not IsDBNull(DR("Nome")) Then nomemat = CStr(DR("Nome"))
-                ' This mo_desc is the local declared in this method, so it sums only the discounts
-                ' of rows read during this call.
+                ' This mo_desc is kept across the pages of one print job and is cleared on the
+                ' first page, so it sums the discounts of all rows read.
                 If Not IsDBNull(DR("mo_desc")) Then mo_desc += CDec(DR("mo_desc"))
 
                 r = o + (t * TestFont4.GetHeight(e.Graphics))
@@ -192,6 +196,7 @@ Partial Public Class FrmVendasBar
             l = r + 30
 
             'Obrigado pela presença
+            j.Dispose()
             j = New System.Drawing.Font("Tahoma", 12, System.Drawing.FontStyle.Bold)
             i = "Obrigado pela presença"
             k = e.Graphics.MeasureString(i, j)
@@ -206,7 +211,9 @@ Partial Public Class FrmVendasBar
                 patch = patch & "\logo_empresa\logo_impressão\logo.png"
                 Dim width As Integer = 75
                 Dim height As Integer = 50
-                e.Graphics.DrawImage(System.Drawing.Image.FromFile(patch), m, l, width, height)
+                Using logo As System.Drawing.Image = System.Drawing.Image.FromFile(patch)
+                    e.Graphics.DrawImage(logo, m, l, width, height)
+                End Using
             Catch ex As Exception
 
             End Try
@@ -215,6 +222,13 @@ Partial Public Class FrmVendasBar
 
 
         End If
+        j.Dispose()
+        TestFont.Dispose()
+        TestFont1.Dispose()
+        TestFont2.Dispose()
+        TestFont3.Dispose()
+        TestFont4.Dispose()
+        myPen.Dispose()
     End Sub
 
     ''' <summary>
@@ -234,7 +248,11 @@ Partial Public Class FrmVendasBar
     End Sub
 
     Private Sub Fr_dinheiro_4_MaskInputRejected(sender As Object, e As MaskInputRejectedEventArgs) Handles fr_dinheiro_4.MaskInputRejected
-        Dim dinheiro_4 As Decimal = Decimal.Parse(fr_dinheiro_4.Text).ToString("c2")
+        Try
+            Dim dinheiro_4 As Decimal = Decimal.Parse(fr_dinheiro_4.Text).ToString("c2")
+        Catch ex As Exception
+
+        End Try
     End Sub
     ''' <summary>
     ''' With no card selected, Troco_4 handles the update. Otherwise blank fields are set to "0,00",
@@ -519,6 +537,7 @@ termina_select:
                 MsgBox(myerror.Message)
                 Exit Sub
             End Try
+            DR_cartao.Close()
 
             connection.Close()
             connection.Open()
