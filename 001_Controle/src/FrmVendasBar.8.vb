@@ -27,11 +27,11 @@ Partial Public Class FrmVendasBar
         entregue = 1
 
         ' Negative change means the customer still owes, so the movement is left open ('A').
-        If fr_troco_4.Text < 0 Then
-            status_mov = "A"
-        End If
         If fr_troco_4.Text = "" Then
             fr_troco_4.Text = "0,00"
+        End If
+        If fr_troco_4.Text < 0 Then
+            status_mov = "A"
         End If
 
         ' Below the total, the typed cash is taken. Otherwise change is subtracted, except for
@@ -406,9 +406,9 @@ Partial Public Class FrmVendasBar
             End If
 
 
-            ' This takes the text after the first "- ". Example: "Cerveja - 123" has its hyphen at
+            ' This takes the text after the last "- ". Example: "Cerveja - 123" has its hyphen at
             ' 9, so reading starts at 11 and yields "123".
-            Num_Produto = Mid(str_produto, InStr(1, str_produto, "-") + 2, Len(str_produto))
+            Num_Produto = Mid(str_produto, InStrRev(str_produto, "-") + 2, Len(str_produto))
 
             ' The code part must start with a digit from 1 to 9. Otherwise the entry is cleared
             ' and nothing is saved.
@@ -430,7 +430,7 @@ Partial Public Class FrmVendasBar
             Else
                 fr_nome_mat_cartao.Text = ""
                 fr_nome_mat_cartao.Focus()
-                alte_compra = 1
+                alte_compra = 0
                 Timers_true()
                 Format_Rows_4()
                 Exit Sub
@@ -447,6 +447,13 @@ Partial Public Class FrmVendasBar
             End If
 
             Dim saida As Integer
+            If fr_quantidade_cartao.Text = "" Then
+                MsgBox("Quantidade não pode ser branco", vbInformation, "ERRO")
+                fr_quantidade_cartao.Focus()
+                Timers_true()
+                Format_Rows_4()
+                Exit Sub
+            End If
             saida = fr_quantidade_cartao.Text
             data_caixa = FrmMenuPrincipal.cx_data
             cx_dia = Format(Convert.ToDateTime(data_caixa), "dd")
