@@ -53,6 +53,7 @@ Partial Public Class FrmVendasBar
             reader = cmd.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
             Exit Sub
         End Try
         ' Reset before reading, so a missing company row or a null column gives 0, which the
@@ -195,6 +196,7 @@ Partial Public Class FrmVendasBar
             e.Graphics.DrawString(Text, SizeImpBar, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (cdy - size.Width)), cdx)
             cdx += 20 ' Pula uma linha
             cdy = 90 'Deixa em branco em cima ( Ex: Marca do Papel)
+            SizeImpBar.Dispose()
             SizeImpBar = New Font("Arial", 12, FontStyle.Bold)
             Text = "CONSUMO BAR"
             size = e.Graphics.MeasureString(Text, SizeImpBar)
@@ -202,6 +204,7 @@ Partial Public Class FrmVendasBar
 
             cdx += 20 ' Pula uma linha
             cdy = 90 'Deixa em branco em cima ( Ex: Marca do Papel)
+            SizeImpBar.Dispose()
             SizeImpBar = New Font("Arial", 12, FontStyle.Bold)
             Text = FrmMenuPrincipal.Nome_empresa
             size = e.Graphics.MeasureString(Text, SizeImpBar)
@@ -209,6 +212,7 @@ Partial Public Class FrmVendasBar
 
             cdx += 30 ' Pula uma linha
             Text = "Cliente: " & numero & " -" & nome
+            SizeImpBar.Dispose()
             SizeImpBar = New Font("Tahoma", 10)
             size = e.Graphics.MeasureString(Text, SizeImpBar)
             e.Graphics.DrawString(Text, SizeImpBar, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (cdy - size.Width)), cdx)
@@ -245,6 +249,13 @@ Partial Public Class FrmVendasBar
         e.Graphics.DrawString("R$ " & valor.ToString, Normal, Brushes.Black, leftMargin + 100, cdx, New StringFormat)
         ' Always a single page.
         e.HasMorePages = False
+        fonte.Dispose()
+        lestado.Dispose()
+        lcliente.Dispose()
+        Fonte7.Dispose()
+        Normal.Dispose()
+        pen.Dispose()
+        SizeImpBar.Dispose()
     End Sub
 
 
@@ -260,6 +271,7 @@ Partial Public Class FrmVendasBar
             readerimp = cmdimp.ExecuteReader()
         Catch ex As MySqlException
             MsgBox("Error: " & ex.ToString())
+            connection4.Close()
             Exit Sub
         End Try
         ' Imp_endere_red changes only when a row with a non-null address is found; otherwise it
@@ -287,7 +299,7 @@ Partial Public Class FrmVendasBar
                 dt.Load(cmd.ExecuteReader)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                connection.Close()
+                connection1.Close()
                 Exit Sub
 
             End Try
@@ -309,6 +321,8 @@ Partial Public Class FrmVendasBar
             cmd = Nothing
             ''ate aqui carregando o cmbo tipo de pagamento
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            connection1.Close()
             Exit Sub
         End Try
 
