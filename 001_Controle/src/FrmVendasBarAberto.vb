@@ -14,6 +14,7 @@ Partial Public Class FrmVendasBar
         Timers_false()
         If ModuloLOGUsuario.us_master = 0 Then
             MsgBox("Você não é autorizado")
+            Timers_true()
             Exit Sub
         End If
 
@@ -48,6 +49,8 @@ Partial Public Class FrmVendasBar
             reader = command.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
+            Timers_true()
             Format_Rows_4()
             Exit Sub
         End Try
@@ -83,6 +86,7 @@ Partial Public Class FrmVendasBar
             MsgBox(ex.Message)
             Exit Sub
         End Try
+        connection1.Close()
         connection.Close()
         connection.Open()
         fr_tot_ger_4.Text = total
@@ -174,6 +178,8 @@ Partial Public Class FrmVendasBar
             Try
                 Dim command As MySqlCommand = New MySqlCommand(strSQL, connection, transaction)
                 Dim executine As Integer = command.ExecuteNonQuery()
+            Catch ex As MySqlException When strSQL IsNot Nothing
+                Throw
             Catch ex As Exception
 
             End Try
@@ -332,7 +338,7 @@ Partial Public Class FrmVendasBar
         connection.Close()
         connection.Open()
         command.CommandText = ""
-        command.CommandText = "Select max(DATE_FORMAT(dce_data,'%d-%m-%Y')) as Data " &
+        command.CommandText = "Select DATE_FORMAT(max(dce_data),'%d-%m-%Y') as Data " &
                                      "FROM controle_estoque_itens " &
                                      "where dce_codmat = '" & codmat & "'"
         Dim reader As MySqlDataReader
@@ -445,7 +451,7 @@ Partial Public Class FrmVendasBar
         connection.Close()
         connection.Open()
         command.CommandText = ""
-        command.CommandText = "Select max(DATE_FORMAT(dce_data,'%d-%m-%Y')) as Data " &
+        command.CommandText = "Select DATE_FORMAT(max(dce_data),'%d-%m-%Y') as Data " &
                                      "FROM controle_estoque_itens " &
                                      "where dce_codmat = '" & codmat & "'"
         Dim reader As MySqlDataReader
@@ -473,8 +479,9 @@ Partial Public Class FrmVendasBar
         dia = ""
         mes = ""
         ano = ""
-        ' The date comes from DTP_Data, which Menos_qtd_productos set on an earlier call, not from
-        ' the query above; that query only decides whether to continue.
+        ' The date comes from the query above and passes through DTP_Data, as in
+        ' Menos_qtd_productos.
+        DTP_Data.Text = dadata
         dadata = DTP_Data.Text
         dia = Format(Convert.ToDateTime(dadata), "dd")
         mes = Format(Convert.ToDateTime(dadata), "MM")
