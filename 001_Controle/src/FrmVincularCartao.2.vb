@@ -189,7 +189,8 @@ Partial Public Class FrmVincularCartao
                            "Mesa Estrela", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         Finally
-
+            If DR IsNot Nothing Then DR.Close()
+            connection1.Close()
         End Try
     End Sub
     Private Sub busca_cartao_todos()
@@ -261,6 +262,8 @@ Partial Public Class FrmVincularCartao
 
             connection.Close()
         Catch ex As Exception
+            connection.Close()
+            MessageBox.Show(ex.Message, "Mesa Estrela", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -294,6 +297,9 @@ Partial Public Class FrmVincularCartao
             cmd.Dispose()
             cmd = Nothing
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Mesa Estrela", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            connection.Close()
         End Try
     End Sub
 
@@ -327,6 +333,7 @@ Partial Public Class FrmVincularCartao
         connection.Close()
         connection.Open()
         If Trim(Txt_Cliente.Text) = Nothing Then
+            connection.Close()
             Exit Sub
         End If
         Try
@@ -335,6 +342,7 @@ Partial Public Class FrmVincularCartao
             ' lookup ends with the previous client's fields unchanged.
             ClCpf = Trim(Split(Txt_Cliente.Text, "  - ")(1))
         Catch ex As Exception
+            connection.Close()
             Exit Sub
         End Try
 
@@ -346,6 +354,7 @@ Partial Public Class FrmVincularCartao
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Vincular Cartão",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
+            connection.Close()
             Exit Sub
         Finally
         End Try
@@ -392,7 +401,7 @@ Partial Public Class FrmVincularCartao
             TxtBuscar.Text = Nothing
         End If
         TxtCartao.Focus()
-        bt_confirmar_3.Enabled = True
+        bt_confirmar_3.Enabled = (caixa_id = 0 OrElse cx_status <> "F")
     End Sub
     Private Sub DeletarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeletarToolStripMenuItem.Click
         BtnEliminar_Click(sender, e)
@@ -427,6 +436,7 @@ Partial Public Class FrmVincularCartao
                 MouseUpPas = True
                 TxtCartao.Text = numero
                 Fr_cartao_Leave(sender, e)
+                MouseUpPas = False
                 If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
                 DgvCartao.CurrentCell = DgvCartao(e.ColumnIndex, e.RowIndex)
             End If
