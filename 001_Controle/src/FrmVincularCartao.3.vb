@@ -131,7 +131,7 @@ Partial Public Class FrmVincularCartao
                 Txt_Cliente.Text = reader.Item("nome_cpf")
             End If
         Else
-            Txt_Cliente.Text = vbNullString
+            Txt_Cliente.Text = nome_copia
         End If
 
         connection.Close()
@@ -274,7 +274,7 @@ Partial Public Class FrmVincularCartao
                     If cpf = "0" Then
                         MessageBox.Show("Documento 0 nâo pode ser Vinculado:" & cpf, "Mesa Real", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Txt_Cliente.Text = vbNullString
-                        TxtCartao.SelectedText = True
+                        TxtCartao.SelectAll()
                         LoadCaixaRecord()
                         LoadCartaoRecord()
                     Else
@@ -480,11 +480,12 @@ Partial Public Class FrmVincularCartao
             reader1 = comando1.ExecuteReader
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Mesa Real", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         Dim soma_geral As Decimal
         soma_geral = 0
-        ' passadas is never changed, so the loop ends only when Read returns False or a verifica 1
-        ' pending row is shown.
+        ' passadas is never changed, so the loop ends only when Read returns False, a read fails
+        ' or a verifica 1 pending row is shown.
         While passadas = 0
             Try
                 If (reader1.Read()) Then
@@ -549,6 +550,7 @@ Partial Public Class FrmVincularCartao
                 End If
             Catch ex As MySql.Data.MySqlClient.MySqlException
                 MessageBox.Show(ex.Message, "Mesa Real", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
             End Try
         End While
@@ -595,7 +597,7 @@ Partial Public Class FrmVincularCartao
         End If
 
         TxtCartao.Text = numero
-        Txt_Cliente.Text = nome & " - " & cpf
+        Txt_Cliente.Text = nome & "  - " & cpf
         connection.Close()
         connection.Open()
         LoadCaixaRecord()
