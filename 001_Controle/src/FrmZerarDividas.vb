@@ -123,14 +123,14 @@ Public Class FrmZerarDividas
         connection1.Close()
         connection1.Open()
         command.CommandText = vbNullString
-        ' The subqueries add up all tournament entries of the customer in this session, not just
-        ' those on this card.
+        ' The subqueries add up the tournament entries of the customer in this session on this
+        ' card with this status.
         command.CommandText = "Select mo_cartao As Cartao,cl_cpf, " _
             & "If((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,cl_nome) as Cliente, " _
-            & "(Select cast(sum(mo_quantidade * mo_valor)-mo_valor_gratuito As Decimal(10,2)) from movimento where mo_cx_id = " & mo_cx_id & " and mo_cpf = cl_cpf and mo_ma_status = 'T') As Total, " _
-            & "(Select cast(sum(mo_quantidade * mo_valor)-sum(mo_pago)-mo_valor_gratuito As Decimal(10,2)) from movimento where mo_cx_id =" & mo_cx_id & " and mo_cpf = cl_cpf and mo_ma_status = 'T' ) As Saldo, " _
+            & "(Select cast(sum(mo_quantidade * mo_valor)-mo_valor_gratuito As Decimal(10,2)) from movimento where mo_cx_id = " & mo_cx_id & " and mo_cpf = cl_cpf and mo_ma_status = 'T' and mo_cartao = m.mo_cartao and mo_status = m.mo_status) As Total, " _
+            & "(Select cast(sum(mo_quantidade * mo_valor)-sum(mo_pago)-mo_valor_gratuito As Decimal(10,2)) from movimento where mo_cx_id =" & mo_cx_id & " and mo_cpf = cl_cpf and mo_ma_status = 'T' and mo_cartao = m.mo_cartao and mo_status = m.mo_status ) As Saldo, " _
             & "min(mo_data) As Data, mo_id as id,  mo_codmat as Torneio " _
-            & "FROM(movimento, material, cliente) where mo_cx_id = " & mo_cx_id _
+            & "FROM(movimento m, material, cliente) where mo_cx_id = " & mo_cx_id _
             & " And ma_status = 'T' and mo_ma_status = 'T' and mo_cpf = cl_cpf " _
             & "group by mo_cartao,mo_status " _
             & "order by mo_status,mo_cartao,mo_status"
@@ -188,6 +188,8 @@ Public Class FrmZerarDividas
                 Try
                     If Not IsDBNull(reader.Item("Cartao")) Then : Cartao = reader.Item("Cartao") : End If
                 Catch ex1 As Exception
+                    MsgBox(ex1.Message)
+                    Continue While
                 End Try
                 If Not IsDBNull(reader.Item("Total")) Then : Total = reader.Item("Total") : End If
                 If Not IsDBNull(reader.Item("Cliente")) Then : Cliente = reader.Item("Cliente") : End If
@@ -234,8 +236,7 @@ Public Class FrmZerarDividas
         Try
             reader = command.ExecuteReader()
         Catch ex As Exception
-            MsgBox(ex.Message)
-            Exit Sub
+            Throw
         End Try
 
         ' Closing the connection frees the insert's reader so the update below can run on the same
@@ -261,8 +262,12 @@ Public Class FrmZerarDividas
     Private Sub Br_fechar_4_Click(sender As Object, e As EventArgs) Handles br_fechar_4.Click
         Frm_espera.Show()
         Frm_espera.Refresh()
-        BuscarCaixa()
-        MsgBox("Sucesso!", MsgBoxStyle.Information)
+        Try
+            BuscarCaixa()
+            MsgBox("Sucesso!", MsgBoxStyle.Information)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
         Frm_espera.Close()
     End Sub
 
