@@ -25,7 +25,7 @@ Public Class Frm_Bloqueo
             ' Suppressing the key keeps Enter out of the box; ReConnectar then sets focus back on
             ' it.
             e.SuppressKeyPress = True
-            SendKeys.Send("{TAB}")
+            SendKeys.SendWait("{TAB}")
             ReConnectar()
         End If
         If e.KeyCode = Keys.Escape Then
