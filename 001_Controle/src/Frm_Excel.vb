@@ -110,6 +110,7 @@ Public Class Frm_Excel
         If FrmRelatorios.fr_resumo.Checked = True Then
             Excel_Realtorio_resumo_por_dia()
             Frm_espera.Close()
+            Me.Close()
         Else
             If FrmRelatorios.fr_bar_9.Checked = True Then
                 FrmRelatorios.tipo1 = "'M'"
