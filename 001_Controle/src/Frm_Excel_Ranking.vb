@@ -330,9 +330,9 @@ Public Class Frm_Excel_Ranking
     wks.Cells.EntireColumn.AutoFit()
     fileName = Environment.CurrentDirectory
     If sintetico = 0 Then
-      fileName = "ranking_Análitico.xls"
+      fileName = System.IO.Path.Combine(fileName, "ranking_Análitico.xls")
     Else
-      fileName = "ranking_Sintético.xls"
+      fileName = System.IO.Path.Combine(fileName, "ranking_Sintético.xls")
     End If
 
     ' When SaveAs fails, the user is asked to close the open workbook. Yes retries once. No, or a
@@ -345,11 +345,15 @@ Public Class Frm_Excel_Ranking
       Dim result_crm As Short = MsgBox(informacao_crm, buttonType_crm)
 
       If result_crm = MsgBoxResult.No Then
+        wbk.Close(False)
+        appExcel.Quit()
         Exit Sub
       Else
         Try
           wks.SaveAs(fileName)
         Catch ex1 As Exception
+          wbk.Close(False)
+          appExcel.Quit()
           Exit Sub
         End Try
       End If
