@@ -200,10 +200,10 @@ Public Class Frm_Grupo
         gr_imp_codigo = 0
         If Trim(Cbo_gr_imp_codigo.Text) <> Nothing Then
             ' The combo text has the form "name - code" built by Buscar_impressora_todo, so the
-            ' code is the part after the first hyphen. Example: "Bar - 3" splits into "Bar " and "
+            ' code is the part after the last hyphen. Example: "Bar - 3" splits into "Bar " and "
             ' 3", and " 3" converts to 3.
             Dim Array_imp() As String = Cbo_gr_imp_codigo.Text.Split("-")
-            gr_imp_codigo = Array_imp(1)
+            gr_imp_codigo = Array_imp(Math.Max(1, Array_imp.Length - 1))
         End If
     End Sub
 
@@ -564,6 +564,7 @@ Public Class Frm_Grupo
             Txt_Codigo_subgrupo.Text = "0"
         End If
         sgp_codigo = 0
+        spg_gp_codigo = 0
         BtnEditar_subgrupo.Enabled = True
         BtnDeletar_subgrupo.Enabled = True
         Try
@@ -760,7 +761,7 @@ Public Class Frm_Grupo
                 Dim Array_imp() As String = Cbo_gr_imp_codigo.Text.Split("-")
                 ' Text without a hyphen has no second part and throws here; the message is shown
                 ' and the text cleared, leaving gr_imp_codigo as it was.
-                gr_imp_codigo = Array_imp(1)
+                gr_imp_codigo = Array_imp(Math.Max(1, Array_imp.Length - 1))
             End If
         Catch ex As Exception
             MsgBox("Impressora inválida.", MsgBoxStyle.Information, "ERRO")
