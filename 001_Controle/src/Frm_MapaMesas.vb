@@ -16,9 +16,14 @@ Public Class Frm_MapaMesas
     ''' </summary>
     Dim Aras As Boolean = False
     ''' <summary>
-    ''' Row index of the last cut or clicked row, used by Cancelar to restore.
+    ''' Row index of the last cut or clicked row.
     ''' </summary>
     Dim lin_Recortar As Integer
+    ''' <summary>
+    ''' Row and grid of the last cut, used by Cancelar to restore.
+    ''' </summary>
+    Dim lin_Cortada As Integer
+    Dim DgvCortada As DataGridView
 
 #Region "Variaveis e sub procedimentos para enviar para lista de fichas_torneio"
     ''' <summary>
@@ -428,6 +433,8 @@ Public Class Frm_MapaMesas
                             DgvMesa.Rows(lin_Recortar).Cells(0).Style.BackColor = Color.Green
                             DgvMesa.Rows(lin_Recortar).Cells(4).ReadOnly = False
                             DgvMesa.Rows(0).Cells(0).Selected = True
+                            DgvCortada = DgvMesa
+                            lin_Cortada = lin_Recortar
 
                             Exit Sub
                         Case Else
@@ -531,10 +538,12 @@ Public Class Frm_MapaMesas
             ReadMesa = add1.ExecuteReader
         Catch myerror As Exception
             MsgBox(myerror.Message())
+            Exit Sub
         End Try
 
-        ' fichas and valor are instance fields and are overwritten only when a record for the card
-        ' is found.
+        ' fichas and valor start at zero and take the record's values when one is found.
+        Me.fichas = 0
+        Me.valor = 0
         Try
             If ReadMesa.Read() Then
 
@@ -606,11 +615,12 @@ Public Class Frm_MapaMesas
         Mysqlconexao.Close()
     End Sub
     ''' <summary>
-    ''' Restores the held player into row lin_Recortar of DgvMesa. Both are set by the last cell
-    ''' click in DgvMesa_CellMouseUp.
+    ''' Restores the held player into the row and grid it was cut from, saved by the cut routine.
     ''' </summary>
     Private Sub CancelarToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CancelarToolStripMenuItem.Click
 
+        DgvMesa = DgvCortada
+        lin_Recortar = lin_Cortada
         Dim Ayswll As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
 
         DgvMesa.Rows(lin_Recortar).Cells(0).Value = Ayswll(0) & "-" & Jogador_arrastar
