@@ -19,13 +19,16 @@ Public Class Frm_Caixa_trocar
         caixa_id = FrmMenuPrincipal.caixa_id
     End Sub
 
+    Private Sub Frm_Caixa_trocar_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        FrmMenuPrincipal.Timer2.Enabled = True
+    End Sub
+
     Private Sub MonthCalendar1_DateSelected(sender As Object, e As DateRangeEventArgs) Handles MonthCalendar1.DateSelected
 
         caixa_atual_id = FrmMenuPrincipal.caixa_id
-        ' Parsing assumes the current culture prints SelectionEnd as dd/MM/yyyy followed by a
-        ' space and the time. "dd/MM/yyyy 00:00:00" becomes "yyyy-MM-dd" for the query. Another
-        ' culture format breaks the split or swaps day and month.
-        cx_data = MonthCalendar1.SelectionEnd.ToString
+        ' SelectionEnd is printed with the invariant culture as dd/MM/yyyy followed by a
+        ' space and the time. "dd/MM/yyyy 00:00:00" becomes "yyyy-MM-dd" for the query.
+        cx_data = MonthCalendar1.SelectionEnd.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
         Dim txt_split() As String = cx_data.Split(" ")
         cx_data = txt_split(0)
         Dim txt_split_n() As String = cx_data.Split("/")
