@@ -299,7 +299,7 @@ Partial Public Class FrmRanking
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-            MetodoConexao.connection.Dispose()
+            MetodoConexao.connection.Close()
         End Try
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()
@@ -347,7 +347,7 @@ Partial Public Class FrmRanking
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         Finally
-            MetodoConexao.connection.Dispose()
+            MetodoConexao.connection.Close()
         End Try
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()

@@ -1150,7 +1150,7 @@ Public Class Frm_Controle_Estoque
             MessageBox.Show(ex.Message)
 
         Finally
-            connection.Dispose()
+            connection.Close()
         End Try
 
         connection.Close()

@@ -174,7 +174,7 @@ Public Class Frm_func_garcom
             Catch ex As Exception
                 MessageBox.Show(ex.Message) ';
             Finally
-                connection.Dispose()
+                connection.Close()
             End Try
 
             Try
@@ -193,7 +193,7 @@ Public Class Frm_func_garcom
             Catch ex As Exception
                 MessageBox.Show(ex.Message) ';
             Finally
-                connection.Dispose()
+                connection.Close()
             End Try
         End If
     End Sub
@@ -273,7 +273,7 @@ Public Class Frm_func_garcom
                   "^([a-zA-Z0-9_\-\.]+)@((\[[0-9]{1,3}\.[0-9]{1,3}\.[0-9]{1,3}\.)|(([a-zA-Z0-9\-]+\.)+))([a-zA-Z]{2,}|[0-9]{1,3})(\]?)$",
                    RegexOptions.IgnoreCase)
 
-        If emailCorreto = False Then
+        If emailCorreto = False AndAlso Trim(Txt_email.Text) <> "" Then
             MsgBox("E-mail não é válido; Exemplo: nome@email.example", MsgBoxStyle.Information, "ERRO")
             Txt_email.Text = ""
         Else
@@ -381,6 +381,7 @@ Public Class Frm_func_garcom
             Try
                 fc_cep = Replace(Txt_Cep.Text, "-", "")
             Catch eror As Exception
+                fc_cep = 0
             End Try
         End Try
         fc_uf = Cbo_UF.Text
@@ -400,22 +401,22 @@ Public Class Frm_func_garcom
     End Sub
 
     Private Sub BtnEditar_Click(sender As Object, e As EventArgs) Handles BtnEditar.Click
-        If Txt_Documento.Text = "" Or "0" = True Then
+        If Txt_Documento.Text = "" Or Txt_Documento.Text = "0" Then
             MsgBox("Documento não pode ser zero ou branco", MsgBoxStyle.Critical, "ERRO")
             Txt_Documento.Focus()
             Exit Sub
         End If
-        If Txt_Nome.Text = "" Or "0" = True Then
+        If Txt_Nome.Text = "" Or Txt_Nome.Text = "0" Then
             MsgBox("Nome não pode ser zero ou branco", MsgBoxStyle.Critical, "ERRO")
             Txt_Nome.Focus()
             Exit Sub
         End If
-        If Txt_Apelido.Text = "" Or "0" = True Then
+        If Txt_Apelido.Text = "" Or Txt_Apelido.Text = "0" Then
             MsgBox("Apelido não pode ser zero ou branco", MsgBoxStyle.Critical, "ERRO")
             Txt_Apelido.Focus()
             Exit Sub
         End If
-        If Txt_fc_senha.Text = "" Or "0" = True Then
+        If Txt_fc_senha.Text = "" Or Txt_fc_senha.Text = "0" Then
             MsgBox("Senha obrigatória.", MsgBoxStyle.Critical, "ERRO")
             Txt_fc_senha.Focus()
             Exit Sub
@@ -586,7 +587,7 @@ Public Class Frm_func_garcom
     End Sub
 
     Private Sub BtnDeletar_Click(sender As Object, e As EventArgs) Handles BtnDeletar.Click
-        If Trim(Txt_Documento.Text) = Nothing Or "0" = True Then
+        If Trim(Txt_Documento.Text) = Nothing Or Trim(Txt_Documento.Text) = "0" Then
             MsgBox("Documento não pode ser zero ou branco", MsgBoxStyle.Critical, "ERRO")
             Txt_Documento.Focus()
             Exit Sub
