@@ -229,7 +229,11 @@ Public Class Frm_impressoras
         Try
             imp_codigo = CType(Txt_Codigo.Text, Integer)
             Mostrar_dados_esprcifica()
+        Catch ex As MySqlException
+            MsgBox(ex.Message)
+            imp_codigo = Nothing
         Catch ex As Exception
+            imp_codigo = Nothing
         End Try
         If imp_codigo = Nothing Then
             Txt_Codigo.Text = Nothing
