@@ -34,7 +34,7 @@ Public Class Frmteste
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        ComboBox2.Items.Remove("")
+        ComboBox2.Items.Clear()
         Conectar = True
         If Not File.Exists("mysql.ini") Then
 
@@ -53,6 +53,7 @@ Public Class Frmteste
             DS1 = Mid(PLinha0, InStr(1, PLinha0, "=", CompareMethod.Binary) + 1, Len(PLinha0))
             PLinha1 = MyFile.ReadLine()
             BD0 = Mid(PLinha1, InStr(1, PLinha1, "=", CompareMethod.Binary) + 1, Len(PLinha1))
+            MyFile.Close()
             Dim open As Boolean = True
             Dim myReader As MySqlDataReader
             Try
@@ -160,9 +161,9 @@ Public Class Frmteste
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-            streamFonte.Close()
-            streamCompactado.Close()
-            streamDestino.Close()
+            If streamFonte IsNot Nothing Then streamFonte.Close()
+            If streamCompactado IsNot Nothing Then streamCompactado.Close()
+            If streamDestino IsNot Nothing Then streamDestino.Close()
         End Try
     End Sub
 
@@ -187,6 +188,7 @@ Public Class Frmteste
             Origem5 = Mid(PLinha5, InStr(1, PLinha5, "=", CompareMethod.Binary) + 1, Len(PLinha5))
             PLinha6 = MyFile5.ReadLine()
             Destino6 = Mid(PLinha6, InStr(1, PLinha6, "=", CompareMethod.Binary) + 1, Len(PLinha6))
+            MyFile5.Close()
 
             ' AllDialogs shows the shell progress and overwrite prompts. DoNothing makes a user
             ' cancel end the copy without throwing.
@@ -260,10 +262,12 @@ Public Class Frmteste
 
         Dim y As Decimal
         y = 0
-        ' This is b2 as a percentage of b1. For example, b2 = 30 and b1 = 150 gives 20. b1 must be
-        ' nonzero, and TextBox12 starts as "0".
-        y = (b2 / b1) * 100
-        TextBox15.Text = y
+        ' This is b2 as a percentage of b1. For example, b2 = 30 and b1 = 150 gives 20. With b1
+        ' zero, as TextBox12 starts, nothing is computed and TextBox15 keeps its text.
+        If b1 <> 0 Then
+            y = (b2 / b1) * 100
+            TextBox15.Text = y
+        End If
 
     End Sub
 
