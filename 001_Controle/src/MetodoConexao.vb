@@ -120,9 +120,10 @@ Module MetodoConexao
         Try
             mysqlc15.ExecuteNonQuery()
         Catch erro As Exception
-            ' Exit Sub here skips the Close below, so the connection stays open after a failed
-            ' insert.
+            ' Exit Sub here skips the Close below, so the connection is closed first after a
+            ' failed insert.
             MsgBox("ERROR 147")
+            connectionLog.Close()
             Exit Sub
         End Try
         connectionLog.Close()
