@@ -13,6 +13,8 @@ Module ModuloAJUDA
             BarAJUDA = Split(arquivo.ReadLine, "BAR=")(1)
 
         Catch ex As Exception
+        Finally
+            If arquivo IsNot Nothing Then arquivo.Dispose()
         End Try
 
         If TorneioAJUDA = Nothing Then 'Se Não Achar no arquivo Ajuda Salva o link Padrão abaixo
