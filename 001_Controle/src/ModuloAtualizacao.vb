@@ -64,6 +64,7 @@ Module ModuloAtualizacao
         arqINI = File.OpenText("NumVersao.txt")
 
         sLine = arqINI.ReadLine() 'Lê toda a primeira linha Ate 'PORT'
+        arqINI.Close()
         NumAtualizado = CInt(Mid(sLine, InStr(1, sLine, "=") + 1, Len(sLine)))
         If NumAtualizado > FrmAccessoSist.versao_actual Then
 
@@ -132,6 +133,7 @@ Module ModuloAtualizacao
             arqINI = File.OpenText("NumVersao.txt")
 
             sLine = arqINI.ReadLine() 'Lê toda a primeira linha Ate 'PORT'
+            arqINI.Close()
             NumAtualizado = CInt(Mid(sLine, InStr(1, sLine, "=") + 1, Len(sLine)))
             If NumAtualizado > FrmAccessoSist.versao_actual Then
 
@@ -198,13 +200,14 @@ Module ModuloAtualizacao
                 End Using
             Catch ex As Exception
                 Frm_espera.Close()
+                MsgBox("Não foi possível baixar a atualização.", MsgBoxStyle.Exclamation, "EconomiC Poker Clube")
                 Exit Sub
             End Try
 
             '---------Atualiza Baixando o .EXE -----------------------------
             Dim arq As New FileStream("Atualizar.bat", FileMode.Create)
             Dim Sw As New StreamWriter(arq)
-            descompactar = "WinRAR.exe x -y " & "versao" & NumAtualizado & ".rar " & Environment.CurrentDirectory
+            descompactar = "WinRAR.exe x -y " & "versao" & NumAtualizado & ".rar """ & Environment.CurrentDirectory & """"
             ' Gravando no arquivo
             Sw.WriteLine(descompactar)
             Sw.WriteLine("Start " & "EconomiCPokerClube" & ".exe")
@@ -217,6 +220,7 @@ Module ModuloAtualizacao
 
         Catch ex As Exception
             Frm_espera.Close()
+            MsgBox("Não foi possível concluir a atualização: " & ex.Message, MsgBoxStyle.Exclamation, "EconomiC Poker Clube")
         End Try
 
 
