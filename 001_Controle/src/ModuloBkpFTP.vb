@@ -45,7 +45,7 @@ Module ModuloBkpFTP
         Dim Sw2 As New StreamWriter(arq2)
 
         Dim fileNameRar As String = sCaminho & "-" & Now.ToString("dd-MM-yy") & ".rar"
-        Sw2.WriteLine("mysqldump -h""" & sNomeServ & """ -p""" & sSenha & """ -u""" & sUsuario & """ --no-autocommit -B """ & sCaminho & """ > """ & sCaminho & ".sql""", AppWinStyle.NormalFocus)
+        Sw2.WriteLine("mysqldump -h""" & sNomeServ & """ -p""" & sSenha & """ -u""" & sUsuario & """ --no-autocommit -B """ & sCaminho & """ > """ & sCaminho & ".sql""")
         Sw2.WriteLine("PWinRAR a -r -df """ & fileNameRar & """ """ & sCaminho & ".sql""")
         Sw2.WriteLine("ftp -i -s:PWCONE.BAT")
         Sw2.WriteLine("del """ & fileNameRar & """")
