@@ -48,6 +48,8 @@ Module ModuloCadastrosAuto
                 transaction.Commit()
             Catch ex As MySqlException
                 transaction.Rollback()
+            Finally
+                arqEntrada.Close()
             End Try
             connection.Close()
 
@@ -95,6 +97,8 @@ Module ModuloCadastrosAuto
                 transaction.Commit()
             Catch ex As MySqlException
                 transaction.Rollback()
+            Finally
+                arqEntrada.Close()
             End Try
             connection.Close()
 
@@ -142,6 +146,8 @@ Module ModuloCadastrosAuto
                 transaction.Commit()
             Catch ex As MySqlException
                 transaction.Rollback()
+            Finally
+                arqEntrada.Close()
             End Try
             connection.Close()
 
@@ -189,6 +195,8 @@ Module ModuloCadastrosAuto
                 transaction.Commit()
             Catch ex As MySqlException
                 transaction.Rollback()
+            Finally
+                arqEntrada.Close()
             End Try
             connection.Close()
 
@@ -237,6 +245,8 @@ Module ModuloCadastrosAuto
                 transaction.Commit()
             Catch ex As MySqlException
                 transaction.Rollback()
+            Finally
+                arqEntrada.Close()
             End Try
             connection.Close()
 
@@ -284,6 +294,8 @@ Module ModuloCadastrosAuto
                 transaction.Commit()
             Catch ex As MySqlException
                 transaction.Rollback()
+            Finally
+                arqEntrada.Close()
             End Try
             connection.Close()
 
