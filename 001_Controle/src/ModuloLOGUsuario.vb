@@ -17,7 +17,7 @@ Module ModuloLOGUsuario
         sqlconn.ConnectionString = connString
         sqlquery.Connection = sqlconn
         sqlconn.Open()
-        sqlquery.CommandText = "CREATE TEMPORARY TABLE  `temporariolog" & Replace(FrmAccessoSist.usuario_2, "`", "``") & "` ( `LOG_CODEMP` Integer Default 0, `LOG_STATUS` INTEGER DEFAULT 0, PRIMARY KEY (`LOG_CODEMP`,`LOG_PROGRAMA`))"
+        sqlquery.CommandText = "CREATE TEMPORARY TABLE  `temporariolog" & Replace(FrmAccessoSist.usuario_2, "`", "``") & "` ( `LOG_CODEMP` Integer Default 0, `LOG_STATUS` INTEGER DEFAULT 0, PRIMARY KEY (`LOG_CODEMP`))"
         Try
             sqlquery.ExecuteNonQuery()
         Catch myerror As MySqlException
@@ -69,6 +69,7 @@ Module ModuloLOGUsuario
                 dataReader = cmd.ExecuteReader
             Catch ex As Exception
                 MsgBox(ex.Message)
+                connection.Close()
                 Exit Sub
             End Try
             If dataReader.Read Then
@@ -82,6 +83,12 @@ Module ModuloLOGUsuario
             End If
             connection.Close()
         Catch ex As Exception
+            us_abr_fec_tro_cx = 0
+            us_fazr_fehmento = 0
+            us_caixa_geral = 0
+            us_master = 0
+            connection.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Ler_Acesso()")
         End Try
 
     End Sub
