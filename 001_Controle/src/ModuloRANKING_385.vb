@@ -397,6 +397,8 @@ Sai1:
                         Catch ex As Exception
                             Frm_espera.Close()
                             MsgBox(ex.Message)
+                            t.Rollback()
+                            conn_u3.Close()
                             Exit Sub
                         End Try
                         qtd_jog_com_col = 0
@@ -419,10 +421,10 @@ Sai1:
                         '''''''''''''''''''''''' relacionado ao fator vpb
                         connection3.Close()
                         connection3.Open()
-                        ' Picks the pool factor from a row whose fvpb_ate exceeds the net pool,
+                        ' Picks the pool factor from the row with the smallest fvpb_ate above the net pool,
                         ' rounded to a whole number. If no row matches, the factor from the
                         ' previous tournament stays. It starts at 0, which makes every score 0.
-                        Cmd2.CommandText = "SELECT fvpb_fator FROM fatores_vpb_385 where fvpb_ate >" & CInt(Valor_Pote_Bruto) & " And fvpb_tr_id=" & id_ranking & " limit 1"
+                        Cmd2.CommandText = "SELECT fvpb_fator FROM fatores_vpb_385 where fvpb_ate >" & CInt(Valor_Pote_Bruto) & " And fvpb_tr_id=" & id_ranking & " order by fvpb_ate limit 1"
                         MyDR2 = Cmd2.ExecuteReader()
                         If MyDR2.Read Then
                             Fator_de_vpb_return = MyDR2.Item("fvpb_fator")
@@ -448,6 +450,8 @@ Sai1:
                         ' players/position ratio is square-rooted. Example: 40 players, position
                         ' 4, buy-in 99 and factor 1 give 10 × 3.162 × 3 × 1 = 94.87, stored as 95.
                         Pontuacao = Ceiling(10 * (QuantidadeJogadores / (Valor_Ficha)) ^ 0.5 * (1 + Log10(Convert.ToDouble(Valor_Compra + 1))) * Fator_de_vpb_return)
+                    Else
+                        Pontuacao = 0
                     End If
 
                     i = 0
@@ -519,6 +523,7 @@ Sai1:
             Frm_espera.Close()
             MsgBox(ex.Message)
             t.Rollback()
+            conn_u3.Close()
             Exit Sub
         End Try
 
