@@ -385,6 +385,8 @@ Module ModuloRANKING_388
                         Catch ex As Exception
                             Frm_espera.Close()
                             MsgBox(ex.Message)
+                            transPonto.Rollback()
+                            myconnPOnto.Close()
                             Exit Sub
                         End Try
                         qtd_jog_com_col = 0
@@ -415,9 +417,10 @@ Module ModuloRANKING_388
                         ' Points per row are 9 × √Players ÷ √position × entrants^0.25, plus the
                         ' ranking's base points. For example, Players=16, position=4 and
                         ' quant_jog=16 give 9×4÷2×2 = 36, and with pontos_pre=10 that is 46. When
-                        ' f_caixa is 0 or less, this line is skipped and pontos_torneio keeps the
-                        ' previous row's value.
+                        ' f_caixa is 0 or less, the row scores no points.
                         pontos_torneio = CInt(9 * ((Players ^ (0.5)) / (f_caixa ^ (0.5)) * (quant_jog ^ (0.25))) + pontos_pre)
+                    Else
+                        pontos_torneio = 0
                     End If
                     i = 0
 
@@ -500,6 +503,7 @@ Module ModuloRANKING_388
             Frm_espera.Close()
             MsgBox(myerror.Message)
             transPonto.Rollback()
+            myconnPOnto.Close()
             Exit Sub
 
         End Try
