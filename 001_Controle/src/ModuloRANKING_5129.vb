@@ -603,6 +603,8 @@ rep01:
             MsgBox(ex.Message)
             rasterMySql.Rollback()
             Exit Sub
+        Finally
+            con.Close()
         End Try
         con.Close()
         connection.Close()
@@ -980,6 +982,8 @@ rep01:
             MsgBox(ex.Message)
             rasterMySql.Rollback()
             Exit Sub
+        Finally
+            con.Close()
         End Try
         con.Close()
         connection.Close()
@@ -1347,6 +1351,7 @@ sair_this:
                                 leitor2 = cmd2.ExecuteReader
                             Catch exp As Exception
                                 MsgBox(exp.Message)
+                                connection5.Close()
                                 Exit Sub
                             End Try
 
@@ -1377,6 +1382,7 @@ sair_this:
                                 leitor2 = cmd2.ExecuteReader
                             Catch ex As Exception
                                 MsgBox(ex.Message)
+                                connection5.Close()
                                 Exit Sub
                             End Try
 
@@ -1409,6 +1415,7 @@ sair_this:
                         Catch ex1 As Exception
                             MsgBox(ex1.Message)
                             connection4.Close()
+                            connection5.Close()
                             Exit Sub
                         End Try
                         connection4.Close()
@@ -1419,6 +1426,7 @@ sair_this:
                         Catch ex1 As Exception
                             MsgBox(ex1.Message)
                             connection4.Close()
+                            connection5.Close()
                             Exit Sub
                         End Try
                         connection4.Close()
@@ -1482,7 +1490,10 @@ rep01:
                 Frm_espera.Close()
                 MsgBox(ex.Message)
                 rasterMySql.Rollback()
+                connection5.Close()
                 Exit Sub
+            Finally
+                con.Close()
             End Try
             con.Close()
             connection.Close()
