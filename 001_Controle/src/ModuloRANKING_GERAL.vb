@@ -313,7 +313,10 @@ Module ModuloRANKING_GERAL
             connection.Close()
 
         Catch ex As Exception
-
+            connection.Close()
+            Frm_espera.Close()
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         connection.Close()
@@ -493,6 +496,7 @@ Module ModuloRANKING_GERAL
 
                     ' Conversão do ranking de ponto para o novo
                     pts_torneio = CInt(500 * fmp3 * ren4)
+                    col_anterior = 0
 
                     If tr_per_acres_rank <> 0 Then
                         col_anterior = CInt(pts_torneio * (tr_per_acres_rank / 100))
@@ -560,10 +564,10 @@ Module ModuloRANKING_GERAL
                         End If
 
 
-                    ElseIf manual = 1 And ren4 > 1 Or fmp3 > 1 Then
+                    ElseIf manual = 1 Then
                         If pts < 10 Then
                             If ren2 > 0 Then
-                                Pts_soma = ren2 * pts_torneio + Convert.ToDouble(Pts_premiacao)
+                                Pts_soma = ren2 * (pts_torneio - col_anterior) + Convert.ToDouble(Pts_premiacao)
                             Else
                                 Pts_soma = ((quant_jog - pts) * fmp3 * ren4) + Pts_premiacao
 
@@ -574,7 +578,7 @@ Module ModuloRANKING_GERAL
 
                         End If
 
-                    ElseIf manual = 0 And ren4 = 1 Or fmp3 = 1 Then
+                    Else
                         If pts < 10 Then
                             Pts_soma = ren2 * 100 + (quant_jog - pts) + Convert.ToDouble(Pts_premiacao) + 1
                         Else
@@ -663,6 +667,8 @@ Module ModuloRANKING_GERAL
             MsgBox(ex.Message)
             mySqlTransaction.Rollback()
             Exit Sub
+        Finally
+            Connection13.Close()
         End Try
 
         Connection13.Close()
