@@ -119,7 +119,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             contador += 1
 
-            Frm_Excel.Txt_Linhas.Text = contador & " de: " & FrmRelatorios.DataGridView12.RowCount - 2
+            Frm_Excel.Txt_Linhas.Text = contador & " de: " & FrmRelatorios.DataGridView12.RowCount
 
         Next
         With xlWorkSheet
@@ -161,8 +161,8 @@ Partial Module ModuloRELATORIOS_EXCEL
         FILENAME = FILENAME + "\relatorio_divida_jogadores.xls"
 
         ' The old file is deleted before SaveAs. If the delete fails, "No" ends the sub, and "Yes"
-        ' retries once. A second failure also ends it, and the workbook is neither saved nor
-        ' shown.
+        ' retries once. A second failure is reported and also ends it. Either way Excel is closed
+        ' and the workbook is neither saved nor shown.
         Try
             IO.File.Delete(FILENAME)
         Catch ex As Exception
@@ -171,6 +171,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim resposta As Int16 = MsgBox(mensagem, estilos)
 
             If resposta = MsgBoxResult.No Then
+                Liberar_Excel()
                 GoTo 1
             End If
 
@@ -178,6 +179,8 @@ Partial Module ModuloRELATORIOS_EXCEL
             Try
                 IO.File.Delete(FILENAME)
             Catch e As Exception
+                MsgBox(mensagem, MsgBoxStyle.Critical)
+                Liberar_Excel()
                 GoTo 1
             End Try
         End Try
@@ -188,7 +191,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.EntireColumn.AutoFit()
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
-        xlWorkSheet.SaveAs(FILENAME)
+        xlWorkSheet.SaveAs(FILENAME, Excel.XlFileFormat.xlExcel8)
 
 
         ' Excel is made visible only after the save, so the user sees the finished file.
@@ -285,7 +288,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             contador += 1
 
-            Frm_Excel.Txt_Linhas.Text = contador & " de: " & FrmRelatorios.DataGridView12.RowCount - 2
+            Frm_Excel.Txt_Linhas.Text = contador & " de: " & FrmRelatorios.DataGridView12.RowCount
 
         Next
 
@@ -329,6 +332,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim resposta As Int16 = MsgBox(mensagem, estilos)
 
             If resposta = MsgBoxResult.No Then
+                Liberar_Excel()
                 GoTo 1
             End If
 
@@ -336,6 +340,8 @@ Partial Module ModuloRELATORIOS_EXCEL
             Try
                 IO.File.Delete(FILENAME)
             Catch e As Exception
+                MsgBox(mensagem, MsgBoxStyle.Critical)
+                Liberar_Excel()
                 GoTo 1
             End Try
         End Try
@@ -343,10 +349,21 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.EntireColumn.AutoFit()
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
-        xlWorkSheet.SaveAs(FILENAME)
+        xlWorkSheet.SaveAs(FILENAME, Excel.XlFileFormat.xlExcel8)
 
 
         appExcel.Visible = True
 1:
+    End Sub
+
+    Private Sub Liberar_Excel()
+        xlWorkBook.Close(False)
+        appExcel.Quit()
+        ReleaseComObject(xlWorkSheet)
+        ReleaseComObject(xlWorkBook)
+        ReleaseComObject(appExcel)
+        xlWorkSheet = Nothing
+        xlWorkBook = Nothing
+        appExcel = Nothing
     End Sub
 End Module
