@@ -84,7 +84,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 Somme += CDbl(texto)
 
                 num_linha = num_linha + 1
-                Frm_Excel.Txt_Linhas.Text = num_linha & " de: " & FrmCaixaDia.DgvListado.RowCount - 2
+                Frm_Excel.Txt_Linhas.Text = num_linha & " de: " & FrmCaixaDia.DgvListado.RowCount - 1
             Next i
 
             ' TOTAL goes one row below the last data row, leaving a blank row. Example: RowCount 4
@@ -157,14 +157,20 @@ Partial Module ModuloRELATORIOS_EXCEL
                 Dim titulo = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
                 Dim icon = 20
                 ' Style 20 is Yes/No with a critical icon, and 7 is No. No abandons the export.
-                ' Yes retries the delete once, and a second failure also abandons it.
+                ' Yes retries the delete once, and a second failure is reported and also
+                ' abandons it. Abandoning closes the hidden Excel.
                 Dim open_excel As Int16 = MsgBox(titulo, icon)
                 If open_excel = 7 Then
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 Else
                     Try
                         System.IO.File.Delete(fileName)
                     Catch ex2 As Exception
+                        MsgBox("Não foi possível gerar a planilha. " & ex2.Message, MsgBoxStyle.Critical)
+                        xlWorkBook.Close(False)
+                        appExcel.Quit()
                         Exit Sub
                     End Try
                 End If
@@ -175,7 +181,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             xlWorkSheet.Cells.EntireColumn.AutoFit()
             xlWorkSheet.Cells.Rows.AutoFit()
             xlWorkSheet.Cells.Columns.AutoFit()
-            xlWorkSheet.SaveAs(fileName)
+            xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
             ' The window is shown only after saving, and the Excel instance is left running for
             ' the user.
             appExcel.Visible = True
@@ -303,7 +309,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
                 num_linha = num_linha + 1
 
-                Frm_Excel.Txt_Linhas.Text = num_linha & " de: " & FrmRelatorios.DataGridView12.RowCount - 2
+                Frm_Excel.Txt_Linhas.Text = num_linha & " de: " & FrmRelatorios.DataGridView12.RowCount
             Next i
 
             .Cells(j + 2, 6) = "Total :"
@@ -346,11 +352,16 @@ Partial Module ModuloRELATORIOS_EXCEL
                 Dim icon = 20
                 Dim open_excel As Int16 = MsgBox(titulo, icon)
                 If open_excel = 7 Then
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 Else
                     Try
                         System.IO.File.Delete(fileName)
                     Catch ex2 As Exception
+                        MsgBox("Não foi possível gerar a planilha. " & ex2.Message, MsgBoxStyle.Critical)
+                        xlWorkBook.Close(False)
+                        appExcel.Quit()
                         Exit Sub
                     End Try
                 End If
@@ -359,7 +370,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             xlWorkSheet.Cells.EntireColumn.AutoFit()
             xlWorkSheet.Cells.Rows.AutoFit()
             xlWorkSheet.Cells.Columns.AutoFit()
-            xlWorkSheet.SaveAs(fileName)
+            xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
             appExcel.Visible = True
         End With
     End Sub
