@@ -211,7 +211,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
 
                 Cont = Cont + 1
-                Frm_Excel.Txt_Linhas.Text = CType(Cont, String) & " de: " & CType(FrmRelatorios.DataGridView12.RowCount - 2, String)
+                Frm_Excel.Txt_Linhas.Text = CType(Cont, String) & " de: " & CType(FrmRelatorios.DataGridView12.RowCount, String)
             Next
 
         End With
@@ -258,14 +258,19 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim opcao As Short
             ' 20 is vbCritical (16) plus vbYesNo (4), so the box shows Yes and No. It is kept in a
             ' String and turned back by CInt. Yes retries the delete once. No, or a second
-            ' failure, leaves the sub without saving.
+            ' failure (which is reported), closes Excel and leaves the sub without saving.
             opcao = MsgBox(Message, CInt(Titulo_Janela))
             If opcao = vbNo Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     File.Delete(fileName)
                 Catch ex2 As Exception
+                    MsgBox("Não foi possível gerar a planilha. " & ex2.Message, MsgBoxStyle.Critical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -277,7 +282,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
         ' Excel is shown only after the save, and the user is left to work in it.
         appExcel.Visible = True
     End Sub
