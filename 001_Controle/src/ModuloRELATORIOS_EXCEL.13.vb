@@ -71,11 +71,17 @@ Partial Module ModuloRELATORIOS_EXCEL
                 End Try
                 ' Formatting to "N2" and converting back rounds the amount to two decimals and
                 ' stores a number, not text. For example, 12.3456 becomes 12.35. A non-numeric
-                ' grid value throws here and nothing catches it.
-                xlWorkSheet.Cells(j, 2) = CDbl(Format(CDbl(texto), "N2"))
+                ' grid value closes the hidden Excel and the error is passed on.
+                Try
+                    xlWorkSheet.Cells(j, 2) = CDbl(Format(CDbl(texto), "N2"))
+                Catch ex As Exception
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
+                    Throw
+                End Try
                 novocaixa = novocaixa + texto
                 numero2 = numero2 + 1
-                Frm_Excel.Txt_Linhas.Text = numero2 & " de: " & FrmCaixaGeral.DgvListado.RowCount - 1
+                Frm_Excel.Txt_Linhas.Text = numero2 & " de: " & FrmCaixaGeral.DgvListado.RowCount
             Next i
         End With
 
@@ -167,11 +173,16 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim Response As Short
             Response = MsgBox(Mensage, Style, Title)
             If Response = vbNo Then    ' Evaluate Response.
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     File.Delete(fileName)
                 Catch ex2 As Exception
+                    MsgBox(ex2.Message, vbCritical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -183,7 +194,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
         ' Saving comes before making Excel visible, so the workbook the operator sees is already
         ' stored under fileName.
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, XlFileFormat.xlExcel8)
         'se quiser mudar a visibilidade do projeto é aki
         appExcel.Visible = True
 
@@ -338,11 +349,16 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             Response = MsgBox(Mensage, Style, Title)
             If Response = vbNo Then    ' Evaluate Response.
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     File.Delete(fileName)
                 Catch ex2 As Exception
+                    MsgBox(ex2.Message, vbCritical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -352,7 +368,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         '      One simple solution (using Excel automation) might be to call the Autofit method  of the Columns collection, e.g.
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, XlFileFormat.xlExcel8)
         'se quiser mudar a visibilidade do projeto é aki
         appExcel.Visible = True
 
