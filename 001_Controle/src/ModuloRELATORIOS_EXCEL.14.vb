@@ -94,7 +94,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                                  mo_cartao AS Cartao,
                                  mo_cpf AS Documento,
                                  IF((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,cl_nome) AS Jogador,
-                                 MIN(DATE_FORMAT(mo_data,'%d/%m/%Y %H:%i:%s')) AS Entrou
+                                 DATE_FORMAT(MIN(mo_data),'%d/%m/%Y %H:%i:%s') AS Entrou
                                  FROM(movimento, material, cliente)
                                  WHERE mo_cx_id = @caixa_id
                                  AND mo_codmat = ma_codmat
@@ -102,7 +102,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                                  AND mo_ma_status = 'F'
                                  AND mo_cpf = cl_cpf
                                  GROUP BY mo_cartao,mo_status 
-                                 ORDER BY Entrou DESC,Jogador,Documento,mo_cartao
+                                 ORDER BY MIN(mo_data) DESC,Jogador,Documento,mo_cartao
                                  "
             ' The session id is passed as a parameter, not joined into the SQL text.
             cmd.Parameters.AddWithValue("@caixa_id", FrmMenuPrincipal.caixa_id)
@@ -111,6 +111,8 @@ Partial Module ModuloRELATORIOS_EXCEL
                 rdr = cmd.ExecuteReader
             Catch ex As Exception
                 MsgBox(ex.Message)
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End Try
 
@@ -157,11 +159,13 @@ Partial Module ModuloRELATORIOS_EXCEL
                 Frm_Excel.Txt_Linhas.Text = CInt(cont) & " de: " & CInt(dgv_rows) ''aqui é dgv_rows o valor que está contabilizando as linhas.
 
             End While
+            rdr.Close()
 
         End With
         xlWorkSheet.Activate()
-        ' Together with FreezePanes this keeps rows 1 and 2 visible while scrolling.
-        xlWorkSheet.Application.ActiveWindow.SplitRow = 2
+        ' Together with FreezePanes this keeps rows 1 to 4, the titles and the column headers,
+        ' visible while scrolling.
+        xlWorkSheet.Application.ActiveWindow.SplitRow = 4
         xlWorkSheet.Application.ActiveWindow.FreezePanes = True
 
         ' Data rows run from 5 to cont + 4, and the ranges below end at dgv_rows + 1. With 10
@@ -196,13 +200,18 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim resp_retorno As Int16
             resp_retorno = MsgBox(resp, Style)
             ' 7 is the No answer. On Yes the delete is tried once more. If it fails again the
-            ' export stops without saving.
+            ' failure is reported and the export stops without saving.
             If resp_retorno = 7 Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     IO.File.Delete(fileName)
                 Catch ex2 As Exception
+                    MsgBox("Não foi possível gerar a planilha. " & ex2.Message, MsgBoxStyle.Critical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -213,7 +222,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName) 'salva o arquivo e o caminho e o nome
+        xlWorkSheet.SaveAs(fileName, XlFileFormat.xlExcel8) 'salva o arquivo e o caminho e o nome
 
         ' The workbook is shown only after it is saved, and the Excel instance stays open for the
         ' user.
@@ -326,11 +335,16 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim resp_retorno As Int16
             resp_retorno = MsgBox(resp, Style)
             If resp_retorno = 7 Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     IO.File.Delete(fileName)
                 Catch ex2 As Exception
+                    MsgBox("Não foi possível gerar a planilha. " & ex2.Message, MsgBoxStyle.Critical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -338,7 +352,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.EntireColumn.AutoFit()
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
-        xlWorkSheet.SaveAs(fileName) 'salva o arquivo e o caminho e o nome
+        xlWorkSheet.SaveAs(fileName, XlFileFormat.xlExcel8) 'salva o arquivo e o caminho e o nome
         appExcel.Visible = True
 
     End Sub
