@@ -181,9 +181,9 @@ Partial Module ModuloRELATORIOS_EXCEL
             ' These formulas replace the numbers just written in B15 and B16. The chain is I16 to
             ' B15 to B16 to F16, so moving any of these cells breaks the later formulas.
             xlWorkSheet.Cells(15, 2) = "=(I16)" '[I16 é o total das despesas diárias]
-            ' B15, the expense total, is part of this range. With B3:B14 summing 500 and I16 at
-            ' 120, B16 shows 620.
-            xlWorkSheet.Cells(16, 2) = "=SUM(B3:B15)"
+            ' B15, the expense total, is subtracted from this range. With B3:B14 summing 500 and
+            ' I16 at 120, B16 shows 380.
+            xlWorkSheet.Cells(16, 2) = "=SUM(B3:B14)-B15"
 
         End With
 
@@ -326,7 +326,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             ' replaced by formulas.
             xlWorkSheet.Cells(15, 6) = "=SUM(F3:F14)"
             ' Cash difference is the counted cash minus the day's result. With F15 at 1000 and B16
-            ' at 620, F16 shows 380.
+            ' at 380, F16 shows 620.
             xlWorkSheet.Cells(16, 6) = "=(F15-B16)"
 
         End With
@@ -609,17 +609,22 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim estilo As String = 20
             Dim resp As Int16
             resp = MsgBox(mensagem, estilo)
-            ' 7 is MsgBoxResult.No. On No, nothing is saved and Excel is never made visible.
+            ' 7 is MsgBoxResult.No. On No, nothing is saved and Excel is closed unseen.
             If resp = 7 Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End If
             'AQUI PEGA CASO SEJA LOCAL, PARA DAR UM DELETA FORÇADO CASO O ERRO ACIME SEJA NA NATUREZA E NÂO HAJA PLANILHA ABERTA
             Try
                 ' On Yes, the delete is retried once, on the assumption that the user has closed
-                ' the open sheet. If it still fails, the sub returns without saving or any
-                ' message.
+                ' the open sheet. If it still fails, the message is shown again and the sub
+                ' returns without saving.
                 IO.File.Delete(fileName)
             Catch ex2 As Exception
+                MsgBox(mensagem, MsgBoxStyle.Critical)
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End Try
         End Try
@@ -639,10 +644,10 @@ Partial Module ModuloRELATORIOS_EXCEL
 
 
         'SAVE AS
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
 
-        ' Excel is shown only after a successful save. On every early exit above, the instance
-        ' stays hidden.
+        ' Excel is shown only after a successful save. The exits at the delete above close it
+        ' unseen.
         appExcel.Visible = True
 
         ' The shared totals are zeroed again so this run's values are not left for other code
