@@ -43,6 +43,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             RSTH4 = mysqlc4.ExecuteReader
         Catch erro As Exception
             MsgBox(erro.Message)
+            arquivotxt4.Close()
             Exit Sub
         End Try
 
@@ -67,6 +68,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             arquivotxt4.WriteLine("Cartao:" & cartao & " Cliente:" & descricao & " Numero Cheque:" & cpf & " Valor:" & valor.ToString("C"))
 
         End While
+        RSTH4.Close()
         arquivotxt4.Close()
     End Sub
     Public Sub devedores()
@@ -99,6 +101,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             RSTH4 = mysqlc4.ExecuteReader
         Catch erro As Exception
             MsgBox(erro.Message)
+            arquivotxt4.Close()
             Exit Sub
         End Try
 
@@ -114,6 +117,8 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             If Not IsDBNull(RSTH4.Item("NOME")) Then
                 descricao = CStr(RSTH4.Item("NOME"))
+            Else
+                descricao = ""
             End If
             ' Only positive balances are listed and added to totaldevedores.
             If valor > 0 Then
@@ -123,6 +128,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             End If
 
         End While
+        RSTH4.Close()
         ' This replaces the sum built in the loop with the debtors' total negated. Debtors of 300
         ' and 200 give -500.
         VALOR_PEN_JOGADORES = totaldevedores * -1
@@ -162,6 +168,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             RSTH4 = mysqlc4.ExecuteReader
         Catch erro As Exception
             MsgBox(erro.Message)
+            arquivotxt4.Close()
             Exit Sub
         End Try
 
@@ -178,12 +185,15 @@ Partial Module ModuloRELATORIOS_EXCEL
                 End If
                 If Not IsDBNull(RSTH4.Item("nome")) Then
                     descricao = CStr(RSTH4.Item("nome"))
+                Else
+                    descricao = ""
                 End If
 
                 arquivotxt4.WriteLine("Cartao:" & cartao & " Cliente:" & descricao & " Valor:" & valor.ToString("C"))
             End If
 
         End While
+        RSTH4.Close()
         arquivotxt4.Close()
     End Sub
 End Module
