@@ -108,27 +108,25 @@ Partial Module ModuloRELATORIOS_EXCEL
                     dvg_tot = dvg_tot + CDbl(texto)
 
                 Else
-                    texto = FrmRelatorios.DataGridView12.Rows(i).Cells(0).Value
-                    .Cells(j, 1) = texto
-
+                    ' The summary grid holds Data, Total and Pago, with no name, so NOME stays
+                    ' empty and the date goes to the DATA column.
                     texto = Nothing
                     texto = FrmRelatorios.DataGridView12.Rows(i).Cells(0).Value
 
-                    ' The first two parts swap here too. This write replaces the name written to
-                    ' column 1 just above.
+                    ' The first two parts swap here too.
                     Dim m_2 As String = Split(texto, "-")(0)
                     Dim h_2 As String = Split(texto, "-")(1)
                     Dim a_2 As String = Split(texto, "-")(2)
 
-                    .Cells(j, 1) = h_2 + "-" + m_2 + "-" + a_2
+                    .Cells(j, 2) = h_2 + "-" + m_2 + "-" + a_2
 
                     texto = "0"
-                    texto = FrmRelatorios.DataGridView12.Rows(i).Cells(2).Value
+                    texto = FrmRelatorios.DataGridView12.Rows(i).Cells(1).Value
                     .Cells(j, 3) = CDbl(texto)
                     dvg_tot = dvg_tot + CDbl(texto)
 
                     texto = "0"
-                    texto = FrmRelatorios.DataGridView12.Rows(i).Cells(3).Value
+                    texto = FrmRelatorios.DataGridView12.Rows(i).Cells(2).Value
                     .Cells(j, 4) = CDbl(texto)
                     dgv_pgt = dgv_pgt + CDbl(texto)
 
@@ -238,13 +236,20 @@ Partial Module ModuloRELATORIOS_EXCEL
             ' 20 is vbYesNo plus vbExclamation, so the answer is vbYes or vbNo.
             style_kill = 20
             response_kill = CShort(MsgBox(msg_k, style_kill))
-            If response_kill = vbNo Then Exit Sub
+            If response_kill = vbNo Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
+                Exit Sub
+            End If
 
-            ' After the user answers Yes, one more delete is tried. If it still fails the method
-            ' returns without saving.
+            ' After the user answers Yes, one more delete is tried. If it still fails the user is
+            ' told and the method returns without saving.
             Try
                 System.IO.File.Delete(fileName)
             Catch ex_2 As Exception
+                MsgBox("Não foi possível salvar a planilha: " & ex_2.Message)
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End Try
 
@@ -255,7 +260,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
 
         ' Excel stays open and visible for the user. Nothing here closes it.
         appExcel.Visible = True
@@ -419,11 +424,18 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             style_kill = 20
             response_kill = CShort(MsgBox(msg_k, style_kill))
-            If response_kill = vbNo Then Exit Sub
+            If response_kill = vbNo Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
+                Exit Sub
+            End If
 
             Try
                 System.IO.File.Delete(fileName)
             Catch ex_2 As Exception
+                MsgBox("Não foi possível salvar a planilha: " & ex_2.Message)
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End Try
 
@@ -433,7 +445,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
 
         appExcel.Visible = True
 
