@@ -181,11 +181,14 @@ Partial Module ModuloRELATORIOS_EXCEL
             style = 20
             response = MsgBox(msg, style)
             If response = 7 Then
+                Fechar_Excel()
                 Exit Sub
             End If
             Try
                 File.Delete(fileName)
             Catch exa As Exception
+                MsgBox("Não foi possível gerar a planilha. " & exa.Message, MsgBoxStyle.Critical)
+                Fechar_Excel()
                 Exit Sub
             End Try
         End Try
@@ -196,7 +199,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             .Cells.Rows.AutoFit()
             .Cells.Columns.AutoFit()
         End With
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         ' abre file excel
         appExcel.Visible = True
     End Sub
@@ -273,7 +276,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             xlWorkSheet.Cells(j, 2) = CDbl(Format(CDbl(texto), "N2"))
             total_entradas += texto
             total_registros += 1
-            Frm_Excel.Txt_Linhas.Text = total_registros & " de: " & CStr(FrmCaixa.DataGridView100.RowCount - 2)
+            Frm_Excel.Txt_Linhas.Text = total_registros & " de: " & CStr(FrmCaixa.DataGridView100.RowCount - 1)
         Next i
         With xlWorkSheet
             xlWorkSheet.Cells(j + 2, 1) = "TOTAL"
@@ -318,11 +321,14 @@ Partial Module ModuloRELATORIOS_EXCEL
             style = 20
             response = MsgBox(msg, style)
             If response = 7 Then
+                Fechar_Excel()
                 Exit Sub
             End If
             Try
                 File.Delete(fileName)
             Catch exa As Exception
+                MsgBox("Não foi possível gerar a planilha. " & exa.Message, MsgBoxStyle.Critical)
+                Fechar_Excel()
                 Exit Sub
             End Try
         End Try
@@ -333,9 +339,17 @@ Partial Module ModuloRELATORIOS_EXCEL
             .Cells.Rows.AutoFit()
             .Cells.Columns.AutoFit()
         End With
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         ' abre file excel
         appExcel.Visible = True
+    End Sub
+
+    Private Sub Fechar_Excel()
+        xlWorkBook.Close(False)
+        appExcel.Quit()
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlWorkSheet)
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlWorkBook)
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(appExcel)
     End Sub
 
 End Module
