@@ -111,7 +111,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             '###################################################################################################################################
             cont = cont + 1
-            Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount - 2
+            Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount
         Next
 
         With xlWorkSheet
@@ -190,11 +190,16 @@ Partial Module ModuloRELATORIOS_EXCEL
 
                 ' RETORNA VALOR 7 QUANDO É CLICADO O BOTÃO NÃO
                 If resposta = 7 Then
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 Else
                     Try
                         File.Delete(fileName)
                     Catch e As Exception
+                        MsgBox("Não foi possível gerar a planilha. " & e.Message, MsgBoxStyle.Critical)
+                        xlWorkBook.Close(False)
+                        appExcel.Quit()
                         Exit Sub
                     End Try
                 End If
@@ -207,7 +212,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             xlWorkSheet.Cells.EntireColumn.AutoFit()
             xlWorkSheet.Cells.Rows.AutoFit()
             xlWorkSheet.Cells.Columns.AutoFit()
-            xlWorkSheet.SaveAs(fileName)
+            xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
             ' Excel is shown and left open for the user instead of being closed.
             appExcel.Visible = True
@@ -315,7 +320,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             '###################################################################################################################################
             cont = cont + 1
-            Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount - 2
+            Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount
         Next
 
         With xlWorkSheet
@@ -370,11 +375,16 @@ Partial Module ModuloRELATORIOS_EXCEL
 
                 ' RETORNA VALOR 7 QUANDO É CLICADO O BOTÃO NÃO
                 If resposta = 7 Then
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 Else
                     Try
                         File.Delete(fileName)
                     Catch e As Exception
+                        MsgBox("Não foi possível gerar a planilha. " & e.Message, MsgBoxStyle.Critical)
+                        xlWorkBook.Close(False)
+                        appExcel.Quit()
                         Exit Sub
                     End Try
                 End If
@@ -385,7 +395,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             xlWorkSheet.Cells.EntireColumn.AutoFit()
             xlWorkSheet.Cells.Rows.AutoFit()
             xlWorkSheet.Cells.Columns.AutoFit()
-            xlWorkSheet.SaveAs(fileName)
+            xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
             appExcel.Visible = True
         End With
