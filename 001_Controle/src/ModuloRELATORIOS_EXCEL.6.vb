@@ -91,7 +91,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
                 xlWorkSheet.Cells(j, 4) = Mes & "-" & Dia & "-" & Ano
                 cont = cont + 1
-                Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount - 2
+                Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount
             Next
 
         End With
@@ -144,10 +144,12 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim t As Short
 
             ' Style 20 is vbYesNo plus vbCritical. "No" abandons the export. "Yes" retries the
-            ' delete once, and a second failure also exits without saving.
+            ' delete once, and a second failure is reported and also exits without saving.
             t = MsgBox("Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha.", 20)
 
             If t = vbNo Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End If
             Try
@@ -155,6 +157,9 @@ Partial Module ModuloRELATORIOS_EXCEL
                 File.Delete(fileName)
 
             Catch ex1 As Exception
+                MsgBox("Não foi possível gerar a planilha. " & ex1.Message, MsgBoxStyle.Critical)
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End Try
 
@@ -164,10 +169,10 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
-        ' Excel is shown only after a successful save. The early exits above leave this instance
-        ' hidden and unsaved.
+        ' Excel is shown only after a successful save. The early exits above close this instance
+        ' without saving.
         appExcel.Visible = True
     End Sub
     Public Sub Excel_Cliente_Associado()
@@ -243,7 +248,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 xlWorkSheet.Cells(j, 3) = CDbl(Format(CDbl(texto), "N2"))
                 total_geral = total_geral + texto
                 cont = cont + 1
-                Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount - 2
+                Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount
             Next
 
         End With
@@ -293,6 +298,8 @@ Partial Module ModuloRELATORIOS_EXCEL
             t = MsgBox("Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha.", 20)
 
             If t = vbNo Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End If
             Try
@@ -300,6 +307,9 @@ Partial Module ModuloRELATORIOS_EXCEL
                 File.Delete(fileName)
 
             Catch ex1 As Exception
+                MsgBox("Não foi possível gerar a planilha. " & ex1.Message, MsgBoxStyle.Critical)
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End Try
 
@@ -309,7 +319,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
         appExcel.Visible = True
     End Sub
