@@ -139,6 +139,8 @@ Partial Module ModuloRELATORIOS_EXCEL
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            xlWorkBook.Close(False)
+            appExcel.Quit()
             Exit Sub
 
         End Try
@@ -200,9 +202,11 @@ Partial Module ModuloRELATORIOS_EXCEL
 
         End While
 
+        reader.Close()
+
         xlWorkSheet.Activate()
-        ' Freezes only the title and tournament-name rows, not the column header on row 4.
-        xlWorkSheet.Application.ActiveWindow.SplitRow = 2
+        ' Freezes the title rows and the column header on row 4.
+        xlWorkSheet.Application.ActiveWindow.SplitRow = 4
         xlWorkSheet.Application.ActiveWindow.FreezePanes = True
 
 
@@ -252,6 +256,8 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim FecharArquivoCaniveteTemp As Int16 = MsgBox(msg, tipoalerta)
 
             If FecharArquivoCaniveteTemp = MsgBoxResult.No Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End If
 
@@ -259,6 +265,9 @@ Partial Module ModuloRELATORIOS_EXCEL
                 System.IO.File.Delete(fileName)
             Catch ex_ As System.Exception
 
+                MsgBox(ex_.Message)
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             End Try
 
@@ -269,7 +278,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
         appExcel.Visible = True
 
