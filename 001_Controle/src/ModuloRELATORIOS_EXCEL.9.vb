@@ -60,7 +60,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             .Cells(Linha, 7) = "Posição"
             .Cells(Linha, 8) = "Qtd. Ficha"
 
-            refer = 7
+            refer = 8
 
 
             .Range(.Cells(1, 1), .Cells(1, refer)).Merge()
@@ -118,6 +118,8 @@ Partial Module ModuloRELATORIOS_EXCEL
             recordset_1 = cmd_1.ExecuteReader
         Catch x As Exception
             MsgBox(x.Message)
+            xlWorkBook.Close(False)
+            appExcel.Quit()
             Exit Sub
         End Try
 
@@ -180,12 +182,13 @@ Partial Module ModuloRELATORIOS_EXCEL
             Frm_Excel.Txt_Linhas.Text = CStr(cont) & " de: " & CStr(dgv_rows)
 
         End While
+        recordset_1.Close()
 
 
         With xlWorkSheet
             .Activate()
             ' Freezes the rows above the split so they stay visible while scrolling.
-            .Application.ActiveWindow.SplitRow = 2
+            .Application.ActiveWindow.SplitRow = 4
             .Application.ActiveWindow.FreezePanes = True
         End With
 
@@ -224,15 +227,20 @@ Partial Module ModuloRELATORIOS_EXCEL
         Catch ex As Exception
             Dim strMsg As String = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
             ' 20 is Yes/No buttons (4) plus the critical icon (16); 7 is the No answer, which
-            ' abandons the export. Yes retries once, and a second failure exits without a message.
+            ' abandons the export. Yes retries once, and a second failure is reported and exits.
             Dim strStyle As String = 20
             Dim response As Short = MsgBox(strMsg, strStyle)
             If response = 7 Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     System.IO.File.Delete(fileName)
                 Catch ex2 As Exception
+                    MsgBox("Não foi possível gerar a planilha. " & ex2.Message, MsgBoxStyle.Critical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -245,7 +253,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
         ' The old file has already been removed, so SaveAs does not meet an existing file of the
         ' same name.
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
         appExcel.Visible = True
 
@@ -358,7 +366,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 total_7 = total_7 + texto
 
                 cont += 1
-                Frm_Excel.Txt_Linhas.Text = CStr(cont) & " de: " & CStr(FrmRelatorios.DataGridView12.RowCount - 2)
+                Frm_Excel.Txt_Linhas.Text = CStr(cont) & " de: " & CStr(FrmRelatorios.DataGridView12.RowCount)
 
             Next
 
@@ -420,11 +428,16 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim strStyle As String = 20
             Dim response As Short = MsgBox(strMsg, strStyle)
             If response = 7 Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     System.IO.File.Delete(fileName)
                 Catch ex2 As Exception
+                    MsgBox("Não foi possível gerar a planilha. " & ex2.Message, MsgBoxStyle.Critical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -434,7 +447,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
         '--------------------------------------------------------------------------------------------------------------------------------
         appExcel.Visible = True
