@@ -89,27 +89,27 @@ Partial Module ModuloRELATORIOS_EXCEL
             numero = Columna + 64
             Columna = Chr(numero)
         Else
-            If Columna > 26 And Columna < 52 Then
+            If Columna > 26 And Columna <= 52 Then
                 numero = Columna - 26 + 64
                 Columna = "A" & Chr(numero)
             Else
-                If Columna > 52 And Columna < 78 Then
+                If Columna > 52 And Columna <= 78 Then
                     numero = Columna - 52 + 64
                     Columna = "B" & Chr(numero)
                 Else
-                    If Columna > 78 And Columna < 104 Then
+                    If Columna > 78 And Columna <= 104 Then
                         numero = Columna - 78 + 64
                         Columna = "C" & Chr(numero)
                     Else
-                        If Columna > 104 And Columna < 130 Then
+                        If Columna > 104 And Columna <= 130 Then
                             numero = Columna - 104 + 64
                             Columna = "D" & Chr(numero)
                         Else
-                            If Columna > 130 And Columna < 156 Then
+                            If Columna > 130 And Columna <= 156 Then
                                 numero = Columna - 130 + 64
                                 Columna = "E" & Chr(numero)
                             Else
-                                If Columna > 156 And Columna < 182 Then
+                                If Columna > 156 And Columna <= 182 Then
                                     numero = Columna - 156 + 64
                                     Columna = "F" & Chr(numero)
                                 Else
@@ -283,14 +283,19 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim resposta1 As Int16
 
             resposta1 = MsgBox(mensagem1, estilo1)
-            ' Answering No, or a second failed delete, leaves the sub without saving or showing
-            ' the workbook.
+            ' Answering No, or a second failed delete, closes the workbook and Excel and leaves
+            ' the sub without saving; a second failed delete is also reported.
             If resposta1 = vbNo Then
+                xlWorkBook.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
                     System.IO.File.Delete(fileName)
                 Catch exc As Exception
+                    MsgBox("Não foi possível gerar a planilha. " & exc.Message, MsgBoxStyle.Critical)
+                    xlWorkBook.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
             End If
@@ -300,7 +305,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.EntireColumn.AutoFit()
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         ' Excel stays hidden until the file has been saved.
         appExcel.Visible = True
     End Sub
