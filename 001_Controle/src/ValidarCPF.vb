@@ -15,6 +15,11 @@ Module ValidarCPF
             Return (False)
         End If
 
+        ' CPFs formed by eleven repetitions of the same digit are not valid.
+        If CPF = StrDup(11, Mid(CPF, 1, 1)) Then
+            Return (False)
+        End If
+
         For cont = 1 To 9 ' como vimos, o primeiro digito verificador verifica os 9 primeiros numeros do CPF
             soma = soma + Val(Mid(CPF, cont, 1)) * (11 - cont)
             ' Val(string) funcao que converte uma string em numero, retirando os espacos a esquerda e direita
