@@ -389,7 +389,7 @@ Partial Public Class FrmTorneio
         xlWorkSheet.Cells.Columns.AutoFit()
 
         ' The old file is deleted first so SaveAs does not meet an existing file.
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
 
         ' Excel is shown only after the save, and it is left open for the user.
         appExcel.Visible = True

@@ -338,7 +338,7 @@ Public Class Frm_Excel_Ranking
     ' When SaveAs fails, the user is asked to close the open workbook. Yes retries once. No, or a
     ' second failure, leaves without making Excel visible.
     Try
-      wks.SaveAs(fileName)
+      wks.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
     Catch ex As Exception
       Dim informacao_crm As String = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
       Dim buttonType_crm As String = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton1
@@ -350,7 +350,7 @@ Public Class Frm_Excel_Ranking
         Exit Sub
       Else
         Try
-          wks.SaveAs(fileName)
+          wks.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         Catch ex1 As Exception
           wbk.Close(False)
           appExcel.Quit()
@@ -481,29 +481,29 @@ final:
       numero = col + 64
       letra = Chr(numero)
     End If
-    If col > 26 And col < 52 Then
+    If col > 26 And col < 53 Then
       numero = col - 26 + 64
       letra = "A" & Chr(numero)
     End If
-    If col > 52 And col < 78 Then
+    If col > 52 And col < 79 Then
       numero = col - 52 + 64
       letra = "B" & Chr(numero)
     End If
-    If col > 78 And col < 104 Then
+    If col > 78 And col < 105 Then
       numero = col - 78 + 64
       letra = "C" & Chr(numero)
     End If
-    If col > 104 And col < 130 Then
+    If col > 104 And col < 131 Then
       numero = col - 104 + 64
-      letra = "C" & Chr(numero)
+      letra = "D" & Chr(numero)
     End If
-    If col > 130 And col < 156 Then
+    If col > 130 And col < 157 Then
       numero = col - 130 + 64
-      letra = "C" & Chr(numero)
+      letra = "E" & Chr(numero)
     End If
-    If col > 156 And col < 182 Then
+    If col > 156 And col < 183 Then
       numero = col - 156 + 64
-      letra = "C" & Chr(numero)
+      letra = "F" & Chr(numero)
     End If
     With wks
       wks.Cells(numero_linhas + 1, 3).Value = "Total Geral"

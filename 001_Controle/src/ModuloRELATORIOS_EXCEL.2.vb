@@ -217,7 +217,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.EntireColumn.AutoFit()
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, XlFileFormat.xlExcel8)
         ' The workbook is shown only after it has been saved.
         appExcel.Visible = True
 
@@ -382,7 +382,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.EntireColumn.AutoFit()
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, XlFileFormat.xlExcel8)
         appExcel.Visible = True
 
     End Sub

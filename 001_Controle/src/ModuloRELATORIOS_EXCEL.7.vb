@@ -228,7 +228,7 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
         'salva o arquivo com os parametros passados
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         'torna o arquivo do Excel visivel apos salvar
         appExcel.Visible = True
     End Sub

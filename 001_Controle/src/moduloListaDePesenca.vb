@@ -256,8 +256,9 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
         connection.Close()
         connection.Open()
         Dim Transacao As MySqlTransaction
-        ' All inserts and updates commit together, and any exception rolls them all back. The
-        ' spreadsheet is built only after a successful commit.
+        ' All inserts and updates commit together, and any exception before the commit rolls them
+        ' all back. The spreadsheet is built only after a successful commit.
+        Dim confirmada As Boolean = False
         Transacao = connection.BeginTransaction
         dbCommandDrop.Transaction = Transacao
         Try
@@ -368,10 +369,14 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
                 End If
             Next
             Transacao.Commit()
+            confirmada = True
 
             GerarPlanilhasExcel()
         Catch ex As Exception
-            Transacao.Rollback()
+            If Not confirmada Then
+                Transacao.Rollback()
+            End If
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub GerarPlanilhasExcel()
@@ -399,6 +404,8 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
         dbDataReaderc = dbCommandc.ExecuteReader()
 
         w_contador = 0
+        ocorencias = 0
+        letra_ant = Nothing
         linhas = 0
         colunas = 0
         colunas = 0
@@ -641,17 +648,21 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
             fileName = "Lista de Jogadores " & Now.ToString("ddMMyyyyHHmmss") & ".xls"
         End If
         Try
-            wks.SaveAs(fileName)
+            wks.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         Catch ex As Exception
             ' Style 20 is Yes/No buttons (4) plus the critical icon (16). Yes retries the save
             ' once; No leaves the sub without showing the workbook.
             Dim dr As Short = MsgBox("Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha.", CStr(20), Nothing)
             If dr = vbNo Then
+                wbk.Close(False)
+                appExcel.Quit()
                 Exit Sub
             Else
                 Try
-                    wks.SaveAs(fileName)
+                    wks.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
                 Catch exc As Exception
+                    wbk.Close(False)
+                    appExcel.Quit()
                     Exit Sub
                 End Try
 
@@ -720,29 +731,29 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
             numero = col + 64
             letra = Chr(numero)
         End If
-        If col > 26 And col < 52 Then
+        If col > 26 And col < 53 Then
             numero = col - 26 + 64
             letra = "A" & Chr(numero)
         End If
-        If col > 52 And col < 78 Then
+        If col > 52 And col < 79 Then
             numero = col - 52 + 64
             letra = "B" & Chr(numero)
         End If
-        If col > 78 And col < 104 Then
+        If col > 78 And col < 105 Then
             numero = col - 78 + 64
             letra = "C" & Chr(numero)
         End If
-        If col > 104 And col < 130 Then
+        If col > 104 And col < 131 Then
             numero = col - 104 + 64
-            letra = "C" & Chr(numero)
+            letra = "D" & Chr(numero)
         End If
-        If col > 130 And col < 156 Then
+        If col > 130 And col < 157 Then
             numero = col - 130 + 64
-            letra = "C" & Chr(numero)
+            letra = "E" & Chr(numero)
         End If
-        If col > 156 And col < 182 Then
+        If col > 156 And col < 183 Then
             numero = col - 156 + 64
-            letra = "C" & Chr(numero)
+            letra = "F" & Chr(numero)
         End If
         With wks
             .Cells(CDbl(numero_linhas) + 1, 3).Value = "Total Geral"
@@ -1079,7 +1090,7 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
         xlWorkSheet.Cells.Rows.AutoFit()
         xlWorkSheet.Cells.Columns.AutoFit()
 
-        xlWorkSheet.SaveAs(fileName)
+        xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         appExcel.Visible = True
 
 
