@@ -453,7 +453,7 @@ Public Class FrmProdutos
 
     End Sub
     Private Sub BtnEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Deletar.Click
-        If Trim(fr_codmat.Text) = Nothing Or "0" Then Exit Sub
+        If Trim(fr_codmat.Text) = Nothing Or Trim(fr_codmat.Text) = "0" Then Exit Sub
         If fr_entrada.Text > "0" Or fr_saida.Text > "0" Then
             MsgBox("Produtos com movimento, não pode ser deletado", MsgBoxStyle.Critical, Nothing)
             Exit Sub

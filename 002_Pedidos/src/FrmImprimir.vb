@@ -188,7 +188,7 @@ Public Class FrmImprimir
             Return
         End If
 
-        If Trim(Frm_Transacao_garcao.Cbo_Nome_Cliente.Text) = Nothing Or "0" Then
+        If Trim(Frm_Transacao_garcao.Cbo_Nome_Cliente.Text) = Nothing Or Trim(Frm_Transacao_garcao.Cbo_Nome_Cliente.Text) = "0" Then
             MsgBox("Numero Cartão não pode ser zero ou branco", MsgBoxStyle.Information, "ERRO")
         Else
             MetodoConexao.connection.Close()
@@ -217,7 +217,7 @@ Public Class FrmImprimir
     End Sub
     Private Sub BtnImpressao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImpressao.Click
 
-        For i As Integer = 0 To GrupoImpresora.Count
+        For i As Integer = 0 To GrupoImpresora.Count - 1
 
             ' Groups are stored contiguously, so the first empty entry marks the end of the list.
             If GrupoImpresora(i) = Nothing Then
@@ -239,10 +239,8 @@ Public Class FrmImprimir
             ' Dgv and any earlier binding see.
             Dim dv As DataView = Dgv.DataSource
 
-            ' LIKE with % on both sides is a substring match. A printer address that is contained
-            ' in another one also picks up that printer's rows. For example, "PRN1" also matches
-            ' "PRN10".
-            dv.RowFilter = " Impressora LIKE '%" & GrupoImpresora(i) & "%'"
+            ' The filter compares the whole printer address, so "PRN1" does not match "PRN10".
+            dv.RowFilter = " Impressora = '" & GrupoImpresora(i) & "'"
 
             DgvLancaPrint.DataSource = dv
             ' PrintPage reads these counters across pages. They must be reset before each
@@ -436,7 +434,9 @@ Public Class FrmImprimir
                 Caminho_logo_empresa &= "\logo_empresa\logo_impressão\logo.png"
                 Dim largura As Integer = 75
                 Dim altura As Integer = 50
-                e.Graphics.DrawImage(Image.FromFile(Caminho_logo_empresa), LeftDistance, Cabecalho, largura, altura)
+                Using logo As Image = Image.FromFile(Caminho_logo_empresa)
+                    e.Graphics.DrawImage(logo, LeftDistance, Cabecalho, largura, altura)
+                End Using
 
             Catch ex As Exception
 
@@ -499,11 +499,12 @@ Public Class FrmImprimir
 
             Dim dv As DataView = Dgv.DataSource
 
-            dv.RowFilter = " Impressora LIKE '%" & Impressora & "%'"
+            dv.RowFilter = " Impressora = '" & Impressora & "'"
 
             DgvLancaPrint.DataSource = dv
             QtdLinha = DgvLancaPrint.RowCount
             AtualPage = 0
+            LinhaPasar = 0
 
             PrintPedido.PrinterSettings.PrinterName = CStr(Impressora)
 
