@@ -126,8 +126,7 @@ Partial Public Class Frm_Transacao_garcao
     End Sub
 
     ''' <summary>
-    ''' Takes the first register whose cx_status is 'A'. If none is found, caixa_id keeps whatever
-    ''' value it already had.
+    ''' Takes the first register whose cx_status is 'A'. If none is found, caixa_id is set to 0.
     ''' </summary>
     Sub Buscar_caixa()
 
@@ -146,6 +145,8 @@ Partial Public Class Frm_Transacao_garcao
 
             caixa_id = Ler("cx_id")
 
+        Else
+            caixa_id = 0
         End If
 
         connection.Close()
@@ -262,7 +263,7 @@ Partial Public Class Frm_Transacao_garcao
         connection3.Open()
 
         comando3.CommandText = ""
-        comando3.CommandText = "select count(gr_codigo) as Qtd_grupo from grupo_produtos order by gr_nome "
+        comando3.CommandText = "select count(gr_codigo) as Qtd_grupo from grupo_produtos where char_length(gr_nome) > 0 order by gr_nome "
         Try
             ler3 = comando3.ExecuteReader
         Catch ex As Exception
@@ -317,8 +318,8 @@ Partial Public Class Frm_Transacao_garcao
             r = r + 1
 
             With Botão
-                ' Botão_Click reads the group code from the text after the first '#', so a group
-                ' name must not contain '#'.
+                ' Botão_Click reads the group code from the text after the last '#', so a '#'
+                ' inside the group name does not change it.
                 .Name = "BTN_" & gr_nome & "#" & gr_codigo
                 .Text = gr_nome
                 .Size = New Size(130, 86)
@@ -396,7 +397,7 @@ Partial Public Class Frm_Transacao_garcao
         MouseUp_grupo(sender, e)
         Dim words As String() = Botão_Name.Split(New Char() {"#"c})
 
-        gr_codigo = words(1)
+        gr_codigo = words(words.Length - 1)
 
         FocusControl_Lbl_grupos()
         Panel_Subgrupos.Controls.Clear()
@@ -455,7 +456,7 @@ Partial Public Class Frm_Transacao_garcao
         connection3.Open()
 
         comando3.CommandText = ""
-        comando3.CommandText = "select count(spg_gp_codigo) as Qtd_subgrupo from subgrupo_produtos WHERE spg_gp_codigo=" & gr_codigo & ""
+        comando3.CommandText = "select count(spg_gp_codigo) as Qtd_subgrupo from subgrupo_produtos WHERE spg_gp_codigo=" & gr_codigo & " and char_length(spg_nome) > 0"
         Try
             ler3 = comando3.ExecuteReader
         Catch ex As Exception
