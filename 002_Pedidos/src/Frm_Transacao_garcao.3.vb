@@ -52,9 +52,9 @@ Partial Public Class Frm_Transacao_garcao
     End Sub
     Private Sub Botãosubgrupo_Click(sender As Object, e As EventArgs) Handles Botãosubgrupo.Click
         MouseUp_subgrupo(sender, e)
-        ' Element 1 of the button name is the subgroup code.
+        ' The last element of the button name is the subgroup code.
         Dim Botão_subgrupo_bought() As String = Botão_Name_subgrupo.Split("#")
-        spg_gp_codigo = Botão_subgrupo_bought(1)
+        spg_gp_codigo = Botão_subgrupo_bought(Botão_subgrupo_bought.Length - 1)
         Panel_Materials.Controls.Clear()
         FocusControl_subgrupo()
         Ler_quantidade_Materials()
@@ -149,8 +149,8 @@ Partial Public Class Frm_Transacao_garcao
             If Trim(ma_nome) <> Nothing Then
                 With Botãomaterial
 
-                    ' The code after "#" is read back by splitting on "#" and taking element 1.
-                    ' That element holds the code only while the product name contains no "#".
+                    ' The code after "#" is read back by splitting on "#" and taking the last
+                    ' element, so a "#" inside the product name does not change it.
                     .Name = "BTN_" & ma_nome & "#" & ma_codmat
                     .Text = ma_nome
                     .Size = New Size(130, 86)
@@ -245,8 +245,9 @@ Partial Public Class Frm_Transacao_garcao
     End Sub
 
     Private Sub Txt_precio_material_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Txt_Venda_material.KeyPress
-        ' Only digits, the comma decimal separator and control keys such as Backspace get through.
-        If Char.IsDigit(e.KeyChar) Or e.KeyChar = "," Then
+        ' Only digits, a single comma decimal separator after the first character and control keys
+        ' such as Backspace get through.
+        If Char.IsDigit(e.KeyChar) Or (e.KeyChar = "," AndAlso Txt_Venda_material.SelectionStart > 0 AndAlso Not Txt_Venda_material.Text.Contains(",")) Then
             e.Handled = False
         ElseIf Char.IsControl(e.KeyChar) Then
             e.Handled = False
@@ -289,7 +290,7 @@ Partial Public Class Frm_Transacao_garcao
         If BtnMatKeypress = False Then Exit Sub
         MouseUp_material(sender, e)
         Dim Botãomaterial_bought() As String = Botão_Nome_material.Split("#")
-        ma_codmat = Botãomaterial_bought(1)
+        ma_codmat = Botãomaterial_bought(Botãomaterial_bought.Length - 1)
         Venda = 0
         Dim command As MySqlCommand = connection2.CreateCommand()
         Dim Reader As MySqlDataReader = Nothing
@@ -445,7 +446,7 @@ Partial Public Class Frm_Transacao_garcao
                 If Not IsDBNull(Reader("Cartão")) Then Cartão = Reader("Cartão")
                 If Not IsDBNull(Reader("Cliente")) Then Cliente = Reader("Cliente")
                 If Not IsDBNull(Reader("Total consumindo")) Then Total_Consumindo = Reader("Total consumindo")
-                If Not IsDBNull(Reader("Total Pago")) Then Total_Pago = Reader("Total Pago")
+                If Not IsDBNull(Reader("Total Pago")) Then Total_Pago = Reader("Total Pago") Else Total_Pago = 0
                 ' Consumed 120,00 and paid 50,00 give a debt of 70,00.
                 total_divida = Total_Consumindo - Total_Pago
                 If Not IsDBNull(Reader("A_F")) Then F_ou_A = Reader("A_F")
