@@ -40,12 +40,13 @@ Module MetodoConexao
             Frm_espera.Close()
             FrmADMIN.ShowDialog()
         Else
-            ' Connect Timeout is 28800 seconds (8 hours) and Command Timeout is 288000 seconds.
+            ' Connect Timeout is 28800 seconds (8 hours), except for the test connection, which keeps
+            ' the default, and Command Timeout is 288000 seconds.
             ' Convert Zero Datetime makes zero dates readable as DateTime values instead of
             ' raising errors.
             ConnectionString = "Uid=" & sUsuario & ";Pwd=" & sSenha & ";Database=" & sCaminho & ";Server=" & sNomeServ & ";Port=3306;Connect Timeout=28800;Command Timeout=288000; Character Set=utf8;Convert Zero Datetime=True"
             Try
-                Connection = New MySqlConnection(ConnectionString)
+                Connection = New MySqlConnection(Replace(ConnectionString, "Connect Timeout=28800;", ""))
                 connection.Open()
                 connection.Close()
                 ' These connections start closed. Each user, like the report routines, opens and
@@ -59,6 +60,7 @@ Module MetodoConexao
                 connectionLog = New MySqlConnection(ConnectionString)
                 ConectarLocal = True
             Catch ex As Exception
+                ConectarLocal = False
                 MsgBox("Erro de conexão 1:" & ConnectionString & ex.Message)
                 Exit Sub
             End Try

@@ -28,9 +28,9 @@ Module MetodoConexao
         ' ignores it. All closes share one Try, so the first failure skips the rest.
         FecharLocalConexoes()
         Try
-            ' Both timeouts are in seconds: 28800 is 8 hours to connect, and 288000 is 80 hours
-            ' per command.
-            connection = New MySqlConnection("Uid=" & sUsuario & ";Pwd=" & sSenha & ";Database=" & sCaminho & ";Server=" & sNomeServ & ";Port=3306;Connect Timeout=28800;Command Timeout=288000; Character Set=utf8;")
+            ' Both timeouts are in seconds: the test connection uses the default connect timeout,
+            ' the others allow 28800 (8 hours) to connect, and 288000 is 80 hours per command.
+            connection = New MySqlConnection("Uid=" & sUsuario & ";Pwd=" & sSenha & ";Database=" & sCaminho & ";Server=" & sNomeServ & ";Port=3306;Command Timeout=288000; Character Set=utf8;")
             ' Opening and closing tests the settings. If Open fails, connection1 to connection6
             ' are not created and ConectarLocal is not set to True.
             connection.Open()
@@ -45,6 +45,7 @@ Module MetodoConexao
 
             ConectarLocal = True
         Catch ex As Exception
+            ConectarLocal = False
             MsgBox("Erro de conexão:" & ex.Message)
         End Try
     End Sub
