@@ -71,7 +71,7 @@ Partial Class FrmDuplicate
         '
         Me.Txt_Nome.Font = New System.Drawing.Font("Franklin Gothic Medium Cond", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Txt_Nome.Location = New System.Drawing.Point(153, 70)
-        Me.Txt_Nome.Multiline = True
+        Me.Txt_Nome.Multiline = False
         Me.Txt_Nome.Name = "Txt_Nome"
         Me.Txt_Nome.Size = New System.Drawing.Size(415, 34)
         Me.Txt_Nome.TabIndex = 5
