@@ -14,9 +14,15 @@ Public Class FrmFechaMesa
 
         End If
 
-        ' Non-numeric text makes Convert.ToInt32 throw. Cancelling leaves NumMesaFechado
+        ' Non-numeric text is rejected here. Cancelling leaves NumMesaFechado
         ' unchanged.
-        Frm_Configuracaoes.NumMesaFechado = Convert.ToInt32(Txt_Num_Mesa.Text)
+        Dim numMesa As Integer
+        If Not Integer.TryParse(Txt_Num_Mesa.Text, numMesa) Then
+            MessageBox.Show("Favor inserir o número da mesa antes de confirmar.", "EconomiC Poker", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Txt_Num_Mesa.Focus()
+            Exit Sub
+        End If
+        Frm_Configuracaoes.NumMesaFechado = numMesa
         Txt_Num_Mesa.Text = Nothing
 
         Me.Close()
@@ -41,6 +47,7 @@ Public Class FrmFechaMesa
             MyReader = cmd.ExecuteReader
         Catch myerror As Exception
             MessageBox.Show(myerror.Message, "EconomiC Poker", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MetodoConexao.connection.Close()
             Exit Sub
         End Try
 
@@ -102,6 +109,7 @@ Public Class FrmFechaMesa
             u.ExecuteNonQuery()
         Catch ex As MySqlException
             MsgBox("Error: " & ex.Message)
+            MetodoConexao.connection.Close()
             Exit Sub
         Finally
         End Try
