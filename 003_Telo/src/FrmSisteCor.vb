@@ -365,9 +365,18 @@ Public Class FrmSisteCor
         ' own folder. The image is looked up wherever that points at click time.
         ClientAddress = System.Environment.CurrentDirectory
         ClientAddress = ClientAddress + "\images.jpg"
-        ' Image.FromFile throws if images.jpg is missing or is not a readable image, and nothing
-        ' here catches that. The file stays locked for as long as the image is in use.
-        Frm_Telao.BackgroundImage = Image.FromFile(ClientAddress)
+        ' Image.FromFile throws if images.jpg is missing or is not a readable image; the message is
+        ' shown and the current background is kept. The file stays locked for as long as the image is in use.
+        Dim novaImagem As Image
+        Try
+            novaImagem = Image.FromFile(ClientAddress)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
+        Dim imagemAnterior As Image = Frm_Telao.BackgroundImage
+        Frm_Telao.BackgroundImage = novaImagem
+        If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
     End Sub
 
 End Class
