@@ -334,8 +334,6 @@ Partial Public Class Frm_Configuracaoes
                 Txt_min_prox_break.Text = "00"
             End If
 
-            Txt_segundo_prox_break.Text = "59"
-
             b = 0
             Dim min As Integer = 0
             Dim smin As String = Nothing
@@ -394,8 +392,8 @@ Partial Public Class Frm_Configuracaoes
             End If
 
 
-            ' Format pads each part to two digits, and the seconds are always 59.
-            smin = Format(min, "00") & ":" & Format(ss, "00") & ":" & Format("59", "")
+            ' Format pads each part to two digits, and the seconds are taken from the seconds box.
+            smin = Format(min, "00") & ":" & Format(ss, "00") & ":" & Txt_segundo_prox_break.Text
 
             Txt_Tempo_proximo_pausa.Text = smin
             If TimeSpan.TryParse(Txt_Tempo_proximo_pausa.Text, span) Then
@@ -560,8 +558,8 @@ Partial Public Class Frm_Configuracaoes
                     resultado_select = cmd_select.ExecuteReader()
 
                 Catch ex As Exception
-                    ' Unlike the tournament branch, errors in the manual branch exit without a
-                    ' message.
+                    ' Unlike the tournament branch, a failed count in the manual branch exits
+                    ' without a message.
                     Exit Sub
                 End Try
 
@@ -607,6 +605,7 @@ Partial Public Class Frm_Configuracaoes
                         resultado_select = cmd_select.ExecuteReader()
 
                     Catch ex As Exception
+                        MsgBox(ex.Message)
                         Exit Sub
                     End Try
                     connection.Close()
