@@ -14,14 +14,23 @@ Partial Public Class Frm_Configuracaoes
         tc_foto_pub8 = Nothing
         tc_foto_pub9 = Nothing
         tc_foto_pub10 = Nothing
+        If PicBoxPub1.Image IsNot Nothing Then PicBoxPub1.Image.Dispose()
         PicBoxPub1.Image = Nothing
+        If PicBoxPub2.Image IsNot Nothing Then PicBoxPub2.Image.Dispose()
         PicBoxPub2.Image = Nothing
+        If PicBoxPub3.Image IsNot Nothing Then PicBoxPub3.Image.Dispose()
         PicBoxPub3.Image = Nothing
+        If PicBoxPub4.Image IsNot Nothing Then PicBoxPub4.Image.Dispose()
         PicBoxPub4.Image = Nothing
+        If PicBoxPub5.Image IsNot Nothing Then PicBoxPub5.Image.Dispose()
         PicBoxPub5.Image = Nothing
+        If PicBoxPub6.Image IsNot Nothing Then PicBoxPub6.Image.Dispose()
         PicBoxPub6.Image = Nothing
+        If PicBoxPub7.Image IsNot Nothing Then PicBoxPub7.Image.Dispose()
         PicBoxPub7.Image = Nothing
+        If PicBoxPub8.Image IsNot Nothing Then PicBoxPub8.Image.Dispose()
         PicBoxPub8.Image = Nothing
+        If PicBoxPub9.Image IsNot Nothing Then PicBoxPub9.Image.Dispose()
         PicBoxPub9.Image = Nothing
         ' The display's picture is made visible and cleared before any dialog, so cancelling the
         ' first pick leaves it blank.
@@ -40,7 +49,10 @@ Partial Public Class Frm_Configuracaoes
             OpenFileDialog1.Filter = "Imagen" & (ImageNumber + 1) & "|*.jpg;*bmp;*.png"
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
                 img.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+                img.Image.Dispose()
+                img.Dispose()
             Else
+                img.Dispose()
                 logo_fichas1 = Nothing
                 OpenFileDialog1.FileName = logo_fichas1
 
@@ -266,13 +278,13 @@ Partial Public Class Frm_Configuracaoes
             es_tipo = Nothing
             es_tipo = "M"
             LimpaPremiacaoTelao()
-            ' If Ler_premiacao throws, the Clear is skipped and the "1º" row below is added to the
-            ' existing rows.
+            ' The grid is cleared whether or not Ler_premiacao throws, so the "1º" row below is the
+            ' only row.
             Try
                 Ler_premiacao()
                 DgvPremio.Rows.Clear()
             Catch ex As Exception
-
+                DgvPremio.Rows.Clear()
             End Try
             DgvPremio.Rows.Add("1º", "")
             Frm_Telao.Lbl_Nome_Torneios.Text = Nothing
