@@ -33,7 +33,10 @@ Partial Public Class Frm_Configuracaoes
             LbL_niv.Text = Dgv_Niveis.Rows(chrono_frente).Cells(1).Value ' lê no dgv NIVEL e põe no Txt
             Lbl_Nivel_visual_cliente.Text = Dgv_Niveis.Rows(chrono_frente).Cells(7).Value ' lê no dgv e põe no Txt
             ' Row chrono_frente + 1 does not exist on the last row, and reading it throws.
-            nivel_prox = Dgv_Niveis.Rows(chrono_frente + 1).Cells(1).Value ' lê no dgv o NOME DO PROXIMO NIVEL
+            Try
+                nivel_prox = Dgv_Niveis.Rows(chrono_frente + 1).Cells(1).Value ' lê no dgv o NOME DO PROXIMO NIVEL
+            Catch ex As Exception
+            End Try
             Txt_ante_ac.Text = Dgv_Niveis.Rows(chrono_frente).Cells(2).Value ' lê no dgv ANTE e põe no Txt
             Try
                 txt_ante_prox.Text = Dgv_Niveis.Rows(chrono_frente + 1).Cells(2).Value ' lê no dgv ANTE e põe no Txt proximo level (PROVISORIO)
@@ -245,7 +248,7 @@ Partial Public Class Frm_Configuracaoes
                     Try
                         command.ExecuteNonQuery()
                     Catch ex As Exception
-                        Exit Sub
+                        MsgBox(ex.Message)
                     End Try
                     connection.Close()
                 End If
@@ -314,6 +317,9 @@ Partial Public Class Frm_Configuracaoes
                     Try
                         command2.ExecuteNonQuery()
                     Catch ex As Exception
+                        connection2.Close()
+                        MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                     connection2.Close()
 
