@@ -77,6 +77,9 @@ Partial Public Class Frm_Configuracaoes
                 sqlcmd.ExecuteNonQuery()
             Catch ex As Exception
                 ' If the reset fails, the step back stops before any field is changed.
+                estado_avancado = "Frente"
+                connection.Close()
+                MsgBox(ex.Message)
                 Exit Sub
             End Try
             connection.Close()
@@ -188,7 +191,7 @@ Partial Public Class Frm_Configuracaoes
 
                 sqlcmd.ExecuteNonQuery()
             Catch ex As Exception
-                Exit Sub
+                MsgBox(ex.Message)
             End Try
             connection.Close()
 
@@ -343,15 +346,15 @@ Partial Public Class Frm_Configuracaoes
             MsgBox(ex.Message)
             Exit Sub
         End Try
-        ' The fields are reset first, so a missing row or a null column shows 0. Txt_jog_eliminado
-        ' is not reset and keeps its old value in those cases. Txt_media is not filled in this
-        ' method.
+        ' The fields are reset first, so a missing row or a null column shows 0. Txt_media is not
+        ' filled in this method.
         txt_tot_fichas.Text = "0"
         Txt_Entradas.Text = "0"
         Txt_rebuy.Text = "0"
         Txt_AddOn.Text = "0"
         Txt_tot_premio.Text = "0"
         Txt_media.Text = "0"
+        Txt_jog_eliminado.Text = "0"
         ' Only the first matching row is read.
         If sqlreader.Read Then
             If Not IsDBNull(sqlreader("tm_tr_qfichas")) Then
@@ -480,6 +483,8 @@ Partial Public Class Frm_Configuracaoes
 
                 Catch ex As Exception
                     ' captura o erro
+                    connection.Close()
+                    MsgBox(ex.Message)
                     Exit Sub
                 End Try
             End If
