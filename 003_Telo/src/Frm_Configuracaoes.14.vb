@@ -159,7 +159,9 @@ Partial Public Class Frm_Configuracaoes
                 'Nada'
             End If
 
-            Txt_segundo_prox_break.Text = "59"
+            If Txt_segundo_prox_break.Text <> "00" Then
+                Txt_segundo_prox_break.Text = "59"
+            End If
 
             Try
                 ' After Exit For, pb still points at the row that stopped the scan. If the loop
@@ -283,7 +285,7 @@ Partial Public Class Frm_Configuracaoes
             Else
 
             End If
-            xtext_end = Format$(xt_maior, "00") & ":" & Format$(xt_desc, "00") & ":" & Format$(("59"), "")
+            xtext_end = Format$(xt_maior, "00") & ":" & Format$(xt_desc, "00") & ":" & Txt_segundo_prox_break.Text
             Txt_Tempo_proximo_pausa.Text = xtext_end
         End If
     End Sub
@@ -335,7 +337,9 @@ Partial Public Class Frm_Configuracaoes
             'Nada'
         End If
 
-        Txt_segundo_prox_break.Text = "59"
+        If Txt_segundo_prox_break.Text <> "00" Then
+            Txt_segundo_prox_break.Text = "59"
+        End If
     End Sub
 
 #End Region
@@ -436,6 +440,7 @@ Partial Public Class Frm_Configuracaoes
         connection.Close()
         connection.Open()
         If Cbo_manual.Text = Nothing Then
+            connection.Close()
             Exit Sub
         End If
         Dim Comb As String = Cbo_manual.Text
@@ -452,6 +457,7 @@ Partial Public Class Frm_Configuracaoes
             Reader = cmd.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
             Exit Sub
         End Try
         ' The connection is closed and reopened because the reader from the first delete is never
@@ -467,6 +473,7 @@ Partial Public Class Frm_Configuracaoes
             Reader = cmd.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
             Exit Sub
         End Try
         connection.Close()
