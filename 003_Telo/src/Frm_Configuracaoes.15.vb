@@ -53,11 +53,11 @@ Partial Public Class Frm_Configuracaoes
                             Try
                                 ' Letters D, K and B in either case are treated as a unit suffix.
                                 ' They are stripped before the number is doubled and appended
-                                ' afterwards, so "50K" becomes "100K". An empty cell makes this
-                                ' scan throw, and the catch leaves last_num as Nothing, which CDec
-                                ' turns into 0.
-                                Dim hexString() As Char = Me.Dgv_Niveis.Rows(row).Cells("Dgv_Txt_Small_Bling").Value
-                                last_num = Me.Dgv_Niveis.Rows(row).Cells("Dgv_Txt_Small_Bling").Value
+                                ' afterwards, so "50K" becomes "100K". An empty previous cell
+                                ' leaves last_num as "", which CDec rejects, and the outer catch
+                                ' then sets the blind to subida.
+                                Dim hexString() As Char = Convert.ToString(Me.Dgv_Niveis.Rows(row - 1).Cells("Dgv_Txt_Small_Bling").Value)
+                                last_num = Convert.ToString(Me.Dgv_Niveis.Rows(row - 1).Cells("Dgv_Txt_Small_Bling").Value)
                                 For Each letra As String In hexString.Where(Function(Name) Name.ToString().Contains("D") Or Name.ToString().Contains("d") Or Name.ToString().Contains("K") Or Name.ToString().Contains("k") Or Name.ToString().Contains("B") Or Name.ToString().Contains("b"))
                                     last_letra += letra
                                     last_num = last_num.Replace(last_letra, String.Empty)
@@ -131,8 +131,8 @@ Partial Public Class Frm_Configuracaoes
                             Dim last_letra As String = Nothing
 
                             Try
-                                Dim hexString() As Char = Me.Dgv_Niveis.Rows(row).Cells("Dgv_Txt_Big_Bling").Value
-                                last_num = Me.Dgv_Niveis.Rows(row).Cells("Dgv_Txt_Big_Bling").Value
+                                Dim hexString() As Char = Convert.ToString(Me.Dgv_Niveis.Rows(row - 1).Cells("Dgv_Txt_Big_Bling").Value)
+                                last_num = Convert.ToString(Me.Dgv_Niveis.Rows(row - 1).Cells("Dgv_Txt_Big_Bling").Value)
                                 For Each letra As String In hexString.Where(Function(Name) Name.ToString().Contains("D") Or Name.ToString().Contains("d") Or Name.ToString().Contains("K") Or Name.ToString().Contains("k") Or Name.ToString().Contains("B") Or Name.ToString().Contains("b"))
                                     last_letra += letra
                                     last_num = last_num.Replace(last_letra, String.Empty)
@@ -196,7 +196,7 @@ Partial Public Class Frm_Configuracaoes
 
 
             Catch ex As Exception
-
+                If row > 0 Then MsgBox(ex.Message)
             End Try
 
         Catch ex As Exception
@@ -231,7 +231,7 @@ Partial Public Class Frm_Configuracaoes
             ' A row above with a level number but no name blocks the edit: this row is removed and
             ' saving is disabled. On the first row the lookup throws and the rest of the block is
             ' skipped.
-            If Me.Dgv_Niveis.Rows(row - 1).Cells(0).Value <> "" And Me.Dgv_Niveis.Rows(row - 1).Cells(1).Value = Nothing Then
+            If Convert.ToString(Me.Dgv_Niveis.Rows(row - 1).Cells(0).Value) <> "" And Me.Dgv_Niveis.Rows(row - 1).Cells(1).Value = Nothing Then
                 MsgBox("Você deve escolher um nome")
                 Me.Dgv_Niveis.Rows.RemoveAt(row)
                 Btn_guardar.Enabled = False
@@ -240,7 +240,7 @@ Partial Public Class Frm_Configuracaoes
                 Btn_guardar.Enabled = True
             End If
 
-            If Me.Dgv_Niveis.Rows(row).Cells(0).Value <> "" And Me.Dgv_Niveis.Rows(row).Cells(1).Value = Nothing Then
+            If Convert.ToString(Me.Dgv_Niveis.Rows(row).Cells(0).Value) <> "" And Me.Dgv_Niveis.Rows(row).Cells(1).Value = Nothing Then
                 Btn_guardar.Enabled = False
             End If
         Catch ex As Exception
@@ -376,7 +376,9 @@ Partial Public Class Frm_Configuracaoes
 
             Frm_Telao.BackColor = Color.Black
             ' Image.FromFile keeps the file locked while the image is in use.
+            Dim imagemAnterior As Image = Frm_Telao.BackgroundImage
             Frm_Telao.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName) ' Cargar la imagen seleccionada
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             fondo_imagen = Nothing
             ' Only the path is kept here; the image itself is held by Frm_Telao.
             fondo_imagen = OpenFileDialog1.FileName
