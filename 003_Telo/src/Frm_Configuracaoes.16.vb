@@ -42,10 +42,10 @@ Partial Public Class Frm_Configuracaoes
             connection.Close()
             connection.Open()
         Else
-            ' Expects combo text like "name-12". The piece after the first dash is the id, and
+            ' Expects combo text like "name-12". The piece after the last dash is the id, and
             ' text without a dash throws here.
             Dim words As String() = Cbo_manual.Text.Split(New Char() {"-"})
-            tm_tr_id = words(1)
+            tm_tr_id = words(Math.Max(words.Length - 1, 1))
         End If
 
         uu_id = 0
@@ -54,13 +54,14 @@ Partial Public Class Frm_Configuracaoes
         connection.Open()
         comando.CommandText = Nothing
         ' Deleting first makes the save a full replace. If the delete fails, the message is shown
-        ' and the inserts still run.
+        ' and nothing is inserted.
         comando.CommandText = "delete from estrutura where es_torneio_id = " & tm_tr_id & " AND es_tipo='" & es_tipo & "'"
 
         Try
             resultado2 = comando.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Dim oRow As DataGridViewRow
