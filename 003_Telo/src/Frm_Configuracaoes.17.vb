@@ -145,6 +145,7 @@ Partial Public Class Frm_Configuracaoes
                 ExisteConfig.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Sub
             End Try
             connection.Close()
             ' While altConf is 1, Cbo_id_config_SelectedIndexChanged exits at once, so refilling
@@ -382,12 +383,11 @@ Partial Public Class Frm_Configuracaoes
         Try
             If (e.Button = Windows.Forms.MouseButtons.Right) Then
 
-                ' The id comes from the row that was current before this click. The current cell
-                ' moves to the clicked cell only afterwards. Without a current cell, the exception
-                ' is ignored.
-                Dim rowNumber As Integer = Me.Dgv_Niveis.CurrentCell.RowIndex
-                niveis_dgv_id = Dgv_Niveis.Rows(rowNumber).Cells(0).Value
+                ' The id comes from the row that was clicked, and the current cell then moves to
+                ' the clicked cell. Any exception is ignored.
                 If (e.RowIndex < 0) Or (e.ColumnIndex < 0) Then Exit Sub
+                Dim rowNumber As Integer = e.RowIndex
+                niveis_dgv_id = Dgv_Niveis.Rows(rowNumber).Cells(0).Value
 
                 Dgv_Niveis.CurrentCell = Dgv_Niveis(e.ColumnIndex, e.RowIndex)
             End If
