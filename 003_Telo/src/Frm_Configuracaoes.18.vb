@@ -228,7 +228,7 @@ Partial Public Class Frm_Configuracaoes
             Frm_Telao.Location = tela.Bounds.Location + New Point(0, 0)
             Frm_Telao.Show()
             Frm_Telao.WindowState = FormWindowState.Maximized
-            Frm_Telao.Location = New System.Drawing.Point(0, 0)
+            Frm_Telao.Location = tela.Bounds.Location
         Catch ex As Exception
             Frm_Telao.WindowState = FormWindowState.Maximized
             Frm_Telao.Location = New System.Drawing.Point(0, 0)
@@ -269,6 +269,13 @@ Partial Public Class Frm_Configuracaoes
                 Dim linha_break(1000) As String
 
                 Dim linha_actualizar As Integer = 0
+                If Total_linhas = 0 Then
+                    Dgv_Niveis.Rows.Add()
+                    Dgv_Niveis.Rows(linhacancelar).Cells(1).Selected = True
+                    Dgv_Niveis.Select()
+                    Dgv_Niveis.BeginEdit(True)
+                    Exit Try
+                End If
                 For i As Integer = 0 To Total_linhas
                     linha_novo_nivel(total_linhas1) = Dgv_Niveis.Rows(total_linhas1).Cells(0).Value
                     linha_nivel_visual(total_linhas1) = Dgv_Niveis.Rows(total_linhas1).Cells(1).Value
@@ -368,7 +375,7 @@ Partial Public Class Frm_Configuracaoes
             Frm_Telao.Location = tela.Bounds.Location + New Point(0, 0)
             Frm_Telao.Show()
             Frm_Telao.WindowState = FormWindowState.Maximized
-            Frm_Telao.Location = New System.Drawing.Point(0, 0)
+            Frm_Telao.Location = tela.Bounds.Location
         Catch ex As Exception
             Frm_Telao.WindowState = FormWindowState.Maximized
             Frm_Telao.Location = New System.Drawing.Point(0, 0)
@@ -389,7 +396,7 @@ Partial Public Class Frm_Configuracaoes
             Frm_Telao.Location = tela.Bounds.Location + New Point(0, 0)
             Frm_Telao.Show()
             Frm_Telao.WindowState = FormWindowState.Maximized
-            Frm_Telao.Location = New System.Drawing.Point(0, 0)
+            Frm_Telao.Location = tela.Bounds.Location
         Catch ex As Exception
             Frm_Telao.WindowState = FormWindowState.Maximized
             Frm_Telao.Location = New System.Drawing.Point(0, 0)
