@@ -411,7 +411,7 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
             Dim strtokenx() As String = Cbo_manual.Text.Split("-")
-            Id = strtokenx(1)
+            If strtokenx.Length > 1 Then Integer.TryParse(strtokenx(1), Id)
             es_tipo = Nothing
             es_tipo = "M"
 
@@ -522,7 +522,7 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
             Dim strtokenx() As String = Cbo_manual.Text.Split("-")
-            Id = strtokenx(1)
+            If strtokenx.Length > 1 Then Integer.TryParse(strtokenx(1), Id)
             es_tipo = Nothing
             es_tipo = "M"
 
@@ -544,6 +544,7 @@ Partial Public Class Frm_Configuracaoes
 
             Catch ex As Exception
 
+                MsgBox(ex.Message)
                 Exit Sub
 
             End Try
