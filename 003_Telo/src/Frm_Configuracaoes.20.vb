@@ -93,7 +93,8 @@ Partial Public Class Frm_Configuracaoes
             Try
                 cmd0.ExecuteNonQuery()
             Catch ex As Exception
-                ' A failed write is dropped without a message.
+                ' A failed write shows the error and stops.
+                MsgBox(ex.Message)
                 Exit Sub
             End Try
             MetodoConexao.connection.Close()
@@ -144,6 +145,7 @@ Partial Public Class Frm_Configuracaoes
             Try
                 reader = cmd0.ExecuteReader()
             Catch ex As Exception
+                MsgBox(ex.Message)
                 Exit Sub
             End Try
             'End SELECT de niveis rodapé se existe 
@@ -171,6 +173,7 @@ Partial Public Class Frm_Configuracaoes
         Try
             cmd0.ExecuteNonQuery()
         Catch ex As Exception
+            If Not id_torneio = 0 Then MsgBox(ex.Message)
             Exit Sub
         End Try
         MetodoConexao.connection.Close()
@@ -261,6 +264,7 @@ Partial Public Class Frm_Configuracaoes
         Else
             Frm_Telao.Lbl_Encabe_totalfichas.Visible = False
             Frm_Telao.Lbl_tot_fichas.Visible = False
+            Frm_Telao.LblDespoisTotFichas.Visible = False
             ope_tot_fichas_s_n = 0
 
         End If
@@ -301,6 +305,7 @@ Partial Public Class Frm_Configuracaoes
             Try
                 reader = cmd0.ExecuteReader()
             Catch ex As Exception
+                MsgBox(ex.Message)
                 Exit Sub
             End Try
             'End SELECT de niveis rodapé se existe 
@@ -328,6 +333,7 @@ Partial Public Class Frm_Configuracaoes
         Try
             cmd0.ExecuteNonQuery()
         Catch ex As Exception
+            If Not id_torneio = 0 Then MsgBox(ex.Message)
             Exit Sub
         End Try
         MetodoConexao.connection.Close()
@@ -443,7 +449,7 @@ Partial Public Class Frm_Configuracaoes
                 minutos = "00"
             End If
             'end--------------
-            aumento_tempo_segundos = Format(hora, "00") & ":" & Format(minutos, "00") & ":" & Format(segundos, "")
+            aumento_tempo_segundos = Format(hora, "00") & ":" & Format(minutos, "00") & ":" & Format(segundos, "00")
             '-----------------------------------------------------------
             Txt_Tempo_proximo_pausa.Text = aumento_tempo_segundos
 
@@ -457,11 +463,11 @@ Partial Public Class Frm_Configuracaoes
             'gravar tempo progress + ou -
             Minitos_segundos_0()
             '--------+
-            Timer1.Interval += 59000
+            Timer1.Interval += 60000
             ' Both progress bars must grow together, or the display bar's scale drifts from the
             ' settings bar.
-            ProgressBar1.Maximum += 59000
-            Frm_Telao.ProgressBar1.Maximum += 59000
+            ProgressBar1.Maximum += 60000
+            Frm_Telao.ProgressBar1.Maximum += 60000
             ProgressBar1.Value = valor_progress
             '-------------+end
             'Da bug final de torneio bota Up =false
