@@ -105,7 +105,7 @@ Partial Public Class Frm_Configuracaoes
                 Dim cont_max As Integer
                 cont_max = Me.ProgressBar1.Maximum
                 segundos = segundos - 1
-                If segundos = 0 Then
+                If segundos < 0 And minutos > 0 Then
                     minutos -= 1
                     segundos = 59
                 End If
@@ -165,11 +165,11 @@ Partial Public Class Frm_Configuracaoes
                 Minitos_segundos_0()
                 ' Compared as text, so this relies on Txt_Minutos holding two digits.
                 If Me.Txt_Minutos.Text = "01" Then
-                    ' With one minute left, the interval is the seconds plus 59 s, e.g. 01:20
-                    ' gives 20000 + 59000 = 79000 ms.
-                    Me.Timer1.Interval = ((Me.txt_Segundos.Text * 1000) + 59000)
-                    Me.ProgressBar1.Maximum = ((Me.txt_Segundos.Text * 1000) + 59000 + Cont_Porbar)
-                    Frm_Telao.ProgressBar1.Maximum = ((Me.txt_Segundos.Text * 1000) + 59000 + Cont_Porbar)
+                    ' With one minute left, the interval is the seconds plus 60 s, e.g. 01:20
+                    ' gives 20000 + 60000 = 80000 ms.
+                    Me.Timer1.Interval = ((Me.txt_Segundos.Text * 1000) + 60000)
+                    Me.ProgressBar1.Maximum = ((Me.txt_Segundos.Text * 1000) + 60000 + Cont_Porbar)
+                    Frm_Telao.ProgressBar1.Maximum = ((Me.txt_Segundos.Text * 1000) + 60000 + Cont_Porbar)
 
                     'LANÇAR NO TELÃO
                     Me.ProgressBar1.Value = Cont_Porbar
@@ -187,11 +187,11 @@ Partial Public Class Frm_Configuracaoes
                 Else
 
                     ' With whole minutes remaining, the interval and both bar maximums drop by
-                    ' 59000 ms. An Interval below 1 or a negative Maximum throws
+                    ' 60000 ms. An Interval below 1 or a negative Maximum throws
                     ' ArgumentOutOfRangeException, which the outer Catch swallows.
-                    Me.Timer1.Interval -= 59000
-                    Me.ProgressBar1.Maximum -= 59000
-                    Frm_Telao.ProgressBar1.Maximum -= 59000
+                    Me.Timer1.Interval -= 60000
+                    Me.ProgressBar1.Maximum -= 60000
+                    Frm_Telao.ProgressBar1.Maximum -= 60000
                     'LANÇAR NO TELÃO
                     Me.ProgressBar1.Value = Cont_Porbar
                     Frm_Telao.ProgressBar1.Value = Cont_Porbar
