@@ -96,8 +96,8 @@ Partial Public Class Frm_Configuracaoes
 
             Debug.Write(SetWindowPos(TaskBarHwnd, 0, 0, 0, 0, 0, SWP_SHOWWINDOW))
 
-            ' Needs at least two monitors, otherwise this throws and the catch only maximizes the
-            ' form without reaching Show.
+            ' Needs at least two monitors, otherwise this throws and the catch shows the form
+            ' maximized on the primary screen.
             Dim tela As Screen = Screen.AllScreens(1)
 
             My.Forms.Frm_mesas.StartPosition = FormStartPosition.Manual
@@ -111,6 +111,7 @@ Partial Public Class Frm_Configuracaoes
         Catch ex As Exception
             My.Forms.Frm_mesas.WindowState = FormWindowState.Maximized
             My.Forms.Frm_mesas.Location = New Point(0, 0)
+            My.Forms.Frm_mesas.Show()
 
         End Try
         If Me.Cbo_id_config.Text.Equals("") = True Then
@@ -140,7 +141,8 @@ Partial Public Class Frm_Configuracaoes
 
             Debug.Write(SetWindowPos(TaskBarHwnd, 0, 0, 0, 0, 0, SWP_SHOWWINDOW))
 
-            ' Needs at least three monitors, otherwise Show is not reached.
+            ' Needs at least three monitors, otherwise this throws and the catch shows the form
+            ' maximized on the primary screen.
             Dim tela As Screen = Screen.AllScreens(2)
 
             My.Forms.Frm_mesas.StartPosition = FormStartPosition.Manual
@@ -154,6 +156,7 @@ Partial Public Class Frm_Configuracaoes
         Catch ex As Exception
             My.Forms.Frm_mesas.WindowState = FormWindowState.Maximized
             My.Forms.Frm_mesas.Location = New Point(0, 0)
+            My.Forms.Frm_mesas.Show()
 
         End Try
 
@@ -185,7 +188,8 @@ Partial Public Class Frm_Configuracaoes
 
             Debug.Write(SetWindowPos(TaskBarHwnd, 0, 0, 0, 0, 0, SWP_SHOWWINDOW))
 
-            ' Needs at least four monitors, otherwise Show is not reached.
+            ' Needs at least four monitors, otherwise this throws and the catch shows the form
+            ' maximized on the primary screen.
             Dim tela As Screen = Screen.AllScreens(3)
 
             My.Forms.Frm_mesas.StartPosition = FormStartPosition.Manual
@@ -199,6 +203,7 @@ Partial Public Class Frm_Configuracaoes
         Catch ex As Exception
             My.Forms.Frm_mesas.WindowState = FormWindowState.Maximized
             My.Forms.Frm_mesas.Location = New Point(0, 0)
+            My.Forms.Frm_mesas.Show()
 
         End Try
 
@@ -463,16 +468,17 @@ Partial Public Class Frm_Configuracaoes
         valor1 = Me.txtCount.Text
         valor2 = Me.Btn_jog_sorteio.Text
         valor3 = Me.Txt_qtd_jog_por_mesa.Text
+        If valor3 = 0 Then Exit Sub
 
         ' Tables needed for every player, registered plus already seated, rounded up. For example,
         ' 18 players over 9 per table is exactly 2, while 19 over 9 is 2.11, which is not whole,
-        ' so CInt(3.11) gives 3.
+        ' so Int(2.11) + 1 gives 3.
         Vl_Total = (valor1 + valor2) / valor3
         ' TESTAR SE O NUMERO E INTEIRO
         If Vl_Total Mod 1 = 0 Then
             valor1 = Vl_Total
         Else
-            valor1 = CInt(Vl_Total + 1)
+            valor1 = CInt(Int(Vl_Total) + 1)
         End If
         Me.Txt_qtd_Mesas.Text = valor1
 
@@ -595,7 +601,7 @@ Partial Public Class Frm_Configuracaoes
         For Qtd_jog_eliminar = 0 To linhacolocacao.Count - 1
 
             ' Início
-            If linhacolocacao(Qtd_jog_eliminar) <> Nothing Then
+            If Qtd_jog_eliminar < QtdJogSeleccionados Then
 
                 linha_colocacao = linhacolocacao(Qtd_jog_eliminar)
                 LinhaSelect = linha_colocacao
@@ -608,15 +614,15 @@ Partial Public Class Frm_Configuracaoes
                 ' group.
                 Call Ultima_colocacao()
 
-                ' Exit Sub leaves before the cleanup at the end, so the timers stay off and the
-                ' selection arrays keep their entries.
+                ' Exit For ends the group and still runs the cleanup at the end, which restarts
+                ' the timers and clears the selection arrays.
                 If ft_valor_ultima_colocacao = 0 Then
-                    Exit Sub
+                    Exit For
                 Else
                     ' A row that already has a placement above zero ends the whole loop, not just
                     ' that row.
                     If Dgv_sorteio_jog_ja.Rows(linha_colocacao).Cells("Colocação").Value > 0 Then
-                        Exit Sub
+                        Exit For
                     Else
                         Dgv_sorteio_jog_ja.Rows(linha_colocacao).Cells("Colocação").Selected = True
                         ' Commits the new placement through the grid edit cycle before it is
