@@ -287,7 +287,7 @@ Partial Public Class Frm_Configuracaoes
         End If
     End Sub
     ''' <summary>
-    ''' The duplicate check runs only when the current column index is 7 and the cell has a value.
+    ''' The duplicate check runs only when the current column index is 6 or 7 and the cell has a value.
     ''' Otherwise repeticao_int stays 0.
     ''' </summary>
     Sub Sem_repeticao()
@@ -298,7 +298,7 @@ Partial Public Class Frm_Configuracaoes
         Dim coll As Integer
         coll = 0
         coll = Dgv_sorteio_jog_ja.CurrentCell.ColumnIndex
-        If coll <> 7 Then
+        If coll <> 6 And coll <> 7 Then
             Exit Sub
         End If
 
@@ -318,7 +318,7 @@ Partial Public Class Frm_Configuracaoes
 
         command.CommandText = Nothing
         command.CommandText = "Select ft_valor FROM fichas_torneio WHERE ft_torneio_id=@torneio  And ft_valor=@colocacao"
-        command.Parameters.AddWithValue("@torneio", Dgv_sorteio_jog_ja.Rows(linha_colocacao).Cells("Cartão").Value)
+        command.Parameters.AddWithValue("@torneio", Dgv_sorteio_jog_ja.Rows(linha_colocacao).Cells("Torneio").Value)
         command.Parameters.AddWithValue("@colocacao", Dgv_sorteio_jog_ja.Rows(linha_colocacao).Cells("Colocação").Value)
         Try
             reader = command.ExecuteReader
