@@ -26,6 +26,8 @@ Partial Public Class Frm_Configuracaoes
 
         If Not IsDBNull(Dgv_sorteio_jog_ja.Rows(linha).Cells("Cartao").Value) Then
             Me.Cartao = CStr(Dgv_sorteio_jog_ja.Rows(linha).Cells("Cartao").Value)
+        Else
+            Exit Sub
         End If
 
         If Not IsDBNull(Dgv_sorteio_jog_ja.Rows(linha).Cells("CPF").Value) Then
@@ -221,7 +223,7 @@ Partial Public Class Frm_Configuracaoes
 
         ' Only the row holding the highest recorded placing may be cleared. With a maximum of 7, a
         ' row placed 5 is refused and the row placed 7 passes.
-        If max_coloca > Me.DataGridView_Lista_de_colocacoes.Rows(Linha_colocacao).Cells("Colocação").Value Then
+        If IsDBNull(Me.DataGridView_Lista_de_colocacoes.Rows(Linha_colocacao).Cells("Colocação").Value) OrElse max_coloca > Me.DataGridView_Lista_de_colocacoes.Rows(Linha_colocacao).Cells("Colocação").Value Then
 
             MsgBox("Ação nõa valida")
             Timer7.Enabled = True
@@ -244,6 +246,8 @@ Partial Public Class Frm_Configuracaoes
 
 
         If response = 7 Then               ' User chose No.
+            Timer7.Enabled = True
+            Timer8.Enabled = True
             Exit Sub
         Else
             ' The cell is emptied before Colocacao_Zerado because that method rebuilds the
@@ -372,8 +376,9 @@ Partial Public Class Frm_Configuracaoes
 
         Try
 
-            ' CPF is not read from the grid here. Without a matching card row, Me.CPF keeps
-            ' whatever the previous call left.
+            ' CPF is not read from the grid here. Without a matching card row, Me.CPF is left
+            ' empty.
+            Me.CPF = ""
             If oReader.Read Then
 
                 If Not IsDBNull(oReader("ca_cpf")) Then
@@ -472,6 +477,7 @@ Partial Public Class Frm_Configuracaoes
             coluna_atual = Me.DataGridView_Lista_de_colocacoes.CurrentCell.ColumnIndex
 
         Catch ex As Exception
+            zt = 0
             Timer7.Enabled = True
             Timer8.Enabled = True
             Exit Sub
@@ -482,6 +488,7 @@ Partial Public Class Frm_Configuracaoes
 
         ' The first row's placing gates the whole reset.
         If Me.DataGridView_Lista_de_colocacoes.Rows(Zera_tudo).Cells("Colocação").Value = Nothing Then
+            zt = 0
             Timer7.Enabled = True
             Timer8.Enabled = True
             Exit Sub
@@ -505,6 +512,9 @@ Partial Public Class Frm_Configuracaoes
 
 
         If response = 7 Then               ' User chose No.
+            zt = 0
+            Timer7.Enabled = True
+            Timer8.Enabled = True
             Exit Sub
         Else
 
@@ -653,6 +663,8 @@ Partial Public Class Frm_Configuracaoes
 
 
             If response = 7 Then               ' User chose No.
+                Timer7.Enabled = True
+                Timer8.Enabled = True
                 Exit Sub
             Else
                 ' Colocacao rebuilds the database row from these cells, so they must be emptied
