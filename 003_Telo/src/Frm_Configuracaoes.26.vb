@@ -40,6 +40,9 @@ Partial Public Class Frm_Configuracaoes
             Janela = MsgBox(Continuar, Botao)
             Select Case Janela
                 Case 7
+                    zt = 0
+                    Timer7.Enabled = True
+                    Timer8.Enabled = True
                     Exit Sub
             End Select
             Dim cartao4 As String = Nothing
@@ -71,6 +74,12 @@ Partial Public Class Frm_Configuracaoes
                 sqltran5.Commit()
             Catch ex As MySqlException
                 sqltran5.Rollback()
+                connection5.Close()
+                MsgBox("Error: " & ex.Message)
+                zt = 0
+                Timer7.Enabled = True
+                Timer8.Enabled = True
+                Exit Sub
             End Try
             connection5.Close()
             '-----------------Deletar as mesa elimnadas ----------------------
@@ -83,7 +92,13 @@ Partial Public Class Frm_Configuracaoes
             Try
                 MNsql6.ExecuteNonQuery()
             Catch ex As MySqlException
+                connection3.Close()
                 MsgBox("Error: " & ex.Message)
+                zt = 0
+                Jogadores()
+                LoadTorneiosRecord()
+                Timer7.Enabled = True
+                Timer8.Enabled = True
                 Exit Sub
             Finally
             End Try
@@ -549,6 +564,8 @@ Partial Public Class Frm_Configuracaoes
             Try
                 MNsql.ExecuteNonQuery()
             Catch ex As Exception
+                connection.Close()
+                MsgBox(ex.Message)
                 Exit Sub
             End Try
 
