@@ -65,6 +65,7 @@ Partial Public Class Frm_Configuracaoes
 
 
                 While (myReadera.Read())
+                    coloca = Nothing : valor1 = Nothing : texto = Nothing
 
                     If Not IsDBNull(myReadera("pre_colocacao")) = True Then
 
@@ -75,9 +76,9 @@ Partial Public Class Frm_Configuracaoes
 
                     If Not IsDBNull(myReadera("pre_valor")) = True Then
 
-                        ' Int drops the fraction before formatting. A stored 1500.75 is shown as
-                        ' 1500 with two zero decimals, in the current culture's N2 pattern.
-                        valor1 = Format(Int(CStr(myReadera("pre_valor"))), "N2")
+                        ' The stored value keeps its fraction. A stored 1500.75 is shown with its
+                        ' cents, in the current culture's N2 pattern.
+                        valor1 = Format(CDec(CStr(myReadera("pre_valor"))), "N2")
                     End If
 
                     If Not IsDBNull(myReadera("pre_texto")) = True Then
