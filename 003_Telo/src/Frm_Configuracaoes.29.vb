@@ -45,6 +45,7 @@ Partial Public Class Frm_Configuracaoes
         ' Holds each saved pair at index j as "table,seat". Contains compares against every pair
         ' drawn so far in this run. Unused slots are Nothing and never match.
         Dim Arr_posicao_mesa(10000) As String
+        Dim Sorteador As New Random()
 
 
         Try
@@ -55,10 +56,10 @@ Partial Public Class Frm_Configuracaoes
                 TorneioParaSortear = CStr(Dgv_Jogadores.Rows(j).Cells("Torneio").Value)
 
                 '''''  Procedimento para sortear mesa aleatoriamente
-                Dim MesaSort As New Random()
+                Dim MesaSort As Random = Sorteador
                 MesaJog = MesaSort.Next(1, QtdMesaDisponivelParaSortear)
 
-                Dim PosicaoSort As New Random()
+                Dim PosicaoSort As Random = Sorteador
                 PosicaoJog = PosicaoSort.Next(1, QtdJogadoPorMesa)
 
                 ' Uses the same "table,seat" format as the array entries, e.g. "3,5", so Contains
@@ -71,11 +72,11 @@ Partial Public Class Frm_Configuracaoes
 
                         '''' Se existir o numero então muda a posição e mesa
                         If Arr_posicao_mesa.Contains(SortS) Then
-                            Dim MesaSort1 As New Random
+                            Dim MesaSort1 As Random = Sorteador
                             MesaJog = MesaSort1.Next(1, QtdMesaDisponivelParaSortear)
                             SortS = MesaJog & "," & PosicaoJog
                             If Arr_posicao_mesa.Contains(SortS) Then
-                                Dim PosicaoSort1 As New Random()
+                                Dim PosicaoSort1 As Random = Sorteador
                                 PosicaoJog = PosicaoSort1.Next(1, QtdJogadoPorMesa)
                                 SortS = MesaJog & "," & PosicaoJog
                                 i = 0
@@ -96,11 +97,11 @@ Partial Public Class Frm_Configuracaoes
                             Else
                                 ' The table is full, so a new seat is drawn. On a clash, the table
                                 ' is redrawn as well.
-                                Dim PosicaoSort4 As New Random()
+                                Dim PosicaoSort4 As Random = Sorteador
                                 PosicaoJog = PosicaoSort4.Next(1, QtdJogadoPorMesa)
                                 SortS = MesaJog & "," & PosicaoJog
                                 If Arr_posicao_mesa.Contains(SortS) Then
-                                    Dim MesaSort2 As New Random
+                                    Dim MesaSort2 As Random = Sorteador
                                     MesaJog = MesaSort2.Next(1, QtdMesaDisponivelParaSortear)
                                     SortS = MesaJog & "," & PosicaoJog
                                     i = 0
@@ -123,13 +124,17 @@ Partial Public Class Frm_Configuracaoes
 
 
             ' Commits every seat of the run at once. A MySqlException rolls all of them back;
-            ' other exception types are not caught here.
+            ' any other exception also rolls them back and is then rethrown.
             transaction.Commit()
         Catch ex As MySqlException
 
             ' Attempt to rollback the transaction.
             transaction.Rollback()
 
+        Catch ex As Exception
+            transaction.Rollback()
+            connection6.Close()
+            Throw
         End Try
         connection6.Close()
 
@@ -144,7 +149,7 @@ Partial Public Class Frm_Configuracaoes
     Private Sub BuscarSiChegouQtdJogPorMesas()
         Dim _qtdFichasBancoDAdos As Integer = 0
 
-        Dim _commandDB As MySqlCommand = connection5.CreateCommand
+        Dim _commandDB As MySqlCommand = New MySqlCommand(Nothing, connection6, transaction)
         Dim _readerDB As MySqlDataReader = Nothing
 
         connection5.Close()
@@ -170,6 +175,7 @@ Partial Public Class Frm_Configuracaoes
                 Me.QtdJogMesa = CInt(_readerDB!QtdJogMesa)
             End If
         End If
+        _readerDB.Close()
         _commandDB.Dispose()
         connection5.Close()
     End Sub
@@ -207,7 +213,7 @@ Partial Public Class Frm_Configuracaoes
         End If
         _commandDB.Dispose()
         _readerDB.Dispose()
-        connection3.Dispose()
+        connection3.Close()
         ' A row whose ft_cpf is NULL leaves CPFGravado as Nothing, so that seat counts as free.
         If CPFGravado <> Nothing Then
             Dim MesaSort As New Random
@@ -296,6 +302,7 @@ Partial Public Class Frm_Configuracaoes
             reader5 = command4.ExecuteReader
         Catch myerror As MySqlException
             MsgBox("Error: " & myerror.Message)
+            connection.Close()
             Exit Sub
         Finally
 
@@ -316,6 +323,7 @@ Partial Public Class Frm_Configuracaoes
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection.Close()
             Exit Sub
 
         End Try
@@ -458,8 +466,9 @@ Partial Public Class Frm_Configuracaoes
         MesaJog = 1
 
         Dim PosicaoSorteada As Integer = 0
+        Dim InicioMesa As Integer = 0
 
-        QtdJogSOrt = Convert.ToInt32(txtCount.Text)
+        QtdJogSOrt = Convert.ToInt32(txtCount.Text) - 1
 
         For j = 0 To QtdJogSOrt ' ------> Número de Jogadores <<<<<<<
             JogadorParaSortear = CStr(Dgv_Jogadores.Rows(j).Cells("JOGADORES").Value)
@@ -475,10 +484,11 @@ Partial Public Class Frm_Configuracaoes
 
             End If
 
-            ' Only the ninth player (j = 8) moves on to the next table. The loop stops once
-            ' MesaJog reaches the table count plus one.
-            If j = 8 Then
+            ' Each time eight players have been seated at a table (j = 8, 16, ...), play moves on
+            ' to the next table. The loop stops once MesaJog reaches the table count plus one.
+            If j - InicioMesa = 8 Then
                 MesaJog += 1
+                InicioMesa = j
                 If QtdMesaDisponivelParaSortear = MesaJog Then
 
                     Exit For
@@ -490,20 +500,20 @@ Partial Public Class Frm_Configuracaoes
             PosicaoJog = PosicaoSort.Next(1, QtdJogadoPorMesa)
 
             Dim PjaExiste As Integer = 0
-            ' Redraws the seat until it differs from every seat in PosicoesJa(0..j). Setting i to
-            ' -1 restarts the scan at 0 after Next. PosicoesJa must be allocated with at least
-            ' txtCount + 1 entries.
-            For i = 0 To j
+            ' Redraws the seat until it differs from every seat at the current table, in
+            ' PosicoesJa(InicioMesa..j). Setting i to InicioMesa - 1 restarts the scan at InicioMesa
+            ' after Next. PosicoesJa must be allocated with at least txtCount entries.
+            For i = InicioMesa To j
 
                 If PosicoesJa(i) = PosicaoJog Then
                     PjaExiste = PosicaoSort.Next(1, QtdJogadoPorMesa)
 
                     If PjaExiste = PosicaoJog Then
-                        i = -1
+                        i = InicioMesa - 1
 
                     Else
                         PosicaoJog = PjaExiste
-                        i = -1
+                        i = InicioMesa - 1
                     End If
                 End If
             Next
