@@ -281,10 +281,10 @@ Partial Public Class Frm_Configuracaoes
                 End If
 
                 If Acessorio > 0 Then
-                    ProgressBar1.Value = Acessorio
-                    Frm_Telao.ProgressBar1.Value = Acessorio
                     ProgressBar1.Maximum = 59000
                     Frm_Telao.ProgressBar1.Maximum = 59000
+                    ProgressBar1.Value = Acessorio
+                    Frm_Telao.ProgressBar1.Value = Acessorio
                 End If
             End If
         Else
@@ -302,14 +302,14 @@ Partial Public Class Frm_Configuracaoes
                 Frm_Telao.Timer1.Interval = Alarm1
             End If
 
-            If Acessorio > 0 Then
-                ProgressBar1.Value = Acessorio
-                Frm_Telao.ProgressBar1.Value = Acessorio
-            End If
             If TEMPO_em_min_tb_estrutura > 0 Then
 
                 ProgressBar1.Maximum = TEMPO_em_min_tb_estrutura
                 Frm_Telao.ProgressBar1.Maximum = TEMPO_em_min_tb_estrutura
+            End If
+            If Acessorio > 0 Then
+                ProgressBar1.Value = Acessorio
+                Frm_Telao.ProgressBar1.Value = Acessorio
             End If
         End If
 
@@ -396,7 +396,7 @@ Partial Public Class Frm_Configuracaoes
             ' If neither radio is checked, uu_id stays 0 and the highest uu_id is used.
             uu_id = Split(Cbo_torneios.Text, " - ")(1)
         ElseIf Rdb_Manual.Checked = True Then
-            uu_id = Split(Cbo_manual.Text, " - ")(1)
+            uu_id = Split(Cbo_manual.Text, " -")(1)
         End If
 
         If uu_id = 0 Then
@@ -409,6 +409,7 @@ Partial Public Class Frm_Configuracaoes
                 Da_uu = comm_uu.ExecuteReader
             Catch ex As Exception
                 MsgBox(ex.Message)
+                connection1.Close()
                 Exit Sub
             End Try
 
@@ -418,6 +419,7 @@ Partial Public Class Frm_Configuracaoes
                 End If
                 ' Without a row there is nothing to restore, and the defaults remain.
                 If uu_id = 0 Then
+                    connection1.Close()
                     Exit Sub
                 End If
             End If
@@ -437,6 +439,7 @@ Partial Public Class Frm_Configuracaoes
             Da_uu = comm_uu.ExecuteReader
         Catch ex As Exception
             MsgBox(ex.Message)
+            connection1.Close()
             Exit Sub
         End Try
         If Da_uu.Read Then
@@ -463,6 +466,7 @@ Partial Public Class Frm_Configuracaoes
                     DaL_tr = comm_tr.ExecuteReader
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    connection1.Close()
                     Exit Sub
                 End Try
 
@@ -484,6 +488,7 @@ Partial Public Class Frm_Configuracaoes
                     DaL_tr = comm_tr.ExecuteReader
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                    connection1.Close()
                     Exit Sub
                 End Try
 
@@ -532,6 +537,7 @@ Partial Public Class Frm_Configuracaoes
             End If
 
         End If
+        connection1.Close()
 
     End Sub
 
