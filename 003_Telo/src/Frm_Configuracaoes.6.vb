@@ -307,8 +307,8 @@ Partial Public Class Frm_Configuracaoes
 
             Loop
             ' This replaces the rebuy rake summed per row with one figure over the totals.
-            ' Example: (1000 + 800 - (100 + 80 / 2)) * 10 / 100 = 166.
-            rake_reb_ret = (valor_reb + valor_reb_dup - (delear_reb + (delear_reb_dup / 2))) * (tr_rake_rebuy / 100)
+            ' Example with progressive chips set: (1000 + 800 - (100 + 80 / 2)) * 10 / 100 = 166.
+            rake_reb_ret = (valor_reb + valor_reb_dup - (delear_reb + If(tr_rebuyduploprogresfichas <> 0, delear_reb_dup / 2, delear_reb_dup))) * (tr_rake_rebuy / 100)
             connection.Close()
             ' When progressive chips for double rebuys are set, that dealer fee counts at half.
             ' Otherwise it counts in full.
@@ -359,9 +359,14 @@ Partial Public Class Frm_Configuracaoes
         Dgv_Niveis.Rows.Clear()
         Dim cmd = connection.CreateCommand 'Crio o comando
         Dim rd As MySqlDataReader = Nothing
-        ' Only chips are zeroed here. Rebuys, add-ons, players and prize keep their previous
-        ' values when the row or a column is missing.
+        ' Entries, rebuys, add-ons, chips, players and prize are zeroed here, so a missing row
+        ' or column shows zero.
         tm_tr_qfichas = 0
+        tr_entrada = 0
+        tm_tr_qrebuy = 0
+        tm_tr_qaddon = 0
+        tm_tr_jogadores = 0
+        tm_tr_premio = 0
         If Cbo_manual.Text = vbNullString Then 'Se não tiver nenhum eventos na combo e clicar em exibir
 
             Dgv_Niveis.Rows.Clear()
@@ -380,9 +385,10 @@ Partial Public Class Frm_Configuracaoes
             Try
                 rd = cmd.ExecuteReader
             Catch ex As Exception
-
-                ' A failed query exits silently, leaving the grid cleared and the text boxes as
-                ' they were.
+                MsgBox(ex.Message)
+                connection.Close()
+                ' A failed query is reported and exits, leaving the grid cleared and the text
+                ' boxes as they were.
                 Exit Sub
             End Try
             If rd.Read Then
