@@ -554,6 +554,7 @@ Partial Public Class Frm_Configuracaoes
                         End If
                     Catch myerror As MySqlException
                         MsgBox("Error: " & myerror.ToString())
+                        ativa = 1
                     Finally
                     End Try
 
