@@ -46,15 +46,15 @@ Partial Public Class Frm_Configuracaoes
             fichas_logo10 = Nothing
             Son_nome = Nothing
 
-            PicBoxPub1.Image = Nothing
-            PicBoxPub2.Image = Nothing
-            PicBoxPub3.Image = Nothing
-            PicBoxPub4.Image = Nothing
-            PicBoxPub5.Image = Nothing
-            PicBoxPub6.Image = Nothing
-            PicBoxPub7.Image = Nothing
-            PicBoxPub8.Image = Nothing
-            PicBoxPub9.Image = Nothing
+            Libera_imagem(PicBoxPub1)
+            Libera_imagem(PicBoxPub2)
+            Libera_imagem(PicBoxPub3)
+            Libera_imagem(PicBoxPub4)
+            Libera_imagem(PicBoxPub5)
+            Libera_imagem(PicBoxPub6)
+            Libera_imagem(PicBoxPub7)
+            Libera_imagem(PicBoxPub8)
+            Libera_imagem(PicBoxPub9)
 
             Frm_Telao.PicBoxPub1.Image = Nothing : Frm_Telao.BackColor = Color.Black : Frm_Telao.Lbl_my_pub.Text = Nothing
             ' Assigning Nothing to an Integer stores 0. That 0 size is what the font steps below
@@ -165,6 +165,7 @@ Partial Public Class Frm_Configuracaoes
                 ' prize colour is applied only when tc_PremioFonteCor is not null.
                 If IsDBNull(reader("tc_PremioFonteCor")) = False Then Cor_FontePremio = reader("tc_PremioFonteCor") : CorFontePremio()
             End If
+            reader.Close()
             ' Text is compared with an Integer, so both sides convert before comparing. Text "007"
             ' differs from tc_id 7 and is rewritten as "7". An id of 0 blanks the box instead.
             If Cbo_id_config.Text <> tc_id Then
@@ -176,8 +177,9 @@ Partial Public Class Frm_Configuracaoes
             Cor_letra_sub()
             Try
                 If fondo_imagen <> "" Then Frm_Telao.BackColor = Color.Black
+                Frm_Telao.BackgroundImage = Nothing
                 ' FromFile runs even when the path is empty. The exception it raises is swallowed,
-                ' so Frm_Telao keeps its current BackgroundImage.
+                ' so Frm_Telao is left with no BackgroundImage.
                 Frm_Telao.BackgroundImage = Image.FromFile(fondo_imagen)
             Catch ex As Exception
             End Try
@@ -235,6 +237,12 @@ Partial Public Class Frm_Configuracaoes
 
         End Try
 
+    End Sub
+
+    Private Sub Libera_imagem(ByVal box As System.Windows.Forms.PictureBox)
+        Dim img As Image = box.Image
+        box.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
     End Sub
 
     ''' <summary>
