@@ -150,11 +150,14 @@ Partial Public Class Frm_Configuracaoes
                         Exit Do
                     End If
                 Catch ex As MySqlException
-                    ' A MySqlException is reported and the loop calls Read again. Other exceptions
+                    ' A MySqlException is reported and the loop ends. Other exceptions
                     ' leave the Sub.
                     MsgBox("Error: " & ex.ToString())
+                    Exit Do
                 End Try
             Loop
+            leitor.Close()
+            comando.Dispose()
             prox_estado = 0
             Dgv_Niveis.Columns(6).Visible = True
             Dgv_Niveis.Columns(7).Visible = True
@@ -314,16 +317,16 @@ Partial Public Class Frm_Configuracaoes
         ElseIf Txt_min_prox_break.Text = "0" Then
             Txt_min_prox_break.Text = "00"
         End If
-        ' This runs in every case, so the seconds always end as 59, even after the 00 set for an
-        ' empty countdown.
-        Txt_segundo_prox_break.Text = "59"
+        ' This keeps the 00 set for an empty countdown; otherwise the seconds end as 59.
+        If Txt_segundo_prox_break.Text <> "00" Then Txt_segundo_prox_break.Text = "59"
         '*************************************************************************************************************************
         b = 0
         Dim tempo_break As String = Nothing
         Dim aaa As Integer = 0
         Dim bbb As Integer = 0
-        ' Splits the minutes into hours and minutes for an HH:MM:59 text, so 94 minutes give
-        ' 01:34:59. The zero padding comes from Format with "00", since aaa and bbb are Integers.
+        ' Splits the minutes into hours and minutes for an HH:MM:SS text with the seconds box, so
+        ' 94 minutes give 01:34:59. The zero padding comes from Format with "00", since aaa and
+        ' bbb are Integers.
         aaa = Int(Prox_break / 60)
         If aaa = "1" Then
             aaa = "01"
@@ -369,7 +372,7 @@ Partial Public Class Frm_Configuracaoes
         ElseIf bbb = "0" Then
             bbb = "00"
         End If
-        tempo_break = Format((aaa), "00") + ":" + Format((bbb), "00") + ":" + Format(("59"), "")
+        tempo_break = Format((aaa), "00") + ":" + Format((bbb), "00") + ":" + Txt_segundo_prox_break.Text
         Txt_Tempo_proximo_pausa.Text = tempo_break
         '**************************************************************************************************************
         Try
@@ -388,10 +391,10 @@ Partial Public Class Frm_Configuracaoes
         '*******************************************************************************************************
         Try
             If Txt_Minutos.Text = "01" Then
-                ' This is the general formula with one minute: 59000 plus the seconds.
-                Timer1.Interval = (txt_Segundos.Text * 1000) + 59000
-                ProgressBar1.Maximum = (txt_Segundos.Text * 1000) + 59000
-                Frm_Telao.ProgressBar1.Maximum = (txt_Segundos.Text * 1000) + 59000
+                ' This is the general formula with one minute: 60000 plus the seconds.
+                Timer1.Interval = (txt_Segundos.Text * 1000) + 60000
+                ProgressBar1.Maximum = (txt_Segundos.Text * 1000) + 60000
+                Frm_Telao.ProgressBar1.Maximum = (txt_Segundos.Text * 1000) + 60000
                 ProgressBar1.Value = 0
                 Frm_Telao.ProgressBar1.Value = 0
             ElseIf Txt_Minutos.Text = "00" Then
@@ -407,13 +410,13 @@ Partial Public Class Frm_Configuracaoes
                 ProgressBar1.Value = 0
                 Frm_Telao.ProgressBar1.Value = 0
             Else
-                ' Each minute counts as 59000 ms, not 60000, plus 1000 ms per unit of
-                ' txt_Segundos. For example, 10 minutes and 30 seconds give 10*59000 + 30000 =
-                ' 620000 ms. The timer and both progress bars get the same value, so the bars on
+                ' Each minute counts as 60000 ms, plus 1000 ms per unit of
+                ' txt_Segundos. For example, 10 minutes and 30 seconds give 10*60000 + 30000 =
+                ' 630000 ms. The timer and both progress bars get the same value, so the bars on
                 ' both forms fill in step with one tick.
-                Timer1.Interval = ((Txt_Minutos.Text) * 59000) + ((txt_Segundos.Text) * 1000)
-                ProgressBar1.Maximum = ((Txt_Minutos.Text) * 59000) + ((txt_Segundos.Text) * 1000)
-                Frm_Telao.ProgressBar1.Maximum = ((Txt_Minutos.Text) * 59000) + ((txt_Segundos.Text) * 1000)
+                Timer1.Interval = ((Txt_Minutos.Text) * 60000) + ((txt_Segundos.Text) * 1000)
+                ProgressBar1.Maximum = ((Txt_Minutos.Text) * 60000) + ((txt_Segundos.Text) * 1000)
+                Frm_Telao.ProgressBar1.Maximum = ((Txt_Minutos.Text) * 60000) + ((txt_Segundos.Text) * 1000)
                 ProgressBar1.Value = 0
                 Frm_Telao.ProgressBar1.Value = 0
             End If
