@@ -8,7 +8,8 @@ Public Class Frm_Premiacao
         Dim Aba = Planilha.Worksheets(1)
 
         'Lendo planlha e adicionando ao listbox
-        For linha As Integer = 0 To AscW(ListBox1.Items.Count.ToString.Chars(0)) - 1
+        ListBox1.Items.Clear()
+        For linha As Integer = 0 To Aba.UsedRange.Row + Aba.UsedRange.Rows.Count - 2
             Dim Celula As String = "A" & Convert.ToString(linha + 1)
             Celula = Aba.Range(Celula).Value
 
