@@ -36,7 +36,7 @@ Public Class Frm_Siste_fonte
         Try
             CombPolice.SelectedIndex = Item_tamanho_atual
         Catch ex As Exception
-            ComboBox1.SelectedIndex = 0
+            CombPolice.SelectedIndex = If(CombPolice.Items.Count > 0, 0, -1)
         End Try
     End Sub
 
