@@ -2,12 +2,17 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FrmVendasBar
     Inherits Form
 
+    Private ToolTipTela As ToolTip
+
     Private Sub FrmVendasBar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Frm_espera.Show()
         ' Refresh paints the wait form before the blocking load work starts on the UI thread.
         Frm_espera.Refresh()
-        Dim ToolTip As New ToolTip()
+        If ToolTipTela Is Nothing Then
+            ToolTipTela = New ToolTip()
+        End If
+        Dim ToolTip As ToolTip = ToolTipTela
         ToolTip.AutoPopDelay = 5000
         ToolTip.InitialDelay = 1000
         ToolTip.ReshowDelay = 500
@@ -77,6 +82,7 @@ Partial Public Class FrmVendasBar
         ' If the second connection attempt also fails, the form is closed.
         If ConectarLocal = False Then
             Me.Close()
+            Frm_espera.Close()
             Exit Sub
         End If
         Inicio()
@@ -97,6 +103,7 @@ Partial Public Class FrmVendasBar
         ' With a card in progress, only the open-card list is refreshed, so the current card's
         ' fields and totals are kept.
         If cartao_atual > 0 Then
+            InicioTela = False
             Exit Sub
         End If
         Busca_material_cartao()
@@ -203,7 +210,7 @@ Partial Public Class FrmVendasBar
             fr_troco_4.Text = "0,00"
             If cartao_atual = 0 Then
                 With Me.DataGridView5
-                    .DataSource = DR
+                    .DataSource = Nothing
                 End With
             End If
 
@@ -448,6 +455,8 @@ Partial Public Class FrmVendasBar
 
         Catch myerror As Exception
             MsgBox(myerror.Message)
+            connection.Close()
+            Timers_true()
             Exit Sub
         End Try
         Pagenumber = Int(txtCount1.Text) / 48
@@ -559,6 +568,10 @@ Partial Public Class FrmVendasBar
 
     Private Sub Fr_venda_cartao_TextChanged(sender As Object, e As EventArgs) Handles fr_venda_cartao.TextChanged
 
+        ' A price that is not a number leaves the quantity and the previous line total in place.
+        If Trim(fr_venda_cartao.Text) <> Nothing And Not IsNumeric(fr_venda_cartao.Text) Then
+            Exit Sub
+        End If
         If Trim(fr_quantidade_cartao.Text) = Nothing Then
             fr_quantidade_cartao.Text = 0
         ElseIf Trim(fr_venda_cartao.Text) = Nothing Then
