@@ -131,6 +131,7 @@ Partial Public Class FrmVincularCartao
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "Sala Exemplo",
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End Try
 
                 If (reader.Read()) Then
@@ -159,6 +160,7 @@ Partial Public Class FrmVincularCartao
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "Sala Exemplo",
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End Try
                 ' Only opening makes the edited session the current one. Closing leaves caixa_id
                 ' unchanged.
@@ -311,6 +313,7 @@ Partial Public Class FrmVincularCartao
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Sala Exemplo",
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
 
             If (reader.Read()) Then
@@ -327,6 +330,7 @@ Partial Public Class FrmVincularCartao
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "Sala Exemplo",
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 End Try
 
                 If (reader.Read()) Then
