@@ -1,6 +1,6 @@
 ' Stand-in for Microsoft.Office.Interop.Excel (Excel can't be had here): only the types, members and enums the
 ' reports call. A workbook keeps the cells it is given; Worksheet.SaveAs writes them to the path named as plain
-' text, a line a row, cells tab-separated, so a report's result can be read. Formatting is accepted and dropped.
+' text, a line a row, cells tab-separated, so a report's result can be read. Formatting and the file format named are accepted and dropped.
 Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlBordersIndex
@@ -19,6 +19,11 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlBorderWeight
         xlThin = 2
+    End Enum
+
+    Public Enum XlFileFormat
+        xlWorkbookNormal = -4143
+        xlExcel8 = 56
     End Enum
 
     Public Enum Constants
@@ -110,7 +115,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Sub Activate()
         End Sub
 
-        Public Sub SaveAs(Filename As Object)
+        Public Sub SaveAs(Filename As Object, Optional FileFormat As Object = Nothing)
             Dim caminho As String = CStr(Filename)
             If IO.Path.DirectorySeparatorChar <> "\"c Then caminho = caminho.Replace("\"c, IO.Path.DirectorySeparatorChar)
             Dim linhas = If(Celulas.Count = 0, 0, Celulas.Keys.Max(Function(k) k.Item1))
