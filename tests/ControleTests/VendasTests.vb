@@ -438,6 +438,35 @@ Partial Public Class VendasTests
 End Class
 
 Partial Public Class VendasTests
+    ''' <summary>
+    ''' Products picked on a card: a name that itself holds a hyphen ("Coca-Cola - 23" in the list) is sold under its own
+    ''' code and price; a name typed without its code is refused and, after an item was clicked for a change, the next
+    ''' product picked is still added as a new item.
+    ''' </summary>
+    <Fact>
+    Sub BarProdutoComHifenNoNomeEProdutoSemCodigo()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8), (22, 'Pastel', 'M', 6), (23, 'Coca-Cola', 'M', 5); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor) VALUES (7, '111', 61, 21, 'M', 1, 8)")
+        Dim vistos As New List(Of String)
+        Bar(
+            Sub(f)
+                Cartao(f, "7")
+                Produto(f, "Coca-Cola - 23", 2)
+                vistos.AddRange(Dialogos(Sub() f.BtnConfirmar.PerformClick()))
+                Grade(f.DataGridView5, "OnCellClick", 0, 0)
+                f.fr_nome_mat_cartao.Text = "Pastel"
+                vistos.AddRange(Dialogos(Sub() f.BtnConfirmar.PerformClick()))
+                Assert.Equal("", f.fr_nome_mat_cartao.Text)
+                Produto(f, "Pastel - 22", 1)
+                vistos.AddRange(Dialogos(Sub() f.BtnConfirmar.PerformClick()))
+            End Sub)
+        Assert.Empty(vistos)
+        Assert.Equal("21|1,00|8,00;23|2,00|5,00;22|1,00|6,00", Linhas("SELECT mo_codmat, mo_quantidade, mo_valor FROM movimento WHERE mo_cartao = 7 ORDER BY mo_id"))
+    End Sub
+End Class
+
+Partial Public Class VendasTests
     Private Shared Sub Fichas(acao As Action(Of Controle.FrmFicha))
         NaTela(Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(), acao)
     End Sub
