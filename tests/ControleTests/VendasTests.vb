@@ -467,6 +467,25 @@ Partial Public Class VendasTests
 End Class
 
 Partial Public Class VendasTests
+    ''' <summary>A discount, cash or price typed with a doubled comma ("1,,50") is taken as zero when the box is left.</summary>
+    <Fact>
+    Sub BarValorComVirgulaDobradaViraZero()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Chopp', 'M', 8); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor) VALUES (7, '111', 61, 21, 'M', 1, 8)")
+        Bar(
+            Sub(f)
+                Cartao(f, "7")
+                For Each caixa As Control In {f.Txt_desc, f.fr_dinheiro_4, f.fr_venda_cartao}
+                    caixa.Text = "1,,50"
+                    Evento(caixa, "OnLeave", EventArgs.Empty)
+                    Assert.Equal("0,00", caixa.Text)
+                Next
+            End Sub)
+    End Sub
+End Class
+
+Partial Public Class VendasTests
     Private Shared Sub Fichas(acao As Action(Of Controle.FrmFicha))
         NaTela(Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(), acao)
     End Sub
