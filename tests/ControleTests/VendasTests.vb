@@ -486,6 +486,28 @@ Partial Public Class VendasTests
 End Class
 
 Partial Public Class VendasTests
+    ''' <summary>A tab whose receipt runs onto a second page still takes off the discount given on the first page, each time it is printed.</summary>
+    <Fact>
+    Sub BarContaDeDuasPaginasDescontaODescontoDaPrimeira()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Agua', 'M', 1); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_desc, mo_status) VALUES (7, '111', 61, 0, 'M', 0, 1, 10, 5, 'A'); " &
+                     "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_status) SELECT 7, '111', 61, 21, 'M', 1, 1, 'A' FROM seq_1_to_80")
+        Dim contas As New List(Of String)
+        Bar(
+            Sub(f)
+                Cartao(f, "7")
+                contas.Add(Impressos(Sub() f.fr_imprimir.PerformClick()))
+                contas.Add(Impressos(Sub() f.fr_imprimir.PerformClick()))
+            End Sub)
+        For Each conta In contas
+            Assert.Contains(vbFormFeed, conta.TrimEnd(vbFormFeed(0)))
+            Assert.Matches("SALDO TOTAL +: +R\$ 65,00", conta)
+        Next
+    End Sub
+End Class
+
+Partial Public Class VendasTests
     Private Shared Sub Fichas(acao As Action(Of Controle.FrmFicha))
         NaTela(Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(), acao)
     End Sub
