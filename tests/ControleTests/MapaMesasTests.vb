@@ -62,6 +62,20 @@ Public Class MapaMesasTests
         f.Close()
     End Sub
 
+    ''' <summary>Cancelar, chosen from the menu of another seat, puts the cut player back in the seat he was cut from.</summary>
+    <Fact>
+    Sub CancelarDevolveOJogadorAoSeuLugar()
+        Dim f As FrmTorneio = Nothing
+        Dim m = Mapa(f)
+        Menu(m, 1, 2, m.RecortarToolStripMenuItem)
+        Menu(m, 2, 4, m.CancelarToolStripMenuItem)
+        Assert.StartsWith("1-Disponível,2-Ana,3-Disponível,4-Disponível,5-Bia,", Assentos(m, 1))
+        Assert.StartsWith("1-Disponível,2-Disponível,3-Disponível,4-Disponível,5-Disponível,", Assentos(m, 2))
+        Assert.Equal("21|1|2|12000|0;22|1|5|30000|0", Lugares())
+        m.Close()
+        f.Close()
+    End Sub
+
     <Fact>
     Sub AssentoInativadoFicaAteSerAtivado()
         Dim f As FrmTorneio = Nothing
