@@ -50,9 +50,10 @@ Public Class GarconsTests
         ClientesTests.Responder(Sub() f.Close())
     End Sub
 
-    ''' <summary>Without nickname or password nothing is saved, with the form's message.</summary>
+    ''' <summary>Without nickname or password, or with a nickname of zero, nothing is saved, with the form's message.</summary>
     <Theory>
     <InlineData("", "55", "Apelido não pode ser zero ou branco")>
+    <InlineData("0", "55", "Apelido não pode ser zero ou branco")>
     <InlineData("Nina", "", "Senha obrigatória.")>
     Sub SalvarSemApelidoOuSenhaRecusa(apelido As String, senha As String, mensagem As String)
         Dim f = Abrir()
