@@ -129,6 +129,30 @@ Public Class FormulariosTests
         tela.Close()
     End Sub
 
+    ''' <summary>
+    ''' Grupos: a printer whose name has a hyphen ("Bar-Terreo - 3" in the box) is taken when the box is left and saved
+    ''' with the group.
+    ''' </summary>
+    <Fact>
+    Sub GrupoGravaImpressoraComHifenNoNome()
+        Conectar()
+        Ambiente.Sql(Banco, "DELETE FROM grupo_produtos; DELETE FROM subgrupo_produtos; DELETE FROM impressora; " &
+                     "INSERT INTO impressora (imp_codigo, imp_nome, imp_endere_red) VALUES (3, 'Bar-Terreo', 'PDF')")
+        Dim tela = Controle.My.MyProject.Forms.Frm_Grupo
+        Ambiente.ResponderDialogos(Sub() tela.Show())
+        tela.Txt_nome.Text = "Bebidas"
+        tela.Cbo_gr_imp_codigo.Text = "Bar-Terreo - 3"
+
+        Dim vistos = Responder(Sub()
+                                   ClientesTests.Sair(tela.Cbo_gr_imp_codigo)
+                                   tela.BtnEditar_grupo.PerformClick()
+                               End Sub)
+        tela.Close()
+
+        Assert.Empty(vistos)
+        Assert.Equal("Bebidas|3", ClientesTests.Valor("SELECT gr_nome, gr_imp_codigo FROM grupo_produtos"))
+    End Sub
+
     ''' <summary>A company switch is saved to empresas and shown again when the screen opens.</summary>
     <Fact>
     Sub ParametroDaEmpresaGravadoELido()
