@@ -169,6 +169,27 @@ Public Class CaixaTests
         Assert.Equal("9|9|9", Linhas("SELECT (SELECT GROUP_CONCAT(ca_numero) FROM cartao), (SELECT mo_cartao FROM movimento), (SELECT ft_cartao FROM fichas_torneio)"))
     End Sub
 
+    ''' <summary>A client chosen first stays chosen when a new card number is typed and the card box is left: the card is linked to him.</summary>
+    <Fact>
+    Sub VincularCartaoNovoNumeroMantemOClienteEscolhido()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (6, '2031-02-06', 'A')")
+        Forms.FrmMenuPrincipal.Timer2_Tick(Nothing, Nothing)
+        Dim vistos As New List(Of String)
+        Dim cliente As String = Nothing
+        VincularCartao(
+            Sub(f)
+                f.Txt_Cliente.Text = "Bia B  - 222"
+                f.TxtCartao.Text = "12"
+                Disparar(f.TxtCartao, "OnLeave", EventArgs.Empty)
+                cliente = f.Txt_Cliente.Text
+                vistos.AddRange(Dialogos(Sub() f.BtnRegistrar.PerformClick()))
+            End Sub)
+        Assert.Equal("Bia B  - 222", cliente)
+        Assert.Empty(vistos)
+        Assert.Equal("12|222", Linhas("SELECT ca_numero, ca_cpf FROM cartao"))
+    End Sub
+
     ''' <summary>With the company's setting to bring clients with their card, a new register links each such client under its own card.</summary>
     <Fact>
     Sub NovoCaixaTrazClientesComSeuCartao()
