@@ -241,6 +241,29 @@ Public Class CaixaTests
         Assert.Equal(5, Forms.FrmMenuPrincipal.caixa_id)
     End Sub
 
+    ''' <summary>On a machine whose dates put the month first (en-US), the day chosen in the calendar is still the register opened.</summary>
+    <Fact>
+    Sub TrocarCaixaPorDataEmOutraCultura()
+        Entrar()
+        Ambiente.Sql(Banco, "INSERT INTO caixa (cx_id, cx_data, cx_status) VALUES (6, '2031-02-06', 'A'), (5, '2031-02-05', 'F')")
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Dim vistos As New List(Of String)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            NaTela(Of Controle.Frm_Caixa_trocar)(
+                Sub() Forms.Frm_Caixa_trocar.ShowDialog(),
+                Sub(f)
+                    f.MonthCalendar1.SetDate(New Date(2031, 2, 5))
+                    vistos.AddRange(Dialogos(Sub() Disparar(f.MonthCalendar1, "OnDateSelected", New DateRangeEventArgs(New Date(2031, 2, 5), New Date(2031, 2, 5)))))
+                End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Assert.DoesNotContain(vistos, Function(v) v.Contains("Não existe caixa"))
+        Assert.Equal("6|F;5|A", Linhas("SELECT cx_id, cx_status FROM caixa ORDER BY cx_id DESC"))
+        Assert.Equal(5, Forms.FrmMenuPrincipal.caixa_id)
+    End Sub
+
     ''' <summary>Register 10 follows 8 (9 was deleted): chips bought and paid by Ana; 8 closed with 500.</summary>
     Private Shared Sub CaixaDoDia()
         Entrar()
