@@ -264,6 +264,29 @@ Public Class RankingTests
         Assert.Equal("3", Linhas("SELECT COUNT(*) FROM rank"))
     End Sub
 
+    ''' <summary>Dani entered "Copa (final)" and has no place yet.</summary>
+    Private Const DaniSemColocacao As String = "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) VALUES ('444', 'Dani', ''); " &
+        "INSERT INTO movimento (mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_cartao, mo_entrada) VALUES ('444', 902, 21, 'T', 1, 100, 100, 10, 1); " &
+        "INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_valor) VALUES (21, 10, '444', 0)"
+
+    ''' <summary>
+    ''' The season with one change, scored by the company's module: a ranking in automatic mode (278) scores by the
+    ''' automatic formula; a tournament's bonus percentage (10% on Abril) counts once; the pool band is the nearest
+    ''' above the pool, whatever order the bands were saved in (385); a player without a place scores nothing.
+    ''' </summary>
+    <Theory>
+    <InlineData(278, "UPDATE ranking SET rk_fac_man = 0 WHERE rk_id = 5", "Aninha-Ana|53|31|84 ; Caio|21|52|73 ; Bia|32|0|32")>
+    <InlineData(278, "UPDATE torneio SET tr_per_acres_rank = 10 WHERE tr_id = 20", "Aninha-Ana|27500|15000|42500 ; Caio|11000|25000|36000 ; Bia|16500|0|16500")>
+    <InlineData(385, "DELETE FROM fatores_vpb_385; INSERT INTO fatores_vpb_385 VALUES (1, 100000, 1000, 1, 5), (2, 1000, 0, 2, 5)", "Aninha-Ana|105|61|166 ; Caio|61|85|146 ; Bia|74|0|74")>
+    <InlineData(385, DaniSemColocacao, "Aninha-Ana|53|37|90 ; Caio|31|53|84 ; Bia|37|0|37 ; Dani|0|0|0")>
+    <InlineData(388, DaniSemColocacao, "Aninha-Ana|21|15|36 ; Caio|12|21|33 ; Bia|15|0|15 ; Dani|0|0|0")>
+    Sub RelatorioDoRankingPontuaCadaCaso(empresa As Integer, mudanca As String, esperado As String)
+        Entrar(empresa)
+        Temporada()
+        Ambiente.Sql(Banco, mudanca)
+        RelatorioDoRanking("Liga", Sub(f) Assert.Equal(esperado, Classificacao(f.DataGridView12)))
+    End Sub
+
     ''' <summary>
     ''' A general ranking (5129's module, any club's code) scores each of its rankings again into jogadores_ranking and
     ''' shows their sums, one column per ranking.
