@@ -147,6 +147,7 @@ Public Class RelatoriosTests
     <InlineData("fr_ficha_9", "relatorio_Fichas.xls", "TOTAL PAGO|R$ 120,00")>
     <InlineData("fr_torneio_9", "relatorio_Torneios.xls", "20-Abril|03-10-2024|2|0,1|20|200|150|-70")>
     <InlineData("fr_resumo,fr_bar_9", "relatorio.xls", "TOTAL|31,5")>
+    <InlineData("fr_resumo,fr_ficha_9", "relatorio.xls", "03-11-2024|50|20")>
     <InlineData("Chk_movimentacao", "relatorio_de_movimentacao.xls", "TOTAL DE VENDA|R$ 31,50")>
     <InlineData("Chk_caixa,ChkCxTodos", "relatorio_de_caixa.xls", "TOTAL|481")>
     <InlineData("Chk_divida_jogadores,ChkCxTodos", "relatorio_divida_jogadores.xls", "TOTAL:|-130,5")>
