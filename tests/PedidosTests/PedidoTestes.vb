@@ -135,4 +135,21 @@ Public Class PedidoTestes
         End Try
         Assert.Equal(1, Terminal.mo_numero_garcom)
     End Sub
+
+    ''' <summary>
+    ''' A subgroup and a product whose names hold "#" (Doses #2, Combo #2): their buttons show that
+    ''' subgroup's products and put that product in the order.
+    ''' </summary>
+    <Fact>
+    Public Sub Subgrupo_e_produto_com_cerquilha_no_nome()
+        Ambiente.Sql(Banco, "INSERT INTO subgrupo_produtos (sgp_codigo, spg_gp_codigo, spg_nome) VALUES (3, 1, 'Doses #2');
+            INSERT INTO material (ma_codmat, ma_nome, ma_grupo, ma_subgrupo, ma_venda) VALUES (4, 'Combo #2', 1, 3, 30.00)")
+        Try
+            NoCartao("10")
+            Escolher("Bebidas", "Doses #2", "Combo #2")
+            Assert.Equal({"4|Combo #2|1|30,00|30,00"}, Linhas(Terminal.Dgv_Novo_pedidos))
+        Finally
+            Ambiente.Sql(Banco, "DELETE FROM material WHERE ma_codmat = 4; DELETE FROM subgrupo_produtos WHERE sgp_codigo = 3")
+        End Try
+    End Sub
 End Class
