@@ -46,4 +46,18 @@ Public Class CartaoTestes
         End Try
         Assert.Equal("Maria Souza - 8", Terminal.Cbo_Nome_Cliente.Text)
     End Sub
+
+    ''' <summary>The caixa is closed while the terminal is open: its cards no longer show a customer.</summary>
+    <Fact>
+    Public Sub Caixa_fechado_com_o_terminal_aberto_nao_mostra_o_cliente()
+        NoCartao("7")
+        Assert.Equal("Pedrão-Pedro Alves - 7", Terminal.Cbo_Nome_Cliente.Text)
+        Ambiente.Sql(Banco, "UPDATE caixa SET cx_status = 'F' WHERE cx_id = 1")
+        Try
+            NoCartao("7")
+            Assert.Equal("", Terminal.Cbo_Nome_Cliente.Text)
+        Finally
+            Ambiente.Sql(Banco, "UPDATE caixa SET cx_status = 'A' WHERE cx_id = 1")
+        End Try
+    End Sub
 End Class
