@@ -66,4 +66,17 @@ Public Class LoginTestes
         Assert.False(Login.SemGrupos)
         Assert.Equal(2, Terminal.Lbl_grupos.Controls.Count)
     End Sub
+
+    ''' <summary>A group left without a name is left out; the terminal opens with the others.</summary>
+    <Fact>
+    Public Sub Grupo_sem_nome_fica_de_fora()
+        Pedidos.My.MyProject.Forms.Frm_Transacao_garcao = Nothing
+        Ambiente.Sql(Banco, "INSERT INTO grupo_produtos (gr_codigo, gr_nome) VALUES (3, '')")
+        Try
+            Assert.Empty(Entrar("Zeca", "1234"))
+            Assert.Equal({"Bebidas", "Lanches"}, Terminal.Lbl_grupos.Controls.Cast(Of Control).Select(Function(b) b.Text))
+        Finally
+            Ambiente.Sql(Banco, "DELETE FROM grupo_produtos WHERE gr_codigo = 3")
+        End Try
+    End Sub
 End Class
