@@ -74,6 +74,28 @@ Public Class MesasTests
     End Sub
 
     ''' <summary>
+    ''' A table number typed with words (Mesa 3) when breaking a table is refused with a message,
+    ''' and no table is broken.
+    ''' </summary>
+    <Fact>
+    Sub FecharMesaComTextoNoNumeroAvisa()
+        TorneioSistema("DELETE FROM movimento; DELETE FROM cliente;" &
+            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) SELECT 100 + seq, concat('Jog', seq), '' FROM seq_1_to_12;" &
+            "INSERT INTO movimento (mo_cx_id, mo_codmat, mo_ma_status, mo_entrada, mo_tipo_compra, mo_valor, mo_cpf, mo_cartao) SELECT 3, 50, 'T', 1, 'Entrada', 100, 100 + seq, seq FROM seq_1_to_12;" &
+            "INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_colocacao, ft_posicao) SELECT 50, seq, 100 + seq, (seq - 1) DIV 4 + 1, (seq - 1) MOD 4 + 1 FROM seq_1_to_12;")
+        Dim c = AbrirSorteio()
+        Assert.True(Ate(Function() c.btnFechaMesa.Enabled))
+        Dim avisos As List(Of String) = Nothing
+        ComDialogo(Of Telão.FrmFechaMesa)(Sub() c.btnFechaMesa.PerformClick(),
+                                          Sub(f)
+                                              f.Txt_Num_Mesa.Text = "Mesa 3"
+                                              avisos = Ambiente.ResponderDialogos(Sub() f.Btn_confirma.PerformClick())
+                                          End Sub)
+        Assert.Contains(avisos, Function(a) a.StartsWith("EconomiC Poker"))
+        Assert.Equal("", Linhas("SELECT me_num FROM mesas_eliminadas"))
+    End Sub
+
+    ''' <summary>
     ''' With fewer than ten players left the final table draw seats them all at one table; it is
     ''' always table 1 (the code's choice, FrmMesaFinal is never shown).
     ''' </summary>
