@@ -72,4 +72,29 @@ Public Class RelogioTests
         Assert.True(Ate(Function() c.Lbl_Anim_pausa.Text = "INTERVALO" AndAlso tela.Panel_Inteval.Visible))
         c.Btn_pausa.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' The big screen's bar spans the time the clock shows, a minute being 60 s: back at the level
+    ''' (09:59 to go) and after -1 and +1 minute while paused.
+    ''' </summary>
+    <Fact>
+    Sub BarraDoTelaoTemOTempoDoRelogio()
+        TorneioManual()
+        Dim tela = Abrir()
+        Dim c = Config()
+        SelecionarManual(7)
+        c.Btn_prox_nivel.PerformClick()
+        c.Btn_Ant_nivel.PerformClick()
+        Assert.Equal("09 : 59", tela.Lbl_Tempo_chrono.Text)
+        Assert.Equal(599000, tela.ProgressBar1.Maximum)
+
+        c.Btn_Play.PerformClick()
+        Assert.True(Ate(Function() c.txt_Segundos.Text = "58"))
+        c.Btn_pausa.PerformClick()
+        c.Btn_down.PerformClick()
+        Assert.Equal("08", c.Txt_Minutos.Text)
+        Assert.Equal(539000, tela.ProgressBar1.Maximum)
+        c.Btn_Up.PerformClick()
+        Assert.Equal(599000, tela.ProgressBar1.Maximum)
+    End Sub
 End Class
