@@ -54,4 +54,18 @@ Public Class ManuaisTests
         Assert.Equal("1,Nivel,25;2,Nivel,40;3,Nivel,50;4,Pausa,0;5,Fim do Dia,0",
                      Linhas("SELECT es_id, es_nivel, es_sblind FROM estrutura WHERE es_tipo = 'M' AND es_torneio_id = 7 ORDER BY es_id"))
     End Sub
+
+    ''' <summary>A row inserted and given only its name takes twice the blinds of the level above.</summary>
+    <Fact>
+    Sub LinhaSemBlindsDobraOsDoNivelAnterior()
+        TorneioManual()
+        Abrir()
+        Dim c = Config()
+        SelecionarManual(7)
+        c.Dgv_Niveis.CurrentCell = c.Dgv_Niveis(1, 1)
+        c.LinhaToolStripMenuItem.PerformClick()
+        Editar(c.Dgv_Niveis, 1, 1, "Nivel")
+        Assert.Equal("50", c.Dgv_Niveis(4, 1).Value.ToString())
+        Assert.Equal("100", c.Dgv_Niveis(5, 1).Value.ToString())
+    End Sub
 End Class
