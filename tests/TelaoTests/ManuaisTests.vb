@@ -32,7 +32,8 @@ Public Class ManuaisTests
 
     ''' <summary>
     ''' The grid: a row inserted above the current one takes the name typed, its step and time from
-    ''' the row above; Deletar removes a row; saving keeps the grid as the structure.
+    ''' the row above, and twice the row above's blinds until blinds are typed; Deletar removes a row;
+    ''' saving keeps the grid as the structure.
     ''' </summary>
     <Fact>
     Sub GradeInsereEditaEDeletaLinha()
@@ -43,6 +44,8 @@ Public Class ManuaisTests
         c.Dgv_Niveis.CurrentCell = c.Dgv_Niveis(1, 1)
         c.LinhaToolStripMenuItem.PerformClick()
         Editar(c.Dgv_Niveis, 1, 1, "Nivel")
+        Assert.Equal("50", c.Dgv_Niveis(4, 1).Value.ToString())
+        Assert.Equal("100", c.Dgv_Niveis(5, 1).Value.ToString())
         Editar(c.Dgv_Niveis, 1, 4, "40")
         Editar(c.Dgv_Niveis, 1, 5, "80")
         Assert.Equal("2", c.Dgv_Niveis(0, 1).Value.ToString())
@@ -53,19 +56,5 @@ Public Class ManuaisTests
         c.Btn_guardar.PerformClick()
         Assert.Equal("1,Nivel,25;2,Nivel,40;3,Nivel,50;4,Pausa,0;5,Fim do Dia,0",
                      Linhas("SELECT es_id, es_nivel, es_sblind FROM estrutura WHERE es_tipo = 'M' AND es_torneio_id = 7 ORDER BY es_id"))
-    End Sub
-
-    ''' <summary>A row inserted and given only its name takes twice the blinds of the level above.</summary>
-    <Fact>
-    Sub LinhaSemBlindsDobraOsDoNivelAnterior()
-        TorneioManual()
-        Abrir()
-        Dim c = Config()
-        SelecionarManual(7)
-        c.Dgv_Niveis.CurrentCell = c.Dgv_Niveis(1, 1)
-        c.LinhaToolStripMenuItem.PerformClick()
-        Editar(c.Dgv_Niveis, 1, 1, "Nivel")
-        Assert.Equal("50", c.Dgv_Niveis(4, 1).Value.ToString())
-        Assert.Equal("100", c.Dgv_Niveis(5, 1).Value.ToString())
     End Sub
 End Class

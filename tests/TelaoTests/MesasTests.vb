@@ -52,33 +52,12 @@ Public Class MesasTests
     End Sub
 
     ''' <summary>
-    ''' Twelve players at three tables: breaking table 3 (FrmFechaMesa) records it in
-    ''' mesas_eliminadas and reseats its players at the other two tables.
+    ''' Twelve players at three tables: a table number typed with words (Mesa 3) is refused with a
+    ''' message; breaking table 3 (FrmFechaMesa) records it in mesas_eliminadas and reseats its players
+    ''' at the other two tables.
     ''' </summary>
     <Fact>
     Sub FecharMesaRedistribuiJogadores()
-        TorneioSistema("DELETE FROM movimento; DELETE FROM cliente;" &
-            "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) SELECT 100 + seq, concat('Jog', seq), '' FROM seq_1_to_12;" &
-            "INSERT INTO movimento (mo_cx_id, mo_codmat, mo_ma_status, mo_entrada, mo_tipo_compra, mo_valor, mo_cpf, mo_cartao) SELECT 3, 50, 'T', 1, 'Entrada', 100, 100 + seq, seq FROM seq_1_to_12;" &
-            "INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_colocacao, ft_posicao) SELECT 50, seq, 100 + seq, (seq - 1) DIV 4 + 1, (seq - 1) MOD 4 + 1 FROM seq_1_to_12;")
-        Dim c = AbrirSorteio()
-        Assert.True(Ate(Function() c.btnFechaMesa.Enabled))
-        ComDialogo(Of Telão.FrmFechaMesa)(Sub() c.btnFechaMesa.PerformClick(),
-                                          Sub(f)
-                                              f.Txt_Num_Mesa.Text = "3"
-                                              f.Btn_confirma.PerformClick()
-                                          End Sub, DialogResult.Yes)
-        Assert.Equal("3,50", Linhas("SELECT me_num, me_tr_id FROM mesas_eliminadas"))
-        Assert.Equal("1,6;2,6", Linhas("SELECT ft_colocacao, count(DISTINCT ft_posicao) FROM fichas_torneio WHERE ft_torneio_id = 50 GROUP BY ft_colocacao"))
-        Assert.Equal(2, Telão.My.MyProject.Forms.Frm_mesas.Controls.OfType(Of DataGridView).Count())
-    End Sub
-
-    ''' <summary>
-    ''' A table number typed with words (Mesa 3) when breaking a table is refused with a message,
-    ''' and no table is broken.
-    ''' </summary>
-    <Fact>
-    Sub FecharMesaComTextoNoNumeroAvisa()
         TorneioSistema("DELETE FROM movimento; DELETE FROM cliente;" &
             "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) SELECT 100 + seq, concat('Jog', seq), '' FROM seq_1_to_12;" &
             "INSERT INTO movimento (mo_cx_id, mo_codmat, mo_ma_status, mo_entrada, mo_tipo_compra, mo_valor, mo_cpf, mo_cartao) SELECT 3, 50, 'T', 1, 'Entrada', 100, 100 + seq, seq FROM seq_1_to_12;" &
@@ -90,9 +69,14 @@ Public Class MesasTests
                                           Sub(f)
                                               f.Txt_Num_Mesa.Text = "Mesa 3"
                                               avisos = Ambiente.ResponderDialogos(Sub() f.Btn_confirma.PerformClick())
-                                          End Sub)
+                                              Assert.Equal("", Linhas("SELECT me_num FROM mesas_eliminadas"))
+                                              f.Txt_Num_Mesa.Text = "3"
+                                              f.Btn_confirma.PerformClick()
+                                          End Sub, DialogResult.Yes)
         Assert.Contains(avisos, Function(a) a.StartsWith("EconomiC Poker"))
-        Assert.Equal("", Linhas("SELECT me_num FROM mesas_eliminadas"))
+        Assert.Equal("3,50", Linhas("SELECT me_num, me_tr_id FROM mesas_eliminadas"))
+        Assert.Equal("1,6;2,6", Linhas("SELECT ft_colocacao, count(DISTINCT ft_posicao) FROM fichas_torneio WHERE ft_torneio_id = 50 GROUP BY ft_colocacao"))
+        Assert.Equal(2, Telão.My.MyProject.Forms.Frm_mesas.Controls.OfType(Of DataGridView).Count())
     End Sub
 
     ''' <summary>

@@ -39,7 +39,8 @@ Public Class RelogioTests
 
     ''' <summary>
     ''' Previous level (the first press after a forward move restarts the level shown), ±1 minute while
-    ''' paused (PAUSA blinks), and a break level running shows INTERVALO.
+    ''' paused (PAUSA blinks), the big screen's bar spanning the clock's time (a minute is 60 s), and a
+    ''' break level running shows INTERVALO.
     ''' </summary>
     <Fact>
     Sub MinutosNivelAnteriorEIntervalo()
@@ -51,6 +52,7 @@ Public Class RelogioTests
         Assert.Equal("2", c.txt_niv_id.Text)
         c.Btn_Ant_nivel.PerformClick()
         Assert.Equal("2", c.txt_niv_id.Text)
+        Assert.Equal(599000, tela.ProgressBar1.Maximum)
         c.Btn_Ant_nivel.PerformClick()
         Assert.Equal("1", c.txt_niv_id.Text)
         Assert.Equal("BLINDS 25 / 50", tela.Lbl_BlindsAtual.Text)
@@ -61,9 +63,11 @@ Public Class RelogioTests
         Assert.True(Ate(Function() c.Lbl_Anim_pausa.Text = "PAUSA" AndAlso tela.Lbl_Anim_pausa2.Visible))
         c.Btn_down.PerformClick()
         Assert.Equal("08", c.Txt_Minutos.Text)
+        Assert.Equal(539000, tela.ProgressBar1.Maximum)
         Assert.Equal("00:18:58", c.Txt_Tempo_proximo_pausa.Text)
         c.Btn_Up.PerformClick()
         Assert.Equal("09", c.Txt_Minutos.Text)
+        Assert.Equal(599000, tela.ProgressBar1.Maximum)
 
         c.Btn_prox_nivel.PerformClick()
         c.Btn_prox_nivel.PerformClick()
@@ -71,30 +75,5 @@ Public Class RelogioTests
         c.Btn_Play.PerformClick()
         Assert.True(Ate(Function() c.Lbl_Anim_pausa.Text = "INTERVALO" AndAlso tela.Panel_Inteval.Visible))
         c.Btn_pausa.PerformClick()
-    End Sub
-
-    ''' <summary>
-    ''' The big screen's bar spans the time the clock shows, a minute being 60 s: back at the level
-    ''' (09:59 to go) and after -1 and +1 minute while paused.
-    ''' </summary>
-    <Fact>
-    Sub BarraDoTelaoTemOTempoDoRelogio()
-        TorneioManual()
-        Dim tela = Abrir()
-        Dim c = Config()
-        SelecionarManual(7)
-        c.Btn_prox_nivel.PerformClick()
-        c.Btn_Ant_nivel.PerformClick()
-        Assert.Equal("09 : 59", tela.Lbl_Tempo_chrono.Text)
-        Assert.Equal(599000, tela.ProgressBar1.Maximum)
-
-        c.Btn_Play.PerformClick()
-        Assert.True(Ate(Function() c.txt_Segundos.Text = "58"))
-        c.Btn_pausa.PerformClick()
-        c.Btn_down.PerformClick()
-        Assert.Equal("08", c.Txt_Minutos.Text)
-        Assert.Equal(539000, tela.ProgressBar1.Maximum)
-        c.Btn_Up.PerformClick()
-        Assert.Equal(599000, tela.ProgressBar1.Maximum)
     End Sub
 End Class
