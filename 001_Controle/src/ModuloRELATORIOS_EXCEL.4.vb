@@ -181,14 +181,14 @@ Partial Module ModuloRELATORIOS_EXCEL
             style = 20
             response = MsgBox(msg, style)
             If response = 7 Then
-                Fechar_Excel()
+                Liberar_Excel()
                 Exit Sub
             End If
             Try
                 File.Delete(fileName)
             Catch exa As Exception
                 MsgBox("Não foi possível gerar a planilha. " & exa.Message, MsgBoxStyle.Critical)
-                Fechar_Excel()
+                Liberar_Excel()
                 Exit Sub
             End Try
         End Try
@@ -321,14 +321,14 @@ Partial Module ModuloRELATORIOS_EXCEL
             style = 20
             response = MsgBox(msg, style)
             If response = 7 Then
-                Fechar_Excel()
+                Liberar_Excel()
                 Exit Sub
             End If
             Try
                 File.Delete(fileName)
             Catch exa As Exception
                 MsgBox("Não foi possível gerar a planilha. " & exa.Message, MsgBoxStyle.Critical)
-                Fechar_Excel()
+                Liberar_Excel()
                 Exit Sub
             End Try
         End Try
@@ -342,14 +342,6 @@ Partial Module ModuloRELATORIOS_EXCEL
         xlWorkSheet.SaveAs(fileName, Excel.XlFileFormat.xlExcel8)
         ' abre file excel
         appExcel.Visible = True
-    End Sub
-
-    Private Sub Fechar_Excel()
-        xlWorkBook.Close(False)
-        appExcel.Quit()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlWorkSheet)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlWorkBook)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(appExcel)
     End Sub
 
 End Module
