@@ -150,7 +150,7 @@ Partial Public Class Frm_Telao
                     If Not Frm_Configuracaoes.tc_foto_pub1 = Nothing Then
                         ' Image.FromFile throws on a missing or unreadable file. The empty Catch
                         ' keeps the previous picture up, and the index below still advances.
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub1)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub1)
                     End If
                 Catch ex As Exception
 
@@ -161,7 +161,7 @@ Partial Public Class Frm_Telao
             ElseIf ImageNumber = 1 Then
                 Try
                     If Not Frm_Configuracaoes.tc_foto_pub2 = Nothing Then
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub2)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub2)
                     End If
                 Catch ex As Exception
                 End Try
@@ -173,16 +173,19 @@ Partial Public Class Frm_Telao
             ElseIf ImageNumber = 2 Then
                 Try
                     If Not Frm_Configuracaoes.tc_foto_pub3 = Nothing Then
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub3)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub3)
                     End If
                 Catch ex As Exception
                 End Try
 
                 If Frm_Configuracaoes.tc_foto_pub4 <> Nothing Then ImageNumber += 1 Else ImageNumber = 0
             ElseIf ImageNumber = 3 Then
-                If Not Frm_Configuracaoes.tc_foto_pub4 = Nothing Then
-                    PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub4)
-                End If
+                Try
+                    If Not Frm_Configuracaoes.tc_foto_pub4 = Nothing Then
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub4)
+                    End If
+                Catch ex As Exception
+                End Try
                 If Frm_Configuracaoes.tc_foto_pub5 <> Nothing Then
                     ImageNumber += 1
                 Else
@@ -191,7 +194,7 @@ Partial Public Class Frm_Telao
             ElseIf ImageNumber = 4 Then
                 Try
                     If Not Frm_Configuracaoes.tc_foto_pub5 = Nothing Then
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub5)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub5)
                     End If
                 Catch ex As Exception
                 End Try
@@ -199,7 +202,7 @@ Partial Public Class Frm_Telao
             ElseIf ImageNumber = 5 Then
                 Try
                     If Not Frm_Configuracaoes.tc_foto_pub6 = Nothing Then
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub6)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub6)
                     End If
                 Catch ex As Exception
                 End Try
@@ -208,7 +211,7 @@ Partial Public Class Frm_Telao
             ElseIf ImageNumber = 6 Then
                 Try
                     If Not Frm_Configuracaoes.tc_foto_pub7 = Nothing Then
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub7)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub7)
                     End If
                 Catch ex As Exception
                 End Try
@@ -216,7 +219,7 @@ Partial Public Class Frm_Telao
             ElseIf ImageNumber = 7 Then
                 Try
                     If Not Frm_Configuracaoes.tc_foto_pub8 = Nothing Then
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub8)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub8)
                     End If
                 Catch ex As Exception
                 End Try
@@ -224,7 +227,7 @@ Partial Public Class Frm_Telao
             ElseIf ImageNumber = 8 Then
                 Try
                     If Not Frm_Configuracaoes.tc_foto_pub9 = Nothing Then
-                        PicBoxPub1.Image = Image.FromFile(Frm_Configuracaoes.tc_foto_pub9)
+                        TrocarFotoPub(Frm_Configuracaoes.tc_foto_pub9)
                     End If
                 Catch ex As Exception
                 End Try
@@ -235,6 +238,11 @@ Partial Public Class Frm_Telao
         Catch ex As Exception
 
         End Try
+    End Sub
+    Private Sub TrocarFotoPub(caminho As String)
+        Dim anterior As Image = PicBoxPub1.Image
+        PicBoxPub1.Image = Image.FromFile(caminho)
+        If anterior IsNot Nothing Then anterior.Dispose()
     End Sub
     ''' <summary>
     ''' Applies the four Size_ values as bold fonts. The Font constructor throws on a size of zero
@@ -298,9 +306,13 @@ Partial Public Class Frm_Telao
                     End If
                     ' This builds text such as "3) 1,500.00 / note" from place 3 and amount 1500.
                     ' The N2 format follows the current culture's separators, and a Nothing note
-                    ' adds nothing.
-                    LblPr1.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio).Cells("Clpre_colocacao").Value &
-                    ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio).Cells("Clpre_valor").Value), "N2") & textoLabel
+                    ' adds nothing. An amount that isn't a number leaves the label as it was, and
+                    ' the index below still advances.
+                    Try
+                        LblPr1.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio).Cells("Clpre_colocacao").Value &
+                        ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio).Cells("Clpre_valor").Value), "N2") & textoLabel
+                    Catch ex As Exception
+                    End Try
                     linPremio += 1
                     ' Wraps at cont, so the index runs 0 to cont-1. Each label advances one row
                     ' per tick, so labels show different places only when their indices start at
@@ -323,8 +335,11 @@ Partial Public Class Frm_Telao
                     End If
 
 
-                    LblPr2.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio2).Cells("Clpre_colocacao").Value &
-                  ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio2).Cells("Clpre_valor").Value), "N2") & textoLabel2
+                    Try
+                        LblPr2.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio2).Cells("Clpre_colocacao").Value &
+                      ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio2).Cells("Clpre_valor").Value), "N2") & textoLabel2
+                    Catch ex As Exception
+                    End Try
                     linPremio2 += 1
                     If linPremio2 = cont Then linPremio2 = 0
                 End If
@@ -341,8 +356,11 @@ Partial Public Class Frm_Telao
                         End If
                     End If
 
-                    lblPr3.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio3).Cells("Clpre_colocacao").Value &
-                   ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio3).Cells("Clpre_valor").Value), "N2") & textoLabel3
+                    Try
+                        lblPr3.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio3).Cells("Clpre_colocacao").Value &
+                       ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio3).Cells("Clpre_valor").Value), "N2") & textoLabel3
+                    Catch ex As Exception
+                    End Try
                     linPremio3 += 1
                     If linPremio3 = cont Then linPremio3 = 0
                 End If
@@ -360,8 +378,11 @@ Partial Public Class Frm_Telao
                     End If
 
 
-                    lblPr4.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio4).Cells("Clpre_colocacao").Value &
-                    ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio4).Cells("Clpre_valor").Value), "N2") & textoLabel4
+                    Try
+                        lblPr4.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio4).Cells("Clpre_colocacao").Value &
+                        ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio4).Cells("Clpre_valor").Value), "N2") & textoLabel4
+                    Catch ex As Exception
+                    End Try
                     linPremio4 += 1
                     If linPremio4 = cont Then linPremio4 = 0
 
@@ -380,8 +401,11 @@ Partial Public Class Frm_Telao
                     End If
 
 
-                    lblPr5.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio5).Cells("Clpre_colocacao").Value &
-                    ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio5).Cells("Clpre_valor").Value), "N2") & textoLabel5
+                    Try
+                        lblPr5.Text = Frm_Configuracaoes.DgvPremio.Rows(linPremio5).Cells("Clpre_colocacao").Value &
+                        ") " & Format(CDec(Frm_Configuracaoes.DgvPremio.Rows(linPremio5).Cells("Clpre_valor").Value), "N2") & textoLabel5
+                    Catch ex As Exception
+                    End Try
                     linPremio5 += 1
                     If linPremio5 = cont Then linPremio5 = 0
 
@@ -389,13 +413,13 @@ Partial Public Class Frm_Telao
 
             Catch ex As Exception
 
-                ' Reached when a row lookup or a CDec conversion fails. The labels after the
+                ' Reached when a row lookup fails. The labels after the
                 ' failing one keep their previous text for this tick.
-                If linPremio = cont Then linPremio = 0
-                If linPremio2 = cont Then linPremio2 = 0
-                If linPremio3 = cont Then linPremio3 = 0
-                If linPremio4 = cont Then linPremio4 = 0
-                If linPremio5 = cont Then linPremio5 = 0
+                If linPremio >= cont Then linPremio = 0
+                If linPremio2 >= cont Then linPremio2 = 0
+                If linPremio3 >= cont Then linPremio3 = 0
+                If linPremio4 >= cont Then linPremio4 = 0
+                If linPremio5 >= cont Then linPremio5 = 0
             End Try
 
         End If
