@@ -715,7 +715,7 @@ Partial Public Class FrmTorneio
         ' The redraw runs once, when the table equals the last one drawn or already has
         ' tr_mesas_com players. The new table is not checked again.
         If AtualMesa = MesaJog Or tr_mesas_com = QtdJogMesa Then '2 Sorteio apartir da próxima mesa.
-            Dim getRandomNumberMesa = New Random()
+            Dim getRandomNumberMesa = geradorSorteio
             MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear)
             VerificarProximaMesaBaseaAultimaMesa()
         End If

@@ -41,9 +41,9 @@ Partial Public Class FrmTorneio
 
         If StrCpf <> Nothing Then
             '*        Sortear número novamente, pois jogador do número sorteado já está jogando no torneio.       *
-            Dim objteste As New Random()
+            Dim objteste As Random = geradorSorteio
             MesaJog = objteste.Next(1, QtdMesaDisponivelParaSortear)
-            Dim objteste1 As New Random()
+            Dim objteste1 As Random = geradorSorteio
             PosicaoJog = objteste1.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) 'Nesta parte seria próxima mesa depois da primeira
             '* Chamar novamente subrotina para sortear número novo *'
             BuscarRepeticao()

@@ -3,6 +3,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Frm_Configuracaoes
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly geradorSorteio As New Random()
+
     Private Sub PrimeroSorteioMesaAleatorios()
 
         ' Close then Open leaves connection6 freshly open, which BeginTransaction needs.
@@ -216,9 +218,9 @@ Partial Public Class Frm_Configuracaoes
         connection3.Close()
         ' A row whose ft_cpf is NULL leaves CPFGravado as Nothing, so that seat counts as free.
         If CPFGravado <> Nothing Then
-            Dim MesaSort As New Random
+            Dim MesaSort As Random = geradorSorteio
             MesaJog = MesaSort.Next(1, QtdMesaDisponivelParaSortear)
-            Dim PosicaoSort As New Random
+            Dim PosicaoSort As Random = geradorSorteio
             PosicaoJog = PosicaoSort.Next(1, QtdJogadoPorMesa)
 
             BuscarRepeticao()
@@ -496,7 +498,7 @@ Partial Public Class Frm_Configuracaoes
 
             End If
 
-            Dim PosicaoSort As New Random()
+            Dim PosicaoSort As Random = geradorSorteio
             PosicaoJog = PosicaoSort.Next(1, QtdJogadoPorMesa)
 
             Dim PjaExiste As Integer = 0

@@ -22,6 +22,7 @@ Public Class Frm_mesas
     Private torneiog As String
     Private CPFg As String
     Dim TaskBarHwnd As Integer
+    Private Shared ReadOnly rndSorteio As New Random
     ''' <summary>
     ''' Load hides the form unless Aras is True.
     ''' </summary>
@@ -145,7 +146,7 @@ Public Class Frm_mesas
                         torneiog = Torneio
                         Dim conver_nome_jogador As String() = (nome_jogador.ToString.Split("-"))
 
-                        Dim rnd2 = New Random
+                        Dim rnd2 = rndSorteio
                         ' Random.Next excludes its upper bound, hence the +1. With 4 tables,
                         ' colocacao falls in 1 to 4.
                         Dim rnd As Object = Int(Frm_Configuracaoes.Txt_qtd_Mesas.Text) + 1
@@ -189,8 +190,10 @@ Public Class Frm_mesas
                                 .ToString()
                             End With
                             porcent_mes = porcent_mes + Int(Frm_Configuracaoes.Txt_qtd_Mesas.Text)
+                            colocacao = wd_dgv
+                            posicao = i
                             Gravar_mesa_e_posicao_jogadores()
-                            Mesa_num(w_linha) = Posicao_Jog_str
+                            Mesa_num(Array.IndexOf(Mesa_num, Nothing)) = Posicao_Jog_str
 
                         End If
                     Catch ex As Exception
@@ -239,8 +242,10 @@ Public Class Frm_mesas
 
         Try
 
-            ' fichas and valor are fields. When no row matches, they keep the values from the
-            ' previous call, and those values are written into the new row.
+            ' fichas and valor are fields. They are cleared first, so when no row matches the new
+            ' row gets zero chips and value.
+            fichas = 0
+            valor = 0
             If myReader.Read Then
 
                 If Not IsDBNull(myReader("ft_qtdfichas")) Then
@@ -262,6 +267,8 @@ Public Class Frm_mesas
         connection.Close()
 
         connection.Open()
+        Dim trans As MySqlTransaction = connection.BeginTransaction()
+        cmd.Transaction = trans
         cmd.CommandText = "delete from fichas_torneio where ft_torneio_id = @torneio And ft_cartao = " & cartaog
 
         Try
@@ -273,7 +280,7 @@ Public Class Frm_mesas
 
         ' A log entry follows only a successful statement, because both error paths leave before
         ' reaching it.
-        connection.Close()
+        myReader.Close()
         'log de erros 
 
 
@@ -285,15 +292,17 @@ Public Class Frm_mesas
         Log_Informacaoe = Now & "  " & Consulta_replace & "  TELÃO-Frm_mesa_gravar_mesa_e_posicao_jogadores()"
         LOG()
         'log de erros 
-        connection.Open()
-        ' If this INSERT fails after the DELETE above succeeded, the player's row stays removed.
+        ' If this INSERT fails, the transaction is not committed and the DELETE above is undone.
         ' CInt requires torneiog to be numeric.
         cmd.CommandText = "INSERT INTO fichas_torneio (ft_torneio_id,ft_cartao,ft_qtdfichas,ft_colocacao,ft_valor,ft_cpf,ft_posicao) VALUES(" & CInt(torneiog) & "," & cartaog & "," & fichas & "," & colocacao & "," & valor & ",@cpf," & posicao & ");"
         cmd.Parameters.AddWithValue("@cpf", CPFg)
 
         Try
             myReader = cmd.ExecuteReader
+            myReader.Close()
+            trans.Commit()
         Catch myerror As MySqlException
+            trans.Rollback()
             MsgBox("Error: " + myerror.Message)
             Exit Sub
         Finally
@@ -341,6 +350,7 @@ Public Class Frm_mesas
     End Sub
     Private Sub DoSet(ByVal parentCtr As Control)
         For Each ctr As Control In parentCtr.Controls
+            RemoveHandler ctr.MouseClick, AddressOf SubMouseUp
             AddHandler ctr.MouseClick, AddressOf SubMouseUp
             DoSet(ctr) ' recurse the function
         Next
@@ -499,12 +509,11 @@ Public Class Frm_mesas
     Private Sub ColarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ColarToolStripMenuItem.Click
         SubMouseUp(sender, e)
 
-
-        Buscar_active_Controls_e_colar_jogador_para_arrastar()
-
         ColarToolStripMenuItem.Enabled = False
         CancelarToolStripMenuItem.Enabled = False
         RecortarToolStripMenuItem.Enabled = True
+
+        Buscar_active_Controls_e_colar_jogador_para_arrastar()
     End Sub
     Private Sub Frm_mesas_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
@@ -522,9 +531,16 @@ Public Class Frm_mesas
                 Dim searchCriteria As String = c.Name
                 If searchCriteria = DgvMesa_Name Then
                     c.Focus()
+                    ' A taken seat refuses the paste and the cut player stays held.
+                    If CStr(DirectCast(c, DataGridView).CurrentRow.Cells(0).Value).Split("-"c)(1) <> "Disponível" Then
+                        ColarToolStripMenuItem.Enabled = True
+                        CancelarToolStripMenuItem.Enabled = True
+                        RecortarToolStripMenuItem.Enabled = False
+                        Exit Sub
+                    End If
                     Me.DgvMesa = DirectCast(c, DataGridView)
 
-                    ' A paste overwrites whatever is in the chosen row. The seat number is kept
+                    ' A paste goes only to a free seat. The seat number is kept
                     ' from the target cell, and the table number is the suffix of the grid name,
                     ' so "dgvMesa_3" gives colocacao 3.
                     Dim lin As Integer = DgvMesa.CurrentCell.RowIndex()
@@ -534,7 +550,7 @@ Public Class Frm_mesas
                     DgvMesa.Rows(lin).Cells(2).Value = Jogador_arrastar_cartao
                     DgvMesa.Rows(lin).Cells(3).Value = Jogador_arrastar_Torneio
                     CPFg = Jogador_arrastar_CPF
-                    cartaog = Jogador_arrastar_cartao
+                    If Jogador_arrastar_cartao <> "" Then cartaog = Jogador_arrastar_cartao
 
                     torneiog = Jogador_arrastar_Torneio
                     Dim va_test1 As String = DgvMesa_Name.ToString()
@@ -544,12 +560,12 @@ Public Class Frm_mesas
                     posicao = conver_nome_jogador(0)
 
 
-                    Gravar_mesa_e_posicao_jogadores()
+                    If Jogador_arrastar_cartao <> "" Then Gravar_mesa_e_posicao_jogadores()
 
 
 
-                    ' Cutting a free seat holds "Disponível", so pasting it clears the target
-                    ' seat.
+                    ' Cutting a free seat holds "Disponível", so pasting it leaves the target
+                    ' seat free.
                     If Jogador_arrastar = "Disponível" Then
                         DgvMesa.Rows(lin).Cells(0).Style.BackColor = Color.Green
                         DgvMesa.Rows(lin).Cells(1).Value = ""
@@ -587,6 +603,7 @@ Public Class Frm_mesas
         RecortarToolStripMenuItem.Enabled = True
     End Sub
     Dim mes_segundario As Integer = 0
+    Dim vaga_na_volta As Boolean = True
     Dim nome_ant As String = ""
     ''' <summary>
     ''' Places the remaining players one by one, always taking row 0 of Dgv_Jogadores after
@@ -673,28 +690,31 @@ Public Class Frm_mesas
                         nome_ant = Jogador_arrastar
                         Dim a As Integer = 0
                         Dim posicao_Libre As Integer = 0
-                        ' Only the first nine rows are searched, so every grid needs at least nine
-                        ' rows. The first row whose name part is "Disponível" is used.
-                        For sorteando As Integer = 0 To 8
+                        ' Every seat row of the grid is searched, and the first row whose name
+                        ' part is "Disponível" is used.
+                        Dim ultima_linha As Integer = CInt(Frm_Configuracaoes.Txt_qtd_jog_por_mesa.Text) - 1
+                        For sorteando As Integer = 0 To ultima_linha
                             Dim conver_nome_jogador As String() = (DgvMesa.Rows(sorteando).Cells(0).Value.split("-"))
                             If conver_nome_jogador(1) = "Disponível" Then
                                 pocao_jogador = sorteando
                                 posicao_Libre = conver_nome_jogador(0)
                                 Exit For
                             Else
-                                If sorteando = 8 And conver_nome_jogador(1) <> "Disponível" Then
+                                If sorteando = ultima_linha And conver_nome_jogador(1) <> "Disponível" Then
                                     a = 1
                                     Exit For
                                 End If
                             End If
 
                         Next
-                        ' A full last table restarts the whole pass while players remain. A full
-                        ' earlier table moves on to the next one.
+                        ' A full last table restarts the whole pass while players remain and a seat
+                        ' was filled since the last restart. A full earlier table moves on to the next one.
                         If a = 1 And mes_segundario >= CInt(Frm_Configuracaoes.Txt_qtd_Mesas.Text) Then
-                            If CInt(Frm_Configuracaoes.txtCount.Text) > 0 Then
+                            If CInt(Frm_Configuracaoes.txtCount.Text) > 0 And vaga_na_volta Then
+                                vaga_na_volta = False
                                 Sorteios_segundarios()
                             End If
+                            vaga_na_volta = True
                             Exit Sub
                         ElseIf a = 1 Then
                             Exit For
@@ -709,6 +729,7 @@ Public Class Frm_mesas
                         colocacao = conver_nome_jogador1(1)
                         posicao = posicao_Libre
                         Gravar_mesa_e_posicao_jogadores()
+                        vaga_na_volta = True
 
                         DgvMesa.Rows(pocao_jogador).Cells(1).Value = Jogador_arrastar_CPF
                         DgvMesa.Rows(pocao_jogador).Cells(2).Value = Jogador_arrastar_cartao
@@ -991,7 +1012,7 @@ Public Class Frm_mesas
     ''' </summary>
     Private Sub Buscar_repeticao()
 
-        Dim rnd As New Random()
+        Dim rnd As Random = rndSorteio
         Dim rnd3 As Object = Int(Frm_Configuracaoes.Txt_qtd_Mesas.Text) + 1
         colocacao = rnd.Next(1, rnd3)
         Dim rnd2 As Object = Int(Frm_Configuracaoes.Txt_qtd_jog_por_mesa.Text) + 1
