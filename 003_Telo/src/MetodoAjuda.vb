@@ -16,6 +16,8 @@ Module MetodoAJUDA
             youTelao = Split(msAjuda.ReadLine, "TELAO=")(1)
 
         Catch ex As Exception
+        Finally
+            If msAjuda IsNot Nothing Then msAjuda.Close()
         End Try
 
         'CASO NÃO TENHA O ARQUIVO    
