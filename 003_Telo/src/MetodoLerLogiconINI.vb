@@ -33,6 +33,11 @@ Module MetodoLerLogiconINI
         CamBancoINI = Nothing
 
         sLinha = fs.ReadLine
+        If sLinha Is Nothing Then
+            fs.Close()
+            LerAqrINI = False
+            Exit Sub
+        End If
 
         ' The first line is expected as key=host;port. For example, "server=db;3307" gives porta
         ' "3307" and host "db".
