@@ -25,6 +25,29 @@ Public Class MesasTests
         m.DgvMesa_Name = livre.DataGridView.Name
         m.ColarToolStripMenuItem.PerformClick()
         Assert.Equal(livre.DataGridView.Name.Split("_"c)(1) & "," & (livre.Index + 1), Linhas("SELECT ft_colocacao, ft_posicao FROM fichas_torneio WHERE ft_cartao = 1"))
+
+        ' Pasted onto a taken seat, the player is refused and stays held until Cancelar.
+        Dim lugares = Linhas("SELECT ft_cartao, ft_colocacao, ft_posicao FROM fichas_torneio ORDER BY ft_cartao")
+        Dim bruno = grades.SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).First(Function(r) CStr(r.Cells(2).Value) = "2")
+        Dim carla = grades.SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).First(Function(r) CStr(r.Cells(2).Value) = "3")
+        bruno.DataGridView.CurrentCell = bruno.Cells(0)
+        m.DgvMesa_Name = bruno.DataGridView.Name
+        m.RecortarToolStripMenuItem.PerformClick()
+        carla.DataGridView.CurrentCell = carla.Cells(0)
+        m.DgvMesa_Name = carla.DataGridView.Name
+        m.ColarToolStripMenuItem.PerformClick()
+        Assert.Equal("3", CStr(carla.Cells(2).Value))
+        Assert.Equal(lugares, Linhas("SELECT ft_cartao, ft_colocacao, ft_posicao FROM fichas_torneio ORDER BY ft_cartao"))
+        m.CancelarToolStripMenuItem.PerformClick()
+        Assert.Equal("2", CStr(bruno.Cells(2).Value))
+
+        ' Two late entries for the one free seat: one takes it, the other waits for a seat.
+        Ambiente.Sql(Banco, "INSERT INTO cliente (cl_cpf, cl_nome, cl_apelido) VALUES ('444','Davi',''),('555','Eva','');" &
+            "INSERT INTO movimento (mo_cx_id, mo_codmat, mo_ma_status, mo_entrada, mo_tipo_compra, mo_valor, mo_cpf, mo_cartao) VALUES (3,50,'T',1,'Entrada',100,'444',4),(3,50,'T',1,'Entrada',100,'555',5)")
+        m.FechaToolStripMenuItem.PerformClick()
+        Assert.True(Ate(Function() c.Btn_sortear.Enabled))
+        c.Btn_sortear.PerformClick()
+        Assert.Equal("4,4", Linhas("SELECT count(*), count(DISTINCT ft_colocacao, ft_posicao) FROM fichas_torneio WHERE ft_torneio_id = 50"))
     End Sub
 
     ''' <summary>
