@@ -3,7 +3,7 @@ Public Class PremiacaoTests
     ''' <summary>
     ''' Typing a prize saves the table; the big screen rotates the lines; the prize colour comes from
     ''' FrmSisteCor; the table loads back with the tournament; a deleted row goes and the rest is
-    ''' renumbered.
+    ''' renumbered; an amount typed with a doubled comma doesn't stop the lines rotating.
     ''' </summary>
     <Fact>
     Sub EditarGravarRodarCarregarEApagar()
@@ -30,5 +30,11 @@ Public Class PremiacaoTests
         c.ToolStripMenuItem2.PerformClick()
         Assert.Equal("1,800,00", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 AND pr_tipo = 'M'"))
         Assert.Equal("1º", c.DgvPremio(0, 0).Value)
+        Editar(c.DgvPremio, 1, 1, "500")
+        Try ' saving it throws (the program shows the error); the grid keeps the amount
+            Editar(c.DgvPremio, 0, 1, "8,,0")
+        Catch ex As InvalidCastException
+        End Try
+        Assert.True(Ate(Function() tela.LblPr1.Text = "2º) 500,00", 12000))
     End Sub
 End Class
