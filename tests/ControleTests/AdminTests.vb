@@ -2,7 +2,7 @@ Imports System.IO
 Imports Controle.My.MyProject
 
 ''' <summary>
-''' Administration (issue 8): the server setup FrmADMIN (Ctrl+M on the login, or the start on a server it can't
+''' Administration: the server setup FrmADMIN (Ctrl+M on the login, or the start on a server it can't
 ''' reach), the manual licence, the e-mail settings, the help videos and the backup to FTP.
 ''' </summary>
 Public Class AdminTests

@@ -1,7 +1,7 @@
 Imports Controle.My.MyProject
 
 ''' <summary>
-''' Cash register and cards (issue 10): FrmVincularCartao, the register switch, the day and overall
+''' Cash register and cards: FrmVincularCartao, the register switch, the day and overall
 ''' summaries, chip counts, open cards' settling, a client's debts and a movement's note.
 ''' </summary>
 Public Class CaixaTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The forms of issue 6 at their jobs, opened as the program opens them: the password dialogs, and the users
+''' The smaller forms at their jobs, opened as the program opens them: the password dialogs, and the users
 ''' and company parameters of FrmUsuarios. (Frm_Message's answers are tested with the merge, in TorneioTests.)
 ''' </summary>
 Public Class FormulariosTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Controle.My.MyProject
 
 ''' <summary>
-''' Start, login and main menu (issue 8): FrmAccessoSist's Entrar, the user's permissions and the day's register on
+''' Start, login and main menu: FrmAccessoSist's Entrar, the user's permissions and the day's register on
 ''' FrmMenuPrincipal, the menu's items, Desconectar, Bloquear, the users created in FrmUsuarios and the colour.
 ''' </summary>
 Public Class LoginMenuTests
@@ -283,7 +283,7 @@ Public Class LoginMenuTests
     End Sub
 
     ''' <summary>
-    ''' The side-bar jumps (issue 20): Grup. on PRODUTOS, opened by the menu, closes PRODUTOS and shows GRUPOS, whose
+    ''' The side-bar jumps: Grup. on PRODUTOS, opened by the menu, closes PRODUTOS and shows GRUPOS, whose
     ''' Produtos jumps back to a fresh PRODUTOS; once that is closed every modal loop has ended and the menu answers.
     ''' </summary>
     <Fact>

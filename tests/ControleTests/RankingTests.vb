@@ -1,7 +1,7 @@
 Imports Controle.My.MyProject
 
 ''' <summary>
-''' Rankings (issue 13): FrmRanking, opened from the menu CADASTROS › RANKINGS. A club with a company code of
+''' Rankings: FrmRanking, opened from the menu CADASTROS › RANKINGS. A club with a company code of
 ''' its own weighs places by hand (Pesos por colocação); company 385 keeps bands by gross pool (fatores_vpb_385);
 ''' company 5129 also has general rankings made of rankings, and duplicates rankings.
 ''' </summary>

@@ -62,7 +62,7 @@ Public MustInherit Class TelasDeRelatorio
 End Class
 
 ''' <summary>
-''' Reports (issue 13): FrmRelatorios, opened from the menu RELATÓRIOS. Confirmar fills the grid for the ticked report over
+''' Reports: FrmRelatorios, opened from the menu RELATÓRIOS. Confirmar fills the grid for the ticked report over
 ''' the dates chosen; Gerar Excel (Frm_Excel) writes the report's workbook in the working folder. One club's March:
 ''' Ana and Bia play a tournament, buy chips and beer; Bia leaves debts, a voucher and an uncleared cheque.
 ''' </summary>

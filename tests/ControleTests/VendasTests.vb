@@ -1,7 +1,7 @@
 Imports Controle.My.MyProject
 
 ''' <summary>
-''' Chip and bar sales and the bar's catalogue (issue 11): FrmFicha, FrmVendasBar, FrmProdutos,
+''' Chip and bar sales and the bar's catalogue: FrmFicha, FrmVendasBar, FrmProdutos,
 ''' Frm_Controle_Estoque, Frm_Grupo, Frm_impressoras, FrmTiposPagamentos.
 ''' </summary>
 Partial Public Class VendasTests

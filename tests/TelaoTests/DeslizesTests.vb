@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Slips listed with the jobs, each seen to give a wrong result before its mend.</summary>
+''' <summary>Slips in the big screen's code, each seen to give a wrong result.</summary>
 Public Class DeslizesTests
     ''' <summary>
     ''' Picking a finished tournament asks to restart it; Yes puts every level back to es_estado 0
