@@ -652,7 +652,7 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
         Catch ex As Exception
             ' Style 20 is Yes/No buttons (4) plus the critical icon (16). Yes retries the save
             ' once; No leaves the sub without showing the workbook.
-            Dim dr As Short = MsgBox("Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha.", CStr(20), Nothing)
+            Dim dr As Short = MsgBox("Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha.", 20, Nothing)
             If dr = vbNo Then
                 wbk.Close(False)
                 appExcel.Quit()
@@ -1073,7 +1073,7 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
             ' existing file of that name is locked, for example while it is open in Excel.
             File.Delete(fileName)
         Catch ex As Exception
-            Dim dr As Short = MsgBox("Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha.", CStr(20), Nothing)
+            Dim dr As Short = MsgBox("Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha.", 20, Nothing)
             If dr = vbNo Then
                 Exit Sub
             Else
