@@ -40,7 +40,7 @@ Partial Public Class FrmVendasBar
             Exit Sub
         End If
 
-        Dim command As MySqlCommand = DirectCast(connection.CreateCommand(), MySqlCommand)
+        Dim command As MySqlCommand = connection.CreateCommand()
         connection.Close()
         connection.Open()
         command.CommandText = "delete FROM movimento where mo_id = " & id & ";"
@@ -73,7 +73,7 @@ Partial Public Class FrmVendasBar
         cartao_atual = CInt(fr_cartao_cliente.Text)
         fr_cartao_cliente.Text = cartao_atual
 
-        Dim command1 As MySqlCommand = DirectCast(connection1.CreateCommand(), MySqlCommand)
+        Dim command1 As MySqlCommand = connection1.CreateCommand()
         connection1.Close()
         connection1.Open()
         ' Card number goes in as a parameter; only cards of the current cash register match.
@@ -334,7 +334,7 @@ Partial Public Class FrmVendasBar
         dce_estoque = 0
         permitir_venda = 0
 
-        Dim command As MySqlCommand = DirectCast(connection.CreateCommand(), MySqlCommand)
+        Dim command As MySqlCommand = connection.CreateCommand()
         connection.Close()
         connection.Open()
         command.CommandText = ""
@@ -447,7 +447,7 @@ Partial Public Class FrmVendasBar
 
         dce_estoque = 0
 
-        Dim command As MySqlCommand = DirectCast(connection.CreateCommand(), MySqlCommand)
+        Dim command As MySqlCommand = connection.CreateCommand()
         connection.Close()
         connection.Open()
         command.CommandText = ""
@@ -669,7 +669,7 @@ Partial Public Class FrmVendasBar
         Dim dtable As New DataTable
         Dim cmd As MySqlCommand
         Try
-            cmd = DirectCast(connection.CreateCommand(), MySqlCommand)
+            cmd = connection.CreateCommand()
             connection.Close()
             connection.Open()
             ' Shows "nickname-name  -  card" when a nickname exists, else "name  -  card", sorted
