@@ -88,7 +88,7 @@ Module ModuloRANKING_385
         Try
             ' Expects "text-id" in the combo. When the second part is missing or not a number, the
             ' report is silently not built.
-            Dim values() As String = CStr(FrmRelatorios.Cbo_Id_ranking.Text).Split("-")
+            Dim values() As String = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
             id_ranking = CInt(values(1))
         Catch ex As Exception
             Exit Sub
