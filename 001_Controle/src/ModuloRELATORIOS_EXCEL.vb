@@ -40,39 +40,39 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             ' Depends on module state set by the caller: xlWorkSheet, dgv_rows and columna_f. Call
             ' it only after columna_f is given a column letter.
-            Dim turtle = .Range("A1:" & columna_f & (dgv_rows + 1))
+            Dim intervalo = .Range("A1:" & columna_f & (dgv_rows + 1))
 
-            With turtle.Borders(Excel.XlBordersIndex.xlEdgeLeft)
+            With intervalo.Borders(Excel.XlBordersIndex.xlEdgeLeft)
                 .LineStyle = Excel.XlLineStyle.xlDouble
                 .ColorIndex = 0
                 .TintAndShade = 0
                 .Weight = Excel.XlBorderWeight.xlThin
             End With
-            With turtle.Borders(Excel.XlBordersIndex.xlEdgeTop)
+            With intervalo.Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = 0
                 .TintAndShade = 0
                 .Weight = Excel.XlBorderWeight.xlThin
             End With
-            With turtle.Borders(Excel.XlBordersIndex.xlEdgeBottom)
+            With intervalo.Borders(Excel.XlBordersIndex.xlEdgeBottom)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = 0
                 .TintAndShade = 0
                 .Weight = Excel.XlBorderWeight.xlThin
             End With
-            With turtle.Borders(Excel.XlBordersIndex.xlEdgeRight)
+            With intervalo.Borders(Excel.XlBordersIndex.xlEdgeRight)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = 0
                 .TintAndShade = 0
                 .Weight = Excel.XlBorderWeight.xlThin
             End With
-            With turtle.Borders(Excel.XlBordersIndex.xlInsideVertical)
+            With intervalo.Borders(Excel.XlBordersIndex.xlInsideVertical)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = 0
                 .TintAndShade = 0
                 .Weight = Excel.XlBorderWeight.xlThin
             End With
-            With turtle.Borders(Excel.XlBordersIndex.xlInsideHorizontal)
+            With intervalo.Borders(Excel.XlBordersIndex.xlInsideHorizontal)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = 0
                 .TintAndShade = 0
