@@ -253,9 +253,9 @@ Partial Module ModuloRELATORIOS_EXCEL
             ' style by MsgBox.
             Dim tipoalerta As String = 20
 
-            Dim FecharArquivoCaniveteTemp As Int16 = MsgBox(msg, tipoalerta)
+            Dim resposta As Int16 = MsgBox(msg, tipoalerta)
 
-            If FecharArquivoCaniveteTemp = MsgBoxResult.No Then
+            If resposta = MsgBoxResult.No Then
                 xlWorkBook.Close(False)
                 appExcel.Quit()
                 Exit Sub
