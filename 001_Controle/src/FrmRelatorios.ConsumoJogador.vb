@@ -49,7 +49,7 @@ Partial Public Class FrmRelatorios
         mes_fim = datafim.Substring(3, 2)
         ano_fim = datafim.Substring(6, 4)
         Txt_Total_Cta.Text = FormatCurrency(0)
-        Dim FilialStringMation As String = Nothing
+        Dim ClienteCondicao As String = Nothing
         Dim pureCPF As String = Nothing
         ' In VB, comparing a string with Nothing treats Nothing as "", so a blank or all-space
         ' combo gives no client filter.
@@ -63,14 +63,14 @@ Partial Public Class FrmRelatorios
             pureCPF = Split(Cbo_clientes.Text, "  - ")(1)
             ' The filter ends in "AND " so it can go in front of the fixed conditions. When it is
             ' Nothing, it concatenates as an empty string.
-            FilialStringMation = "cl_cpf=@cpf AND "
+            ClienteCondicao = "cl_cpf=@cpf AND "
         End If
         Sql = Nothing
         If ChkCxM.Checked = True Then
             ' The quotes are part of the value because it is spliced straight into the SQL as a
             ' literal.
             tipo_rel = "'M'"
-            Sql = "SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,'BAR' as Evento, ma_nome as Consumo, mo_valor as Valor FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & " mo_cx_id = cx_id AND mo_codmat>0 AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf  and ma_status=mo_ma_status  "
+            Sql = "SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,'BAR' as Evento, ma_nome as Consumo, mo_valor as Valor FROM (movimento,Caixa,material,cliente) WHERE " & ClienteCondicao & " mo_cx_id = cx_id AND mo_codmat>0 AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf  and ma_status=mo_ma_status  "
         End If
         If ChkCxF.Checked = True Then
             tipo_rel = "'F'"
@@ -79,12 +79,12 @@ Partial Public Class FrmRelatorios
             If Trim(Sql) <> Nothing Then Sql &= " UNION "
             ' For cash game, Valor is mo_pago + mo_quantidade, and only movements with mo_codmat =
             ' 4 are read.
-            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento, ma_nome as Consumo, (mo_pago+mo_quantidade) as Valor FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & "  mo_cx_id = cx_id AND mo_codmat=4 AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  "
+            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento, ma_nome as Consumo, (mo_pago+mo_quantidade) as Valor FROM (movimento,Caixa,material,cliente) WHERE " & ClienteCondicao & "  mo_cx_id = cx_id AND mo_codmat=4 AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  "
         End If
         If ChkCxT.Checked = True Then
             tipo_rel = "'T'"
             If Trim(Sql) <> Nothing Then Sql &= " UNION "
-            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,tr_nome as Evento, mo_tipo_compra as Consumo, mo_valor as Valor FROM (movimento,Caixa,torneio,cliente,material ) WHERE " & FilialStringMation & " mo_cx_id = cx_id AND tr_id=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND ma_codmat=mo_codmat AND cl_cpf=mo_cpf and ma_status=mo_ma_status "
+            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,tr_nome as Evento, mo_tipo_compra as Consumo, mo_valor as Valor FROM (movimento,Caixa,torneio,cliente,material ) WHERE " & ClienteCondicao & " mo_cx_id = cx_id AND tr_id=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND ma_codmat=mo_codmat AND cl_cpf=mo_cpf and ma_status=mo_ma_status "
         End If
         If Trim(Sql) = Nothing Then Exit Sub
         ' ORDER BY sorts the whole UNION result and uses the aliases from the first SELECT.
@@ -99,7 +99,7 @@ Partial Public Class FrmRelatorios
         cmd.CommandText = Sql
         ' The @cpf parameter is added only when the filter text, which is the only place @cpf
         ' appears, is in the SQL.
-        If FilialStringMation <> Nothing Then cmd.Parameters.AddWithValue("@cpf", Trim(pureCPF))
+        If ClienteCondicao <> Nothing Then cmd.Parameters.AddWithValue("@cpf", Trim(pureCPF))
         ' Leitura is never changed, so the loop ends only through Exit While when Read returns
         ' False.
         Dim Leitura As Integer = False
@@ -276,7 +276,7 @@ Partial Public Class FrmRelatorios
         ano_fim = datafim.Substring(6, 4)
 
         Txt_Total_Cta.Text = FormatCurrency(0)
-        Dim FilialStringMation As String = Nothing
+        Dim ClienteCondicao As String = Nothing
         If Trim(Cbo_clientes.Text) <> Nothing Then
             If UBound(Split(Cbo_clientes.Text, "  - ")) < 1 Then
                 MsgBox("Favor verificar o nome na lista.")
@@ -285,27 +285,27 @@ Partial Public Class FrmRelatorios
             Dim pureCPF As String = Split(Cbo_clientes.Text, "  - ")(1)
             ' The CPF goes into the text as an escaped literal, because no command or parameter
             ' travels with Sql.
-            FilialStringMation = "cl_cpf='" & MySqlHelper.EscapeString(Trim(pureCPF)) & "' AND "
+            ClienteCondicao = "cl_cpf='" & MySqlHelper.EscapeString(Trim(pureCPF)) & "' AND "
         End If
         Sql = Nothing
         ' Each kind's SELECT is grouped: summary mode by client CPF, analytic mode by movement id as well.
         Dim Agrupar As String = If(ChkCxCAnalitico.Checked, " group by mo_id,mo_cpf ", " group by mo_cpf ")
         If ChkCxM.Checked = True Then
             tipo_rel = "'M'"
-            Sql = "SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,'BAR' as Evento, ma_nome as Consumo, sum(mo_quantidade) as Comprado,sum(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento,sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & " mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf  and ma_status=mo_ma_status " & Agrupar
+            Sql = "SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,'BAR' as Evento, ma_nome as Consumo, sum(mo_quantidade) as Comprado,sum(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento,sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & ClienteCondicao & " mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf  and ma_status=mo_ma_status " & Agrupar
         End If
         If ChkCxF.Checked = True Then
             tipo_rel = "'F'"
             If Trim(Sql) <> Nothing Then Sql &= " UNION "
             ' Comprado is at least 1. A sum of quantities that is 0 is shown as 1.
-            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento,  ma_nome as Consumo,  IF(sum(mo_quantidade)=0,1,sum(mo_quantidade)) as Comprado,(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & FilialStringMation & "  mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  " & Agrupar
+            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento,  ma_nome as Consumo,  IF(sum(mo_quantidade)=0,1,sum(mo_quantidade)) as Comprado,(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & ClienteCondicao & "  mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  " & Agrupar
         End If
         If ChkCxT.Checked = True Then
             tipo_rel = "'T'"
             If Trim(Sql) <> Nothing Then Sql &= " UNION "
             ' The LEFT JOIN keeps tournament movements that have no torneio row. Their Evento is
             ' plain 'TORNEIO'; otherwise it is 'TORNEIO (name)'.
-            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,IF(tr_nome IS NULL,'TORNEIO',CONCAT('TORNEIO ','(', tr_nome,')')) as Evento, mo_tipo_compra as Consumo, sum(mo_quantidade) as Comprado,mo_valor-mo_valor_gratuito as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,cliente,material ) LEFT JOIN torneio ON tr_id=mo_codmat WHERE " & FilialStringMation & " mo_cx_id = cx_id AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND ma_codmat=mo_codmat AND cl_cpf=mo_cpf and ma_status=mo_ma_status " & Agrupar
+            Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,IF(tr_nome IS NULL,'TORNEIO',CONCAT('TORNEIO ','(', tr_nome,')')) as Evento, mo_tipo_compra as Consumo, sum(mo_quantidade) as Comprado,mo_valor-mo_valor_gratuito as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,cliente,material ) LEFT JOIN torneio ON tr_id=mo_codmat WHERE " & ClienteCondicao & " mo_cx_id = cx_id AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND ma_codmat=mo_codmat AND cl_cpf=mo_cpf and ma_status=mo_ma_status " & Agrupar
         End If
         ' Nothing is appended and ConsumoJogador_5140 is not called when no kind is ticked.
         If Trim(Sql) <> Nothing Then
