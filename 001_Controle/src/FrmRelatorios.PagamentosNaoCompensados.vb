@@ -367,16 +367,16 @@ Partial Public Class FrmRelatorios
         Dim cmd As MySqlCommand = connection1.CreateCommand
         Dim dataReader As MySqlDataReader = Nothing
 
-        Dim Estiloh As String
+        Dim ClienteCondicao As String
         Dim cpf As String
 
         Dim sdoediti As Integer
         Dim PartsCliente As [String]()
         Dim Seperador As [String] = "  - "
 
-        ' Estiloh is the ON clause of the cliente join. With a client chosen it becomes
+        ' ClienteCondicao is the ON clause of the cliente join. With a client chosen it becomes
         ' cl_cpf=@cpf, and WHERE mo_cpf=cl_cpf then keeps only that client's movements.
-        Estiloh = "cl_cpf = mo_cpf"
+        ClienteCondicao = "cl_cpf = mo_cpf"
 
         If Trim(Cbo_clientes.Text) <> Nothing Then
 
@@ -387,7 +387,7 @@ Partial Public Class FrmRelatorios
                 MsgBox("Favor verificar o nome na lista.")
                 Exit Sub
             End Try
-            Estiloh = "cl_cpf=@cpf  "
+            ClienteCondicao = "cl_cpf=@cpf  "
             cmd.Parameters.AddWithValue("@cpf", Trim(cpf))
 
         End If
@@ -399,7 +399,7 @@ Partial Public Class FrmRelatorios
         tipo_rel = "'F'"
 
         'fichas  
-        If tipo_rel = "'F'" Then cmd.CommandText = "SELECT IF((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,concat (cl_nome)) as 'Cliente', 'FICHAS' AS 'Modulo',  cx_data AS 'Data', tp_descricao as 'Tipo pagamento', mo_documento AS Documento, mo_data_compensado As Vencimento, mo_recebido AS Valor FROM movimento LEFT JOIN cliente ON " & Estiloh & " LEFT JOIN tipospagamentos ON tp_id=mo_tipo_pag LEFT JOIN Caixa ON cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' WHERE mo_cx_id=cx_id AND mo_ma_status=" & tipo_rel & " AND mo_recebido>0 AND mo_compensado=0 AND mo_cpf=cl_cpf;"
+        If tipo_rel = "'F'" Then cmd.CommandText = "SELECT IF((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,concat (cl_nome)) as 'Cliente', 'FICHAS' AS 'Modulo',  cx_data AS 'Data', tp_descricao as 'Tipo pagamento', mo_documento AS Documento, mo_data_compensado As Vencimento, mo_recebido AS Valor FROM movimento LEFT JOIN cliente ON " & ClienteCondicao & " LEFT JOIN tipospagamentos ON tp_id=mo_tipo_pag LEFT JOIN Caixa ON cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' WHERE mo_cx_id=cx_id AND mo_ma_status=" & tipo_rel & " AND mo_recebido>0 AND mo_compensado=0 AND mo_cpf=cl_cpf;"
 
         sdoediti = 0
 
