@@ -197,7 +197,7 @@ Partial Public Class FrmRelatorios
         'Pesquisa os caixas abertos do cliente e totaliza as despesas
         Dim msconta3 As MySqlCommand = connection1.CreateCommand
         Dim msreader As MySqlDataReader = Nothing
-        Dim Teste9 As Integer
+        Dim Leitura As Integer
         Dim Filtro_cpf As String = Nothing
         If Trim(Cbo_clientes.Text) <> Nothing Then
 
@@ -215,7 +215,7 @@ Partial Public Class FrmRelatorios
         msconta3.Parameters.AddWithValue("@dataini", ano_ini & "-" & mes_ini & "-" & dia_ini)
         msconta3.Parameters.AddWithValue("@datafim", ano_fim & "-" & mes_fim & "-" & dia_fim)
         ' The loop ends only through Exit While, when Read returns no more rows or fails.
-        Teste9 = False
+        Leitura = False
 
         Try
             msreader = msconta3.ExecuteReader
@@ -230,7 +230,7 @@ Partial Public Class FrmRelatorios
         Diferenca = 0
 
         ClienteAnt = Nothing
-        While Teste9 = False
+        While Leitura = False
             Try
                 If msreader.Read() Then
                     Try

@@ -370,7 +370,7 @@ Partial Public Class FrmRelatorios
         Dim ClienteCondicao As String
         Dim cpf As String
 
-        Dim sdoediti As Integer
+        Dim Leitura As Integer
         Dim PartsCliente As [String]()
         Dim Seperador As [String] = "  - "
 
@@ -401,7 +401,7 @@ Partial Public Class FrmRelatorios
         'fichas  
         If tipo_rel = "'F'" Then cmd.CommandText = "SELECT IF((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,concat (cl_nome)) as 'Cliente', 'FICHAS' AS 'Modulo',  cx_data AS 'Data', tp_descricao as 'Tipo pagamento', mo_documento AS Documento, mo_data_compensado As Vencimento, mo_recebido AS Valor FROM movimento LEFT JOIN cliente ON " & ClienteCondicao & " LEFT JOIN tipospagamentos ON tp_id=mo_tipo_pag LEFT JOIN Caixa ON cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' WHERE mo_cx_id=cx_id AND mo_ma_status=" & tipo_rel & " AND mo_recebido>0 AND mo_compensado=0 AND mo_cpf=cl_cpf;"
 
-        sdoediti = 0
+        Leitura = 0
 
         Try
             dataReader = cmd.ExecuteReader
@@ -420,7 +420,7 @@ Partial Public Class FrmRelatorios
         Dim data_mov As String = Nothing
         Dim TotalCalculoHistorico As Decimal = Nothing
 
-        Do While sdoediti = 0
+        Do While Leitura = 0
 
             varcliente = Nothing
             varvencimento = Nothing
