@@ -99,15 +99,15 @@ Partial Module ModuloRELATORIOS_EXCEL
             ' DESPESA stays negative, so TOTAL = RECEITA + DESPESA. For example, 100 and -30 give
             ' 100, -30 and 70.
             If CDbl(texto) > 0 Then
-                receita_caixa = CDec(receita_caixa) + CDbl(texto)
+                receita_caixa = receita_caixa + CDbl(texto)
             End If
 
             If CDbl(texto) < 0 Then
-                despesa_caixa = CDec(despesa_caixa) + CDbl(texto)
+                despesa_caixa = despesa_caixa + CDbl(texto)
             End If
 
 
-            total_caixa = CDec(total_caixa) + CDbl(texto)
+            total_caixa = total_caixa + CDbl(texto)
 
             '###################################################################################################################################
             cont = cont + 1
@@ -316,7 +316,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             texto = CStr(FrmRelatorios.DataGridView12.Rows(i).Cells(4).Value)
             xlWorkSheet.Cells(j, 5) = CDbl(Format(CDbl(texto), "N2"))
 
-            total_caixa = CDec(total_caixa) + CDbl(texto)
+            total_caixa = total_caixa + CDbl(texto)
 
             '###################################################################################################################################
             cont = cont + 1
