@@ -156,7 +156,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
                 xlWorkSheet.Cells(j, 4) = texto
                 cont += 1
-                Frm_Excel.Txt_Linhas.Text = CInt(cont) & " de: " & CInt(dgv_rows) ''aqui é dgv_rows o valor que está contabilizando as linhas.
+                Frm_Excel.Txt_Linhas.Text = cont & " de: " & dgv_rows ''aqui é dgv_rows o valor que está contabilizando as linhas.
 
             End While
             rdr.Close()
@@ -308,7 +308,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 texto = FrmRelatorios.DataGridView12.Rows(i).Cells("CASH GAME").Value
                 xlWorkSheet.Cells(j, 7) = texto
                 cont += 1
-                Frm_Excel.Txt_Linhas.Text = CInt(cont) & " de: " & CInt(FrmRelatorios.DataGridView12.RowCount)
+                Frm_Excel.Txt_Linhas.Text = cont & " de: " & FrmRelatorios.DataGridView12.RowCount
 
             Next
         End With
