@@ -75,7 +75,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             j = 2 'cabeçalho arquivo excel
 
             ' i and j are Int16, so the loop only works while the row numbers stay within 32767.
-            For i = 0 To CInt(FrmClientes.DgvClientes.RowCount - 1)
+            For i = 0 To FrmClientes.DgvClientes.RowCount - 1
                 j += 1
                 'Documento
                 texto = Nothing
