@@ -280,8 +280,6 @@ Partial Public Class FrmRelatorios
                             If tipo1 = "M" Then tipo1 = "BAR"
                             If tipo1 = "T" Then tipo1 = "TORNEIO"
                             If tipo1 = "F" Then tipo1 = "FICHAS"
-                            Dim valor_tot As String = Nothing
-                            valor_tot = NOME & " Cta.de : " & Pendencia & " Dt: " & DATA
                             With DataGridView12.Rows
                                 .Add(NOME, DATA, tipo1, itens_backup, Pendencia)
                                 .ToString()

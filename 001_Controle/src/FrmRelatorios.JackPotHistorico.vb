@@ -111,9 +111,6 @@ Partial Public Class FrmRelatorios
                                 tipo1 = "FICHAS"
                             End If
 
-                            Dim stringfatura As String = Nothing
-
-                            stringfatura = NOME & " Cta.de : " & Pendencia & " Dt: " & DATA
                             'grid
                             DataGridView12.Rows.Add(NOME, DATA, tipo1, ITENS_BAR, Pendencia)
                             'soma

@@ -146,9 +146,6 @@ Partial Public Class FrmRelatorios
                         End If
 
 
-                        Dim Texto As String = ""
-
-                        Texto = NOME + " Cta.de : " + CStr(Vale_valor) + " Dt: " + DATA
 
                         'jogadores a pagar no relatorio
                         With DataGridView12.Rows
