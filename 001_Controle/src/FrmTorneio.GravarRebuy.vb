@@ -331,7 +331,7 @@ Partial Public Class FrmTorneio
                         Exit Sub
                     End If
                     Dim mensaje As String = "Rebuy esgotado Troca por AddOn S/N"
-                    Dim conta As String = CInt(20)
+                    Dim conta As String = 20
                     Dim titulo As String = "Pagamentos Atrasados"
                     ' Style 20 is YesNo (4) plus Critical (16), and a return of 7 means No.
                     ' Answering No resets the type box and aborts the sale, while Yes lets the
@@ -359,7 +359,7 @@ Partial Public Class FrmTorneio
                         Exit Sub
                     End If
                     Dim mensaje As String = "Rebuy esgotado Troca por AddOn S/N"
-                    Dim conta As String = CInt(20)
+                    Dim conta As String = 20
                     Dim titulo As String = "Pagamentos Atrasados"
                     Dim x As Int16 = MsgBox(mensaje, conta, titulo)
                     If x = 7 Then

@@ -343,7 +343,7 @@ Partial Public Class FrmTorneio
         If _reader.Read Then
             Try
                 If Not IsDBNull(_reader.Item("cl_associa_data_hora")) Then
-                    data_associado = CType(CStr(_reader.Item("cl_associa_data_hora")), String)
+                    data_associado = CStr(_reader.Item("cl_associa_data_hora"))
                     DateTimePicker1.Value = CDate(data_associado)
                     If estado_cliente_associado = 1 Then
                         Chk_estado.Text = "Associado : " & DateTimePicker1.Text
@@ -375,14 +375,14 @@ Partial Public Class FrmTorneio
         End Try
         If _reader.Read Then
             Dim data_associado_reinicio As String
-            If Not IsDBNull(_reader.Item("ca_numero")) Then numero = CType(CStr(_reader.Item("ca_numero")), String)
-            If Not IsDBNull(_reader.Item("cl_nome")) Then nome = CType(CStr(_reader.Item("cl_nome")), String)
-            If Not IsDBNull(_reader.Item("cl_cpf")) Then cpf = CType(CStr(_reader.Item("cl_cpf")), String)
+            If Not IsDBNull(_reader.Item("ca_numero")) Then numero = CStr(_reader.Item("ca_numero"))
+            If Not IsDBNull(_reader.Item("cl_nome")) Then nome = CStr(_reader.Item("cl_nome"))
+            If Not IsDBNull(_reader.Item("cl_cpf")) Then cpf = CStr(_reader.Item("cl_cpf"))
             If Not IsDBNull(_reader.Item("cl_estado")) Then estado_cliente_associado = CType(_reader.Item("cl_estado"), Integer)
             If Not IsDBNull(_reader.Item("cl_associado_valor")) Then cl_associado_valor = CType(_reader.Item("cl_associado_valor"), Double)
             Try
                 If Not IsDBNull(_reader.Item("cl_associa_data_hora")) Then
-                    data_associado = CType(CStr(_reader.Item("cl_associa_data_hora")), String)
+                    data_associado = CStr(_reader.Item("cl_associa_data_hora"))
                     DateTimePicker1.Value = CDate(data_associado)
                     data_associado_reinicio = Split(DateTimePicker1.Text, " ")(0)
                     If estado_cliente_associado = 1 Then
@@ -395,7 +395,7 @@ Partial Public Class FrmTorneio
             End Try
             Try
                 If Not IsDBNull(_reader.Item("cl_associa_data_hora")) Then
-                    data_associado = CType(CStr(_reader.Item("cl_associa_data_hora")), String)
+                    data_associado = CStr(_reader.Item("cl_associa_data_hora"))
                     ' Membership lasts 30 days from cl_associa_data_hora. Example: a member who
                     ' joins on day 1 expires on day 31 and is prompted from that cash day on.
                     data_vencido = Format(DateAdd("d", 30.0, data_associado), "dd/MM/yyyy")
