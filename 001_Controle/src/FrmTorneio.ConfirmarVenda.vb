@@ -107,7 +107,7 @@ Partial Public Class FrmTorneio
                         Dim st4 As String = 36
                         Dim iAns3 As Short
                         iAns3 = CShort(MsgBox(st3, st4))
-                        If iAns3 = 7 Then
+                        If iAns3 = vbNo Then
                             Exit Sub
                         End If
                     End If

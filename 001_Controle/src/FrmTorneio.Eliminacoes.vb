@@ -346,7 +346,7 @@ Partial Public Class FrmTorneio
             ' Style 20 is Yes/No buttons with the critical icon. A result of 7 is No.
             Dim Style As Short = CInt(MsgBox(Mensagem, Msgtitulo))
 
-            If Style = 7 Then
+            If Style = vbNo Then
                 Exit Sub
             End If
 
@@ -382,7 +382,7 @@ Partial Public Class FrmTorneio
             Dim Msgtitulo As String = 20
             Dim Style As Short = CInt(MsgBox(Mensagem, Msgtitulo))
 
-            If Style = 7 Then
+            If Style = vbNo Then
                 Exit Sub
             End If
 
@@ -436,7 +436,7 @@ Partial Public Class FrmTorneio
             Dim Msgtitulo As String = 20
             Dim Style As Short = CInt(MsgBox(Mensagem, Msgtitulo))
 
-            If Style = 7 Then
+            If Style = vbNo Then
                 Call Frm_espera.Close()
                 Exit Sub
             End If
@@ -515,7 +515,7 @@ Partial Public Class FrmTorneio
                 Dim Msgtitulo As String = 20
                 Dim Style As Short = CInt(MsgBox(Mensagem, Msgtitulo))
 
-                If Style = 7 Then
+                If Style = vbNo Then
                     Call Frm_espera.Close()
                     Exit Sub
                 End If

@@ -337,7 +337,7 @@ Partial Public Class FrmTorneio
                     ' Answering No resets the type box and aborts the sale, while Yes lets the
                     ' sale continue.
                     Dim x As Int16 = MsgBox(mensaje, conta, titulo)
-                    If x = 7 Then
+                    If x = vbNo Then
                         CbxTipoCompra.Text = "rebuy"
                         Exit Sub
                     End If
@@ -362,7 +362,7 @@ Partial Public Class FrmTorneio
                     Dim conta As String = 20
                     Dim titulo As String = "Pagamentos Atrasados"
                     Dim x As Int16 = MsgBox(mensaje, conta, titulo)
-                    If x = 7 Then
+                    If x = vbNo Then
                         CbxTipoCompra.Text = "rebuy duplo"
 
                     Else

@@ -589,7 +589,7 @@ mult:
                     mesagem1111 = "Pagamentos Atrasados"
 
                     Dim Ret99999 As Short = MsgBox(mesagem1110, caixa, mesagem1111)
-                    If Ret99999 = 7 Then
+                    If Ret99999 = vbNo Then
                         CbxTipoCompra.Text = "Rebuy"
                         altera_torneio = 9
                         Exit Sub

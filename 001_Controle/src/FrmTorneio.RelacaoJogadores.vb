@@ -370,7 +370,7 @@ Partial Public Class FrmTorneio
             ' 20 is passed as the buttons argument: Yes/No (4) plus Critical (16). A result of 7
             ' means No.
             ButtonPressed = MsgBox(Message, Title)
-            If ButtonPressed = 7 Then
+            If ButtonPressed = vbNo Then
                 FecharExcel()
                 Exit Sub
             Else

@@ -263,7 +263,7 @@ Partial Public Class FrmTorneio
                     Dim holder As Short
                     holder = MsgBox(msg1, acao)
 
-                    If holder = 7 Then
+                    If holder = vbNo Then
                         connection2.Close()
                         Exit Sub
 
@@ -282,7 +282,7 @@ Partial Public Class FrmTorneio
                     Dim holder2 As Short
                     holder2 = MsgBox(msg2, acao2)
 
-                    If holder2 = 7 Then
+                    If holder2 = vbNo Then
                         connection2.Close()
                         Exit Sub
 

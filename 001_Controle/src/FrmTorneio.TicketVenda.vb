@@ -400,7 +400,7 @@ Partial Public Class FrmTorneio
         VB_4_YES_NO = 36
         Dim resposta As Short = MsgBox(msgbx1, VB_4_YES_NO)
 
-        If resposta = 7 Then '6 YES 7 NO
+        If resposta = vbNo Then '6 YES 7 NO
             Call Timers_true()
 
             Exit Sub
