@@ -564,8 +564,7 @@ Partial Public Class FrmTorneio
                         TorneioParaSortear = codmat
 
                         If tr_sorteio_randomica = 0 Then
-                            Dim getRandomNumberMesa = geradorSorteio
-                            MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
+                            MesaJog = geradorSorteio.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
                             ' The last-table lookup is skipped for the final two seats: with 3
                             ' tables of 9 (27 seats) it runs only while fewer than 25 players are
                             ' seated.
@@ -573,8 +572,7 @@ Partial Public Class FrmTorneio
                                 VerificarProximaMesaBaseaAultimaMesa()
                             End If
 
-                            Dim getRandomNumberPoosJ = geradorSorteio
-                            PosicaoJog = getRandomNumberPoosJ.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
+                            PosicaoJog = geradorSorteio.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
                         Else
                             UltimoPosicao()
                         End If
@@ -593,8 +591,7 @@ Partial Public Class FrmTorneio
                                 If sorteio.Contains(SortS) Then
 
                                     If tr_sorteio_randomica = 0 Then
-                                        Dim getRandomNumberMesa = geradorSorteio
-                                        MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
+                                        MesaJog = geradorSorteio.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
                                         If JogJaSortNoTorneio < tot_jog - 2 Then
                                             VerificarProximaMesaBaseaAultimaMesa()
                                         End If
@@ -603,9 +600,8 @@ Partial Public Class FrmTorneio
 
                                     SortS = MesaJog & "," & PosicaoJog
                                     If sorteio.Contains(SortS) Then
-                                        Dim getRandomNumberPoosJ = geradorSorteio
 
-                                        PosicaoJog = getRandomNumberPoosJ.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
+                                        PosicaoJog = geradorSorteio.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
                                         SortS = MesaJog & "," & PosicaoJog
                                         cont_r = 0
                                     End If
@@ -618,13 +614,11 @@ Partial Public Class FrmTorneio
 
                                     If QtdJogMesa = ProporJogMesa Then
 
-                                        Dim getRandomNumberPoosJ = geradorSorteio
-                                        PosicaoJog = getRandomNumberPoosJ.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
+                                        PosicaoJog = geradorSorteio.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) '1 - Sorteio apartir da 
                                         SortS = MesaJog & "," & PosicaoJog
                                         If sorteio.Contains(SortS) Then
                                             If tr_sorteio_randomica = 0 Then
-                                                Dim getRandomNumberMesa = geradorSorteio
-                                                MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
+                                                MesaJog = geradorSorteio.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear) '1 - Sorteio apartir da mesa
                                                 If JogJaSortNoTorneio < tot_jog - 2 Then
                                                     VerificarProximaMesaBaseaAultimaMesa()
                                                 End If
@@ -715,8 +709,7 @@ Partial Public Class FrmTorneio
         ' The redraw runs once, when the table equals the last one drawn or already has
         ' tr_mesas_com players. The new table is not checked again.
         If AtualMesa = MesaJog Or tr_mesas_com = QtdJogMesa Then '2 Sorteio apartir da próxima mesa.
-            Dim getRandomNumberMesa = geradorSorteio
-            MesaJog = getRandomNumberMesa.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear)
+            MesaJog = geradorSorteio.Next(Sorteio_Apartir_Mesa, QtdMesaDisponivelParaSortear)
             VerificarProximaMesaBaseaAultimaMesa()
         End If
 

@@ -41,10 +41,8 @@ Partial Public Class FrmTorneio
 
         If StrCpf <> Nothing Then
             '*        Sortear número novamente, pois jogador do número sorteado já está jogando no torneio.       *
-            Dim objteste As Random = geradorSorteio
-            MesaJog = objteste.Next(1, QtdMesaDisponivelParaSortear)
-            Dim objteste1 As Random = geradorSorteio
-            PosicaoJog = objteste1.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) 'Nesta parte seria próxima mesa depois da primeira
+            MesaJog = geradorSorteio.Next(1, QtdMesaDisponivelParaSortear)
+            PosicaoJog = geradorSorteio.Next(Sorteio_Apartir_Posicao, QtdJogadoPorMesa) 'Nesta parte seria próxima mesa depois da primeira
             '* Chamar novamente subrotina para sortear número novo *'
             BuscarRepeticao()
         End If
