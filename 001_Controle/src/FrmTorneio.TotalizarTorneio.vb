@@ -114,10 +114,10 @@ Partial Public Class FrmTorneio
             End If
 
         End If
-        Dim teste0 As Decimal = 0
-        Dim teste1 As Decimal = 0
-        Dim teste2 As Decimal = 0
-        Dim teste3 As Decimal = 0
+        Dim rake_ent As Decimal = 0
+        Dim rake_reent As Decimal = 0
+        Dim rake_reb As Decimal = 0
+        Dim rake_addon As Decimal = 0
         Dim dealer_ent As Decimal = 0
         Dim dealer_reent As Decimal = 0
         Dim dealer_reb As Decimal = 0
@@ -159,16 +159,16 @@ Partial Public Class FrmTorneio
                 dealer_addon = dealer_addon + CDec(reader("delear_addon"))
             End If
             If Not IsDBNull(reader("rake_ent")) Then
-                teste0 = teste0 + CDec(reader("rake_ent"))
+                rake_ent = rake_ent + CDec(reader("rake_ent"))
             End If
             If Not IsDBNull(reader("rake_reent")) Then
-                teste1 = teste1 + CDec(reader("rake_reent"))
+                rake_reent = rake_reent + CDec(reader("rake_reent"))
             End If
             If Not IsDBNull(reader("rake_reb")) Then
-                teste2 = teste2 + CDec(reader("rake_reb"))
+                rake_reb = rake_reb + CDec(reader("rake_reb"))
             End If
             If Not IsDBNull(reader("rake_addon")) Then
-                teste3 = teste3 + CDec(reader("rake_addon"))
+                rake_addon = rake_addon + CDec(reader("rake_addon"))
             End If
         End While
         ' This total replaces arreacadar_dealer further down. It becomes the dealer amount shown
@@ -773,15 +773,15 @@ Partial Public Class FrmTorneio
         End If
         Dim t_tot_prm As Decimal = tot_premio
         'separando o pote
-        Dim teste10 As Decimal = 0
+        Dim pote_das_entradas As Decimal = 0
         ' When the prize beats the guarantee, the pot is the smaller of the surplus and the pot
         ' share of entry money after dealer and rake. Example: prize 10,000, guarantee 8,000,
         ' surplus 2,000; 5% of 30,000 = 1,500, so the pot is 1,500.
         If t_tot_prm > tot_garantido Then
             pote_calc = t_tot_prm - tot_garantido
-            teste10 = CDbl((tr_valor - arreacadar_dealer - tot_fatura_rake) * perc_pote)
-            If teste10 < pote_calc Then
-                pote_calc = teste10
+            pote_das_entradas = CDbl((tr_valor - arreacadar_dealer - tot_fatura_rake) * perc_pote)
+            If pote_das_entradas < pote_calc Then
+                pote_calc = pote_das_entradas
             End If
         Else
             pote_calc = ((tr_valor - arreacadar_dealer - tot_fatura_rake) * perc_pote)
