@@ -761,8 +761,7 @@ Partial Public Class FrmTorneio
         tr_tot_premio.Text = Format(tot_premio, "N2")
 
 
-        Dim teste_tot_prm As Decimal = tot_premio
-        If teste_tot_prm < tot_garantido Then
+        If tot_premio < tot_garantido Then
             arreacadar_dealer = nr_entradas * tot_perc_dealer
             tr_tot_dealer.Text = Format(arreacadar_dealer, "N2")
         End If
@@ -771,14 +770,13 @@ Partial Public Class FrmTorneio
             tr_tot_dealer.Text = Format(arreacadar_dealer, "N2")
             tr_tot_dealer.Text = "0,00"
         End If
-        Dim t_tot_prm As Decimal = tot_premio
         'separando o pote
         Dim pote_das_entradas As Decimal = 0
         ' When the prize beats the guarantee, the pot is the smaller of the surplus and the pot
         ' share of entry money after dealer and rake. Example: prize 10,000, guarantee 8,000,
         ' surplus 2,000; 5% of 30,000 = 1,500, so the pot is 1,500.
-        If t_tot_prm > tot_garantido Then
-            pote_calc = t_tot_prm - tot_garantido
+        If tot_premio > tot_garantido Then
+            pote_calc = tot_premio - tot_garantido
             pote_das_entradas = CDbl((tr_valor - arreacadar_dealer - tot_fatura_rake) * perc_pote)
             If pote_das_entradas < pote_calc Then
                 pote_calc = pote_das_entradas
