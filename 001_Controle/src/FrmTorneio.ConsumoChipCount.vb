@@ -151,8 +151,8 @@ Partial Public Class FrmTorneio
 
         Dim data_api As String
         data_api = Nothing
-        Dim mo_entrada As Integer
-        mo_entrada = 0
+        Dim mo_gratuito As Integer
+        mo_gratuito = 0
         Dim mo_mo_valor_gratuito As Decimal
         mo_mo_valor_gratuito = 0
 
@@ -227,9 +227,9 @@ Partial Public Class FrmTorneio
                         mo_mo_valor_gratuito = CDbl(reader.Item("mo_valor_gratuito"))
                     End If
 
-                    mo_entrada = 0
+                    mo_gratuito = 0
                     If Not IsDBNull(reader.Item("mo_gratuito")) = True Then
-                        mo_entrada = reader.Item("mo_gratuito")
+                        mo_gratuito = reader.Item("mo_gratuito")
                     End If
 
 
@@ -239,7 +239,7 @@ Partial Public Class FrmTorneio
                     ' 0.
                     saldo = saldo - valor2
 
-                    If mo_entrada = 1 Then
+                    If mo_gratuito = 1 Then
                         valor1 = valor1 - mo_mo_valor_gratuito
                         saldo = saldo - mo_mo_valor_gratuito
                     End If
@@ -256,7 +256,7 @@ Partial Public Class FrmTorneio
                     ' rebuy", which beats AddOn, Rebuy and Entrada/DEALER.
                     If entrada = 1 Then
                         tipoentrada = "Entrada"
-                        If mo_entrada = 1 And valor1 > 0 Then
+                        If mo_gratuito = 1 And valor1 > 0 Then
                             tipoentrada = "DEALER"
                         End If
                     End If
