@@ -384,7 +384,6 @@ Partial Public Class FrmTorneio
     ''' starts at -1, unlike the others.
     ''' </summary>
     Private Sub Reiniciar_variable()
-        Dim i As Integer = 0
         entrada_ja = 0
         entrada_rebuy_ja = 0
         rebuy_duplo_ja = 0

@@ -96,11 +96,8 @@ Partial Public Class FrmTorneio
         ' Closing and reopening the shared connection before each command releases them.
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()
-        Dim punicao_desconto As Integer = 0
-        Dim pre_valores_premio As Decimal
         Dim cartao_numero As Integer
         Dim valor_fichas As Integer
-        Dim torneio_id As Integer
         Dim torneio_nome As String = Nothing
         Dim mesa As Integer
         Dim colocacao As Integer
@@ -178,7 +175,6 @@ Partial Public Class FrmTorneio
             MessageBox.Show(ex.Message, "Northwind Cards", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
-        pre_valores_premio = Nothing
         ' A premiacao row for the placing overrides the prize read from the grid. CInt rounds half
         ' to even, so 150.5 becomes 150 and 151.5 becomes 152. Without a row, the grid value
         ' stays.
@@ -225,7 +221,6 @@ Partial Public Class FrmTorneio
             premio_colocacao_descricao = "Premio"
         End If
 
-        Dim relatorio_premio_atual As Decimal = 0
 
         MetodoConexao.connection.Close()
         MetodoConexao.connection.Open()

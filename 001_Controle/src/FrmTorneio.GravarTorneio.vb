@@ -151,7 +151,6 @@ Partial Public Class FrmTorneio
 
                 ' The discount valdesc is subtracted only while the current time is earlier
                 ' than datadesc.
-                Dim var_hoje As String = DateTime.Now
 
                 If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = valor_entrada_10 - valdesc
@@ -201,7 +200,6 @@ Partial Public Class FrmTorneio
                 nome_tipo = "Entrada rebuy"
                 tipo_entrada = ""
                 tipo_entrada = "Entrada rebuy"
-                Dim var_hoje As String = DateTime.Now
                 If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = (valor_entrada_10 + valor_rebuy_10) - valdesc
                 Else
@@ -222,7 +220,6 @@ Partial Public Class FrmTorneio
                 nome_tipo = CbxTipoCompra.Text
                 tipo_entrada = ""
                 tipo_entrada = CbxTipoCompra.Text
-                Dim var_hoje As String = DateTime.Now
                 If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = (valor_entrada_10 + tr_valor_start_by) - valdesc
                 Else
@@ -244,7 +241,6 @@ Partial Public Class FrmTorneio
                 nome_tipo = CbxTipoCompra.Text
                 tipo_entrada = ""
                 tipo_entrada = CbxTipoCompra.Text
-                Dim var_hoje As String = DateTime.Now
                 If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                     venda = (valor_entrada_10 + tr_valor_start_by + valor_rebuy_10) - valdesc
                 Else
@@ -417,7 +413,6 @@ mult:
                             rebuy_grava = 0
                             entrada_grava = 1
                             nome_tipo = "Entrada"
-                            Dim var_hoje As String = DateTime.Now
                             If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                                 venda = valor_entrada_10 - valdesc
                             Else
@@ -460,7 +455,6 @@ mult:
                             End If
                             entrada_grava = 1
                             nome_tipo = "Entrada"
-                            Dim var_hoje As String = DateTime.Now
                             If datadesc <> Nothing AndAlso DateTime.Now < CDate(datadesc) Then
                                 venda = valor_entrada_10 - valdesc
                             Else

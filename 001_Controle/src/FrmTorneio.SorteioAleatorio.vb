@@ -111,7 +111,6 @@ Partial Public Class FrmTorneio
         Catch myerror As Exception
             Exit Sub
         End Try
-        Dim cont7 As Integer = 0
 
         ' cl_associado_valor keeps its previous value when no row is read.
         If Reader6.Read Then
@@ -678,7 +677,6 @@ Partial Public Class FrmTorneio
         End If
 
         connection5.Close()
-        Dim _resQtdJogMesa As Integer = 0
         Dim com16 As MySqlCommand = connection5.CreateCommand()
         Dim readerMesJog As MySqlDataReader = Nothing
 
@@ -716,7 +714,6 @@ Partial Public Class FrmTorneio
     End Sub
 
     Private Sub BuscarSiChegouQtdJogPorMesas()
-        Dim _resQtdJogMesa As Integer = 0
         Dim com16 As MySqlCommand = connection5.CreateCommand()
         Dim readerMesJog As MySqlDataReader = Nothing
 

@@ -67,7 +67,6 @@ Partial Public Class FrmTorneio
         connection.Close()
         connection.Open()
 
-        Dim linha As Integer = 0
         Dim cartao As Integer
         Dim qtd_fichas As Integer
         Dim torneio As String
@@ -184,8 +183,6 @@ Partial Public Class FrmTorneio
         End Try
 
 
-        Dim valor_entrada_dec As Decimal
-        valor_entrada_dec = 0
 
         ' premio is an Integer, so a fractional pre_valor is rounded before it reaches the grid
         ' and the report. If there is no prize for placement 0, the grid value read above is kept.
@@ -255,8 +252,6 @@ Partial Public Class FrmTorneio
 
         End If
 
-        Dim valor_entrada_tr_dec As Decimal
-        valor_entrada_tr_dec = 0
 
 
         connection.Close()
