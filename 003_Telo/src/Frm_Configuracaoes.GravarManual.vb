@@ -160,8 +160,8 @@ Partial Public Class Frm_Configuracaoes
                     Dim nome_lido As String = CStr(reader("tm_tr_nome"))
                     ' Rebuilds the combo text in the "name (date) -id" form that the parser above
                     ' expects.
-                    Torneio_nome = nome_lido & " (" & Torneio_data & ") -" & CStr(torneio_id)
-                    Cbo_manual.Text = CStr(Torneio_nome)
+                    Torneio_nome = nome_lido & " (" & Torneio_data & ") -" & torneio_id
+                    Cbo_manual.Text = Torneio_nome
 
                 End If
             End If

@@ -10,7 +10,7 @@ Partial Public Class Frm_Configuracaoes
         ' Close then Open leaves connection6 freshly open, which BeginTransaction needs.
         connection6.Close()
         connection6.Open()
-        transaction = CType(connection6.BeginTransaction, MySqlTransaction)
+        transaction = connection6.BeginTransaction
         Dim InicioHora As String
         InicioHora = CStr(Now)
 
