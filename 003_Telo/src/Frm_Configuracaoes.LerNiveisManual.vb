@@ -322,57 +322,57 @@ Partial Public Class Frm_Configuracaoes
         '*************************************************************************************************************************
         b = 0
         Dim tempo_break As String = Nothing
-        Dim aaa As Integer = 0
-        Dim bbb As Integer = 0
+        Dim horas_break As Integer = 0
+        Dim minutos_break As Integer = 0
         ' Splits the minutes into hours and minutes for an HH:MM:SS text with the seconds box, so
-        ' 94 minutes give 01:34:59. The zero padding comes from Format with "00", since aaa and
-        ' bbb are Integers.
-        aaa = Int(Prox_break / 60)
-        If aaa = "1" Then
-            aaa = "01"
-        ElseIf aaa = "2" Then
-            aaa = "02"
-        ElseIf aaa = "3" Then
-            aaa = "03"
-        ElseIf aaa = "4" Then
-            aaa = "04"
-        ElseIf aaa = "5" Then
-            aaa = "05"
-        ElseIf aaa = "6" Then
-            aaa = "06"
-        ElseIf aaa = "7" Then
-            aaa = "07"
-        ElseIf aaa = "8" Then
-            aaa = "08"
-        ElseIf aaa = "9" Then
-            aaa = "09"
-        ElseIf aaa = "0" Then
-            aaa = "00"
+        ' 94 minutes give 01:34:59. The zero padding comes from Format with "00", since
+        ' horas_break and minutos_break are Integers.
+        horas_break = Int(Prox_break / 60)
+        If horas_break = "1" Then
+            horas_break = "01"
+        ElseIf horas_break = "2" Then
+            horas_break = "02"
+        ElseIf horas_break = "3" Then
+            horas_break = "03"
+        ElseIf horas_break = "4" Then
+            horas_break = "04"
+        ElseIf horas_break = "5" Then
+            horas_break = "05"
+        ElseIf horas_break = "6" Then
+            horas_break = "06"
+        ElseIf horas_break = "7" Then
+            horas_break = "07"
+        ElseIf horas_break = "8" Then
+            horas_break = "08"
+        ElseIf horas_break = "9" Then
+            horas_break = "09"
+        ElseIf horas_break = "0" Then
+            horas_break = "00"
         End If
 
-        bbb = (Prox_break Mod 60)
-        If bbb = "1" Then
-            bbb = "01"
-        ElseIf bbb = "2" Then
-            bbb = "02"
-        ElseIf bbb = "3" Then
-            bbb = "03"
-        ElseIf bbb = "4" Then
-            bbb = "04"
-        ElseIf bbb = "5" Then
-            bbb = "05"
-        ElseIf bbb = "6" Then
-            bbb = "06"
-        ElseIf bbb = "7" Then
-            bbb = "07"
-        ElseIf bbb = "8" Then
-            bbb = "08"
-        ElseIf bbb = "9" Then
-            bbb = "09"
-        ElseIf bbb = "0" Then
-            bbb = "00"
+        minutos_break = (Prox_break Mod 60)
+        If minutos_break = "1" Then
+            minutos_break = "01"
+        ElseIf minutos_break = "2" Then
+            minutos_break = "02"
+        ElseIf minutos_break = "3" Then
+            minutos_break = "03"
+        ElseIf minutos_break = "4" Then
+            minutos_break = "04"
+        ElseIf minutos_break = "5" Then
+            minutos_break = "05"
+        ElseIf minutos_break = "6" Then
+            minutos_break = "06"
+        ElseIf minutos_break = "7" Then
+            minutos_break = "07"
+        ElseIf minutos_break = "8" Then
+            minutos_break = "08"
+        ElseIf minutos_break = "9" Then
+            minutos_break = "09"
+        ElseIf minutos_break = "0" Then
+            minutos_break = "00"
         End If
-        tempo_break = Format((aaa), "00") + ":" + Format((bbb), "00") + ":" + Txt_segundo_prox_break.Text
+        tempo_break = Format((horas_break), "00") + ":" + Format((minutos_break), "00") + ":" + Txt_segundo_prox_break.Text
         Txt_Tempo_proximo_pausa.Text = tempo_break
         '**************************************************************************************************************
         Try
