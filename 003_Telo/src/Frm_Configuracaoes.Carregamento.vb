@@ -138,8 +138,8 @@ Partial Public Class Frm_Configuracaoes
                     ' stops.
                     For i As Integer = chrono_frente To uu_id_nivel - 1
                         Btn_prox_nivel_Click(sender, e)
-                        Dim aaaa As String = Dgv_Niveis.Rows(chrono_frente).Cells(1).Value
-                        If aaaa = "Fim do Dia" Then
+                        Dim nome_nivel As String = Dgv_Niveis.Rows(chrono_frente).Cells(1).Value
+                        If nome_nivel = "Fim do Dia" Then
                             Btn_prox_nivel_Click(sender, e)
                             Exit For
                         End If
