@@ -81,8 +81,7 @@ Partial Public Class Frm_Configuracaoes
         ' one second.
         ProgressBar1.Increment(1000)
         Txt_segundo_prox_break.Text = txt_Segundos.Text
-        Dim kkk As String = Txt_Minutos.Text & " : " & txt_Segundos.Text
-        Frm_Telao.Lbl_Tempo_chrono.Text = kkk
+        Frm_Telao.Lbl_Tempo_chrono.Text = Txt_Minutos.Text & " : " & txt_Segundos.Text
 
         ' During a break the countdown to the next break stays frozen.
         If LbL_niv.Text <> "Pausa" Or LbL_niv.Text = "Fim do Dia" Then
