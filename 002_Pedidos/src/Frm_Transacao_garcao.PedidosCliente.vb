@@ -501,22 +501,22 @@ Partial Public Class Frm_Transacao_garcao
             Exit Sub
         End Try
         Dim ver As Integer = 0
-        Dim bbb As Integer = 0
+        Dim pedido_anterior As Integer = 0
         Do While ver = 0
             If reader.Read Then
                 If Not IsDBNull(reader("Pedido")) Then
                     mo_numero_pedido = CInt(CStr(reader("Pedido")))
                 End If
-                ' Rows come sorted by order number, so repeats are adjacent; bbb holds the
-                ' previous number and each order is listed once (1,1,2 gives rows for 1 and 2).
-                If bbb <> mo_numero_pedido Then
+                ' Rows come sorted by order number, so repeats are adjacent; pedido_anterior holds
+                ' the previous number and each order is listed once (1,1,2 gives rows for 1 and 2).
+                If pedido_anterior <> mo_numero_pedido Then
                     Buscar_valor_total_de_cada_pedido()
                     Dgvmovimento.Rows.Add(mo_numero_pedido, Total_por_pedido)
                 End If
             Else
                 Exit Do
             End If
-            bbb = mo_numero_pedido
+            pedido_anterior = mo_numero_pedido
         Loop
         connection.Close()
 
