@@ -29,30 +29,30 @@ Partial Public Class FrmVendasBar
 
 
         Dim h As Integer = 0
-        Dim i As String = Nothing
-        Dim j As Font = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Regular)
-        Dim k As SizeF
-        Dim l, m As Integer
-        Dim n, o, p, q As Single
-        Dim r, s As Single
-        Dim t As Integer = 0
-        Dim u As Integer = 0
+        Dim texto As String = Nothing
+        Dim fonte As Font = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Regular)
+        Dim tamanho As SizeF
+        Dim y_texto, largura As Integer
+        Dim margem_esq, y_inicio, margem_dir, margem_inf As Single
+        Dim y_linha, max_linhas As Single
+        Dim qtd_linhas As Integer = 0
+        Dim quantidade As Integer = 0
         Static mo_desc As Decimal
-        l = 0
-        m = 0
-        l = 30
-        m = 100
-        r = 0
-        s = 0
+        y_texto = 0
+        largura = 0
+        y_texto = 30
+        largura = 100
+        y_linha = 0
+        max_linhas = 0
         Dim TestFont As Font = New System.Drawing.Font("Arial", 9, System.Drawing.FontStyle.Bold)
         Dim TestFont1 As Font = New System.Drawing.Font("Arial", 15, System.Drawing.FontStyle.Bold)
         Dim TestFont2 As Font = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
         Dim TestFont3 As Font = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Regular)
         Dim TestFont4 As Font = New System.Drawing.Font("Arial", 9, System.Drawing.FontStyle.Regular)
-        n = e.MarginBounds.Left        'X
-        o = e.MarginBounds.Top + 50    'Y    
-        p = e.MarginBounds.Right       'width
-        q = e.MarginBounds.Bottom      'height
+        margem_esq = e.MarginBounds.Left        'X
+        y_inicio = e.MarginBounds.Top + 50    'Y    
+        margem_dir = e.MarginBounds.Right       'width
+        margem_inf = e.MarginBounds.Bottom      'height
 
         Dim myPen As System.Drawing.Pen
         myPen = New System.Drawing.Pen(Drawing.Color.Black, 1)
@@ -60,58 +60,58 @@ Partial Public Class FrmVendasBar
         If AtualPage = 0 Then
             mo_desc = 0
 
-            i = CStr(System.DateTime.Now)
-            k = e.Graphics.MeasureString(i, j)
-            e.Graphics.DrawString(i, j, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (m - k.Width)), l)
+            texto = CStr(System.DateTime.Now)
+            tamanho = e.Graphics.MeasureString(texto, fonte)
+            e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (largura - tamanho.Width)), y_texto)
 
-            l = l + 20
-            m = 90
-            j.Dispose()
-            j = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
-            i = "CONSUMO BAR"
-            k = e.Graphics.MeasureString(i, j)
-            e.Graphics.DrawString(i, j, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (m - k.Width)), l)
+            y_texto = y_texto + 20
+            largura = 90
+            fonte.Dispose()
+            fonte = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
+            texto = "CONSUMO BAR"
+            tamanho = e.Graphics.MeasureString(texto, fonte)
+            e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (largura - tamanho.Width)), y_texto)
 
-            l = l + 20
-            m = 90
-            j.Dispose()
-            j = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
-            i = FrmMenuPrincipal.Nome_empresa
-            k = e.Graphics.MeasureString(i, j)
-            e.Graphics.DrawString(i, j, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (m - k.Width)), l)
+            y_texto = y_texto + 20
+            largura = 90
+            fonte.Dispose()
+            fonte = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Bold)
+            texto = FrmMenuPrincipal.Nome_empresa
+            tamanho = e.Graphics.MeasureString(texto, fonte)
+            e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (largura - tamanho.Width)), y_texto)
 
 
-            l = l + 30
-            i = "Cliente: " & numero & " -" & nome
-            j.Dispose()
-            j = New System.Drawing.Font("Tahoma", 10, System.Drawing.FontStyle.Regular)
-            k = e.Graphics.MeasureString(i, j)
-            e.Graphics.DrawString(i, j, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (m - k.Width)), l)
-            l = l + 30
+            y_texto = y_texto + 30
+            texto = "Cliente: " & numero & " -" & nome
+            fonte.Dispose()
+            fonte = New System.Drawing.Font("Tahoma", 10, System.Drawing.FontStyle.Regular)
+            tamanho = e.Graphics.MeasureString(texto, fonte)
+            e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (largura - tamanho.Width)), y_texto)
+            y_texto = y_texto + 30
 
-            e.Graphics.DrawString("Qtd.", TestFont, Brushes.Black, n - 70, l, New StringFormat())
-            e.Graphics.DrawString("Produto(s)", TestFont, Brushes.Black, n - 40, l, New StringFormat())
-            e.Graphics.DrawString("Valor R$", TestFont, Brushes.Black, n + 100, l, New StringFormat())
+            e.Graphics.DrawString("Qtd.", TestFont, Brushes.Black, margem_esq - 70, y_texto, New StringFormat())
+            e.Graphics.DrawString("Produto(s)", TestFont, Brushes.Black, margem_esq - 40, y_texto, New StringFormat())
+            e.Graphics.DrawString("Valor R$", TestFont, Brushes.Black, margem_esq + 100, y_texto, New StringFormat())
 
-            l = l + 20
+            y_texto = y_texto + 20
         Else
-            ' Pages after the first skip the header, and rows start at l, which is 30 on every
-            ' call.
-            o = l
+            ' Pages after the first skip the header, and rows start at y_texto, which is 30 on
+            ' every call.
+            y_inicio = y_texto
         End If
 
 
         ' Rows per page are the margin height divided by the 9pt line height, minus 9. For
         ' example, 900 / 15 gives 60 - 9 = 51 rows.
-        s = CInt(e.MarginBounds.Height / TestFont4.GetHeight(e.Graphics) - 9)
+        max_linhas = CInt(e.MarginBounds.Height / TestFont4.GetHeight(e.Graphics) - 9)
 
 
         ' The row limit is checked before DR.Read, so a row is never consumed and then dropped
         ' when the page is already full.
-        While t < s AndAlso DR.Read
+        While qtd_linhas < max_linhas AndAlso DR.Read
             Try
 
-                If Not IsDBNull(DR("Quantidade")) Then u = Convert.ToInt32(CDec(DR("Quantidade")))
+                If Not IsDBNull(DR("Quantidade")) Then quantidade = Convert.ToInt32(CDec(DR("Quantidade")))
                 Dim valor As Decimal = 0
                 If Not IsDBNull(DR("Valor")) Then valor = CDec(DR("Valor"))
                 Dim valor_a_pagar As Decimal = 0
@@ -124,7 +124,7 @@ Partial Public Class FrmVendasBar
                 ' first page, so it sums the discounts of all rows read.
                 If Not IsDBNull(DR("mo_desc")) Then mo_desc += CDec(DR("mo_desc"))
 
-                r = o + (t * TestFont4.GetHeight(e.Graphics))
+                y_linha = y_inicio + (qtd_linhas * TestFont4.GetHeight(e.Graphics))
                 ' Closing rows print the amount paid in the value column, with a rule drawn over
                 ' the line.
                 If nomemat = "Fechamento" Or nomemat = "FECHAMENTO" Then
@@ -133,24 +133,24 @@ Partial Public Class FrmVendasBar
                     Try
                         ' Substring throws for names shorter than 15 characters, and the catch
                         ' then prints the whole name. Longer names are cut to 15.
-                        e.Graphics.DrawString(nomemat.ToString.Substring(0, 15), TestFont4, Brushes.Black, n - 40, r, New StringFormat())
+                        e.Graphics.DrawString(nomemat.ToString.Substring(0, 15), TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     Catch ex As Exception
-                        e.Graphics.DrawString(nomemat.ToString, TestFont4, Brushes.Black, n - 40, r, New StringFormat())
+                        e.Graphics.DrawString(nomemat.ToString, TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     End Try
 
-                    e.Graphics.DrawString("R$ " & valor.ToString, TestFont4, Brushes.Black, n + 100, r, New StringFormat())
-                    i = "__________________________________"
-                    e.Graphics.DrawString(i.ToString, TestFont4, Brushes.Black, n - 70, r, New StringFormat())
-                    r += 15
+                    e.Graphics.DrawString("R$ " & valor.ToString, TestFont4, Brushes.Black, margem_esq + 100, y_linha, New StringFormat())
+                    texto = "__________________________________"
+                    e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+                    y_linha += 15
                 Else
                     total -= valor_a_pagar
-                    e.Graphics.DrawString(u.ToString, TestFont4, Brushes.Black, n - 70, r, New StringFormat())
+                    e.Graphics.DrawString(quantidade.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
                     Try
-                        e.Graphics.DrawString(nomemat.ToString.Substring(0, 15), TestFont4, Brushes.Black, n - 40, r, New StringFormat())
+                        e.Graphics.DrawString(nomemat.ToString.Substring(0, 15), TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     Catch ex As Exception
-                        e.Graphics.DrawString(nomemat.ToString, TestFont4, Brushes.Black, n - 40, r, New StringFormat())
+                        e.Graphics.DrawString(nomemat.ToString, TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     End Try
-                    e.Graphics.DrawString("R$ " & valor.ToString, TestFont4, Brushes.Black, n + 100, r, New StringFormat())
+                    e.Graphics.DrawString("R$ " & valor.ToString, TestFont4, Brushes.Black, margem_esq + 100, y_linha, New StringFormat())
                 End If
 
 
@@ -162,46 +162,46 @@ Partial Public Class FrmVendasBar
 
             End Try
 
-            t += 1
+            qtd_linhas += 1
         End While
 
-        ' When exactly s rows were left, another page is still requested. That page then prints
-        ' only the balance footer.
-        If t >= s Then
+        ' When exactly max_linhas rows were left, another page is still requested. That page
+        ' then prints only the balance footer.
+        If qtd_linhas >= max_linhas Then
             e.HasMorePages = True
             AtualPage += 1
         Else
             Dim TotSaldo As Decimal = 0
             TotSaldo = total - mo_desc
-            r += 30
+            y_linha += 30
 
-            i = "__________________________________"
-            e.Graphics.DrawString(i.ToString, TestFont4, Brushes.Black, n - 70, r, New StringFormat())
-            r += 15
+            texto = "__________________________________"
+            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+            y_linha += 15
 
             ' A negative balance is labelled as change, but the amount keeps its sign. For
             ' example, total 50 with discounts 60 prints "R$ -10".
             If TotSaldo < 0 Then
-                i = "TROCO        :"
+                texto = "TROCO        :"
             Else
-                i = "SALDO TOTAL  :"
+                texto = "SALDO TOTAL  :"
             End If
 
-            e.Graphics.DrawString(i.ToString, TestFont4, Brushes.Black, n - 70, r, New StringFormat())
-            i = "R$ " & TotSaldo
-            e.Graphics.DrawString(i.ToString, TestFont4, Brushes.Black, n + 100, r, New StringFormat())
-            r += 8
-            i = "__________________________________"
-            e.Graphics.DrawString(i.ToString, TestFont4, Brushes.Black, n - 70, r, New StringFormat())
-            l = r + 30
+            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+            texto = "R$ " & TotSaldo
+            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq + 100, y_linha, New StringFormat())
+            y_linha += 8
+            texto = "__________________________________"
+            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+            y_texto = y_linha + 30
 
             'Obrigado pela presença
-            j.Dispose()
-            j = New System.Drawing.Font("Tahoma", 12, System.Drawing.FontStyle.Bold)
-            i = "Obrigado pela presença"
-            k = e.Graphics.MeasureString(i, j)
-            e.Graphics.DrawString(i, j, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (m - k.Width)), l)
-            l = l + 30
+            fonte.Dispose()
+            fonte = New System.Drawing.Font("Tahoma", 12, System.Drawing.FontStyle.Bold)
+            texto = "Obrigado pela presença"
+            tamanho = e.Graphics.MeasureString(texto, fonte)
+            e.Graphics.DrawString(texto, fonte, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (largura - tamanho.Width)), y_texto)
+            y_texto = y_texto + 30
 
             Try
                 Dim patch As String = ""
@@ -212,7 +212,7 @@ Partial Public Class FrmVendasBar
                 Dim width As Integer = 75
                 Dim height As Integer = 50
                 Using logo As System.Drawing.Image = System.Drawing.Image.FromFile(patch)
-                    e.Graphics.DrawImage(logo, m, l, width, height)
+                    e.Graphics.DrawImage(logo, largura, y_texto, width, height)
                 End Using
             Catch ex As Exception
 
@@ -222,7 +222,7 @@ Partial Public Class FrmVendasBar
 
 
         End If
-        j.Dispose()
+        fonte.Dispose()
         TestFont.Dispose()
         TestFont1.Dispose()
         TestFont2.Dispose()
