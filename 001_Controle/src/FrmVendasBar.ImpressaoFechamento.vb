@@ -133,22 +133,22 @@ Partial Public Class FrmVendasBar
                     Try
                         ' Substring throws for names shorter than 15 characters, and the catch
                         ' then prints the whole name. Longer names are cut to 15.
-                        e.Graphics.DrawString(nomemat.ToString.Substring(0, 15), TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
+                        e.Graphics.DrawString(nomemat.Substring(0, 15), TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     Catch ex As Exception
-                        e.Graphics.DrawString(nomemat.ToString, TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
+                        e.Graphics.DrawString(nomemat, TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     End Try
 
                     e.Graphics.DrawString("R$ " & valor.ToString, TestFont4, Brushes.Black, margem_esq + 100, y_linha, New StringFormat())
                     texto = "__________________________________"
-                    e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+                    e.Graphics.DrawString(texto, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
                     y_linha += 15
                 Else
                     total -= valor_a_pagar
                     e.Graphics.DrawString(quantidade.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
                     Try
-                        e.Graphics.DrawString(nomemat.ToString.Substring(0, 15), TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
+                        e.Graphics.DrawString(nomemat.Substring(0, 15), TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     Catch ex As Exception
-                        e.Graphics.DrawString(nomemat.ToString, TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
+                        e.Graphics.DrawString(nomemat, TestFont4, Brushes.Black, margem_esq - 40, y_linha, New StringFormat())
                     End Try
                     e.Graphics.DrawString("R$ " & valor.ToString, TestFont4, Brushes.Black, margem_esq + 100, y_linha, New StringFormat())
                 End If
@@ -176,7 +176,7 @@ Partial Public Class FrmVendasBar
             y_linha += 30
 
             texto = "__________________________________"
-            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+            e.Graphics.DrawString(texto, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
             y_linha += 15
 
             ' A negative balance is labelled as change, but the amount keeps its sign. For
@@ -187,12 +187,12 @@ Partial Public Class FrmVendasBar
                 texto = "SALDO TOTAL  :"
             End If
 
-            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+            e.Graphics.DrawString(texto, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
             texto = "R$ " & TotSaldo
-            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq + 100, y_linha, New StringFormat())
+            e.Graphics.DrawString(texto, TestFont4, Brushes.Black, margem_esq + 100, y_linha, New StringFormat())
             y_linha += 8
             texto = "__________________________________"
-            e.Graphics.DrawString(texto.ToString, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
+            e.Graphics.DrawString(texto, TestFont4, Brushes.Black, margem_esq - 70, y_linha, New StringFormat())
             y_texto = y_linha + 30
 
             'Obrigado pela presença
@@ -328,7 +328,7 @@ Partial Public Class FrmVendasBar
         End If
 
         If fr_dinheiro_4.Text = "0,00" Then
-            dinheiro = CDec(0)
+            dinheiro = 0
         Else
             dinheiro = CDec(fr_dinheiro_4.Text)
         End If
