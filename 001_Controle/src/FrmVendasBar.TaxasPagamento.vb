@@ -242,9 +242,9 @@ Partial Public Class FrmVendasBar
         Try
             ' Names of 15 characters or more are cut to 15; a shorter name makes Substring throw,
             ' and the catch prints it whole.
-            e.Graphics.DrawString(nomemat.ToString.Substring(0, 15), Normal, Brushes.Black, leftMargin - 40, cdx, New StringFormat)
+            e.Graphics.DrawString(nomemat.Substring(0, 15), Normal, Brushes.Black, leftMargin - 40, cdx, New StringFormat)
         Catch ex As Exception
-            e.Graphics.DrawString(nomemat.ToString, Normal, Brushes.Black, leftMargin - 40, cdx, New StringFormat)
+            e.Graphics.DrawString(nomemat, Normal, Brushes.Black, leftMargin - 40, cdx, New StringFormat)
         End Try
         e.Graphics.DrawString("R$ " & valor.ToString, Normal, Brushes.Black, leftMargin + 100, cdx, New StringFormat)
         ' Always a single page.
