@@ -50,7 +50,7 @@ Partial Public Class FrmClientes
         If file_anexo <> "" Then
             ' A ListBox's Text is its selected item, so the attachment path comes from the
             ' selected entry; no selection means no attachment.
-            email.Attachments.Add(New Attachment(file_anexo.ToString))
+            email.Attachments.Add(New Attachment(file_anexo))
         End If
         email.Body = fr_email_msg.Text
         Try
@@ -413,8 +413,8 @@ Partial Public Class FrmClientes
         Total = 0
         n = 10
 
-        For i = 0 To strCPFInicial.ToString.Length - 1
-            Total = Total + (CInt(strCPFInicial.ToString()(i).ToString()) * n)
+        For i = 0 To strCPFInicial.Length - 1
+            Total = Total + (CInt(strCPFInicial(i).ToString()) * n)
             n = n - 1
         Next
         If (Total Mod 11) < 2 Then

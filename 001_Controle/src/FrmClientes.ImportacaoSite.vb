@@ -190,8 +190,8 @@ Partial Public Class FrmClientes
         prim_cpf = Mid(MyCPF, 1, 9)
         comp_cpf = 10
 
-        For k = 0 To prim_cpf.ToString.Length - 1
-            cpf_dig = cpf_dig + (CInt(prim_cpf.ToString.Chars(k).ToString) * comp_cpf)
+        For k = 0 To prim_cpf.Length - 1
+            cpf_dig = cpf_dig + (CInt(prim_cpf.Chars(k).ToString) * comp_cpf)
             comp_cpf = comp_cpf - 1
         Next
         If cpf_dig Mod 11 < 2 Then

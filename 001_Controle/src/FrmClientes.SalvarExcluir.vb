@@ -233,7 +233,7 @@ Partial Public Class FrmClientes
         End If
         Dim valor As Decimal
         If Not Decimal.TryParse(TxtValorAssoc.Text, valor) Then valor = 0
-        TxtValorAssoc.Text = CStr(Format(valor, "N2"))
+        TxtValorAssoc.Text = Format(valor, "N2")
     End Sub
 
     Private Sub TxtValorAssoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtValorAssoc.Click
