@@ -20,9 +20,7 @@ Partial Public Class FrmClientes
             ' the implicit conversions throw otherwise.
             smtp.Port = email_porta
             smtp.Host = email_host
-            Dim EMAILZ As String = email_servidor
-            Dim SENHAZ As String = email_senha
-            smtp.Credentials = New System.Net.NetworkCredential(EMAILZ, SENHAZ)
+            smtp.Credentials = New System.Net.NetworkCredential(email_servidor, email_senha)
             smtp.EnableSsl = email_ssl
 
             'FORCE O ENVIO DO REMETENTE
