@@ -254,31 +254,31 @@ Partial Public Class FrmClientes
 
     Private Sub Fr_cpf_TextChanged(sender As Object, e As EventArgs) Handles TxtDocumento.TextChanged
 
-        Dim abc As String = TxtDocumento.Text
+        Dim texto As String = TxtDocumento.Text
 
-        abc = abc.ToUpper
-        TxtDocumento.Text = abc
+        texto = texto.ToUpper
+        TxtDocumento.Text = texto
         ' Replacing Text puts the caret at the start, so it is moved back to the end to keep
         ' typing in place.
-        TxtDocumento.SelectionStart = abc.Length
+        TxtDocumento.SelectionStart = texto.Length
     End Sub
 
     Private Sub MTxtBx_Patota_TextChanged(sender As Object, e As EventArgs) Handles Txt_Patota.TextChanged
 
-        Dim abc As String = Txt_Patota.Text
+        Dim texto As String = Txt_Patota.Text
 
-        abc = abc.ToUpper
-        Txt_Patota.Text = abc
-        Txt_Patota.SelectionStart = abc.Length
+        texto = texto.ToUpper
+        Txt_Patota.Text = texto
+        Txt_Patota.SelectionStart = texto.Length
     End Sub
 
     Private Sub Fr_telefone_TextChanged(sender As Object, e As EventArgs) Handles fr_telefone.TextChanged
 
-        Dim abc As String = fr_telefone.Text
+        Dim texto As String = fr_telefone.Text
 
-        abc = abc.ToUpper
-        fr_telefone.Text = abc
-        fr_telefone.SelectionStart = abc.Length
+        texto = texto.ToUpper
+        fr_telefone.Text = texto
+        fr_telefone.SelectionStart = texto.Length
 
     End Sub
 
