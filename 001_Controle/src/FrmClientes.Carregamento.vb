@@ -39,7 +39,6 @@ Partial Public Class FrmClientes
         ' The state list is bound before the New-button handler runs, so the combo already has its
         ' items when the entry fields are set up.
         Caduf()
-        Dim id As String = Nothing
 
         BtnNovo_Click(sender, e)
 

@@ -113,8 +113,6 @@ Partial Public Class FrmClientes
         Mostra_dados()
         connection.Close()
         connection.Open()
-        Dim cid As String
-        cid = Fr_cidade.Text.ToUpper
         estado_doc = 1
     End Sub
 
