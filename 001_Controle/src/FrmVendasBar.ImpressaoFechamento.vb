@@ -28,7 +28,6 @@ Partial Public Class FrmVendasBar
         End If
 
 
-        Dim h As Integer = 0
         Dim texto As String = Nothing
         Dim fonte As Font = New System.Drawing.Font("Arial", 12, System.Drawing.FontStyle.Regular)
         Dim tamanho As SizeF

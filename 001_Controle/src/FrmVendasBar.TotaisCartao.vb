@@ -123,7 +123,6 @@ Partial Public Class FrmVendasBar
         ' With no rows the array has length zero, so both loops are skipped and the waiter column
         ' stays hidden.
         Dim arr(DataGridView5.RowCount - 1) As String
-        Dim Rt As Decimal
 
         For i As Integer = 0 To DataGridView5.RowCount - 1
             arr(i) = DataGridView5.Rows(i).Cells("ID Garçom").Value
