@@ -57,13 +57,13 @@ Partial Public Class FrmVendasBar
 
         FrmAgora.AGORA()
 
-        Dim v As Decimal = 0
+        Dim valor_cartao_cobrado As Decimal = 0
 
 
         If tipo_pag = 2 Or tipo_pag = 5 Then
             ' Card fee from the typed amount, rounded to two places. Example: 100,00 at 3,5% gives
             ' 3,50.
-            v = Format((CDbl(fr_dinheiro_4.Text) * (PercenCartao / 100)), "N2")
+            valor_cartao_cobrado = Format((CDbl(fr_dinheiro_4.Text) * (PercenCartao / 100)), "N2")
         End If
 
 
@@ -136,7 +136,7 @@ Partial Public Class FrmVendasBar
 
 
         command.Parameters.Add("@mo_valor_cartao_cobrado", MySqlDbType.Decimal)
-        command.Parameters("@mo_valor_cartao_cobrado").Value = v
+        command.Parameters("@mo_valor_cartao_cobrado").Value = valor_cartao_cobrado
 
         command.Parameters.Add("@cpf", MySqlDbType.VarChar)
         command.Parameters("@cpf").Value = If(cpf, "")
