@@ -296,7 +296,6 @@ Partial Public Class Frm_Transacao_garcao
         Panel_Materials.Controls.Clear()
 
         Dim local As Integer = 0
-        Dim indice As Integer = 0
         Dim r As Integer = 0
         Dim i As Integer = 1
 
@@ -486,7 +485,6 @@ Partial Public Class Frm_Transacao_garcao
         Panel_Subgrupos.Controls.Clear()
 
         Dim local As Integer = 0
-        Dim indice As Integer = 0
         Dim r As Integer = 0
         ' Unlike groups, subgroup codes restart from 1 on every call.
         spg_gp_codigo = 0

@@ -65,7 +65,6 @@ Partial Public Class Frm_Transacao_garcao
     Private Sub FocusControl_subgrupo()
         For Each ctr As Control In Panel_Subgrupos.Controls
             If TypeOf (ctr) Is Button Then
-                Dim Botãosubgrupos As Button = DirectCast(ctr, Button)
                 Dim n As String = ctr.Name
                 ' The loop leaves Botãosubgrupo pointing at the last button in the panel, and its
                 ' WithEvents handlers move with it.
@@ -326,7 +325,6 @@ Partial Public Class Frm_Transacao_garcao
     Private Sub FocusControl_material()
         For Each ctr As Control In Panel_Materials.Controls
             If TypeOf (ctr) Is Button Then
-                Dim Botãomaterials As Button = DirectCast(ctr, Button)
                 Dim n As String = ctr.Name
                 Botãomaterial = DirectCast(ctr, Button)
                 If n = Botão_Nome_material Then
