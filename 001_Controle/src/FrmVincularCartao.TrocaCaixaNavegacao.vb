@@ -54,7 +54,6 @@ Partial Public Class FrmVincularCartao
     End Sub
     Private Sub mostrar_caixa_11()
         Dim command As MySqlCommand = connection.CreateCommand
-        Dim CX As String = Nothing
         connection.Close()
         connection.Open()
         ' Sorting on the yyyymmdd text gives date order, which the displayed dd-mm-yyyy text would
