@@ -23,7 +23,7 @@ Partial Public Class FrmFicha
             Dim recebido As Integer
             Dim _vale As Integer
             Dim pago As Integer
-            Dim xxxx As String
+            Dim situacao As String
             '-------------------------------------------------------------------------------------
             Dim _total_total As Integer
             Dim _total_devol As Integer
@@ -38,24 +38,24 @@ Partial Public Class FrmFicha
                 _vale = DataGridView8.Rows(i).Cells("Vale").Value
                 '--------------------------------------------------------------------------------
                 pago = DataGridView8.Rows(i).Cells("Pago").Value
-                xxxx = DataGridView8.Rows(i).Cells("Situação").Value
+                situacao = DataGridView8.Rows(i).Cells("Situação").Value
                 ' Row colours are applied in order and later ones win: status colour first, then
                 ' blue for a positive Saldo or overpayment, then black for cl_pode_sair = 1.
-                If xxxx = "A" Then
+                If situacao = "A" Then
                     DataGridView8.Rows(i).DefaultCellStyle.BackColor = Color.Red
-                ElseIf xxxx = "V" Then
+                ElseIf situacao = "V" Then
                     DataGridView8.Rows(i).DefaultCellStyle.BackColor = Color.Moccasin
-                ElseIf xxxx = "F" Then
+                ElseIf situacao = "F" Then
                     DataGridView8.Rows(i).DefaultCellStyle.BackColor = Color.Green
                 End If
-                Dim ssss As String
-                Dim vvvv As Integer
+                Dim saldo_texto As String
+                Dim saldo_linha As Integer
 
-                ssss = DataGridView8.Rows(i).Cells("Saldo").Value
+                saldo_texto = DataGridView8.Rows(i).Cells("Saldo").Value
                 ' Implicit string to Integer conversion: an empty or non-numeric Saldo throws and
                 ' the outer Catch ends the closing without totals.
-                vvvv = ssss
-                If vvvv > 0 Then
+                saldo_linha = saldo_texto
+                If saldo_linha > 0 Then
                     DataGridView8.Rows(i).DefaultCellStyle.BackColor = Color.Blue
                 End If
                 '-------------------------------------------------------------------------------------
@@ -64,16 +64,16 @@ Partial Public Class FrmFicha
                 End If
                 ' Example: pago 300, devol 50, receb 20 leaves 230; a total of 200 is below that,
                 ' so the row turns blue when Saldo is positive.
-                If vvvv > 0 And total < pago - devol - recebido Then
+                If saldo_linha > 0 And total < pago - devol - recebido Then
                     DataGridView8.Rows(i).DefaultCellStyle.BackColor = Color.Blue
                 End If
                 '-------------------------------------------------------------------------------------
-                Dim zzzz As String
-                zzzz = DataGridView8.Rows(i).Cells("Vale").Value
-                Dim cccc As Integer
-                cccc = zzzz
+                Dim vale_texto As String
+                vale_texto = DataGridView8.Rows(i).Cells("Vale").Value
+                Dim vale_linha As Integer
+                vale_linha = vale_texto
                 ' The "0" is converted to a number, so any positive vale marks the cell.
-                If cccc > "0" Then
+                If vale_linha > "0" Then
                     DataGridView8.Rows(i).Cells("Vale").Style.BackColor = Color.Moccasin
                 End If
                 '-------------------------------------------------------------------------------------
@@ -81,13 +81,13 @@ Partial Public Class FrmFicha
                 agora = CDate(CStr(DataGridView8.Rows(i).Cells("Entrou").Value))
                 Dim interval As TimeSpan
                 interval = Now.Subtract(agora)
-                Dim ssss4 As String
-                Dim ssssxxx As String
-                ssssxxx = interval.ToString
-                ssss4 = DtpPermanencia.Text
+                Dim permanencia_maxima As String
+                Dim tempo_decorrido As String
+                tempo_decorrido = interval.ToString
+                permanencia_maxima = DtpPermanencia.Text
                 ' This compares text, not times; it follows elapsed-time order only while both
                 ' sides have the same hh:mm:ss layout.
-                If ssssxxx > ssss4 Then
+                If tempo_decorrido > permanencia_maxima Then
                     DataGridView8.Rows(i).Cells("permanencia").Style.BackColor = Color.Green
                     Dim comando As MySqlCommand
                     Dim PERMANC As String
