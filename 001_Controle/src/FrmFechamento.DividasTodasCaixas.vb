@@ -133,12 +133,12 @@ Partial Public Class FrmFechamento
 
 
             Dim ct As Integer = Nothing
-            Dim cx As Integer = Nothing
-            Dim out3 As String = Nothing
-            Dim out4 As String = Nothing
+            Dim cartao As Integer = Nothing
+            Dim despesa As String = Nothing
+            Dim data_caixa As String = Nothing
             Dim tc As Decimal = Nothing
             Dim td As Decimal = Nothing
-            Dim ho As String = Nothing
+            Dim cliente As String = Nothing
             Dim cpf As String = Nothing
             Dim cx_id As Integer = Nothing
 
@@ -149,28 +149,28 @@ Partial Public Class FrmFechamento
 
                     ' These variables are declared outside the loop. A NULL field therefore keeps
                     ' the previous row's value instead of clearing it.
-                    If Not IsDBNull(dr("Cartão")) Then cx = dr("Cartão")
-                    If Not IsDBNull(dr("Despesa")) Then out3 = dr("Despesa")
+                    If Not IsDBNull(dr("Cartão")) Then cartao = dr("Cartão")
+                    If Not IsDBNull(dr("Despesa")) Then despesa = dr("Despesa")
                     If Not IsDBNull(dr("Total divida")) Then td = CStr(dr("Total divida"))
-                    If Not IsDBNull(dr("Cliente")) Then ho = dr("Cliente")
-                    If Not IsDBNull(dr("Data")) Then out4 = dr("Data")
+                    If Not IsDBNull(dr("Cliente")) Then cliente = dr("Cliente")
+                    If Not IsDBNull(dr("Data")) Then data_caixa = dr("Data")
                     If Not IsDBNull(dr("Total consumindo")) Then tc = CStr(dr("Total consumindo"))
                     If Not IsDBNull(dr("mo_cpf")) Then cpf = dr("mo_cpf")
                     If Not IsDBNull(dr("mo_cx_id")) Then cx_id = CStr(dr("mo_cx_id"))
 
                     ' Only M, T and F are mapped to labels. Any other expense code is shown as
                     ' stored.
-                    If out3 = "M" Then
-                        out3 = "BAR"
-                    ElseIf out3 = "T" Then
-                        out3 = "TORNEIO"
-                    ElseIf out3 = "F" Then
-                        out3 = "FICHA"
+                    If despesa = "M" Then
+                        despesa = "BAR"
+                    ElseIf despesa = "T" Then
+                        despesa = "TORNEIO"
+                    ElseIf despesa = "F" Then
+                        despesa = "FICHA"
                     End If
 
                     If td = "0,00" Then
                     Else
-                        Dgv_fechamento.Rows.Add(cpf, ho, out3, td, tc, out4, cx, cx_id)
+                        Dgv_fechamento.Rows.Add(cpf, cliente, despesa, td, tc, data_caixa, cartao, cx_id)
                     End If
                 Else
                     Exit Do
@@ -229,7 +229,7 @@ Partial Public Class FrmFechamento
         End Try
 
 
-        Dim hoAssoc As String = Nothing
+        Dim cliente_assoc As String = Nothing
         ' cartaoV is reset before the loop. A zero or unset value leaves the card cell empty.
         cartaoV = Nothing
 
@@ -237,8 +237,8 @@ Partial Public Class FrmFechamento
 
             ' These rows are always labelled ASSOCIADOS. tc is never assigned, so the consumed
             ' column shows 0.
-            Dim out3 As String = "ASSOCIADOS"
-            Dim out4 As String = Nothing
+            Dim despesa As String = "ASSOCIADOS"
+            Dim data_caixa As String = Nothing
             Dim tc As Decimal = Nothing
             Dim td As Decimal = Nothing
 
@@ -251,7 +251,7 @@ Partial Public Class FrmFechamento
             ' query.
             Do While dr2.Read
 
-                If Not IsDBNull(dr2("Cliente")) Then hoAssoc = dr2("Cliente")
+                If Not IsDBNull(dr2("Cliente")) Then cliente_assoc = dr2("Cliente")
                 If Not IsDBNull(dr2("ra_valor_assoc")) Then
                     td = CStr(dr2("ra_valor_assoc"))
                     td = CStr(dr2("ra_valor_assoc"))
@@ -261,7 +261,7 @@ Partial Public Class FrmFechamento
                 ' called.
                 If Not IsDBNull(dr2("ra_cpf")) Then cpfV = dr2("ra_cpf")
                 VerificarSeVincularCartaoCPF() 'não tem crtao num movimento, mas tem numero cracha no cliente
-                If Not IsDBNull(dr2("cx_data")) Then out4 = dr2("cx_data")
+                If Not IsDBNull(dr2("cx_data")) Then data_caixa = dr2("cx_data")
                 If Not IsDBNull(dr2("ra_cpf")) Then cpfV = dr2("ra_cpf")
                 If Not IsDBNull(dr2("ra_cx_id")) Then cx_id2 = dr2("ra_cx_id")
 
@@ -276,7 +276,7 @@ Partial Public Class FrmFechamento
                 If td = "0,00" Then
                 Else
 
-                    Dgv_fechamento.Rows.Add(cpfV, hoAssoc, out3, td, tc, out4, cart, cx_id2)
+                    Dgv_fechamento.Rows.Add(cpfV, cliente_assoc, despesa, td, tc, data_caixa, cart, cx_id2)
                 End If
 
             Loop
@@ -326,13 +326,13 @@ Partial Public Class FrmFechamento
                 Exit Sub
             End Try
 
-            Dim ho2 As String = Nothing
+            Dim cliente_ac As String = Nothing
             cartaoV = Nothing
 
             ' Social-action rows are labelled ACAO SOCIAL, and the consumed column is left at 0 as
             ' it is for associates.
-            Dim out3ac As String = "ACAO SOCIAL"
-            Dim out4ac As String = Nothing
+            Dim despesa_ac As String = "ACAO SOCIAL"
+            Dim data_caixa_ac As String = Nothing
             Dim tcac As Decimal = Nothing
             Dim tdac As Decimal = Nothing
             Dim cpf2 As String = Nothing
@@ -342,7 +342,7 @@ Partial Public Class FrmFechamento
             ' Only rows with rac_fechamento=0 and a positive rac_valor are returned by the query.
             Do While dr2.Read
 
-                If Not IsDBNull(dr2("Cliente")) Then ho2 = dr2("Cliente")
+                If Not IsDBNull(dr2("Cliente")) Then cliente_ac = dr2("Cliente")
                 If Not IsDBNull(dr2("rac_valor")) Then
                     tdac = CStr(dr2("rac_valor"))
                     tdac = CStr(dr2("rac_valor"))
@@ -353,7 +353,7 @@ Partial Public Class FrmFechamento
                 If Not IsDBNull(dr2("rac_cx_id")) Then cx_id3 = dr2("rac_cx_id")
 
                 VerificarSeVincularCartaoCPF()
-                If Not IsDBNull(dr2("cx_data")) Then out4ac = dr2("cx_data")
+                If Not IsDBNull(dr2("cx_data")) Then data_caixa_ac = dr2("cx_data")
                 If Not IsDBNull(dr2("rac_cpf")) Then cpfV = dr2("rac_cpf")
 
                 Dim cart As String = Nothing
@@ -364,7 +364,7 @@ Partial Public Class FrmFechamento
                 End If
                 If tdac = "0,00" Then
                 Else
-                    Dgv_fechamento.Rows.Add(cpfV, ho2, out3ac, tdac, tcac, out4ac, cart, cx_id3)
+                    Dgv_fechamento.Rows.Add(cpfV, cliente_ac, despesa_ac, tdac, tcac, data_caixa_ac, cart, cx_id3)
                 End If
 
             Loop
