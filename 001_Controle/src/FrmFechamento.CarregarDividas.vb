@@ -243,8 +243,8 @@ Partial Public Class FrmFechamento
             ' These values are declared outside the loop, so a NULL column keeps the previous
             ' row's value.
             Dim p1 As Integer = 0
-            Dim pocao As Integer = 0
-            Dim doc As String = Nothing
+            Dim cartao As Integer = 0
+            Dim despesa As String = Nothing
             Dim dat As String = Nothing
             Dim divida As Decimal = 0
             Dim valor_consumo As Decimal = 0
@@ -255,11 +255,11 @@ Partial Public Class FrmFechamento
                 If reader.Read() Then
 
                     If Not IsDBNull(reader("Cartão")) Then
-                        pocao = reader("Cartão")
+                        cartao = reader("Cartão")
                     End If
 
                     If Not IsDBNull(reader("Despesa")) Then
-                        doc = reader("Despesa")
+                        despesa = reader("Despesa")
                     End If
                     If Not IsDBNull(reader("Total divida")) Then
                         divida = CStr(reader("Total divida"))
@@ -287,20 +287,20 @@ Partial Public Class FrmFechamento
 
                     ' Single-letter expense codes become labels; any other code is shown as
                     ' stored.
-                    Select Case doc
+                    Select Case despesa
                         Case "M"
-                            doc = "BAR"
+                            despesa = "BAR"
                         Case "T"
-                            doc = "TORNEIO"
+                            despesa = "TORNEIO"
                         Case "F"
-                            doc = "FICHA"
+                            despesa = "FICHA"
                     End Select
 
                     ' Only an exact zero is hidden; negative balances are still listed.
                     If Convert.ToDouble(divida) = CDbl("0,00") Then
                         'Mudar para nao exibir a instancia 
                     Else
-                        Dgv_fechamento.Rows.Add(cpf, cliente, doc, divida, valor_consumo, dat, pocao, cod_cx, sair)
+                        Dgv_fechamento.Rows.Add(cpf, cliente, despesa, divida, valor_consumo, dat, cartao, cod_cx, sair)
                     End If
                 Else
                     Exit While
@@ -396,18 +396,18 @@ Partial Public Class FrmFechamento
             If Not IsDBNull(reader("ra_cpf")) Then
                 cpfV = reader("ra_cpf")
             End If
-            Dim pocaoS As String = Nothing
+            Dim cartao As String = Nothing
             ' No card in this session (cartaoV 0) leaves the Cartão cell empty.
             If cartaoV = 0 Or cartaoV = Nothing Then
-                pocaoS = Nothing
+                cartao = Nothing
             Else
-                pocaoS = cartaoV
+                cartao = cartaoV
             End If
 
             If Convert.ToDouble(divida) = CDbl("0,00") Then
                 'Mudar para nao exibir a instancia 
             Else
-                Dgv_fechamento.Rows.Add(cpfV, cliente, tipoDocumento, divida, valor_consumo, dat, pocaoS, cod_cx)
+                Dgv_fechamento.Rows.Add(cpfV, cliente, tipoDocumento, divida, valor_consumo, dat, cartao, cod_cx)
             End If
 
 
@@ -489,17 +489,17 @@ Partial Public Class FrmFechamento
                 cpfV = reader("rac_cpf")
             End If
 
-            Dim pocaoS As String = Nothing
+            Dim cartao As String = Nothing
             If cartaoV = 0 Or cartaoV = Nothing Then
-                pocaoS = Nothing
+                cartao = Nothing
             Else
-                pocaoS = cartaoV
+                cartao = cartaoV
             End If
 
             If Convert.ToDouble(divida) = CDbl("0,00") Then
                 'Mudar para nao exibir a instancia 
             Else
-                Dgv_fechamento.Rows.Add(cpfV, cliente, tipoDocumento, divida, valor_consumo, dat, pocaoS, cod_cx)
+                Dgv_fechamento.Rows.Add(cpfV, cliente, tipoDocumento, divida, valor_consumo, dat, cartao, cod_cx)
             End If
 
         End While
