@@ -55,8 +55,8 @@ Partial Public Class FrmFechamento
             connection2.Close()
             Exit Sub
         End Try
-        Dim sX As Decimal = 0.0
-        Dim mod1 As String = Nothing
+        Dim valor_vale As Decimal = 0.0
+        Dim modulo As String = Nothing
         Dim data1 As String = Nothing
         Dim caixaid As Integer = 0
         Dim Cartao As Integer = 0
@@ -70,38 +70,38 @@ Partial Public Class FrmFechamento
             Try
 
                 If resp.Read Then
-                    mod1 = resp.Item("Tipo")
-                    sX = CType(CStr(resp.Item("Vale")), Decimal)
+                    modulo = resp.Item("Tipo")
+                    valor_vale = CType(CStr(resp.Item("Vale")), Decimal)
                     data1 = resp.Item("Data")
                     caixaid = CType(CStr(resp.Item("mo_cx_id")), Integer)
                     Cartao = CType(CStr(resp.Item("Cartao")), Integer)
                     movid = CType(CStr(resp.Item("mo_id")), Integer)
-                    If sX > 0 Then
+                    If valor_vale > 0 Then
 
                         ' These codes are mapped back to M, T and F in BtnFechamentoVale_Click, so
                         ' both mappings must stay in step.
-                        If mod1 = "M" Then
-                            mod1 = "BAR"
+                        If modulo = "M" Then
+                            modulo = "BAR"
                         End If
-                        If mod1 = "T" Then
-                            mod1 = "Torneio"
+                        If modulo = "T" Then
+                            modulo = "Torneio"
                         End If
-                        If mod1 = "F" Then
-                            mod1 = "Fichas"
+                        If modulo = "F" Then
+                            modulo = "Fichas"
                         End If
 
                         With DgvListadoVale.Rows
                             ' Cells are added by position, so the grid's column order must match.
                             ' Other handlers read MÓDULO, Cta.de, CAIXA and CARTÃO by name.
-                            .Add(New Object() {mod1, sX, data1, caixaid, Cartao, movid})
+                            .Add(New Object() {modulo, valor_vale, data1, caixaid, Cartao, movid})
                             .ToString()
                         End With
 
                         ' In VB, String + Double is a numeric addition, so the box text is read
-                        ' back as a number before sX is added. For example, "R$ 10,00" plus 5
-                        ' becomes 15, which is then formatted as "R$ 15,00". The box is not
-                        ' cleared in this method.
-                        txtTotalVale.Text += Convert.ToDouble(sX)
+                        ' back as a number before valor_vale is added. For example, "R$ 10,00"
+                        ' plus 5 becomes 15, which is then formatted as "R$ 15,00". The box is
+                        ' not cleared in this method.
+                        txtTotalVale.Text += Convert.ToDouble(valor_vale)
                         txtTotalVale.Text = FormatCurrency(txtTotalVale.Text)
                     End If
 
