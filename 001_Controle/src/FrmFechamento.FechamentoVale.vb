@@ -332,8 +332,8 @@ Partial Public Class FrmFechamento
         End Try
 
         Dim loop1 As Integer = 0
-        Dim A1 As String = Nothing
-        Dim A1Font As New Font("Tahoma", 12)
+        Dim texto As String = Nothing
+        Dim fonte As New Font("Tahoma", 12)
         Dim sizeF As New SizeF
 
         Dim PosY As Integer = 0
@@ -345,54 +345,54 @@ Partial Public Class FrmFechamento
 
         PosX = 100
 
-        A1 = System.DateTime.Now
-        sizeF = e.Graphics.MeasureString(A1, A1Font)
+        texto = System.DateTime.Now
+        sizeF = e.Graphics.MeasureString(texto, fonte)
         ' Centring offset is MarginBounds.X + 0.5 × (PosX − text width). For example, with PosX
         ' 100 and a 60-unit-wide text, the string starts 20 units right of the margin.
-        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
         PosY += 20
         PosX = 90
-        A1Font = New Font("Tahoma", 12, FontStyle.Bold)
-        A1 = "CONSUMO BAR"
-        sizeF = e.Graphics.MeasureString(A1, A1Font)
-        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+        fonte = New Font("Tahoma", 12, FontStyle.Bold)
+        texto = "CONSUMO BAR"
+        sizeF = e.Graphics.MeasureString(texto, fonte)
+        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
 
         PosY += 20
         PosX = 90
-        A1Font = New Font("Tahoma", 12, FontStyle.Bold)
-        A1 = FrmMenuPrincipal.Nome_empresa
-        sizeF = e.Graphics.MeasureString(A1, A1Font)
-        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+        fonte = New Font("Tahoma", 12, FontStyle.Bold)
+        texto = FrmMenuPrincipal.Nome_empresa
+        sizeF = e.Graphics.MeasureString(texto, fonte)
+        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
         PosY += 30
 
-        A1 = "Cliente: " & NumeroVale
+        texto = "Cliente: " & NumeroVale
 
-        A1Font = New Font("Tahoma", 12)
-        sizeF = e.Graphics.MeasureString(A1, A1Font)
-        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+        fonte = New Font("Tahoma", 12)
+        sizeF = e.Graphics.MeasureString(texto, fonte)
+        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
         PosY += 15
 
         ' The printed name is the part of the combo text before the first "-".
         Dim ClienteN As String = Split(Cbo_clientes.Text, "-")(0)
-        A1 = ClienteN
+        texto = ClienteN
 
-        A1Font = New Font("Tahoma", 12)
-        sizeF = e.Graphics.MeasureString(A1, A1Font)
-        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+        fonte = New Font("Tahoma", 12)
+        sizeF = e.Graphics.MeasureString(texto, fonte)
+        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
         PosY += 30
         PosX = 90
 
-        A1 = "PRODUTO(S)  & VALOR"
+        texto = "PRODUTO(S)  & VALOR"
 
-        A1Font = New Font("Tahoma", 12, FontStyle.Bold)
-        sizeF = e.Graphics.MeasureString(A1, A1Font)
-        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
-        A1Font = New Font("Tahoma", 12)
+        fonte = New Font("Tahoma", 12, FontStyle.Bold)
+        sizeF = e.Graphics.MeasureString(texto, fonte)
+        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+        fonte = New Font("Tahoma", 12)
         PosX = 100
 
         PosY += 20
@@ -447,25 +447,25 @@ Partial Public Class FrmFechamento
                         ' 0.
                         totalcad = totalcad - valorPagoMat
 
-                        A1 = nomemat & "      R$ " & CStr(ValorTotal)
-                        sizeF = e.Graphics.MeasureString(A1, A1Font)
+                        texto = nomemat & "      R$ " & CStr(ValorTotal)
+                        sizeF = e.Graphics.MeasureString(texto, fonte)
 
-                        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                         PosY += 8
-                        A1 = "_______________________"
-                        sizeF = e.Graphics.MeasureString(A1, A1Font)
-                        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                        texto = "_______________________"
+                        sizeF = e.Graphics.MeasureString(texto, fonte)
+                        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                         PosY += 20
-                        A1 = "SALDO      R$ " & CStr(totalcad - valorDescMat)
-                        sizeF = e.Graphics.MeasureString(A1, A1Font)
-                        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                        texto = "SALDO      R$ " & CStr(totalcad - valorDescMat)
+                        sizeF = e.Graphics.MeasureString(texto, fonte)
+                        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                         PosY += 8
-                        A1 = "_______________________"
-                        sizeF = e.Graphics.MeasureString(A1, A1Font)
-                        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                        texto = "_______________________"
+                        sizeF = e.Graphics.MeasureString(texto, fonte)
+                        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                         PosY += 20
                     Else
@@ -473,37 +473,37 @@ Partial Public Class FrmFechamento
                         ' Ordinary rows also subtract their own mo_pago, so part-paid items lower
                         ' the balance.
                         totalcad = totalcad - valorPagoMat
-                        A1 = nomemat & " R$ " & CStr(ValorTotal)
-                        sizeF = e.Graphics.MeasureString(A1, A1Font)
-                        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                        texto = nomemat & " R$ " & CStr(ValorTotal)
+                        sizeF = e.Graphics.MeasureString(texto, fonte)
+                        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                         ' garcom_id carries over from earlier rows, so once one row has a waiter
                         ' every later row with a null waiter prints that id too.
                         If garcom_id <> 0 Then
                             PosY += 15
 
-                            A1 = "(IDGarçom-" & garcom_id & ")"
-                            sizeF = e.Graphics.MeasureString(A1, A1Font)
-                            e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                            texto = "(IDGarçom-" & garcom_id & ")"
+                            sizeF = e.Graphics.MeasureString(texto, fonte)
+                            e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
                         End If
 
                         PosY += 20
                     End If
                 Else
                     ' The end of the reader prints the final balance and ends the loop.
-                    A1 = "_______________________"
-                    sizeF = e.Graphics.MeasureString(A1, A1Font)
-                    e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                    texto = "_______________________"
+                    sizeF = e.Graphics.MeasureString(texto, fonte)
+                    e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                     PosY += 20
-                    A1 = "SALDO TOTAL      R$ " & CStr(totalcad - valorDescMat)
-                    sizeF = e.Graphics.MeasureString(A1, A1Font)
-                    e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                    texto = "SALDO TOTAL      R$ " & CStr(totalcad - valorDescMat)
+                    sizeF = e.Graphics.MeasureString(texto, fonte)
+                    e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                     PosY += 8
-                    A1 = "_______________________"
-                    sizeF = e.Graphics.MeasureString(A1, A1Font)
-                    e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+                    texto = "_______________________"
+                    sizeF = e.Graphics.MeasureString(texto, fonte)
+                    e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
 
                     PosY += 20
 
@@ -520,10 +520,10 @@ Partial Public Class FrmFechamento
 
         'IMAGEMa
 
-        A1 = "Obrigado pela presença"
-        A1Font = New Font("Tahoma", 12, FontStyle.Bold)
-        sizeF = e.Graphics.MeasureString(A1, A1Font)
-        e.Graphics.DrawString(A1, A1Font, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
+        texto = "Obrigado pela presença"
+        fonte = New Font("Tahoma", 12, FontStyle.Bold)
+        sizeF = e.Graphics.MeasureString(texto, fonte)
+        e.Graphics.DrawString(texto, fonte, System.Drawing.Brushes.Black, e.MarginBounds.X + CInt(0.5 * (PosX - sizeF.Width)), PosY)
         PosY += 20
 
         Try
