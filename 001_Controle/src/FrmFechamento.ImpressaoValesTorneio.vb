@@ -40,7 +40,7 @@ Partial Public Class FrmFechamento
         Dim myResult As Integer
         myResult = 0
 
-        Dim MyBoldFont As String = Nothing
+        Dim MyText As String = Nothing
         Dim MyPrintFont As New Font("Tahoma", 12)
         Dim MytextSize As New SizeF
 
@@ -52,41 +52,41 @@ Partial Public Class FrmFechamento
         DistY = 30
         DistX = 100
 
-        MyBoldFont = Date.Now
-        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
+        MyText = Date.Now
+        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
         ' This centres the text on MarginBounds.X + DistX / 2. Example: margin X 100, DistX 100
         ' and width 180 give 100 + CInt(0.5 * -80) = 60, so the text spans 60 to 240 around 150.
-        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
         DistY += 20
 
         DistX = 90
         MyPrintFont = New Font("Tahoma", 12, FontStyle.Bold)
-        MyBoldFont = "CONSUMO TORNEIO"
-        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        MyText = "CONSUMO TORNEIO"
+        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
         DistY += 20
 
         DistX = 90
         MyPrintFont = New Font("Tahoma", 12, FontStyle.Bold)
-        MyBoldFont = My.Forms.FrmMenuPrincipal.Nome_empresa
-        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        MyText = My.Forms.FrmMenuPrincipal.Nome_empresa
+        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
 
         DistY += 25
 
-        MyBoldFont = "Cliente: " & NumeroVale
+        MyText = "Cliente: " & NumeroVale
         MyPrintFont = New Font("Tahoma", 12)
-        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
 
         DistY += 15
 
         ' This prints only the text before the first "-" of the selected client, or the whole text
         ' when there is no "-".
-        MyBoldFont = Split(Cbo_clientes.Text, "-")(0)
+        MyText = Split(Cbo_clientes.Text, "-")(0)
         MyPrintFont = New Font("Tahoma", 12)
-        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
         DistY += 30
 
         MyPrintFont = New Font("Tahoma", 12)
@@ -95,9 +95,9 @@ Partial Public Class FrmFechamento
         ' nomemat is form-level and the loop overwrites it with each row's Nome, so this line
         ' shows the value left before printing began.
         nomeTorneio = nomemat
-        MyBoldFont = "Torneio: " & nomeTorneio
-        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        MyText = "Torneio: " & nomeTorneio
+        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
 
         DistX = 100
         DistY += 25
@@ -235,32 +235,32 @@ Partial Public Class FrmFechamento
                     If nomemat = "Fechamento" Or nomemat = "FECHAMENTO" Then
                         valor = Pago
 
-                        MyBoldFont = hora & " " & nomemat & "      R$ " & valor
-                        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        MyText = hora & " " & nomemat & "      R$ " & valor
+                        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
                         ' The 8-point step puts the underline just below the line of text.
                         DistY += 8
-                        MyBoldFont = "_______________________"
-                        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        MyText = "_______________________"
+                        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
 
                         DistY += 20
 
                         If Total <> 0 Then
-                            MyBoldFont = "SALDO      R$ " & Total
-                            MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                            e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                            MyText = "SALDO      R$ " & Total
+                            MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                            e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
                             DistY += 8
 
-                            MyBoldFont = "_______________________"
-                            MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                            e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                            MyText = "_______________________"
+                            MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                            e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
                             DistY += 20
                         End If
                     Else
-                        MyBoldFont = hora & " " & NOMEMATREE & "  R$ " & valor & TipoPag2
-                        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        MyText = hora & " " & NOMEMATREE & "  R$ " & valor & TipoPag2
+                        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
                         DistY += 30
 
                     End If
@@ -268,20 +268,20 @@ Partial Public Class FrmFechamento
                 Else
 
                     ' After the last row, the final balance is printed only when it is nonzero.
-                    MyBoldFont = "_______________________"
-                    MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                    e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                    MyText = "_______________________"
+                    MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                    e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
                     DistY += 20
                     If Total <> 0 Then
-                        MyBoldFont = "SALDO TOTAL      R$ " & Total
-                        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        MyText = "SALDO TOTAL      R$ " & Total
+                        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
                         DistY += 8
 
 
-                        MyBoldFont = "_______________________"
-                        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-                        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        MyText = "_______________________"
+                        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
                         DistY += 20
                     End If
 
@@ -297,10 +297,10 @@ Partial Public Class FrmFechamento
             End Try
         End While
 
-        MyBoldFont = "Obrigado pela presença"
+        MyText = "Obrigado pela presença"
         MyPrintFont = New Font("Tahoma", 12, FontStyle.Bold)
-        MytextSize = e.Graphics.MeasureString(MyBoldFont, MyPrintFont)
-        e.Graphics.DrawString(MyBoldFont, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
         DistY += 20
 
         Dim filename As String = Nothing
