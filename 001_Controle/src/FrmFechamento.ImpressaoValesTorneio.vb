@@ -56,28 +56,28 @@ Partial Public Class FrmFechamento
         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
         ' This centres the text on MarginBounds.X + DistX / 2. Example: margin X 100, DistX 100
         ' and width 180 give 100 + CInt(0.5 * -80) = 60, so the text spans 60 to 240 around 150.
-        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
         DistY += 20
 
         DistX = 90
         MyPrintFont = New Font("Tahoma", 12, FontStyle.Bold)
         MyText = "CONSUMO TORNEIO"
         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
         DistY += 20
 
         DistX = 90
         MyPrintFont = New Font("Tahoma", 12, FontStyle.Bold)
         MyText = My.Forms.FrmMenuPrincipal.Nome_empresa
         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
 
         DistY += 25
 
         MyText = "Cliente: " & NumeroVale
         MyPrintFont = New Font("Tahoma", 12)
         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
 
         DistY += 15
 
@@ -86,7 +86,7 @@ Partial Public Class FrmFechamento
         MyText = Split(Cbo_clientes.Text, "-")(0)
         MyPrintFont = New Font("Tahoma", 12)
         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
         DistY += 30
 
         MyPrintFont = New Font("Tahoma", 12)
@@ -97,7 +97,7 @@ Partial Public Class FrmFechamento
         nomeTorneio = nomemat
         MyText = "Torneio: " & nomeTorneio
         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
 
         DistX = 100
         DistY += 25
@@ -237,30 +237,30 @@ Partial Public Class FrmFechamento
 
                         MyText = hora & " " & nomemat & "      R$ " & valor
                         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
                         ' The 8-point step puts the underline just below the line of text.
                         DistY += 8
                         MyText = "_______________________"
                         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
 
                         DistY += 20
 
                         If Total <> 0 Then
                             MyText = "SALDO      R$ " & Total
                             MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                            e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                            e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
                             DistY += 8
 
                             MyText = "_______________________"
                             MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                            e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                            e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
                             DistY += 20
                         End If
                     Else
                         MyText = hora & " " & NOMEMATREE & "  R$ " & valor & TipoPag2
                         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
                         DistY += 30
 
                     End If
@@ -270,18 +270,18 @@ Partial Public Class FrmFechamento
                     ' After the last row, the final balance is printed only when it is nonzero.
                     MyText = "_______________________"
                     MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                    e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                    e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
                     DistY += 20
                     If Total <> 0 Then
                         MyText = "SALDO TOTAL      R$ " & Total
                         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
                         DistY += 8
 
 
                         MyText = "_______________________"
                         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+                        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
                         DistY += 20
                     End If
 
@@ -300,7 +300,7 @@ Partial Public Class FrmFechamento
         MyText = "Obrigado pela presença"
         MyPrintFont = New Font("Tahoma", 12, FontStyle.Bold)
         MytextSize = e.Graphics.MeasureString(MyText, MyPrintFont)
-        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, CSng(e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width))), DistY)
+        e.Graphics.DrawString(MyText, MyPrintFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (DistX - MytextSize.Width)), DistY)
         DistY += 20
 
         Dim filename As String = Nothing
