@@ -313,7 +313,7 @@ Partial Public Class FrmFechamento
             'imprimir os dados da produto.. e seus valores
             posicaoX = 100
             posicaoY = posicaoY + 20
-            Dim material As Decimal = 0
+            Dim valor_item As Decimal = 0
             Dim atepago As Decimal = 0
 
             While (i = 0)
@@ -323,7 +323,7 @@ Partial Public Class FrmFechamento
                     If reader.Read() Then
 
                         If Not (IsDBNull(reader("Valor"))) Then
-                            material = reader("Valor")
+                            valor_item = reader("Valor")
                         End If
                         atepago = 0
                         If Not (IsDBNull(reader("mo_pago"))) Then
@@ -339,10 +339,10 @@ Partial Public Class FrmFechamento
                         ' its Valor. For example, a running total of 20.00 with a Fechamento row
                         ' of Valor 0 and mo_pago 20.00 prints R$ 20.00, then SALDO R$ 0.
                         If nomemat = "Fechamento" Then
-                            material = atepago
+                            valor_item = atepago
                             total = TOTAL - atepago
 
-                            myText = nomemat & "      R$ " & material
+                            myText = nomemat & "      R$ " & valor_item
                             myTextSize = e.Graphics.MeasureString(myText, myFont)
                             e.Graphics.DrawString(myText, myFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (posicaoX - myTextSize.Width)), posicaoY)
                             posicaoY = posicaoY + 8
@@ -364,7 +364,7 @@ Partial Public Class FrmFechamento
                         Else
                             total = TOTAL - atepago
 
-                            myText = nomemat & "      R$ " & material
+                            myText = nomemat & "      R$ " & valor_item
                             myTextSize = e.Graphics.MeasureString(myText, myFont)
                             e.Graphics.DrawString(myText, myFont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (posicaoX - myTextSize.Width)), posicaoY)
                             posicaoY = posicaoY + 20
