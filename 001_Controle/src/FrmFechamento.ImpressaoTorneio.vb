@@ -468,7 +468,7 @@ Partial Public Class FrmFechamento
         ' These are declared outside the loop, so a NULL column keeps the value read for the
         ' previous row. The paid amount is reset for each row.
         Dim valor_ As Decimal = 0
-        Dim entregue_ As Decimal = 0
+        Dim pago_ As Decimal = 0
 
         Dim TipoPaca As Integer = 0
         Dim Saldo_por_consumo As Decimal = 0
@@ -499,10 +499,10 @@ Partial Public Class FrmFechamento
 
                     End If
 
-                    entregue_ = 0
+                    pago_ = 0
                     If Not (IsDBNull(reader("mo_pago"))) Then
 
-                        entregue_ = reader("mo_pago")
+                        pago_ = reader("mo_pago")
 
                     End If
 
@@ -552,10 +552,10 @@ Partial Public Class FrmFechamento
                     End If
 
 
-                    saldo_tot = saldo_tot - entregue_
+                    saldo_tot = saldo_tot - pago_
 
                     Dim Tipo_nome_ As String
-                    Dim th_ent As String = ""
+                    Dim tipo_entrada As String = ""
                     Tipo_nome_ = " np"
 
                     ' The payment name printed comes from TipoPagSing after this lookup.
@@ -566,29 +566,29 @@ Partial Public Class FrmFechamento
                     ' Entrada with Rebuy together wins over all. A line with none of them is
                     ' labelled Fechamento.
                     If cod_entrada = 1 Then
-                        th_ent = "Entrada"
+                        tipo_entrada = "Entrada"
                     End If
                     If cod_rebuy = 1 Then
-                        th_ent = "Rebuy"
+                        tipo_entrada = "Rebuy"
                     End If
 
                     If cod_add = 1 Then
-                        th_ent = "AddOn"
+                        tipo_entrada = "AddOn"
                     End If
 
                     If cod_entrada = 1 And cod_rebuy = 1 Then
-                        th_ent = "Entrada rebuy"
+                        tipo_entrada = "Entrada rebuy"
                     End If
 
-                    If th_ent = "" Then
-                        th_ent = "Fechamento"
+                    If tipo_entrada = "" Then
+                        tipo_entrada = "Fechamento"
                     End If
 
                     ' A closing line prints the amount paid and the running balance so far, not
                     ' its own value.
                     If nomemat = "Fechamento" Then
 
-                        valor_ = entregue_
+                        valor_ = pago_
                         ln = nomemat & "      R$ " & valor_
                         fSize = e.Graphics.MeasureString(ln, varfont)
                         e.Graphics.DrawString(ln, varfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (coluna - fSize.Width)), linha)
@@ -609,7 +609,7 @@ Partial Public Class FrmFechamento
 
                     Else
 
-                        ln = th_ent & "  R$ " & valor_ & Tipo_nome_
+                        ln = tipo_entrada & "  R$ " & valor_ & Tipo_nome_
                         fSize = e.Graphics.MeasureString(ln, varfont)
                         e.Graphics.DrawString(ln, varfont, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (coluna - fSize.Width)), linha)
                         linha = linha + 30
