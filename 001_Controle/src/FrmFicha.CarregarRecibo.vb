@@ -131,7 +131,7 @@ Partial Public Class FrmFicha
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
-        Dim agora As String = Nothing
+        Dim texto As String = Nothing
         Dim prFont As Font = New Font("Tahoma", 12)
         Dim MedidasString As SizeF = New SizeF
         MedidasString = Nothing
@@ -141,21 +141,21 @@ Partial Public Class FrmFicha
         ls_posicao_x = 100
         ' Assigning DateTime.Now to a String formats it with the current culture, so the printed
         ' date layout follows the machine's regional settings.
-        agora = DateTime.Now
-        MedidasString = e.Graphics.MeasureString(agora, prFont)
+        texto = DateTime.Now
+        MedidasString = e.Graphics.MeasureString(texto, prFont)
         ' Every line is placed at MarginBounds.X + 0.5 * (ls_posicao_x - width). With a margin X
         ' of 100, ls_posicao_x of 100 and a 60-wide string, x = 100 + 20 = 120. Text wider than
         ' ls_posicao_x starts left of the margin.
-        e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+        e.Graphics.DrawString(texto, prFont, Brushes.Black, _
             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
             ls_posicao_y)
         ls_posicao_y = ls_posicao_y + 20
 
         ls_posicao_x = 90
         prFont = New Font("Tahoma", 12, FontStyle.Bold)
-        agora = "CONSUMO FICHAS"
-        MedidasString = e.Graphics.MeasureString(agora, prFont)
-        e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+        texto = "CONSUMO FICHAS"
+        MedidasString = e.Graphics.MeasureString(texto, prFont)
+        e.Graphics.DrawString(texto, prFont, Brushes.Black, _
             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
             ls_posicao_y)
         ls_posicao_y = ls_posicao_y + 20
@@ -165,9 +165,9 @@ Partial Public Class FrmFicha
         If CbxPagoForma.Text = "Vale" Then
             ls_posicao_x = 90
             prFont = New Font("Tahoma", 12, FontStyle.Bold)
-            agora = "VALE"
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            texto = "VALE"
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                 e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                 ls_posicao_y)
             ls_posicao_y = ls_posicao_y + 20
@@ -176,9 +176,9 @@ Partial Public Class FrmFicha
 
         ls_posicao_x = 90
         prFont = New Font("Tahoma", 12, FontStyle.Bold)
-        agora = FrmMenuPrincipal.Nome_empresa
-        MedidasString = e.Graphics.MeasureString(agora, prFont)
-        e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+        texto = FrmMenuPrincipal.Nome_empresa
+        MedidasString = e.Graphics.MeasureString(texto, prFont)
+        e.Graphics.DrawString(texto, prFont, Brushes.Black, _
             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
             ls_posicao_y)
 
@@ -186,15 +186,15 @@ Partial Public Class FrmFicha
         prFont = New Font("Tahoma", 12)
         If CbxPagoForma.Text <> "Vale" Then
             ls_posicao_y = ls_posicao_y + 25
-            agora = "Cliente: " & numero
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            texto = "Cliente: " & numero
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                 e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                 ls_posicao_y)
             ls_posicao_y = ls_posicao_y + 15
-            agora = nome
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            texto = nome
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                 e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                 ls_posicao_y)
             ls_posicao_y = ls_posicao_y + 30
@@ -204,10 +204,10 @@ Partial Public Class FrmFicha
 
         Dim mat_fechamento As String = Nothing
         mat_fechamento = nomemat
-        agora = "FICHAS"
+        texto = "FICHAS"
         prFont = New Font("Tahoma", 12, FontStyle.Bold)
-        MedidasString = e.Graphics.MeasureString(agora, prFont)
-        e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+        MedidasString = e.Graphics.MeasureString(texto, prFont)
+        e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                               e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                               ls_posicao_y)
         prFont = New Font("Tahoma", 12)
@@ -215,8 +215,8 @@ Partial Public Class FrmFicha
         ls_posicao_x = 100
         ls_posicao_y = ls_posicao_y + 20
 
-        Dim nm_posp As String = Nothing
-        nm_posp = " np"
+        Dim signo_pag As String = Nothing
+        signo_pag = " np"
         ' Both totals boxes must hold numbers, or CDec throws here. When the total paid exceeds
         ' the grand total, tipo_pag is forced to 9 before the lookup.
         If CDec(fr_tot_pag_6.Text) > CDec(fr_tot_ger_6.Text) Then
@@ -226,12 +226,12 @@ Partial Public Class FrmFicha
         BUSCAR_TIPO_PAG_ID("tp_id=" & tipo_pag & " ")
         ' The " np" default never reaches the print: it is always replaced by TipoPagSing from the
         ' lookup just above.
-        nm_posp = TipoPagSing
+        signo_pag = TipoPagSing
 
         prFont = New Font("Tahoma", 12)
-        agora = nomemat & "  " & qtd & nm_posp
-        MedidasString = e.Graphics.MeasureString(agora, prFont)
-        e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+        texto = nomemat & "  " & qtd & signo_pag
+        MedidasString = e.Graphics.MeasureString(texto, prFont)
+        e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                               e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                               ls_posicao_y)
 
@@ -297,9 +297,9 @@ Partial Public Class FrmFicha
 
         saldo_movimento_a = somar_comanda_movimento_quantidade - somar_comanda_movimento_Pago
 
-        agora = "________________________"
-        MedidasString = e.Graphics.MeasureString(agora, prFont)
-        e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+        texto = "________________________"
+        MedidasString = e.Graphics.MeasureString(texto, prFont)
+        e.Graphics.DrawString(texto, prFont, Brushes.Black, _
         e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
         ls_posicao_y)
 
@@ -308,16 +308,16 @@ Partial Public Class FrmFicha
         If saldo_movimento_a > 0 Then
             ' Convert.ToInt32 rounds a fractional mo_pago total to the nearest integer, with ties
             ' going to even.
-            agora = "DIVIDA: " & Convert.ToInt32(saldo_movimento_a)
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            texto = "DIVIDA: " & Convert.ToInt32(saldo_movimento_a)
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
             ls_posicao_y)
 
             ls_posicao_y = ls_posicao_y + 8
-            agora = "________________________"
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            texto = "________________________"
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
             ls_posicao_y)
 
@@ -328,34 +328,34 @@ Partial Public Class FrmFicha
         If FrmMenuPrincipal.codigo_empresa = 5160 Or FrmMenuPrincipal.codigo_empresa = 5161 Then
             ls_posicao_y = ls_posicao_y + 30
             prFont = New Font("Tahoma", 12)
-            agora = "___________________ "
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            texto = "___________________ "
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                         e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                         ls_posicao_y)
             ls_posicao_y = ls_posicao_y + 20
-            agora = "Cliente: " & numero & " -" & nome
+            texto = "Cliente: " & numero & " -" & nome
             prFont = New Font("Tahoma", 10)
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                             ls_posicao_y)
             ls_posicao_y = ls_posicao_y + 20
         End If
         '' FIM 5160
-        If nm_posp = " pgv" Then
+        If signo_pag = " pgv" Then
             ls_posicao_y = ls_posicao_y + 30
             prFont = New Font("Tahoma", 12)
-            agora = "___________________ "
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            texto = "___________________ "
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                         e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                         ls_posicao_y)
             ls_posicao_y = ls_posicao_y + 20
-            agora = "Cliente: " & numero & " -" & nome
+            texto = "Cliente: " & numero & " -" & nome
             prFont = New Font("Tahoma", 10)
-            MedidasString = e.Graphics.MeasureString(agora, prFont)
-            e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+            MedidasString = e.Graphics.MeasureString(texto, prFont)
+            e.Graphics.DrawString(texto, prFont, Brushes.Black, _
                             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
                             ls_posicao_y)
             ls_posicao_y = ls_posicao_y + 20
@@ -363,10 +363,10 @@ Partial Public Class FrmFicha
             ls_posicao_y = ls_posicao_y + 20
         End If
 
-        agora = "Obrigado pela presença"
+        texto = "Obrigado pela presença"
         prFont = New Font("Tahoma", 12, FontStyle.Bold)
-        MedidasString = e.Graphics.MeasureString(agora, prFont)
-        e.Graphics.DrawString(agora, prFont, Brushes.Black, _
+        MedidasString = e.Graphics.MeasureString(texto, prFont)
+        e.Graphics.DrawString(texto, prFont, Brushes.Black, _
             e.MarginBounds.X + CInt(0.5 * (ls_posicao_x - MedidasString.Width)), _
             ls_posicao_y)
         ls_posicao_y = ls_posicao_y + 20
