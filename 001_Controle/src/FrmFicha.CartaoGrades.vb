@@ -241,9 +241,9 @@ Partial Public Class FrmFicha
     Private Sub Ver_caixa_aberto_cliente()
         Dim command As MySqlCommand = connection1.CreateCommand
         Dim DT As MySqlDataReader = Nothing
-        Dim String2 As String = Nothing
+        Dim lista_modulos As String = Nothing
         If verifica = 1 Then
-            String2 = "'M','T','F'"
+            lista_modulos = "'M','T','F'"
         End If
         ' Clearing the combo first keeps the previous customer's debt lines from staying in the
         ' list.
@@ -252,7 +252,7 @@ Partial Public Class FrmFicha
             fr_cliente_cartao_6.DataSource = Nothing
             fr_cliente_cartao_6.DisplayMember = Nothing
             fr_cliente_cartao_6.Items.Clear()
-            String2 = "'F'" 'Apenas status de fichas
+            lista_modulos = "'F'" 'Apenas status de fichas
         End If
         ' These fields are reset for every lookup so values from the previous customer do not
         ' carry over. With caixa_id_pg back at 0, Fr_valor_6_TextChanged uses Troco_6.
@@ -267,9 +267,9 @@ Partial Public Class FrmFicha
         connection1.Open()
         ' Only debts from earlier sessions count (mo_cx_id < @caixa_id), and rows whose mo_status
         ' is 'F' are left out. Rows are grouped per customer, type and session, so each earlier
-        ' session with a debt gives one row. String2 is built into the SQL text, so it must come
-        ' only from the fixed lists set above.
-        command.CommandText = "SELECT mo_cartao as Cartao, cx_data as Data, mo_ma_status as Tipo, cast(sum(mo_quantidade*mo_valor) as decimal(10,2)) as Total, cast(sum(mo_pago) as decimal(10,2)) as Pago, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, sum((mo_quantidade*mo_valor) - mo_pago - mo_devolvidas) as Saldo, cl_nome as Cliente, mo_status as 'Situação' FROM(movimento, caixa, cliente) where mo_cpf = @cpf and mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_cx_id < @caixa_id and mo_ma_status in (" + String2 + ") and mo_status <> 'F' group by mo_cpf,mo_ma_status,mo_cx_id order by mo_cpf,mo_cx_id,mo_ma_status,mo_id"
+        ' session with a debt gives one row. lista_modulos is built into the SQL text, so it must
+        ' come only from the fixed lists set above.
+        command.CommandText = "SELECT mo_cartao as Cartao, cx_data as Data, mo_ma_status as Tipo, cast(sum(mo_quantidade*mo_valor) as decimal(10,2)) as Total, cast(sum(mo_pago) as decimal(10,2)) as Pago, cast(sum(mo_devolvidas) as decimal(10,2)) as devol, sum((mo_quantidade*mo_valor) - mo_pago - mo_devolvidas) as Saldo, cl_nome as Cliente, mo_status as 'Situação' FROM(movimento, caixa, cliente) where mo_cpf = @cpf and mo_cx_id = cx_id and mo_cpf = cl_cpf and mo_cx_id < @caixa_id and mo_ma_status in (" + lista_modulos + ") and mo_status <> 'F' group by mo_cpf,mo_ma_status,mo_cx_id order by mo_cpf,mo_cx_id,mo_ma_status,mo_id"
         command.Parameters.AddWithValue("@cpf", If(cpf, ""))
         command.Parameters.AddWithValue("@caixa_id", caixa_id)
 
