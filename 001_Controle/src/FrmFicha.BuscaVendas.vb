@@ -594,10 +594,10 @@ Partial Public Class FrmFicha
             Exit Sub
         End If
 
-        Dim valor_devendo, valor_devedor, f_devendo As Decimal
+        Dim valor_devendo, valor_devolvidas, valor_pago As Decimal
         valor_devendo = 0
-        valor_devedor = 0
-        f_devendo = 0
+        valor_devolvidas = 0
+        valor_pago = 0
 
         ' An empty total counts as zero.
         If Trim(fr_tot_ger_6.Text) = Nothing Then fr_tot_ger_6.Text = "0"
@@ -608,17 +608,17 @@ Partial Public Class FrmFicha
         End If
 
         If Trim(fr_devolvidas_6.Text) <> Nothing Then
-            valor_devedor = CDec(fr_devolvidas_6.Text)
+            valor_devolvidas = CDec(fr_devolvidas_6.Text)
         End If
 
         If Trim(fr_pago_6.Text) <> Nothing Then
-            f_devendo = CDec(fr_pago_6.Text)
+            valor_pago = CDec(fr_pago_6.Text)
         End If
 
         ' Positive means change to give, negative means an amount still due. With a tab total of
         ' 100, 30 paid, 10 returned, nothing received and the three entry fields empty: (30 - 100)
         ' + 10 + 0 = -60, so the label reads "Pagar"; the money typed in the closing pays it off.
-        troco = ((fr_tot_pag - fr_tot_ger) + fr_tot_dev + fr_tot_rec) + valor_devendo - f_devendo + valor_devedor
+        troco = ((fr_tot_pag - fr_tot_ger) + fr_tot_dev + fr_tot_rec) + valor_devendo - valor_pago + valor_devolvidas
         fr_troco_6.Text = Convert.ToInt32(troco)
 
         If troco < 0 Then
