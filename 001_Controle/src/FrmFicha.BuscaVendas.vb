@@ -122,10 +122,10 @@ Partial Public Class FrmFicha
         command.CommandType = CommandType.Text
         command.CommandText = sql
 
-        Dim nome_cliente As New DataTable
+        Dim materiais As New DataTable
 
         Try
-            nome_cliente.Load(command.ExecuteReader)
+            materiais.Load(command.ExecuteReader)
         Catch ex As Exception
             MsgBox(ex.Message)
             connection.Close()
@@ -134,7 +134,7 @@ Partial Public Class FrmFicha
 
         With fr_nome_mat_cartao_6
             .DisplayMember = "nome_cod"
-            .DataSource = nome_cliente.DefaultView
+            .DataSource = materiais.DefaultView
             .DropDownStyle = ComboBoxStyle.DropDown
             .AutoCompleteSource = AutoCompleteSource.ListItems
         End With
