@@ -175,7 +175,7 @@ Partial Public Class FrmFicha
         Dim myReader As MySqlDataReader = Nothing
         ' With no rows, all totals stay 0 and the loop goes straight to the else branch of the
         ' totals block.
-        Dim saldo As Decimal = Nothing
+        Dim recebido As Decimal = Nothing
         Dim devolvido As Decimal
         Dim data1 As String = Nothing
 
@@ -196,9 +196,9 @@ Partial Public Class FrmFicha
             Exit Sub
         End Try
 
-        Dim cabecalho As String = Nothing
+        Dim texto As String = Nothing
 
-        cabecalho = Nothing
+        texto = Nothing
         Dim f As New System.Drawing.Font("Tahoma", 12)
         Dim fSize As New SizeF()
         Dim y = 0
@@ -207,42 +207,42 @@ Partial Public Class FrmFicha
 
         y = 30
         x = 100
-        cabecalho = Date.Now
-        fSize = e.Graphics.MeasureString(cabecalho, f)
+        texto = Date.Now
+        fSize = e.Graphics.MeasureString(texto, f)
         ' This centres the text in a band x units wide from the left margin. Example: with x at
         ' 100, text 60 wide starts 20 units in. Text wider than x starts left of the margin.
-        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
         y = y + 20
         x = 90
         f = New Font("Tahoma", 12, FontStyle.Bold)
-        cabecalho = "CONSUMO FICHAS"
-        fSize = e.Graphics.MeasureString(cabecalho, f)
-        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+        texto = "CONSUMO FICHAS"
+        fSize = e.Graphics.MeasureString(texto, f)
+        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
         y = y + 20
         x = 90
         f = New Font("Tahoma", 12, FontStyle.Bold)
-        cabecalho = FrmMenuPrincipal.Nome_empresa
-        fSize = e.Graphics.MeasureString(cabecalho, f)
-        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+        texto = FrmMenuPrincipal.Nome_empresa
+        fSize = e.Graphics.MeasureString(texto, f)
+        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
         y = y + 25
 
         f = New Font("Tahoma", 10)
-        cabecalho = "Cliente: " & numero
-        fSize = e.Graphics.MeasureString(cabecalho, f)
-        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+        texto = "Cliente: " & numero
+        fSize = e.Graphics.MeasureString(texto, f)
+        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
         y = y + 15
-        cabecalho = nome
-        fSize = e.Graphics.MeasureString(cabecalho, f)
-        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+        texto = nome
+        fSize = e.Graphics.MeasureString(texto, f)
+        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
         y = y + 30
         Dim cl As String = Nothing
         cl = nomemat
-        cabecalho = "FICHAS"
+        texto = "FICHAS"
 
         f = New Font("Tahoma", 12, FontStyle.Bold)
 
         ' fSize here still holds the measured width of the client name, not of "FICHAS".
-        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
 
         f = New Font("Tahoma", 12)
         x = 100
@@ -269,7 +269,7 @@ Partial Public Class FrmFicha
                     pagoreal = pagoreal + CInt(myReader("Quantidade"))
                     pago = myReader("mo_pago")
                     pagototal = pagototal + CDec(myReader("mo_pago"))
-                    saldo = myReader("Receb")
+                    recebido = myReader("Receb")
                     devolvido = myReader("Devol")
                     devoltotal = devoltotal + CDec(myReader("Devol"))
                     nomemat = myReader("Nome")
@@ -284,62 +284,62 @@ Partial Public Class FrmFicha
                     ' Closings are recognised only by these two spellings of the material name.
                     ' Any other casing prints as a purchase.
                     If nomemat = "Fechamento" Or nomemat = "FECHAMENTO" Then
-                        Dim teste As Decimal = Nothing
+                        Dim valor_fechamento As Decimal = Nothing
                         restofechamento = nomemat
                         ' A closing takes its paid amount off the running balance. Example:
                         ' purchases of 50 and 30 give 80, and a closing with 60 paid leaves 20.
                         qtdtotal = qtdtotal - pago
-                        teste = qtdtotal
+                        valor_fechamento = qtdtotal
                         ' When nothing was paid, returned chips below the balance are deducted
                         ' instead. Example: a balance of 80 with 30 returned leaves 50, and the
                         ' line prints 30.
                         If pago = 0 And devolvido > 0 And devolvido < qtdtotal Then
-                            teste = devolvido
+                            valor_fechamento = devolvido
                             qtdtotal = qtdtotal - devolvido
                         End If
-                        If saldo > 0 Or devolvido > 0 Then
+                        If recebido > 0 Or devolvido > 0 Then
                             ' When everything bought equals returned plus paid, the closing line
                             ' shows the paid amount.
                             If pagoreal = devolvido + pago Then
-                                teste = pago
+                                valor_fechamento = pago
                             End If
-                            cabecalho = data1 & " " & nomemat & "     " & Convert.ToInt32(teste) & " " & tppag
-                            fSize = e.Graphics.MeasureString(cabecalho, f)
-                            e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                            texto = data1 & " " & nomemat & "     " & Convert.ToInt32(valor_fechamento) & " " & tppag
+                            fSize = e.Graphics.MeasureString(texto, f)
+                            e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                             y = y + 20
 
-                            cabecalho = "_______________________"
-                            fSize = e.Graphics.MeasureString(cabecalho, f)
-                            e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                            texto = "_______________________"
+                            fSize = e.Graphics.MeasureString(texto, f)
+                            e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                             y = y + 20
 
-                            cabecalho = "Devol.     " & Convert.ToInt32(devolvido)
-                            fSize = e.Graphics.MeasureString(cabecalho, f)
-                            e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                            texto = "Devol.     " & Convert.ToInt32(devolvido)
+                            fSize = e.Graphics.MeasureString(texto, f)
+                            e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                             y = y + 20
-                            cabecalho = "Receb.     " & Convert.ToInt32(saldo)
-                            fSize = e.Graphics.MeasureString(cabecalho, f)
-                            e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                            texto = "Receb.     " & Convert.ToInt32(recebido)
+                            fSize = e.Graphics.MeasureString(texto, f)
+                            e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                             y = y + 20
                         Else
-                            cabecalho = data1 & " " & nomemat & "     " & Convert.ToInt32(pago)
-                            fSize = e.Graphics.MeasureString(cabecalho, f)
-                            e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                            texto = data1 & " " & nomemat & "     " & Convert.ToInt32(pago)
+                            fSize = e.Graphics.MeasureString(texto, f)
+                            e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                             y = y + 8
                             If qtdtotal > 0 Then
-                                cabecalho = "_______________________"
-                                fSize = e.Graphics.MeasureString(cabecalho, f)
-                                e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                                texto = "_______________________"
+                                fSize = e.Graphics.MeasureString(texto, f)
+                                e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                                 y = y + 20
 
-                                cabecalho = "SALDO     " & Convert.ToInt32(qtdtotal)
-                                fSize = e.Graphics.MeasureString(cabecalho, f)
-                                e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                                texto = "SALDO     " & Convert.ToInt32(qtdtotal)
+                                fSize = e.Graphics.MeasureString(texto, f)
+                                e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
 
                                 y = y + 8
-                                cabecalho = "_______________________"
-                                fSize = e.Graphics.MeasureString(cabecalho, f)
-                                e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                                texto = "_______________________"
+                                fSize = e.Graphics.MeasureString(texto, f)
+                                e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                                 y = y + 20
                             End If
                         End If
@@ -347,79 +347,79 @@ Partial Public Class FrmFicha
                         ' restofechamento holds the previous row's material name, so a purchase
                         ' right after a closing gets a separator line above it.
                         If restofechamento = "Fechamento" Or restofechamento = "FECHAMENTO" Then
-                            cabecalho = "_______________________"
-                            fSize = e.Graphics.MeasureString(cabecalho, f)
-                            e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                            texto = "_______________________"
+                            fSize = e.Graphics.MeasureString(texto, f)
+                            e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                             y = y + 20
                         End If
                         restofechamento = nomemat
-                        cabecalho = data1 & "   " & nomemat & "      " & qtd & tppag
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = data1 & "   " & nomemat & "      " & qtd & tppag
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
 
                     End If
 
                 Else
-                    ' And binds tighter than Or, so this reads saldo > 0 Or (devolvido > 0 And
-                    ' devolvido >= qtdtotal). saldo and devolvido still hold the values of the
+                    ' And binds tighter than Or, so this reads recebido > 0 Or (devolvido > 0 And
+                    ' devolvido >= qtdtotal). recebido and devolvido still hold the values of the
                     ' last row read.
-                    If saldo > 0 Or devolvido > 0 And devolvido >= qtdtotal Then
-                        cabecalho = "_______________________"
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                    If recebido > 0 Or devolvido > 0 And devolvido >= qtdtotal Then
+                        texto = "_______________________"
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
 
-                        cabecalho = "TOTAL DA COMPRA     " & Convert.ToInt32(pagoreal)
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "TOTAL DA COMPRA     " & Convert.ToInt32(pagoreal)
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
-                        ' This reduces to pagototal + devoltotal, and then saldo is taken off.
-                        ' Example: pagoreal 100, pagototal 60, devoltotal 30 and saldo 10 print
+                        ' This reduces to pagototal + devoltotal, and then recebido is taken off.
+                        ' Example: pagoreal 100, pagototal 60, devoltotal 30 and recebido 10 print
                         ' TOTAL PAGO 80 and DIVIDA 20.
                         pagototal = pagoreal - (pagoreal - pagototal - devoltotal)
-                        pagototal = pagototal - saldo
-                        cabecalho = "TOTAL PAGO     " & Convert.ToInt32(pagototal)
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        pagototal = pagototal - recebido
+                        texto = "TOTAL PAGO     " & Convert.ToInt32(pagototal)
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
                         restototal = pagoreal - pagototal
-                        cabecalho = "DIVIDA     " & Convert.ToInt32(restototal)
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "DIVIDA     " & Convert.ToInt32(restototal)
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 8
 
-                        cabecalho = "_______________________"
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "_______________________"
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
                     Else
-                        cabecalho = "_______________________"
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "_______________________"
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
 
-                        cabecalho = "TOTAL DA COMPRA     " & Convert.ToInt32(pagoreal)
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "TOTAL DA COMPRA     " & Convert.ToInt32(pagoreal)
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
 
-                        cabecalho = "TOTAL PAGO     " & Convert.ToInt32(pagototal)
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "TOTAL PAGO     " & Convert.ToInt32(pagototal)
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
 
                         ' Here returned chips count as settled. Example: 100 bought, 60 paid and
                         ' 30 returned leave DIVIDA 10.
                         restototal = pagoreal - pagototal - devoltotal
-                        cabecalho = "DIVIDA     " & Convert.ToInt32(restototal)
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "DIVIDA     " & Convert.ToInt32(restototal)
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 8
 
-                        cabecalho = "_______________________"
-                        fSize = e.Graphics.MeasureString(cabecalho, f)
-                        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+                        texto = "_______________________"
+                        fSize = e.Graphics.MeasureString(texto, f)
+                        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
                         y = y + 20
                     End If
                     Exit Do
@@ -431,10 +431,10 @@ Partial Public Class FrmFicha
 
             End Try
         Loop
-        cabecalho = "Obrigado pela presença"
+        texto = "Obrigado pela presença"
         f = New Font("Tahoma", 12, FontStyle.Bold)
-        fSize = e.Graphics.MeasureString(cabecalho, f)
-        e.Graphics.DrawString(cabecalho, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
+        fSize = e.Graphics.MeasureString(texto, f)
+        e.Graphics.DrawString(texto, f, Brushes.Black, e.MarginBounds.X + CInt(0.5 * (x - fSize.Width)), y)
         y = y + 20
         Try
 
