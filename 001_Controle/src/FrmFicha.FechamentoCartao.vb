@@ -444,35 +444,35 @@ Partial Public Class FrmFicha
         Dim font As New Font("Tahoma", 13, FontStyle.Bold)
         Dim size As SizeF = New SizeF
         Dim ypos As Integer = 0
-        Dim pageWidth As Integer = 0
+        Dim posicaoX As Integer = 0
         ' Text is centred in a fixed 100-unit band from the left margin; a 60-wide string starts
         ' at X + 20, and anything wider than 100 starts left of the margin.
         ypos = 30
-        pageWidth = 100
+        posicaoX = 100
 
         str = Date.Now
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
-                              e.MarginBounds.X + CInt(0.5 * (pageWidth - size.Width)),
+                              e.MarginBounds.X + CInt(0.5 * (posicaoX - size.Width)),
                               ypos)
         ypos += 30
         str = "OBRIGADO PELA PRESENÇA"
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
-                              e.MarginBounds.X + CInt(0.5 * (pageWidth - size.Width)),
+                              e.MarginBounds.X + CInt(0.5 * (posicaoX - size.Width)),
                               ypos)
         ypos += 30
         str = "VALE"
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
-                              e.MarginBounds.X + CInt(0.5 * (pageWidth - size.Width)),
+                              e.MarginBounds.X + CInt(0.5 * (posicaoX - size.Width)),
                               ypos)
 
         ypos += 20
         str = FrmMenuPrincipal.Nome_empresa
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
-                              e.MarginBounds.X + CInt(0.5 * (pageWidth - size.Width)),
+                              e.MarginBounds.X + CInt(0.5 * (posicaoX - size.Width)),
                               ypos)
 
         ypos += 40
@@ -482,13 +482,13 @@ Partial Public Class FrmFicha
         str = "Vale de  - " & CInt(vale_6)
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
-                              e.MarginBounds.X + CInt(0.5 * (pageWidth - size.Width)),
+                              e.MarginBounds.X + CInt(0.5 * (posicaoX - size.Width)),
                               ypos)
         ypos += 30
         str = "___________________ "
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
-                              e.MarginBounds.X + CInt(0.5 * (pageWidth - size.Width)),
+                              e.MarginBounds.X + CInt(0.5 * (posicaoX - size.Width)),
                               ypos)
 
         ypos += 20
@@ -497,7 +497,7 @@ Partial Public Class FrmFicha
         font = New Font("Tahoma", 10)
         size = e.Graphics.MeasureString(str, font)
         e.Graphics.DrawString(str, font, Brushes.Black,
-                              e.MarginBounds.X + CInt(0.5 * (pageWidth - size.Width)),
+                              e.MarginBounds.X + CInt(0.5 * (posicaoX - size.Width)),
                               ypos)
 
         ypos += 20
@@ -512,7 +512,7 @@ Partial Public Class FrmFicha
         ' absent. The path is joined with the system's separator, which the image loader needs
         ' (Mono's does not read Windows paths).
         Using logo As Image = Image.FromFile(caminho)
-            e.Graphics.DrawImage(logo, pageWidth, ypos, largura, altura)
+            e.Graphics.DrawImage(logo, posicaoX, ypos, largura, altura)
         End Using
         e.Graphics.RotateTransform(270)
         e.Graphics.Flush()
