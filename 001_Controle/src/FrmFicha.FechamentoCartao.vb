@@ -17,7 +17,7 @@ Partial Public Class FrmFicha
 
         ' Returned chips may not exceed the rake shown, except for company 5140. CInt rounds the
         ' typed chip count to a whole number before comparing.
-        If (CDec(CInt(fr_devolvidas_6.Text)) > CDec(fr_rake_6.Text)) And (FrmAccessoSist.codigo_empresa <> 5140) Then
+        If (CInt(fr_devolvidas_6.Text) > CDec(fr_rake_6.Text)) And (FrmAccessoSist.codigo_empresa <> 5140) Then
             MsgBox("Total de fichas não é suficiente para pagamento", MsgBoxStyle.Critical, "ERROR")
             fr_devolvidas_6.Focus()
             Exit Sub
