@@ -206,13 +206,13 @@ Partial Public Class FrmIncluirTorneio
                 Dim v_fichas_rebuy_add As Integer = CStr(DataGridView17.Rows(0).Cells(2).Value)
                 Dim v_valor As Decimal = CStr(DataGridView17.Rows(0).Cells(3).Value)
                 Dim add As Integer = v_fichas_rebuy_add
-                Dim funcao As Integer = 0
+                Dim nivel As Integer = 0
                 ' Clearing drops every existing row, including anything typed at level 2, before
                 ' the levels are generated.
                 DataGridView17.Rows.Clear()
-                For funcao = 1 To qtd_rebuy
+                For nivel = 1 To qtd_rebuy
                     With DataGridView17.Rows
-                        .Add(New Object() {funcao, v_fichas_rebuy, v_fichas_rebuy_add, v_valor})
+                        .Add(New Object() {nivel, v_fichas_rebuy, v_fichas_rebuy_add, v_valor})
                         .ToString()
                     End With
                     v_fichas_rebuy_add = v_fichas_rebuy_add + add
@@ -228,35 +228,35 @@ Partial Public Class FrmIncluirTorneio
         End If
         Dim cmd3 As MySqlCommand = MetodoConexao.connection.CreateCommand
         ' The tournament id is the text after the first "-": "abc-15" gives 15. Text with no dash
-        ' has no stt(1) and throws here.
-        Dim stt As String() = Fr_torneio_10.Text.Split("-")
-        Dim stt1 As Integer = stt(1)
+        ' has no partes_torneio(1) and throws here.
+        Dim partes_torneio As String() = Fr_torneio_10.Text.Split("-")
+        Dim id_torneio As Integer = partes_torneio(1)
         ' Opening a MySqlConnection that is already open throws, so the shared connection is
         ' closed first.
         MetodoConexao.connection.Close()
 
         MetodoConexao.connection.Open()
         cmd3.CommandText = "delete from rebuy where re_id = @re_id And re_rebuy = @re_rebuy"
-        cmd3.Parameters.AddWithValue("@re_id", stt1)
+        cmd3.Parameters.AddWithValue("@re_id", id_torneio)
         ' rebuy_dgv_id is the level number stored when the grid was right-clicked.
         cmd3.Parameters.AddWithValue("@re_rebuy", rebuy_dgv_id)
 
         cmd3.ExecuteNonQuery()
         MetodoConexao.connection.Close()
         Dim v As Integer = 0
-        Dim gpv As Integer = 0
+        Dim contador As Integer = 0
         v = 0
         For w As Integer = 0 To DataGridView17.RowCount
             w = v
             If w = 0 Then
                 DataGridView17.Rows(v).Cells(0).Value = 1
-                gpv = 1
+                contador = 1
             End If
             Try
                 DataGridView17.Rows(v).Cells(0).Value = ""
-                DataGridView17.Rows(v).Cells(0).Value = gpv
+                DataGridView17.Rows(v).Cells(0).Value = contador
                 DataGridView17.Rows(v).Cells(0).ReadOnly = True
-                gpv = gpv + 1
+                contador = contador + 1
             Catch ex As Exception
                 DataGridView17.Rows(v).Cells(0).ReadOnly = True
                 Exit For
@@ -335,8 +335,8 @@ Partial Public Class FrmIncluirTorneio
     ''' This removes the row from the grid only; no database command is run.
     ''' </summary>
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
-        Dim select11 As Integer = DataGridView18.CurrentCell.RowIndex
-        DataGridView18.Rows.RemoveAt(select11)
+        Dim linha_selecionada As Integer = DataGridView18.CurrentCell.RowIndex
+        DataGridView18.Rows.RemoveAt(linha_selecionada)
     End Sub
 
 End Class
