@@ -152,13 +152,7 @@ Partial Public Class FrmIncluirTorneio
         dgv_torneio_ranking.ReadOnly = False
         Dim comando As MySqlCommand = connection.CreateCommand()
         Dim leitor As MySqlDataReader = Nothing
-        Dim saida As String = Nothing
         Dim pos As Integer = 0
-        Dim posiao As String = Nothing
-        Dim arduino As Integer = 0
-        Dim StrNome As String = Nothing
-        Dim nada_select As String
-        nada_select = Nothing
         If Trim(Fr_torneio_10.Text) = Nothing Then
             Exit Sub
         End If
@@ -173,9 +167,6 @@ Partial Public Class FrmIncluirTorneio
             MsgBox(ex.Message)
             Exit Sub
         End Try
-
-        Dim inum1 As Integer = 0
-        Dim inum2 As Integer = 0
 
         Dim Nome1 As String = Nothing
         ' pos never changes, so the loop ends only through Exit While once the reader has no more
