@@ -12,7 +12,7 @@ Partial Public Class FrmIncluirTorneio
         End If
         Dim cmmd As MySqlCommand = connection.CreateCommand
         Dim msdr_1 As MySqlDataReader = Nothing
-        Dim txt2 As String = Nothing
+        Dim texto_torneio As String = Nothing
         ' In VB, a string compared with Nothing equals the empty string, so blank or
         ' whitespace-only text clears the screen and leaves edit mode off.
         If Trim(Fr_torneio_10.Text) = Nothing Then
@@ -20,10 +20,10 @@ Partial Public Class FrmIncluirTorneio
             Limpa_tela_cria_torneio()
             Exit Sub
         Else
-            txt2 = Fr_torneio_10.Text
+            texto_torneio = Fr_torneio_10.Text
             ' The length string is compared numerically, so text of fewer than three characters
             ' counts as no selection and clears the screen.
-            If txt2.Length.ToString < 3 Then
+            If texto_torneio.Length.ToString < 3 Then
                 altera_torneio_10 = 0
                 Limpa_tela_cria_torneio()
                 Exit Sub
@@ -34,7 +34,7 @@ Partial Public Class FrmIncluirTorneio
                 ' "Sunday Cup - 42" the "-" is at position 12, so Mid starts at 14 and gives "42".
                 ' With no "-", InStr returns 0, Mid starts at 2, and "142" becomes "42". If an
                 ' exception is caught here, torneio_id keeps its previous value.
-                torneio_id = Mid(txt2, InStr(1, txt2, "-") + 2, Len(txt2))
+                torneio_id = Mid(texto_torneio, InStr(1, texto_torneio, "-") + 2, Len(texto_torneio))
 
             Catch ex As Exception
 
