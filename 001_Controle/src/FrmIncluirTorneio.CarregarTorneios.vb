@@ -217,7 +217,7 @@ Partial Public Class FrmIncluirTorneio
             '*=```````````````````````````````````````````````````````````````````````````````limpa comando
 
 
-            Dim ConsultaUsuario As MySqlCommand = connection.CreateCommand
+            Dim ConsultaTorneios As MySqlCommand = connection.CreateCommand
 
             ' Close comes first because Open throws on a connection that is already open.
             connection.Close()
@@ -228,13 +228,13 @@ Partial Public Class FrmIncluirTorneio
             '*=```````````````````````````````````````````````````````````````````````````````````````````msg sql
             Sql_Command = "select concat(substring(tr_nome,1,20),'  ',DATE_FORMAT(tr_data,'%d/%m/%Y %HH'),' - ',tr_id ) as Torneio from torneio order by tr_id desc ,DATE_FORMAT(tr_data,'%Y%m/%d%HH') desc"
             '*=```````````````````````````````````````````````````````````````````````````````````````````type comando
-            ConsultaUsuario.CommandType = CommandType.Text
-            ConsultaUsuario.CommandText = Sql_Command
+            ConsultaTorneios.CommandType = CommandType.Text
+            ConsultaTorneios.CommandText = Sql_Command
 
             Try
                 '*=``````````````````````````````````````````````````````````````terminando --  1
 
-                dt.Load(ConsultaUsuario.ExecuteReader)
+                dt.Load(ConsultaTorneios.ExecuteReader)
 
             Catch ex As Exception
                 ' On a query error the message is shown and the combo is still bound, so the list
@@ -268,8 +268,8 @@ Partial Public Class FrmIncluirTorneio
 
             '*=``````````````````````````````````````````````````````````````terminando --  2
 
-            ConsultaUsuario.Dispose()
-            ConsultaUsuario = Nothing
+            ConsultaTorneios.Dispose()
+            ConsultaTorneios = Nothing
 
         Catch ex As Exception
             ' Any other failure shows its message and skips clearing and focusing the combo.
