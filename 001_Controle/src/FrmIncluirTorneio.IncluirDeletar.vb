@@ -286,8 +286,8 @@ Partial Public Class FrmIncluirTorneio
         Dim Pergunta As String = "Excluir torneio: Nº " & torneio_id & " Tem Certeza?"
         ' YesNo (4) plus Question (32) gives style 36, kept as the text "36" and converted back to
         ' a number on the next line.
-        Dim Titulo As String = (CInt(MsgBoxStyle.YesNo + MsgBoxStyle.Question))
-        Dim resp As Short = CShort(MsgBox(Pergunta, CInt(Titulo)))
+        Dim Estilo As String = (CInt(MsgBoxStyle.YesNo + MsgBoxStyle.Question))
+        Dim resp As Short = CShort(MsgBox(Pergunta, CInt(Estilo)))
 
         'VERIFICA A RESPOSTA E SE SIM APAGA
         If resp = CShort(MsgBoxResult.No) Then Exit Sub
