@@ -260,18 +260,18 @@ Partial Public Class FrmIncluirTorneio
         connection.Close()
         Dim torneio_id1 As Integer
         Dim nome As String
-        Dim msg_produtos As String
-        Dim Tipo_I As String
+        Dim msg_importar As String
+        Dim Estilo As String
         Dim Resultado As Int16
 
         torneio_id1 = Split(Fr_torneio_10.Text, "-")(1)
         nome = Split(Fr_torneio_10.Text, "-")(0)
 
-        msg_produtos = "Deseja importar todos jogadores classificados do Torneio: " & ju_torneio_id_id & "-" & ju_nome & " com suas respectivas quantidades de fichas para o torneio" & torneio_id1 & "-" & nome & " ?"
+        msg_importar = "Deseja importar todos jogadores classificados do Torneio: " & ju_torneio_id_id & "-" & ju_nome & " com suas respectivas quantidades de fichas para o torneio" & torneio_id1 & "-" & nome & " ?"
         ' 36 is vbYesNo (4) plus vbQuestion (32).
-        Tipo_I = 36
+        Estilo = 36
 
-        Resultado = MsgBox(msg_produtos, Tipo_I)
+        Resultado = MsgBox(msg_importar, Estilo)
 
         ' Answering No removes the row, so nothing is recorded or copied.
         If Resultado = vbNo Then
