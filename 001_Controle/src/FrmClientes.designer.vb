@@ -748,7 +748,7 @@ Partial Class FrmClientes
         Me.Btn_Foto.BackColor = System.Drawing.Color.Transparent
         Me.Btn_Foto.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_Foto.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_Foto.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(SWP_SHOWWINDOW, SWP_SHOWWINDOW, SWP_SHOWWINDOW)
+        Me.Btn_Foto.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(64, 64, 64)
         Me.Btn_Foto.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_Foto.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_Foto.Font = New System.Drawing.Font("Franklin Gothic Medium", 12.0!)
@@ -785,7 +785,7 @@ Partial Class FrmClientes
         Me.PicFoto.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PicFoto.Location = New System.Drawing.Point(5, 5)
         Me.PicFoto.Name = "PicFoto"
-        Me.PicFoto.Size = New System.Drawing.Size(121, SWP_HIDEWINDOW)
+        Me.PicFoto.Size = New System.Drawing.Size(121, 128)
         Me.PicFoto.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.PicFoto.TabIndex = 10132
         Me.PicFoto.TabStop = False
@@ -1231,7 +1231,7 @@ Partial Class FrmClientes
         '
         Me.Lbl_Documento.BackColor = System.Drawing.Color.Transparent
         Me.Lbl_Documento.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Lbl_Documento.ForeColor = System.Drawing.Color.FromArgb(0, SWP_SHOWWINDOW, 0)
+        Me.Lbl_Documento.ForeColor = System.Drawing.Color.FromArgb(0, 64, 0)
         Me.Lbl_Documento.Location = New System.Drawing.Point(3, 6)
         Me.Lbl_Documento.Name = "Lbl_Documento"
         Me.Lbl_Documento.Size = New System.Drawing.Size(56, 26)
@@ -1362,7 +1362,7 @@ Partial Class FrmClientes
         '
         Me.ChkNaoPodeEntrar.AutoSize = True
         Me.ChkNaoPodeEntrar.Font = New System.Drawing.Font("Franklin Gothic Medium", 12.0!)
-        Me.ChkNaoPodeEntrar.ForeColor = System.Drawing.Color.FromArgb(SWP_SHOWWINDOW, 0, 0)
+        Me.ChkNaoPodeEntrar.ForeColor = System.Drawing.Color.FromArgb(64, 0, 0)
         Me.ChkNaoPodeEntrar.Location = New System.Drawing.Point(165, 7)
         Me.ChkNaoPodeEntrar.Name = "ChkNaoPodeEntrar"
         Me.ChkNaoPodeEntrar.Size = New System.Drawing.Size(139, 25)
@@ -1492,7 +1492,7 @@ Partial Class FrmClientes
         '
         Me.Label17.BackColor = System.Drawing.Color.Transparent
         Me.Label17.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label17.ForeColor = System.Drawing.Color.FromArgb(0, SWP_SHOWWINDOW, 0)
+        Me.Label17.ForeColor = System.Drawing.Color.FromArgb(0, 64, 0)
         Me.Label17.Location = New System.Drawing.Point(-3, 2)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(90, 32)
@@ -1544,7 +1544,7 @@ Partial Class FrmClientes
         '
         Me.Label18.BackColor = System.Drawing.Color.Transparent
         Me.Label18.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label18.ForeColor = System.Drawing.Color.FromArgb(0, SWP_SHOWWINDOW, 0)
+        Me.Label18.ForeColor = System.Drawing.Color.FromArgb(0, 64, 0)
         Me.Label18.Location = New System.Drawing.Point(0, 2)
         Me.Label18.Name = "Label18"
         Me.Label18.Size = New System.Drawing.Size(92, 32)
@@ -1567,7 +1567,7 @@ Partial Class FrmClientes
         '
         Me.Label16.BackColor = System.Drawing.Color.Transparent
         Me.Label16.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label16.ForeColor = System.Drawing.Color.FromArgb(0, SWP_SHOWWINDOW, 0)
+        Me.Label16.ForeColor = System.Drawing.Color.FromArgb(0, 64, 0)
         Me.Label16.Location = New System.Drawing.Point(0, 4)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(115, 26)
@@ -1590,7 +1590,7 @@ Partial Class FrmClientes
         '
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(0, SWP_SHOWWINDOW, 0)
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(0, 64, 0)
         Me.Label2.Location = New System.Drawing.Point(-1, 5)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(115, 26)

@@ -296,7 +296,7 @@ Partial Class FrmFechamento
         Me.Lbb_Numero_Cartao.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.Lbb_Numero_Cartao.Location = New System.Drawing.Point(0, 8)
         Me.Lbb_Numero_Cartao.Name = "Lbb_Numero_Cartao"
-        Me.Lbb_Numero_Cartao.Size = New System.Drawing.Size(SWP_HIDEWINDOW, 24)
+        Me.Lbb_Numero_Cartao.Size = New System.Drawing.Size(128, 24)
         Me.Lbb_Numero_Cartao.TabIndex = 1
         Me.Lbb_Numero_Cartao.Text = "&Cartão cliente:"
         '
@@ -666,7 +666,7 @@ Partial Class FrmFechamento
         Me.Label34.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.Label34.Location = New System.Drawing.Point(1, 5)
         Me.Label34.Name = "Label34"
-        Me.Label34.Size = New System.Drawing.Size(SWP_HIDEWINDOW, 26)
+        Me.Label34.Size = New System.Drawing.Size(128, 26)
         Me.Label34.TabIndex = 10074
         Me.Label34.Text = "Dívida     R$ :"
         Me.Label34.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -1043,7 +1043,7 @@ Partial Class FrmFechamento
         Me.Btn_limpa_cbo_clientes.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Btn_limpa_cbo_clientes.FlatAppearance.BorderColor = System.Drawing.Color.White
         Me.Btn_limpa_cbo_clientes.FlatAppearance.BorderSize = 3
-        Me.Btn_limpa_cbo_clientes.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_limpa_cbo_clientes.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_limpa_cbo_clientes.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.Btn_limpa_cbo_clientes.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_limpa_cbo_clientes.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1355,7 +1355,7 @@ Partial Class FrmFechamento
         Me.Label12.ForeColor = System.Drawing.Color.Green
         Me.Label12.Location = New System.Drawing.Point(1, 5)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(SWP_HIDEWINDOW, 26)
+        Me.Label12.Size = New System.Drawing.Size(128, 26)
         Me.Label12.TabIndex = 10074
         Me.Label12.Text = "Divida     R$ :"
         Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

@@ -982,7 +982,7 @@ Partial Class FrmRanking
         '
         Me.Label2.BackColor = System.Drawing.Color.Transparent
         Me.Label2.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), SWP_SHOWWINDOW, CType(CType(0, Byte), Integer))
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), 64, CType(CType(0, Byte), Integer))
         Me.Label2.Location = New System.Drawing.Point(3, 5)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(197, 26)

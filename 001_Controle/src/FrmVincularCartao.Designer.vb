@@ -467,7 +467,7 @@ Partial Class FrmVincularCartao
         '
         Me.Lbl_Documento.BackColor = System.Drawing.Color.Transparent
         Me.Lbl_Documento.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Lbl_Documento.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), SWP_SHOWWINDOW, CType(CType(0, Byte), Integer))
+        Me.Lbl_Documento.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), 64, CType(CType(0, Byte), Integer))
         Me.Lbl_Documento.Location = New System.Drawing.Point(-1, 6)
         Me.Lbl_Documento.Name = "Lbl_Documento"
         Me.Lbl_Documento.Size = New System.Drawing.Size(96, 26)
@@ -697,7 +697,7 @@ Partial Class FrmVincularCartao
         '
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), SWP_SHOWWINDOW, CType(CType(0, Byte), Integer))
+        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), 64, CType(CType(0, Byte), Integer))
         Me.Label5.Location = New System.Drawing.Point(0, 5)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(91, 26)
@@ -720,7 +720,7 @@ Partial Class FrmVincularCartao
         '
         Me.Label4.BackColor = System.Drawing.Color.Transparent
         Me.Label4.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), SWP_SHOWWINDOW, CType(CType(0, Byte), Integer))
+        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), 64, CType(CType(0, Byte), Integer))
         Me.Label4.Location = New System.Drawing.Point(0, 5)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(91, 26)
@@ -797,7 +797,7 @@ Partial Class FrmVincularCartao
         '
         Me.Label7.BackColor = System.Drawing.Color.Transparent
         Me.Label7.Font = New System.Drawing.Font("Franklin Gothic Medium", 14.25!)
-        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), SWP_SHOWWINDOW, CType(CType(0, Byte), Integer))
+        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), 64, CType(CType(0, Byte), Integer))
         Me.Label7.Location = New System.Drawing.Point(2, 4)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(91, 29)

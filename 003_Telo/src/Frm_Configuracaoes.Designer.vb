@@ -460,7 +460,7 @@ Partial Class Frm_Configuracaoes
         Me.ContextMenuStrip1.ImageScalingSize = New System.Drawing.Size(20, 20)
         Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LinhaToolStripMenuItem, Me.DeletarToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
-        Me.ContextMenuStrip1.Size = New System.Drawing.Size(161, SWP_SHOWWINDOW)
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(161, 64)
         '
         'LinhaToolStripMenuItem
         '
@@ -483,7 +483,7 @@ Partial Class Frm_Configuracaoes
         Me.Btn_Fonte3.BackColor = System.Drawing.Color.White
         Me.Btn_Fonte3.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_Fonte3.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_Fonte3.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_Fonte3.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_Fonte3.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_Fonte3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_Fonte3.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -501,7 +501,7 @@ Partial Class Frm_Configuracaoes
         Me.Btn_Fonte4.BackColor = System.Drawing.Color.White
         Me.Btn_Fonte4.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_Fonte4.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_Fonte4.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_Fonte4.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_Fonte4.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_Fonte4.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_Fonte4.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -519,7 +519,7 @@ Partial Class Frm_Configuracaoes
         Me.Btn_fonte1.BackColor = System.Drawing.Color.White
         Me.Btn_fonte1.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_fonte1.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_fonte1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_fonte1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_fonte1.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_fonte1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_fonte1.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -537,7 +537,7 @@ Partial Class Frm_Configuracaoes
         Me.Btn_monitor4.BackColor = System.Drawing.Color.White
         Me.Btn_monitor4.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_monitor4.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_monitor4.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_monitor4.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_monitor4.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_monitor4.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_monitor4.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!)
@@ -556,7 +556,7 @@ Partial Class Frm_Configuracaoes
         Me.Btn_monitor2.BackColor = System.Drawing.Color.White
         Me.Btn_monitor2.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_monitor2.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_monitor2.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_monitor2.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_monitor2.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_monitor2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_monitor2.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!)
@@ -575,12 +575,12 @@ Partial Class Frm_Configuracaoes
         Me.Btn_monitor3.BackColor = System.Drawing.Color.White
         Me.Btn_monitor3.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_monitor3.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_monitor3.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_monitor3.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_monitor3.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_monitor3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_monitor3.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!)
         Me.Btn_monitor3.ForeColor = System.Drawing.Color.Black
-        Me.Btn_monitor3.Location = New System.Drawing.Point(SWP_HIDEWINDOW, 5)
+        Me.Btn_monitor3.Location = New System.Drawing.Point(128, 5)
         Me.Btn_monitor3.Margin = New System.Windows.Forms.Padding(4)
         Me.Btn_monitor3.Name = "Btn_monitor3"
         Me.Btn_monitor3.Size = New System.Drawing.Size(56, 52)
@@ -594,7 +594,7 @@ Partial Class Frm_Configuracaoes
         Me.Btn_Fonte2.BackColor = System.Drawing.Color.White
         Me.Btn_Fonte2.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_Fonte2.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_Fonte2.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_Fonte2.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_Fonte2.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_Fonte2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_Fonte2.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -612,7 +612,7 @@ Partial Class Frm_Configuracaoes
         Me.Btn_monitor1.BackColor = System.Drawing.Color.White
         Me.Btn_monitor1.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.Btn_monitor1.FlatAppearance.CheckedBackColor = System.Drawing.Color.White
-        Me.Btn_monitor1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Btn_monitor1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Btn_monitor1.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gray
         Me.Btn_monitor1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_monitor1.Font = New System.Drawing.Font("Franklin Gothic Medium", 20.25!)
@@ -1017,12 +1017,12 @@ Partial Class Frm_Configuracaoes
         '
         'Lbl_Anim_pausa2
         '
-        Me.Lbl_Anim_pausa2.BackColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Lbl_Anim_pausa2.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Lbl_Anim_pausa2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Lbl_Anim_pausa2.Cursor = System.Windows.Forms.Cursors.Default
         Me.Lbl_Anim_pausa2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Lbl_Anim_pausa2.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Lbl_Anim_pausa2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer), CType(CType(SWP_SHOWWINDOW, Byte), Integer))
+        Me.Lbl_Anim_pausa2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.Lbl_Anim_pausa2.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Lbl_Anim_pausa2.Location = New System.Drawing.Point(184, 5)
         Me.Lbl_Anim_pausa2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)

@@ -172,7 +172,7 @@ Partial Public Class Frm_Configuracaoes
         Me.Panel35.Location = New System.Drawing.Point(447, 5)
         Me.Panel35.Margin = New System.Windows.Forms.Padding(4)
         Me.Panel35.Name = "Panel35"
-        Me.Panel35.Size = New System.Drawing.Size(SWP_HIDEWINDOW, 53)
+        Me.Panel35.Size = New System.Drawing.Size(128, 53)
         Me.Panel35.TabIndex = 10226
         '
         'Label31
@@ -201,7 +201,7 @@ Partial Public Class Frm_Configuracaoes
         Me.Btn_Qtd_mesa.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.Btn_Qtd_mesa.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Btn_Qtd_mesa.Font = New System.Drawing.Font("Times New Roman", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Btn_Qtd_mesa.ForeColor = System.Drawing.Color.FromArgb(0, SWP_SHOWWINDOW, 0)
+        Me.Btn_Qtd_mesa.ForeColor = System.Drawing.Color.FromArgb(0, 64, 0)
         Me.Btn_Qtd_mesa.Location = New System.Drawing.Point(316, 5)
         Me.Btn_Qtd_mesa.Margin = New System.Windows.Forms.Padding(4)
         Me.Btn_Qtd_mesa.Name = "Btn_Qtd_mesa"
