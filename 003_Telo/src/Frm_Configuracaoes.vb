@@ -21,7 +21,7 @@ Partial Public Class Frm_Configuracaoes
     Friend WithEvents chk_eliminacoes As System.Windows.Forms.CheckBox
 
     ''' <summary>
-    ''' Called with the SWP_ flags declared below to show or hide a window found through FindWindow.
+    ''' Called with the SWP_ flags to show or hide a window found through FindWindow.
     ''' The handle is passed as an Integer.
     ''' </summary>
     Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
@@ -145,10 +145,6 @@ Partial Public Class Frm_Configuracaoes
     Public Shared caixa_data As String
     Dim logo_empresa As String
 
-    ''' <summary>
-    ''' These are the standard Win32 flag values for SetWindowPos. With SWP_HIDEWINDOW the window is
-    ''' hidden, and with SWP_SHOWWINDOW it is shown again.
-    ''' </summary>
     ''' <summary>
     ''' Holds the handle from FindWindow. A value of 0 means no window was found, and it must not be
     ''' passed on to SetWindowPos as a real window.
