@@ -585,32 +585,32 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
             Else
                 DgvListado.Rows(linha).Visible = True
             End If
-            Dim AquiColorampent As Integer = DgvListado.Rows(linha).Cells("TipoPag").Value
+            Dim tipo As Integer = DgvListado.Rows(linha).Cells("TipoPag").Value
             ' Every positive value adds to ValorTotal whatever its payment type. TipoPag only
             ' selects the colour.
             If rcvalor_dup > 0 Then
-                If AquiColorampent = 1 Then
+                If tipo = 1 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.LightGreen
                     ValorTotal += rcvalor_dup
-                ElseIf AquiColorampent = 2 Then
+                ElseIf tipo = 2 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.LightCyan
                     ValorTotal += rcvalor_dup
-                ElseIf AquiColorampent = 3 Then
+                ElseIf tipo = 3 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.Moccasin
                     ValorTotal += rcvalor_dup
-                ElseIf AquiColorampent = 4 Then
+                ElseIf tipo = 4 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.LightCyan
                     ValorTotal += rcvalor_dup
-                ElseIf AquiColorampent = 5 Then
+                ElseIf tipo = 5 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.LightCyan
                     ValorTotal += rcvalor_dup
-                ElseIf AquiColorampent = 6 Then
+                ElseIf tipo = 6 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.LightCyan
                     ValorTotal += rcvalor_dup
-                ElseIf AquiColorampent = 7 Then
+                ElseIf tipo = 7 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.LightCyan
                     ValorTotal += rcvalor_dup
-                ElseIf AquiColorampent = 8 Or AquiColorampent > 8 Then
+                ElseIf tipo = 8 Or tipo > 8 Then
                     DgvListado.Rows(linha).DefaultCellStyle.BackColor = Color.LightCyan
                     ValorTotal += rcvalor_dup
                 Else
