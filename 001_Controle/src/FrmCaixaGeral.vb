@@ -1054,7 +1054,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
             " and mo_cx_id = " & mo_cx_id & " AND mo_pago>0 " & _
             " group by mo_cpf,mo_ma_status,mo_cx_id,mo_id order by cl_nome,Data,mo_ma_status,mo_id"
 
-        Dim idaaa As Integer = 0
+        Dim fim As Integer = 0
 
         Try
             myReader = command.ExecuteReader
@@ -1062,7 +1062,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
-        While idaaa = 0
+        While fim = 0
             Try
                 If myReader.Read Then
                     Dim Nome As String = Nothing
