@@ -424,9 +424,9 @@ Public Class Frm_MapaMesas
                             End If
 
 
-                            Dim Ayswll As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
+                            Dim PosicaoEJogador As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
 
-                            DgvMesa.Rows(lin_Recortar).Cells(0).Value = Ayswll(0) & "-" & "Disponível"
+                            DgvMesa.Rows(lin_Recortar).Cells(0).Value = PosicaoEJogador(0) & "-" & "Disponível"
                             DgvMesa.Rows(lin_Recortar).Cells(1).Value = ""
                             DgvMesa.Rows(lin_Recortar).Cells(2).Value = ""
                             DgvMesa.Rows(lin_Recortar).Cells(3).Value = Jogador_arrastar_Torneio
@@ -472,9 +472,9 @@ Public Class Frm_MapaMesas
                             DgvMesa = ctrl
                             Dim LinhaP As Integer = DgvMesa.CurrentCell.RowIndex
 
-                            Dim Ayswll As String() = DgvMesa.Rows(LinhaP).Cells(0).Value.split("-")
+                            Dim PosicaoEJogador As String() = DgvMesa.Rows(LinhaP).Cells(0).Value.split("-")
 
-                            DgvMesa.Rows(LinhaP).Cells(0).Value = Ayswll(0) & "-" & Jogador_arrastar
+                            DgvMesa.Rows(LinhaP).Cells(0).Value = PosicaoEJogador(0) & "-" & Jogador_arrastar
                             DgvMesa.Rows(LinhaP).Cells(1).Value = Jogador_arrastar_CPF
                             DgvMesa.Rows(LinhaP).Cells(2).Value = Jogador_arrastar_cartao
                             DgvMesa.Rows(LinhaP).Cells(3).Value = Jogador_arrastar_Torneio
@@ -486,7 +486,7 @@ Public Class Frm_MapaMesas
                             torneiog = Jogador_arrastar_Torneio
                             Dim Mesa As String() = MesasNome.ToString().Split("_")
                             Me.colocacao = Mesa(1)
-                            Me.posicao = Ayswll(0)
+                            Me.posicao = PosicaoEJogador(0)
                             Call Gravar_mesa_e_posicao_jogadores()
 
 
@@ -621,9 +621,9 @@ Public Class Frm_MapaMesas
 
         DgvMesa = DgvCortada
         lin_Recortar = lin_Cortada
-        Dim Ayswll As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
+        Dim PosicaoEJogador As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
 
-        DgvMesa.Rows(lin_Recortar).Cells(0).Value = Ayswll(0) & "-" & Jogador_arrastar
+        DgvMesa.Rows(lin_Recortar).Cells(0).Value = PosicaoEJogador(0) & "-" & Jogador_arrastar
         DgvMesa.Rows(lin_Recortar).Cells(1).Value = Jogador_arrastar_CPF
         DgvMesa.Rows(lin_Recortar).Cells(2).Value = Jogador_arrastar_cartao
         DgvMesa.Rows(lin_Recortar).Cells(3).Value = Jogador_arrastar_Torneio
@@ -723,13 +723,13 @@ Public Class Frm_MapaMesas
                             Dim Inativo As Integer = 0
                             If JogadorInativo = "Inativa" Then
                                 Inativo = 0
-                                Dim Ayswll As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
-                                DgvMesa.Rows(lin_Recortar).Cells(0).Value = Ayswll(0) & "-Disponível"
+                                Dim PosicaoEJogador As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
+                                DgvMesa.Rows(lin_Recortar).Cells(0).Value = PosicaoEJogador(0) & "-Disponível"
                                 DgvMesa.Rows(lin_Recortar).Cells(0).Style.BackColor = Color.Green
                             ElseIf JogadorInativo = "Disponível" Then
                                 Inativo = 1
-                                Dim Ayswll As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
-                                DgvMesa.Rows(lin_Recortar).Cells(0).Value = Ayswll(0) & "-Inativa"
+                                Dim PosicaoEJogador As String() = DgvMesa.Rows(lin_Recortar).Cells(0).Value.split("-")
+                                DgvMesa.Rows(lin_Recortar).Cells(0).Value = PosicaoEJogador(0) & "-Inativa"
                                 DgvMesa.Rows(lin_Recortar).Cells(0).Style.BackColor = Color.Orange
                             Else
                                 'caso nao for um jogador disponivel não executa nada
