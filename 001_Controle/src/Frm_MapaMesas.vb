@@ -14,7 +14,7 @@ Public Class Frm_MapaMesas
     ''' <summary>
     ''' Set by the cut routine when the row had no player to cut.
     ''' </summary>
-    Dim Aras As Boolean = False
+    Dim NadaRecortado As Boolean = False
     ''' <summary>
     ''' Row index of the last cut or clicked row.
     ''' </summary>
@@ -340,16 +340,16 @@ Public Class Frm_MapaMesas
         ' Empty until a grid has been clicked, so there is no table to cut from.
         If MesasNome = "" Then Exit Sub
         Buscar_active_Controls_e_Recortar_jogador_para_arrastar()
-        ' Aras is set when the row is free or inactive. In that case nothing was cut, so Paste
-        ' stays disabled.
-        If Aras Then
-            Aras = False
+        ' NadaRecortado is set when the row is free or inactive. In that case nothing was cut, so
+        ' Paste stays disabled.
+        If NadaRecortado Then
+            NadaRecortado = False
             Exit Sub
         Else
             ColarToolStripMenuItem.Enabled = True
             CancelarToolStripMenuItem.Enabled = True
             RecortarToolStripMenuItem.Enabled = False
-            Aras = False
+            NadaRecortado = False
         End If
 
 
@@ -412,14 +412,14 @@ Public Class Frm_MapaMesas
 
                             If Jogador_arrastar = "Disponível" Then
 
-                                Aras = True
+                                NadaRecortado = True
 
                                 Exit Sub
                             End If
 
                             If CpfDisponivel = 1 Then
 
-                                Aras = True
+                                NadaRecortado = True
                                 Exit Sub
                             End If
 
