@@ -24,10 +24,10 @@ Public Class Frm_mesas
     Dim TaskBarHwnd As Integer
     Private Shared ReadOnly rndSorteio As New Random
     ''' <summary>
-    ''' Load hides the form unless Aras is True.
+    ''' Load hides the form unless ManterVisivel is True.
     ''' </summary>
     Private Sub Frm_mesas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If Aras = False Then
+        If ManterVisivel = False Then
             Me.Visible = False
         End If
         If ConectarLocal = False Then
@@ -332,12 +332,12 @@ Public Class Frm_mesas
 
     Private Sub RecortarToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RecortarToolStripMenuItem.Click
 
-        Aras = True
+        ManterVisivel = True
         ' Running the Load handler again calls DoSet on the grids that exist now, so grids built
-        ' after the first load also report their name on click. Aras set to True stops Load from
-        ' hiding the form during this call.
+        ' after the first load also report their name on click. ManterVisivel set to True stops
+        ' Load from hiding the form during this call.
         Frm_mesas_Load(sender, e)
-        Aras = False
+        ManterVisivel = False
         SubMouseUp(sender, e)
         ' An empty name means no grid has been clicked yet.
         If DgvMesa_Name = "" Then Exit Sub
@@ -346,7 +346,7 @@ Public Class Frm_mesas
         ColarToolStripMenuItem.Enabled = True
         CancelarToolStripMenuItem.Enabled = True
         RecortarToolStripMenuItem.Enabled = False
-        Aras = False
+        ManterVisivel = False
     End Sub
     Private Sub DoSet(ByVal parentCtr As Control)
         For Each ctr As Control In parentCtr.Controls
@@ -415,7 +415,7 @@ Public Class Frm_mesas
     Public Jogador_arrastar_CPF As String = ""
     Public Jogador_arrastar_cartao As String = ""
     Public Jogador_arrastar_Torneio As String = ""
-    Private Aras As Boolean = False
+    Private ManterVisivel As Boolean = False
     Public DgvMesa_Name As String = ""
 
     '2 TELA 
