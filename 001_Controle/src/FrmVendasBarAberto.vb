@@ -177,7 +177,7 @@ Partial Public Class FrmVendasBar
 
             Try
                 Dim command As MySqlCommand = New MySqlCommand(strSQL, connection, transaction)
-                Dim executine As Integer = command.ExecuteNonQuery()
+                command.ExecuteNonQuery()
             Catch ex As MySqlException When strSQL IsNot Nothing
                 Throw
             Catch ex As Exception
