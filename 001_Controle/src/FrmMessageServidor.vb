@@ -23,8 +23,7 @@ Public Class FrmMessageServidor
 
         Dim Msgs As String = "Este computador vai ser configurado como um " + FrmADMIN.TipodeConfiguracao + " CONFIRMAR?"
         ' 36 is MsgBoxStyle.YesNo (4) plus Question (32), and a result of 7 is MsgBoxResult.No.
-        Dim TtB As String = CStr(36)
-        Dim Vector As Short = MsgBox(Msgs, CInt(TtB))
+        Dim Vector As Short = MsgBox(Msgs, 36)
         If Vector = 7 Then
             Exit Sub
         Else
@@ -34,8 +33,7 @@ Public Class FrmMessageServidor
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim Msg As String = "Deseja realmente sair?"
-        Dim TtBu As String = CStr(36)
-        Dim Vector As Short = MsgBox(Msg, CInt(TtBu))
+        Dim Vector As Short = MsgBox(Msg, 36)
         If Vector = 7 Then
             Frm_espera.Close()
             Exit Sub
