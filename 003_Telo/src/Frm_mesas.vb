@@ -153,7 +153,7 @@ Public Class Frm_mesas
                         colocacao = rnd2.Next(1, rnd)
                         Dim rnd3 As Object = Int(Frm_Configuracaoes.Txt_qtd_jog_por_mesa.Text) + 1
                         posicao = rnd2.Next(1, rnd3)
-                        Dim Posicao_Jog_str As String = CStr(CStr(colocacao) + ",") + CStr(posicao)
+                        Dim Posicao_Jog_str As String = CStr(colocacao) + "," + CStr(posicao)
                         Try
                             For tenta_sorteio As Integer = 0 To 1000
                                 If Mesa_num.Contains(Posicao_Jog_str) = True Then
@@ -162,7 +162,7 @@ Public Class Frm_mesas
                                     colocacao = rnd2.Next(1, rnd)
 
                                     posicao = rnd2.Next(1, rnd3)
-                                    Posicao_Jog_str = CStr(CStr(colocacao) + ",") + CStr(posicao)
+                                    Posicao_Jog_str = CStr(colocacao) + "," + CStr(posicao)
                                     ' Resetting the counter means this loop ends only when a pair
                                     ' not already in Mesa_num comes up.
                                     tenta_sorteio = 0
