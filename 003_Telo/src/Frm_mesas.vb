@@ -144,7 +144,7 @@ Public Class Frm_mesas
                         cartaog = CInt(Cartao)
                         Dim Torneio As String = CStr(Frm_Configuracaoes.Dgv_Jogadores.Rows(porcent_mes).Cells(3).Value)
                         torneiog = Torneio
-                        Dim conver_nome_jogador As String() = (nome_jogador.ToString.Split("-"))
+                        Dim conver_nome_jogador As String() = (nome_jogador.Split("-"))
 
                         Dim rnd2 = rndSorteio
                         ' Random.Next excludes its upper bound, hence the +1. With 4 tables,
@@ -553,8 +553,7 @@ Public Class Frm_mesas
                     If Jogador_arrastar_cartao <> "" Then cartaog = Jogador_arrastar_cartao
 
                     torneiog = Jogador_arrastar_Torneio
-                    Dim va_test1 As String = DgvMesa_Name.ToString()
-                    Dim conver_nome_jogador1 As String() = (va_test1.Split("_"))
+                    Dim conver_nome_jogador1 As String() = (DgvMesa_Name.Split("_"))
 
                     colocacao = conver_nome_jogador1(1)
                     posicao = conver_nome_jogador(0)
@@ -724,8 +723,7 @@ Public Class Frm_mesas
                         CPFg = Jogador_arrastar_CPF
                         cartaog = Jogador_arrastar_cartao
                         torneiog = Jogador_arrastar_Torneio
-                        Dim va_test1 As String = DgvMesa_Name.ToString()
-                        Dim conver_nome_jogador1 As String() = (va_test1.Split("_"))
+                        Dim conver_nome_jogador1 As String() = (DgvMesa_Name.Split("_"))
                         colocacao = conver_nome_jogador1(1)
                         posicao = posicao_Libre
                         Gravar_mesa_e_posicao_jogadores()
@@ -914,7 +912,7 @@ Public Class Frm_mesas
                 ' rest of the players to Sorteios_segundarios.
                 If mes_segundario = Nothing Then
 
-                    Dim conver_nome_jogador As String() = (DgvMesa_Name.ToString.Split("_"))
+                    Dim conver_nome_jogador As String() = (DgvMesa_Name.Split("_"))
 
                     If conver_nome_jogador(0) <> "" Then
 
@@ -978,8 +976,7 @@ Public Class Frm_mesas
                             CPFg = Jogador_arrastar_CPF
                             cartaog = Jogador_arrastar_cartao
                             torneiog = Jogador_arrastar_Torneio
-                            Dim va_test1 As String = DgvMesa_Name.ToString()
-                            Dim conver_nome_jogador1 As String() = (va_test1.Split("_"))
+                            Dim conver_nome_jogador1 As String() = (DgvMesa_Name.Split("_"))
                             colocacao = conver_nome_jogador1(1)
                             posicao = pocao_jogador
                             DgvMesa.Rows(pocao_jog).Cells(1).Value = Jogador_arrastar_CPF
