@@ -484,7 +484,7 @@ Public Class Frm_MapaMesas
                             ' cartaog is Integer, so the card text must convert to a number.
                             cartaog = Jogador_arrastar_cartao
                             torneiog = Jogador_arrastar_Torneio
-                            Dim Mesa As String() = MesasNome.ToString().Split("_")
+                            Dim Mesa As String() = MesasNome.Split("_")
                             Me.colocacao = Mesa(1)
                             Me.posicao = PosicaoEJogador(0)
                             Call Gravar_mesa_e_posicao_jogadores()
