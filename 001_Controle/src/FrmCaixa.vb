@@ -211,60 +211,60 @@ Public Class FrmCaixa
                     If IsDBNull(DR5.Item("rc_tr_id")) = False Then rc_tr_id = Convert.ToInt32(CDec(DR5.Item("rc_tr_id")))
                     If IsDBNull(DR5.Item("rc_cartao")) = False Then rc_cartao = Convert.ToInt32(CDec(DR5.Item("rc_cartao")))
                     If linha = 0 Then
-                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, CDec(ValorSaldo_Caixa_AnteriorTorneio), rc_id).ToString()
+                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, ValorSaldo_Caixa_AnteriorTorneio, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 1 Then
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta, CDec(fe_dinheiro_gaveta), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta, fe_dinheiro_gaveta, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 2 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fe_dinheiro_TrVale), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fe_dinheiro_TrVale, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
 
                     ElseIf linha = 3 Then
                         fe_desc_dinheiro_Cartao = "Cartão Débito"
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_TrCartao), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_TrCartao, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
 
                     ElseIf linha = 4 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, CDec(fe_dinheiro_TrCartao_credito), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, fe_dinheiro_TrCartao_credito, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
 
                     ElseIf linha = 5 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, CDec(fe_dinheiro_Tr_Satelite), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, fe_dinheiro_Tr_Satelite, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
 
                     ElseIf linha = 6 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, CDec(fe_dinheiro_Tr_Credito_online), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, fe_dinheiro_Tr_Credito_online, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
 
                     ElseIf linha = 7 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, CDec(fe_dinheiro_Tr_Cheque), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, fe_dinheiro_Tr_Cheque, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
 
                     ElseIf linha = 8 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, CDec(fe_dinheiro_Tr_Dividas), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, fe_dinheiro_Tr_Dividas, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
@@ -287,26 +287,26 @@ Public Class FrmCaixa
 
                 ElseIf linha = 4 Then
 
-                    DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, CDec(fe_dinheiro_TrCartao_credito), rc_id).ToString()
+                    DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, fe_dinheiro_TrCartao_credito, rc_id).ToString()
                     DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                     DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     DataGridView100.Refresh()
-                    DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, CDec(fe_dinheiro_Tr_Satelite), rc_id).ToString()
-                    DataGridView100.Rows(linha).Cells(0).ReadOnly = True
-                    DataGridView100.Rows(linha).Cells(1).ReadOnly = True
-                    DataGridView100.Refresh()
-
-                    DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, CDec(fe_dinheiro_Tr_Cheque), rc_id).ToString()
+                    DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, fe_dinheiro_Tr_Satelite, rc_id).ToString()
                     DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                     DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     DataGridView100.Refresh()
 
-                    DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, CDec(fe_dinheiro_Tr_Credito_online), rc_id).ToString()
+                    DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, fe_dinheiro_Tr_Cheque, rc_id).ToString()
                     DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                     DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     DataGridView100.Refresh()
 
-                    DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, CDec(fe_dinheiro_Tr_Dividas), rc_id).ToString()
+                    DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, fe_dinheiro_Tr_Credito_online, rc_id).ToString()
+                    DataGridView100.Rows(linha).Cells(0).ReadOnly = True
+                    DataGridView100.Rows(linha).Cells(1).ReadOnly = True
+                    DataGridView100.Refresh()
+
+                    DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, fe_dinheiro_Tr_Dividas, rc_id).ToString()
                     DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                     DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     DataGridView100.Refresh()
@@ -315,59 +315,59 @@ Public Class FrmCaixa
                     ' No saved lines yet, as on the first close of this section: all fixed lines
                     ' are added at once.
                     If linha = 0 Then
-                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, CDec(ValorSaldo_Caixa_AnteriorTorneio), rc_id).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta, CDec(fe_dinheiro_gaveta)).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fe_dinheiro_TrVale)).ToString()
+                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, ValorSaldo_Caixa_AnteriorTorneio, rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta, fe_dinheiro_gaveta).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fe_dinheiro_TrVale).ToString()
                         fe_desc_dinheiro_Cartao = "Cartão Débito"
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_TrCartao)).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, CDec(fe_dinheiro_TrCartao_credito), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_TrCartao).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, fe_dinheiro_TrCartao_credito, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, CDec(fe_dinheiro_Tr_Satelite), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, fe_dinheiro_Tr_Satelite, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, CDec(fe_dinheiro_Tr_Cheque), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, fe_dinheiro_Tr_Cheque, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, CDec(fe_dinheiro_Tr_Credito_online), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, fe_dinheiro_Tr_Credito_online, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, CDec(fe_dinheiro_Tr_Dividas), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, fe_dinheiro_Tr_Dividas, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Refresh()
 
                     ElseIf linha = 1 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta, CDec(fe_dinheiro_gaveta)).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fe_dinheiro_TrVale)).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta, fe_dinheiro_gaveta).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fe_dinheiro_TrVale).ToString()
                         fe_desc_dinheiro_Cartao = "Cartão Débito"
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_TrCartao)).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, CDec(fe_dinheiro_TrCartao_credito), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_TrCartao).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, fe_dinheiro_TrCartao_credito, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, CDec(fe_dinheiro_Tr_Satelite), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, fe_dinheiro_Tr_Satelite, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, CDec(fe_dinheiro_Tr_Cheque), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, fe_dinheiro_Tr_Cheque, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, CDec(fe_dinheiro_Tr_Credito_online), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, fe_dinheiro_Tr_Credito_online, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                         DataGridView100.Refresh()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, CDec(fe_dinheiro_Tr_Dividas), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, fe_dinheiro_Tr_Dividas, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
@@ -410,24 +410,24 @@ Public Class FrmCaixa
                     If IsDBNull(DR5.Item("rc_valor")) = False Then rc_valor = DR5.Item("rc_valor")
                     If IsDBNull(DR5.Item("rc_id")) = False Then rc_id = Convert.ToInt32(CDec(DR5.Item("rc_id")))
                     If linha = 0 Then
-                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, CDec(ValorSaldo_Caixa_AnteriorFichas), rc_id).ToString()
+                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, ValorSaldo_Caixa_AnteriorFichas, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 1 Then
-                        DataGridView100.Rows.Add(fec_desc_dinheiro, CDec(fec_dinheiro), rc_id).ToString()
+                        DataGridView100.Rows.Add(fec_desc_dinheiro, fec_dinheiro, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 2 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fec_vales), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fec_vales, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 3 Then
                         fe_desc_dinheiro_Cartao = "Cartão Débito"
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_FCartao)).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_FCartao).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
@@ -449,27 +449,27 @@ Public Class FrmCaixa
                     ElseIf linha = 6 Then
 
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, CDec(fe_dinheiro_FCartao_credito), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, fe_dinheiro_FCartao_credito, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     ElseIf linha = 7 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, CDec(fe_dinheiro_F_Satelite), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, fe_dinheiro_F_Satelite, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     ElseIf linha = 8 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, CDec(fe_dinheiro_F_Cheque), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, fe_dinheiro_F_Cheque, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     ElseIf linha = 9 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, CDec(fe_dinheiro_F_Credito_online), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, fe_dinheiro_F_Credito_online, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     ElseIf linha = 10 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, CDec(fe_dinheiro_F_Dividas), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, fe_dinheiro_F_Dividas, rc_id).ToString()
 
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
@@ -479,25 +479,25 @@ Public Class FrmCaixa
                     End If
                 Else
                     If linha = 0 Then
-                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, CDec(ValorSaldo_Caixa_AnteriorFichas), rc_id).ToString()
+                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, ValorSaldo_Caixa_AnteriorFichas, rc_id).ToString()
 
-                        DataGridView100.Rows.Add(fec_desc_dinheiro, CDec(fec_dinheiro), rc_id).ToString()
+                        DataGridView100.Rows.Add(fec_desc_dinheiro, fec_dinheiro, rc_id).ToString()
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fec_vales), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fec_vales, rc_id).ToString()
 
                         fe_desc_dinheiro_Cartao = "Cartão Débito"
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_FCartao), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_FCartao, rc_id).ToString()
 
                         ' On a first build Fichas do Bar comes before Pago clientes. On later
                         ' loads positions 4 and 5 hold Pago clientes, then Fichas do Bar. Both are
                         ' recomputed, so only the order changes.
                         DataGridView100.Rows.Add(fec_desc_fichas_bar, -fec_fichas_bar, rc_id).ToString()
                         DataGridView100.Rows.Add(fec_desc_pagamentos, CDec(-fec_pagamentos), rc_id).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, CDec(fe_dinheiro_FCartao_credito), rc_id).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, CDec(fe_dinheiro_F_Satelite), rc_id).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, CDec(fe_dinheiro_F_Cheque), rc_id).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, CDec(fe_dinheiro_F_Credito_online), rc_id).ToString()
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, CDec(fe_dinheiro_F_Dividas), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao_credito, fe_dinheiro_FCartao_credito, rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Satelite, fe_dinheiro_F_Satelite, rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cheque, fe_dinheiro_F_Cheque, rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Credito_online, fe_dinheiro_F_Credito_online, rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Dividas, fe_dinheiro_F_Dividas, rc_id).ToString()
 
                     End If
 
@@ -533,24 +533,24 @@ Public Class FrmCaixa
                     If IsDBNull(DR5.Item("rc_valor")) = False Then rc_valor = DR5.Item("rc_valor")
                     If IsDBNull(DR5.Item("rc_id")) = False Then rc_id = Convert.ToInt32(CDec(DR5.Item("rc_id")))
                     If linha = 0 Then
-                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, CDec(ValorSaldo_Caixa_AnteriorBar), rc_id).ToString()
+                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, ValorSaldo_Caixa_AnteriorBar, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 1 Then
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta_bar, CDec(fe_dinheiro_gaveta_Bar), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta_bar, fe_dinheiro_gaveta_Bar, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 2 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fe_dinheiro_Vale), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fe_dinheiro_Vale, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
 
                     ElseIf linha = 3 Then
 
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_Cartao), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_Cartao, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     ElseIf linha = 4 Then
@@ -576,16 +576,16 @@ Public Class FrmCaixa
                     End If
                 Else
                     If linha = 0 Then
-                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, CDec(ValorSaldo_Caixa_AnteriorBar), rc_id).ToString()
+                        DataGridView100.Rows.Add(DescSaldo_Caixa_Anterior, ValorSaldo_Caixa_AnteriorBar, rc_id).ToString()
                         DataGridView100.Rows(0).Cells(0).ReadOnly = True
                         DataGridView100.Rows(0).Cells(1).ReadOnly = True
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta_bar, CDec(fe_dinheiro_gaveta_Bar)).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_gaveta_bar, fe_dinheiro_gaveta_Bar).ToString()
                         DataGridView100.Rows(1).Cells(0).ReadOnly = True
                         DataGridView100.Rows(1).Cells(1).ReadOnly = True
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fe_dinheiro_Vale), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fe_dinheiro_Vale, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_Cartao), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_Cartao, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                         DataGridView100.Rows.Add(fe_desc_Despesas_bar, CDec(-fe_Despesas_Bar), rc_id).ToString()
@@ -596,12 +596,12 @@ Public Class FrmCaixa
                     End If
 
                     If linha = 1 Then
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, CDec(fe_dinheiro_Vale), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Vale, fe_dinheiro_Vale, rc_id).ToString()
                         DataGridView100.Rows(linha).Cells(0).ReadOnly = True
                         DataGridView100.Rows(linha).Cells(1).ReadOnly = True
                     End If
                     If linha = 2 Then
-                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, CDec(fe_dinheiro_Cartao), rc_id).ToString()
+                        DataGridView100.Rows.Add(fe_desc_dinheiro_Cartao, fe_dinheiro_Cartao, rc_id).ToString()
                         DataGridView100.Rows(1).Cells(0).ReadOnly = True
                         DataGridView100.Rows(1).Cells(1).ReadOnly = True
                     End If
