@@ -1128,7 +1128,7 @@ Public Class FrmADMIN
         str = "Deseja realmente sair?"
         style = MsgBoxStyle.YesNo + MsgBoxStyle.Question
         response = MsgBox(str, style)
-        If response = 7 Then  'Yes or no response
+        If response = vbNo Then  'Yes or no response
             Frm_espera.Close()
             Exit Sub
         End If

@@ -216,7 +216,7 @@ Partial Public Class FrmClientes
                         ' 36 is Yes/No buttons (4) plus the question icon (32), and 6 is the Yes
                         ' result.
                         cmd = MsgBox("A pasta da foto não foi localizada. Deseja limpar o campo foto no banco de dados? ", 36)
-                        If cmd = 6 Then
+                        If cmd = vbYes Then
                             LimparCampoFoto(cl_id)
                         End If
                     End If

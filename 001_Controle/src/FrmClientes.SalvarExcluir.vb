@@ -304,7 +304,7 @@ Partial Public Class FrmClientes
         Dim Resultado As Int16
         Mensaje = "Excluir o cliente  " & fr_nome.Text & " " & fr_apelido.Text & "-" & TxtDocumento.Text & " Tem Certeza?"
         Resultado = MsgBox(Mensaje, Inservible)
-        If Resultado = 7 Then Exit Sub
+        If Resultado = vbNo Then Exit Sub
         connection.Close()
         connection.Open()
         cpf = TxtDocumento.Text

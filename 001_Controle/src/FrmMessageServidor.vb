@@ -24,7 +24,7 @@ Public Class FrmMessageServidor
         Dim Msgs As String = "Este computador vai ser configurado como um " + FrmADMIN.TipodeConfiguracao + " CONFIRMAR?"
         ' 36 is MsgBoxStyle.YesNo (4) plus Question (32), and a result of 7 is MsgBoxResult.No.
         Dim Vector As Short = MsgBox(Msgs, 36)
-        If Vector = 7 Then
+        If Vector = vbNo Then
             Exit Sub
         Else
             Me.Close()
@@ -34,7 +34,7 @@ Public Class FrmMessageServidor
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim Msg As String = "Deseja realmente sair?"
         Dim Vector As Short = MsgBox(Msg, 36)
-        If Vector = 7 Then
+        If Vector = vbNo Then
             Frm_espera.Close()
             Exit Sub
         Else

@@ -253,7 +253,7 @@ Public Class Frm_impressoras
         Dim st As String = "36"
         Dim result As Short
         result = MsgBox(msgg, st)
-        If result = 7 Then
+        If result = vbNo Then
             Exit Sub
         End If
         ' The code is read again from the box, so the delete acts on the code shown on screen.

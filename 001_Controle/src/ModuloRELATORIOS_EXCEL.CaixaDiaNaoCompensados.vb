@@ -160,7 +160,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 ' Yes retries the delete once, and a second failure is reported and also
                 ' abandons it. Abandoning closes the hidden Excel.
                 Dim open_excel As Int16 = MsgBox(titulo, icon)
-                If open_excel = 7 Then
+                If open_excel = vbNo Then
                     xlWorkBook.Close(False)
                     appExcel.Quit()
                     Exit Sub
@@ -351,7 +351,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 Dim titulo = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
                 Dim icon = 20
                 Dim open_excel As Int16 = MsgBox(titulo, icon)
-                If open_excel = 7 Then
+                If open_excel = vbNo Then
                     xlWorkBook.Close(False)
                     appExcel.Quit()
                     Exit Sub

@@ -189,7 +189,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 Dim resposta As Short = MsgBox(mensagem, Titulo)
 
                 ' RETORNA VALOR 7 QUANDO É CLICADO O BOTÃO NÃO
-                If resposta = 7 Then
+                If resposta = vbNo Then
                     xlWorkBook.Close(False)
                     appExcel.Quit()
                     Exit Sub
@@ -374,7 +374,7 @@ Partial Module ModuloRELATORIOS_EXCEL
                 Dim resposta As Short = MsgBox(mensagem, Titulo)
 
                 ' RETORNA VALOR 7 QUANDO É CLICADO O BOTÃO NÃO
-                If resposta = 7 Then
+                If resposta = vbNo Then
                     xlWorkBook.Close(False)
                     appExcel.Quit()
                     Exit Sub

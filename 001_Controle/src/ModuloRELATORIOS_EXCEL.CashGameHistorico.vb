@@ -201,7 +201,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             resp_retorno = MsgBox(resp, Style)
             ' 7 is the No answer. On Yes the delete is tried once more. If it fails again the
             ' failure is reported and the export stops without saving.
-            If resp_retorno = 7 Then
+            If resp_retorno = vbNo Then
                 xlWorkBook.Close(False)
                 appExcel.Quit()
                 Exit Sub
@@ -334,7 +334,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim Style As String = CStr(20) 'ESTILO DE MSGBOX COM BOTÃO RETORNAR
             Dim resp_retorno As Int16
             resp_retorno = MsgBox(resp, Style)
-            If resp_retorno = 7 Then
+            If resp_retorno = vbNo Then
                 xlWorkBook.Close(False)
                 appExcel.Quit()
                 Exit Sub

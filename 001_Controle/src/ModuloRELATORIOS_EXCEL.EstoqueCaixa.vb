@@ -180,7 +180,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             msg = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
             style = 20
             response = MsgBox(msg, style)
-            If response = 7 Then
+            If response = vbNo Then
                 Liberar_Excel()
                 Exit Sub
             End If
@@ -320,7 +320,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             msg = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
             style = 20
             response = MsgBox(msg, style)
-            If response = 7 Then
+            If response = vbNo Then
                 Liberar_Excel()
                 Exit Sub
             End If

@@ -200,7 +200,7 @@ Partial Module ModuloRELATORIOS_EXCEL
 
             res = MsgBox(msg1, msg2)
             ' A result of 7 is No. The export then ends without saving or showing the workbook.
-            If res = 7 Then
+            If res = vbNo Then
                 Exit Sub
             Else
                 Try
@@ -367,7 +367,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             msg2 = 20
 
             res = MsgBox(msg1, msg2)
-            If res = 7 Then
+            If res = vbNo Then
                 Exit Sub
             Else
                 Try

@@ -230,7 +230,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             ' abandons the export. Yes retries once, and a second failure is reported and exits.
             Dim strStyle As String = 20
             Dim response As Short = MsgBox(strMsg, strStyle)
-            If response = 7 Then
+            If response = vbNo Then
                 xlWorkBook.Close(False)
                 appExcel.Quit()
                 Exit Sub
@@ -427,7 +427,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim strMsg As String = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
             Dim strStyle As String = 20
             Dim response As Short = MsgBox(strMsg, strStyle)
-            If response = 7 Then
+            If response = vbNo Then
                 xlWorkBook.Close(False)
                 appExcel.Quit()
                 Exit Sub

@@ -610,7 +610,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim resp As Int16
             resp = MsgBox(mensagem, estilo)
             ' 7 is MsgBoxResult.No. On No, nothing is saved and Excel is closed unseen.
-            If resp = 7 Then
+            If resp = vbNo Then
                 xlWorkBook.Close(False)
                 appExcel.Quit()
                 Exit Sub

@@ -64,7 +64,7 @@ Partial Public Class Frm_Transacao_garcao
         mytype = Titulo
         Btn_sim_nao_cancela = MsgBox(Mensagem, mytype)
 
-        If Btn_sim_nao_cancela = 7 Then
+        If Btn_sim_nao_cancela = vbNo Then
             Exit Sub
         End If
 
@@ -118,7 +118,7 @@ Partial Public Class Frm_Transacao_garcao
         mytype = Titulo
         Btn_sim_nao_cancela = MsgBox(Mensagem, mytype)
 
-        If Btn_sim_nao_cancela = 7 Then
+        If Btn_sim_nao_cancela = vbNo Then
             Exit Sub
         End If
 
@@ -248,7 +248,7 @@ Partial Public Class Frm_Transacao_garcao
         mytype = Titulo
         Btn_sim_nao_cancela = MsgBox(Mensagem, mytype)
 
-        If Btn_sim_nao_cancela = 7 Then
+        If Btn_sim_nao_cancela = vbNo Then
             Exit Sub
         End If
         Dim Mycommand As MySqlCommand = connection.CreateCommand

@@ -416,7 +416,7 @@ Partial Public Class Frm_Transacao_garcao
         Next
         If Impreso = True Then
             ' 36 is Yes/No buttons (4) plus the question icon (32); 6 is the Yes result.
-            If MsgBox("Deseja imprimir?", 36) = 6 Then
+            If MsgBox("Deseja imprimir?", 36) = vbYes Then
                 FrmImprimir.ShowDialog()
             End If
         End If

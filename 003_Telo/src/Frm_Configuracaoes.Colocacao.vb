@@ -245,7 +245,7 @@ Partial Public Class Frm_Configuracaoes
         'Cancel : 2
 
 
-        If response = 7 Then               ' User chose No.
+        If response = vbNo Then               ' User chose No.
             Timer7.Enabled = True
             Timer8.Enabled = True
             Exit Sub
@@ -511,7 +511,7 @@ Partial Public Class Frm_Configuracaoes
         'Cancel : 2
 
 
-        If response = 7 Then               ' User chose No.
+        If response = vbNo Then               ' User chose No.
             zt = 0
             Timer7.Enabled = True
             Timer8.Enabled = True
@@ -662,7 +662,7 @@ Partial Public Class Frm_Configuracaoes
             'Cancel : 2
 
 
-            If response = 7 Then               ' User chose No.
+            If response = vbNo Then               ' User chose No.
                 Timer7.Enabled = True
                 Timer8.Enabled = True
                 Exit Sub

@@ -355,7 +355,7 @@ Partial Public Class Frm_Configuracaoes
             Dim BotaoSimNao_2 As Short = MsgBox(Msgvbquestion, Bottao_Obrigariorio2)
 
             ' 7 is MsgBoxResult.No, and No is the default button, so Enter cancels the draw.
-            If BotaoSimNao_2 = 7 Then
+            If BotaoSimNao_2 = vbNo Then
                 Timer8.Enabled = False
                 Timer8.Interval = 15000
                 ' Clearing the box fires Txt_qtd_Mesas_TextChanged, which disables the draw button
