@@ -57,7 +57,7 @@ Module ModuloRANKING_390
         FrmRelatorios.DataGridView12.ReadOnly = True
         FrmRelatorios.DataGridView12.Refresh()
 
-        Dim montra As MySqlCommand = connection.CreateCommand
+        Dim comando As MySqlCommand = connection.CreateCommand
 
 
         If Trim(FrmRelatorios.Cbo_Id_ranking.Text) = Nothing Then Exit Sub
@@ -75,19 +75,19 @@ Module ModuloRANKING_390
         torneio_1 = Nothing
         If Trim(FrmRelatorios.Cbo_torneios.Text) <> Nothing Then
             torneio_1 = " And   trk_tr_id = @trk_tr_id"
-            ' The tournament filter is added to montra once and reused by the later queries on the
+            ' The tournament filter is added to comando once and reused by the later queries on the
             ' same command.
-            montra.Parameters.AddWithValue("@trk_tr_id", sfich(1))
+            comando.Parameters.AddWithValue("@trk_tr_id", sfich(1))
         End If
 
         Dim jogadores_1 As String
         jogadores_1 = Nothing
         If Trim(FrmRelatorios.Cbo_jogadores.Text) <> Nothing Then
             jogadores_1 = " And   mo_cpf = @mo_cpf"
-            montra.Parameters.AddWithValue("@mo_cpf", Trim(sfich_jog(1)))
+            comando.Parameters.AddWithValue("@mo_cpf", Trim(sfich_jog(1)))
         End If
 
-        Dim montra_dr As MySqlDataReader
+        Dim leitor As MySqlDataReader
 
         ' Each reader is left open, and a connection holds only one open reader at a time. Closing
         ' and reopening releases it before the next command.
@@ -95,20 +95,20 @@ Module ModuloRANKING_390
         connection.Open()
         ' COUNT without GROUP BY returns a single row, so quant is the number of tournaments in
         ' this ranking, filtered by the optional tournament.
-        montra.CommandText = "select  DATE_FORMAT(tr_data,'%y-%m-%d') as data,tr_id,concat(tr_id,' ',tr_nome,'  ' ,DATE_FORMAT(tr_data,'%d-%m')) as Torneio, concat(tr_id,' ',DATE_FORMAT(tr_data,'%d-%m')) as Head_1, tr_nome, count(tr_id) as quant" + " From torneio, torneio_ranking" & " Where trk_rk_id = " & id_ranking & " And trk_tr_id=tr_id " & torneio_1 & " order by tr_data"
-        montra_dr = montra.ExecuteReader
+        comando.CommandText = "select  DATE_FORMAT(tr_data,'%y-%m-%d') as data,tr_id,concat(tr_id,' ',tr_nome,'  ' ,DATE_FORMAT(tr_data,'%d-%m')) as Torneio, concat(tr_id,' ',DATE_FORMAT(tr_data,'%d-%m')) as Head_1, tr_nome, count(tr_id) as quant" + " From torneio, torneio_ranking" & " Where trk_rk_id = " & id_ranking & " And trk_tr_id=tr_id " & torneio_1 & " order by tr_data"
+        leitor = comando.ExecuteReader
 
-        If montra_dr.Read Then
-            r_quant = montra_dr("quant")
-            Quant_torneio = montra_dr("quant")
+        If leitor.Read Then
+            r_quant = leitor("quant")
+            Quant_torneio = leitor("quant")
 
         End If
         connection.Close()
         connection.Open()
 
         ' Same rows without the count. These drive the grid columns and the rank table columns.
-        montra.CommandText = "select  DATE_FORMAT(tr_data,'%y-%m-%d') as data,tr_id,tr_garantidos,concat(tr_id,' ',tr_nome,'  ' ,DATE_FORMAT(tr_data,'%d-%m')) as Torneio, concat(tr_id,' ',DATE_FORMAT(tr_data,'%d-%m')) as Head_1, tr_nome " & " From torneio, torneio_ranking" & " Where trk_rk_id = " & id_ranking & " And trk_tr_id=tr_id " & torneio_1 & " order by tr_data"
-        montra_dr = montra.ExecuteReader
+        comando.CommandText = "select  DATE_FORMAT(tr_data,'%y-%m-%d') as data,tr_id,tr_garantidos,concat(tr_id,' ',tr_nome,'  ' ,DATE_FORMAT(tr_data,'%d-%m')) as Torneio, concat(tr_id,' ',DATE_FORMAT(tr_data,'%d-%m')) as Head_1, tr_nome " & " From torneio, torneio_ranking" & " Where trk_rk_id = " & id_ranking & " And trk_tr_id=tr_id " & torneio_1 & " order by tr_data"
+        leitor = comando.ExecuteReader
 
         'exibição do dataGridVIew
 
@@ -155,15 +155,15 @@ Module ModuloRANKING_390
 
             For i = 0 To 200
                 Try
-                    If montra_dr.Read() Then
-                        torneio = montra_dr("Torneio")
-                        id_torneio = montra_dr("tr_id")
-                        head_1(k_controle) = montra_dr("Head_1")
-                        head_2(k_controle) = montra_dr("tr_nome")
+                    If leitor.Read() Then
+                        torneio = leitor("Torneio")
+                        id_torneio = leitor("tr_id")
+                        head_1(k_controle) = leitor("Head_1")
+                        head_2(k_controle) = leitor("tr_nome")
                         head_1(k_controle) = RTrim(head_1(k_controle))
                         head_2(k_controle) = RTrim(head_2(k_controle))
-                        head_3(k_controle) = montra_dr("Head_1")
-                        head_4(k_controle) = montra_dr("tr_nome")
+                        head_3(k_controle) = leitor("Head_1")
+                        head_4(k_controle) = leitor("tr_nome")
                         head_3(k_controle) = RTrim(head_3(k_controle))
                         head_4(k_controle) = RTrim(head_4(k_controle))
 
@@ -175,12 +175,12 @@ Module ModuloRANKING_390
                         ' dataini comes from it, datafim from the last row, and the id list opens
                         ' with "(".
                         If k_controle = 1 Then
-                            dataini = montra_dr("Data")
+                            dataini = leitor("Data")
                             id_torneio_series = "(" + id_torneio
                         Else
                             id_torneio_series = id_torneio_series + "," + id_torneio
                         End If
-                        datafim = montra_dr("Data")
+                        datafim = leitor("Data")
 
 
                         k_controle = k_controle + 1
@@ -219,8 +219,8 @@ Module ModuloRANKING_390
         connection.Close()
         connection.Open()
         Try
-            montra.CommandText = "drop table rank "
-            montra_dr = montra.ExecuteReader
+            comando.CommandText = "drop table rank "
+            leitor = comando.ExecuteReader
         Catch ex As Exception
 
         End Try
@@ -229,7 +229,7 @@ Module ModuloRANKING_390
 
         connection.Close()
         connection.Open()
-        montra.CommandText = Nothing
+        comando.CommandText = Nothing
         For i = 1 To 499
             If head_1(i) <> Nothing Then
                 head_1(i) = head_1(i).Replace(" ", "_")
@@ -240,15 +240,15 @@ Module ModuloRANKING_390
                 ' Column names are the tournament id, day-month and name with spaces and hyphens
                 ' turned into underscores. For example, "12 05-03" and "Main Event" give
                 ' `12_05_03_Main_Event`.
-                montra.CommandText += "`" & head_1(i) + "_" + head_2(i) & "` integer DEFAULT 0,"
+                comando.CommandText += "`" & head_1(i) + "_" + head_2(i) & "` integer DEFAULT 0,"
             End If
 
         Next
         ' The tournament columns land between JOGADOR and TOTAL in date order, matching the grid
         ' headers.
-        montra.CommandText = "create table rank (id integer default 0,JOGADOR varchar(100) not null DEFAULT ' ', " & montra.CommandText & " TOTAL integer default 0,  PRIMARY KEY (`Jogador`,`id`))"
+        comando.CommandText = "create table rank (id integer default 0,JOGADOR varchar(100) not null DEFAULT ' ', " & comando.CommandText & " TOTAL integer default 0,  PRIMARY KEY (`Jogador`,`id`))"
 
-        montra_dr = montra.ExecuteReader
+        leitor = comando.ExecuteReader
 
         connection.Close()
 
@@ -259,38 +259,38 @@ Module ModuloRANKING_390
 
         connection.Close()
         connection.Open()
-        montra.CommandText = "Select COUNT(fjpr_id) As quant_factores " + "FROM factores_jp_ranking" + " where fjpr_tr_id = " & id_ranking & ""
-        montra_dr = montra.ExecuteReader
-        If montra_dr.Read Then
-            quant_factores = montra_dr("quant_factores")
+        comando.CommandText = "Select COUNT(fjpr_id) As quant_factores " + "FROM factores_jp_ranking" + " where fjpr_tr_id = " & id_ranking & ""
+        leitor = comando.ExecuteReader
+        If leitor.Read Then
+            quant_factores = leitor("quant_factores")
 
         End If
         connection.Close()
 
         connection.Open()
-        montra.CommandText = Nothing
+        comando.CommandText = Nothing
 
-        montra.CommandText = "Select * FROM ranking WHERE rk_id = " & id_ranking & ""
+        comando.CommandText = "Select * FROM ranking WHERE rk_id = " & id_ranking & ""
 
-        montra_dr = montra.ExecuteReader
+        leitor = comando.ExecuteReader
         Try
-            If montra_dr.Read Then
+            If leitor.Read Then
 
 
                 ' Index 0 is never filled and stays 0, so placement 0 earns only the entrant
                 ' count.
-                col_percc_pre(1) = montra_dr("rk_perc_col1")
-                col_percc_pre(2) = montra_dr("rk_perc_col2")
-                col_percc_pre(3) = montra_dr("rk_perc_col3")
-                col_percc_pre(4) = montra_dr("rk_perc_col4")
-                col_percc_pre(5) = montra_dr("rk_perc_col5")
-                col_percc_pre(6) = montra_dr("rk_perc_col6")
-                col_percc_pre(7) = montra_dr("rk_perc_col7")
-                col_percc_pre(8) = montra_dr("rk_perc_col8")
-                col_percc_pre(9) = montra_dr("rk_perc_col9")
+                col_percc_pre(1) = leitor("rk_perc_col1")
+                col_percc_pre(2) = leitor("rk_perc_col2")
+                col_percc_pre(3) = leitor("rk_perc_col3")
+                col_percc_pre(4) = leitor("rk_perc_col4")
+                col_percc_pre(5) = leitor("rk_perc_col5")
+                col_percc_pre(6) = leitor("rk_perc_col6")
+                col_percc_pre(7) = leitor("rk_perc_col7")
+                col_percc_pre(8) = leitor("rk_perc_col8")
+                col_percc_pre(9) = leitor("rk_perc_col9")
 
 
-                pts_pre = montra_dr("rk_pts_pre")
+                pts_pre = leitor("rk_pts_pre")
 
 
             End If
@@ -304,11 +304,11 @@ Module ModuloRANKING_390
         connection.Close()
 
         connection.Open()
-        montra.CommandText = Nothing
+        comando.CommandText = Nothing
 
         ' Rows come ordered by tournament and then placement. All of one tournament's rows are
         ' contiguous, so the per-tournament counts below run once per tournament.
-        montra.CommandText = " Select " &
+        comando.CommandText = " Select " &
                              " torneio.`tr_id` As trk_tr_id," &
                              " IFNULL(fichas_torneio.`ft_valor`,9999) As ft_valor," &
                              " if((cl_apelido <> ''),concat (cl_apelido,'-',cl_nome) ,cl_nome) As cl_nome," &
@@ -325,7 +325,7 @@ Module ModuloRANKING_390
                              " WHERE trk_rk_id=" & id_ranking & " And   movimento.`mo_entrada` = 1" & jogadores_1 & torneio_1 & " order by torneio.`tr_id`,ft_valor "
 
         Try
-            montra_dr = montra.ExecuteReader
+            leitor = comando.ExecuteReader
         Catch ex As Exception
             Frm_espera.Close()
             MsgBox(ex.Message)
@@ -374,12 +374,12 @@ Module ModuloRANKING_390
         Try
             i_q_col = 0
             While fim = 0
-                If montra_dr.Read() Then
+                If leitor.Read() Then
 
-                    id_torneio = montra_dr("trk_tr_id")
-                    Nome_jogador = montra_dr("cl_nome")
-                    col_num_jogadores = CStr(montra_dr("ft_valor"))
-                    i_caixa = montra_dr("mo_cx_id")
+                    id_torneio = leitor("trk_tr_id")
+                    Nome_jogador = leitor("cl_nome")
+                    col_num_jogadores = CStr(leitor("ft_valor"))
+                    i_caixa = leitor("mo_cx_id")
                     ' i_tr starts at 0, so the first row always counts as a new tournament.
                     If i_tr <> id_torneio Then
                         i_tot = i_tot + 1
@@ -555,7 +555,7 @@ Module ModuloRANKING_390
 
         connection.Close()
 
-        Dim montraEXb As MySqlCommand = connection.CreateCommand
+        Dim Rank_mostra As MySqlCommand = connection.CreateCommand
         Dim strSQL As String = Nothing
         Dim TornDt As New DataTable
         connection.Close()
@@ -563,9 +563,9 @@ Module ModuloRANKING_390
 
         ' Highest total first, with ties ordered by name.
         strSQL = "SELECT * FROM rank order by total desc, jogador"
-        montraEXb.CommandType = CommandType.Text
-        montraEXb.CommandText = strSQL
-        TornDt.Load(montraEXb.ExecuteReader)
+        Rank_mostra.CommandType = CommandType.Text
+        Rank_mostra.CommandText = strSQL
+        TornDt.Load(Rank_mostra.ExecuteReader)
 
         FrmRelatorios.DataGridView12.Columns.Clear()
         FrmRelatorios.DataGridView12.Rows.Clear()
@@ -584,10 +584,10 @@ Module ModuloRANKING_390
         connection.Close()
 
         connection.Open()
-        montra.CommandText = "Select count(id) As quant from rank"
-        montra_dr = montra.ExecuteReader
-        If montra_dr.Read Then
-            r_quant = montra_dr("quant")
+        comando.CommandText = "Select count(id) As quant from rank"
+        leitor = comando.ExecuteReader
+        If leitor.Read Then
+            r_quant = leitor("quant")
         End If
         connection.Close()
 
