@@ -362,14 +362,14 @@ Module ModuloRANKING_390
         Dim i_att As Integer = 0
         ' A separate connection carries the transaction, so all rank writes commit together or
         ' roll back on a MySqlException.
-        Dim txn As MySqlConnection = New MySqlConnection
+        Dim con As MySqlConnection = New MySqlConnection
 
-        txn.ConnectionString = "User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;"
+        con.ConnectionString = "User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;"
         Dim tra As MySqlTransaction = Nothing
 
-        txn.Open()
+        con.Open()
 
-        tra = txn.BeginTransaction()
+        tra = con.BeginTransaction()
         Dim i_q_col As Integer = 0
         Try
             i_q_col = 0
@@ -529,7 +529,7 @@ Module ModuloRANKING_390
 
                     End If
 
-                    Dim cmd As MySqlCommand = New MySqlCommand(Cmd_sql, txn, tra)
+                    Dim cmd As MySqlCommand = New MySqlCommand(Cmd_sql, con, tra)
                     cmd.Parameters.AddWithValue("@jogador", Nome_jogador)
 
                     cmd.ExecuteNonQuery()
@@ -551,7 +551,7 @@ Module ModuloRANKING_390
         End Try
 
 
-        txn.Close()
+        con.Close()
 
         connection.Close()
 
