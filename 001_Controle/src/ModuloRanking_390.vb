@@ -482,7 +482,7 @@ Module ModuloRANKING_390
                     Next
 
                     Dim rnk As Integer = 0
-                    Dim ya As String = Nothing
+                    Dim col_jogador_torneio As String = Nothing
 
                     ' Rebuilds the column name for this tournament with the same space and hyphen
                     ' replacement used for CREATE TABLE, so the two names match. Running the
@@ -496,7 +496,7 @@ Module ModuloRANKING_390
                                 head_2(rnk) = head_2(rnk).Replace(" ", "_")
                                 head_2(rnk) = head_2(rnk).Replace("-", "_")
 
-                                ya = ya & head_1(rnk) + "_" + head_2(rnk)
+                                col_jogador_torneio = col_jogador_torneio & head_1(rnk) + "_" + head_2(rnk)
                             End If
                             Exit For
 
@@ -510,12 +510,12 @@ Module ModuloRANKING_390
                     If Nome_jogador = total_1(i) And total_1(i) <> "" Then
 
                         total_2(i) = total_2(i) + col_pts
-                        Cmd_sql = "UPDATE rank SET `" + ya + "`=" & col_pts & ",Total=" & total_2(i) & " WHERE id= " & i
+                        Cmd_sql = "UPDATE rank SET `" + col_jogador_torneio + "`=" & col_pts & ",Total=" & total_2(i) & " WHERE id= " & i
                     Else
 
                         ' The player name goes in as a parameter. Only the column name and the
                         ' numbers are concatenated.
-                        Cmd_sql = "insert into rank (id,jogador,`" & ya & "`,Total) values (" & total_3 & ",@jogador," & col_pts & "," & col_pts & ")"
+                        Cmd_sql = "insert into rank (id,jogador,`" & col_jogador_torneio & "`,Total) values (" & total_3 & ",@jogador," & col_pts & "," & col_pts & ")"
 
 
                         total_2(total_3) = col_pts
