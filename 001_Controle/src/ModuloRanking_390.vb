@@ -122,7 +122,7 @@ Module ModuloRANKING_390
 
         torneio = Nothing
 
-        Dim total_1(1500) As String
+        Dim jogadores(1500) As String
         Dim k_controle As Integer = 1
         Dim id_ky_column(500) As String
 
@@ -471,10 +471,10 @@ Module ModuloRANKING_390
                     ' first empty slot, which is also the next free index when the name is new.
                     i = 0
                     For i = 0 To 1499
-                        If Nome_jogador = total_1(i) Then
+                        If Nome_jogador = jogadores(i) Then
                             Exit For
                         End If
-                        If total_1(i) = Nothing Then
+                        If jogadores(i) = Nothing Then
 
                             Exit For
                         End If
@@ -507,7 +507,7 @@ Module ModuloRANKING_390
                     ' A known player's rank id equals its index i, because inserts use total_3 as
                     ' both the id and the array index. The tournament column is overwritten, while
                     ' Total carries the running sum kept in total_2.
-                    If Nome_jogador = total_1(i) And total_1(i) <> "" Then
+                    If Nome_jogador = jogadores(i) And jogadores(i) <> "" Then
 
                         total_2(i) = total_2(i) + col_pts
                         Cmd_sql = "UPDATE rank SET `" + col_jogador_torneio + "`=" & col_pts & ",Total=" & total_2(i) & " WHERE id= " & i
@@ -522,7 +522,7 @@ Module ModuloRANKING_390
 
                         'recebe os nome dos jogadores
 
-                        total_1(total_3) = Nome_jogador
+                        jogadores(total_3) = Nome_jogador
 
 
                         total_3 = total_3 + 1
