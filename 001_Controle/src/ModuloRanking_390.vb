@@ -378,7 +378,7 @@ Module ModuloRANKING_390
 
                     id_torneio = leitor("trk_tr_id")
                     Nome_jogador = leitor("cl_nome")
-                    col_num_jogadores = CStr(leitor("ft_valor"))
+                    col_num_jogadores = leitor("ft_valor")
                     i_caixa = leitor("mo_cx_id")
                     ' i_tr starts at 0, so the first row always counts as a new tournament.
                     If i_tr <> id_torneio Then
@@ -394,7 +394,7 @@ Module ModuloRANKING_390
 
                         trkDtR = trkCmd_2.ExecuteReader
                         If trkDtR.Read Then
-                            total_jogadores_sql = CStr(trkDtR("quant_jog"))
+                            total_jogadores_sql = trkDtR("quant_jog")
                         End If
                         connection3.Close()
                         connection3.Open()
