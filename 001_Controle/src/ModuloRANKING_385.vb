@@ -363,7 +363,7 @@ Sai1:
                     Torneio = d21.Item("cl_nome")
                     ' ft_valor serves as the finishing position in the score, so lower values
                     ' score more.
-                    Valor_Ficha = CStr(d21.Item("ft_valor"))
+                    Valor_Ficha = d21.Item("ft_valor")
                     i_caixa = d21.Item("mo_cx_id")
                     Valor_Ranking = d21.Item("tr_valor_ranking")
                     Valor_Entrada = d21.Item("tr_valor_entrada")
@@ -378,7 +378,7 @@ Sai1:
                         Cmd2.CommandText = "Select count(mo_entrada) As quant_jog from movimento where mo_codmat = " & id_torneio & " And mo_entrada = 1 And mo_ma_status = 'T'"
                         MyDR2 = Cmd2.ExecuteReader()
                         If MyDR2.Read Then
-                            QuantidadeJogadores = CStr(MyDR2.Item("quant_jog")) ' Qtd de jogadores no torneio
+                            QuantidadeJogadores = MyDR2.Item("quant_jog") ' Qtd de jogadores no torneio
                         End If
                         connection3.Close()
                         If QuantidadeJogadores > 0 Then
