@@ -413,10 +413,10 @@ sair_this:
         Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
         ' Create SqlTransaction object.
 
-        Dim rasterMySql As MySqlTransaction = Nothing
+        Dim transacao As MySqlTransaction = Nothing
         ' Open the Connection
         con.Open()
-        rasterMySql = con.BeginTransaction()
+        transacao = con.BeginTransaction()
         Dim Quant_jogadores_sem_coluna = 0
         Try
             Dim ft_valor_semco As Integer = 0
@@ -585,7 +585,7 @@ rep01:
                     ' Rank writes go through con inside the transaction. Name and CPF are passed
                     ' as parameters, while the column name and the numbers are concatenated into
                     ' the text.
-                    Dim cmd_gravar As New MySqlCommand(L_String, con, rasterMySql)
+                    Dim cmd_gravar As New MySqlCommand(L_String, con, transacao)
                     cmd_gravar.Parameters.AddWithValue("@jogador", repetido)
                     cmd_gravar.Parameters.AddWithValue("@cpf", cpf_jogador)
                     cmd_gravar.ExecuteNonQuery()
@@ -597,11 +597,11 @@ rep01:
             End While
             ' The rank writes become visible only at this commit. A MySqlException from any of
             ' them rolls all of them back.
-            rasterMySql.Commit()
+            transacao.Commit()
         Catch ex As MySqlException
             Frm_espera.Close()
             MsgBox(ex.Message)
-            rasterMySql.Rollback()
+            transacao.Rollback()
             Exit Sub
         Finally
             con.Close()
@@ -887,10 +887,10 @@ sai_this_Louvado:
         Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
         ' Create SqlTransaction object.
 
-        Dim rasterMySql As MySqlTransaction = Nothing
+        Dim transacao As MySqlTransaction = Nothing
         ' Open the Connection
         con.Open()
-        rasterMySql = con.BeginTransaction()
+        transacao = con.BeginTransaction()
         Dim Quant_jogadores_sem_coluna = 0
         Try
             Dim ft_valor_semco As Integer = 0
@@ -966,7 +966,7 @@ rep01:
                         Nome_jogador(cn_jogador) = repetido
                         cn_jogador = cn_jogador + 1
                     End If
-                    Dim cmd_gravar As New MySqlCommand(L_String, con, rasterMySql)
+                    Dim cmd_gravar As New MySqlCommand(L_String, con, transacao)
                     cmd_gravar.Parameters.AddWithValue("@jogador", repetido)
                     cmd_gravar.Parameters.AddWithValue("@cpf", cpf_jogador)
                     cmd_gravar.ExecuteNonQuery()
@@ -976,11 +976,11 @@ rep01:
                 End If
 
             End While
-            rasterMySql.Commit()
+            transacao.Commit()
         Catch ex As MySqlException
             Frm_espera.Close()
             MsgBox(ex.Message)
-            rasterMySql.Rollback()
+            transacao.Rollback()
             Exit Sub
         Finally
             con.Close()
@@ -1305,10 +1305,10 @@ sair_this:
             Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
             ' Create SqlTransaction object.
 
-            Dim rasterMySql As MySqlTransaction = Nothing
+            Dim transacao As MySqlTransaction = Nothing
             ' Open the Connection
             con.Open()
-            rasterMySql = con.BeginTransaction()
+            transacao = con.BeginTransaction()
             Dim Quant_jogadores_sem_coluna = 0
             Try
                 Dim ft_valor_semco As Integer = 0
@@ -1475,7 +1475,7 @@ rep01:
                             Nome_jogador(cn_jogador) = repetido
                             cn_jogador = cn_jogador + 1
                         End If
-                        Dim cmd_gravar As New MySqlCommand(L_String, con, rasterMySql)
+                        Dim cmd_gravar As New MySqlCommand(L_String, con, transacao)
                         cmd_gravar.Parameters.AddWithValue("@jogador", repetido)
                         cmd_gravar.Parameters.AddWithValue("@cpf", cpf_jogador)
                         cmd_gravar.ExecuteNonQuery()
@@ -1485,11 +1485,11 @@ rep01:
                     End If
 
                 End While
-                rasterMySql.Commit()
+                transacao.Commit()
             Catch ex As MySqlException
                 Frm_espera.Close()
                 MsgBox(ex.Message)
-                rasterMySql.Rollback()
+                transacao.Rollback()
                 connection5.Close()
                 Exit Sub
             Finally
@@ -1758,10 +1758,10 @@ sair_this:
             Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
             ' Create SqlTransaction object.
 
-            Dim rasterMySql As MySqlTransaction = Nothing
+            Dim transacao As MySqlTransaction = Nothing
             ' Open the Connection
             con.Open()
-            rasterMySql = con.BeginTransaction()
+            transacao = con.BeginTransaction()
             Dim Quant_jogadores_sem_coluna = 0
             Try
                 Dim ft_valor_semco As Integer = 0
@@ -1917,7 +1917,7 @@ rep01:
                             Nome_jogador(cn_jogador) = repetido
                             cn_jogador = cn_jogador + 1
                         End If
-                        Dim cmd_gravar As New MySqlCommand(L_String, con, rasterMySql)
+                        Dim cmd_gravar As New MySqlCommand(L_String, con, transacao)
                         cmd_gravar.Parameters.AddWithValue("@jogador", repetido)
                         cmd_gravar.Parameters.AddWithValue("@cpf", cpf_jogador)
                         cmd_gravar.ExecuteNonQuery()
@@ -1927,11 +1927,11 @@ rep01:
                     End If
 
                 End While
-                rasterMySql.Commit()
+                transacao.Commit()
             Catch ex As MySqlException
                 Frm_espera.Close()
                 MsgBox(ex.Message)
-                rasterMySql.Rollback()
+                transacao.Rollback()
                 Exit Sub
             End Try
             con.Close()
