@@ -387,11 +387,8 @@ sair_this:
 
 
         Dim quant_jogadores As Integer = Nothing
-        Dim cont_jogador As Integer = Nothing
         Dim rk_jog_qpontos As Integer = Nothing
         Dim vft_valor As Integer = Nothing
-        Dim L As Integer = 0
-        Dim quant_jr As Integer = 0
         Dim jogadorTorneio(1500) As Integer
 
         total_final = 0
@@ -399,16 +396,9 @@ sair_this:
         id_torneio = Nothing
         Dim quant_jog_anterior As Integer = Nothing
         Dim Teste_repitido As Integer = Nothing
-        Dim id_torneioTeste As Integer = Nothing
-        Dim vrasterM As Decimal = Nothing
-        Dim total_real As Decimal = Nothing
-        Dim acumulado As Decimal = Nothing
         Dim L_String As String = Nothing
-        Dim rk_jog_nome(1500) As Integer
-        Dim rk_jog_cpf(1500) As String
         Dim jog_rk As Integer = 0
         Dim cn_jogador As Integer = 0
-        Dim jog_rk_velho As Integer = 0
         ' Create new Connection object.
         Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
         ' Create SqlTransaction object.
@@ -861,11 +851,8 @@ sai_this_Louvado:
 
 
         Dim quant_jogadores As Integer = Nothing
-        Dim cont_jogador As Integer = Nothing
         Dim rk_jog_qpontos As Integer = Nothing
         Dim vft_valor As Integer = Nothing
-        Dim L As Integer = 0
-        Dim quant_jr As Integer = 0
         Dim jogadorTorneio(1500) As Integer
 
         total_final = 0
@@ -873,16 +860,9 @@ sai_this_Louvado:
         id_torneio = Nothing
         Dim quant_jog_anterior As Integer = Nothing
         Dim Teste_repitido As Integer = Nothing
-        Dim id_torneioTeste As Integer = Nothing
-        Dim vrasterM As Decimal = Nothing
-        Dim total_real As Decimal = Nothing
-        Dim acumulado As Decimal = Nothing
         Dim L_String As String = Nothing
-        Dim rk_jog_nome(1500) As Integer
-        Dim rk_jog_cpf(1500) As String
         Dim jog_rk As Integer = 0
         Dim cn_jogador As Integer = 0
-        Dim jog_rk_velho As Integer = 0
         ' Create new Connection object.
         Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
         ' Create SqlTransaction object.
@@ -1279,11 +1259,8 @@ sair_this:
 
 
             Dim quant_jogadores As Integer = Nothing
-            Dim cont_jogador As Integer = Nothing
             Dim rk_jog_qpontos As Integer = Nothing
             Dim vft_valor As Integer = Nothing
-            Dim L As Integer = 0
-            Dim quant_jr As Integer = 0
             Dim jogadorTorneio(1500) As Integer
 
             total_final = 0
@@ -1291,16 +1268,9 @@ sair_this:
             id_torneio = Nothing
             Dim quant_jog_anterior As Integer = Nothing
             Dim Teste_repitido As Integer = Nothing
-            Dim id_torneioTeste As Integer = Nothing
-            Dim vrasterM As Decimal = Nothing
-            Dim total_real As Decimal = Nothing
-            Dim acumulado As Decimal = Nothing
             Dim L_String As String = Nothing
-            Dim rk_jog_nome(1500) As Integer
-            Dim rk_jog_cpf(1500) As String
             Dim jog_rk As Integer = 0
             Dim cn_jogador As Integer = 0
-            Dim jog_rk_velho As Integer = 0
             ' Create new Connection object.
             Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
             ' Create SqlTransaction object.
@@ -1732,11 +1702,8 @@ sair_this:
 
 
             Dim quant_jogadores As Integer = Nothing
-            Dim cont_jogador As Integer = Nothing
             Dim rk_jog_qpontos As Integer = Nothing
             Dim vft_valor As Integer = Nothing
-            Dim L As Integer = 0
-            Dim quant_jr As Integer = 0
             Dim jogadorTorneio(1500) As Integer
 
             total_final = 0
@@ -1744,16 +1711,9 @@ sair_this:
             id_torneio = Nothing
             Dim quant_jog_anterior As Integer = Nothing
             Dim Teste_repitido As Integer = Nothing
-            Dim id_torneioTeste As Integer = Nothing
-            Dim vrasterM As Decimal = Nothing
-            Dim total_real As Decimal = Nothing
-            Dim acumulado As Decimal = Nothing
             Dim L_String As String = Nothing
-            Dim rk_jog_nome(1500) As Integer
-            Dim rk_jog_cpf(1500) As String
             Dim jog_rk As Integer = 0
             Dim cn_jogador As Integer = 0
-            Dim jog_rk_velho As Integer = 0
             ' Create new Connection object.
             Dim con As New MySqlConnection("User=" & UsuarioINI & ";Password=" & SenhaINI & ";Database=" & sCaminho & ";DataSource=" & sNomeServ & ";Port=3306;")
             ' Create SqlTransaction object.
