@@ -67,7 +67,7 @@ Module ModuloRANKING_5129
         leitor = cmd.ExecuteReader
         Dim rk_geral As Integer = 0
         If leitor.Read Then
-            rk_geral = CStr(leitor("rk_geral"))
+            rk_geral = leitor("rk_geral")
         End If
 
         connection.Close()
@@ -418,7 +418,7 @@ sair_this:
                     repetido = leitor("cl_nome")
 
                     ' ft_valor is the finishing place, or 9999 when there is no fichas row.
-                    vft_valor = CStr(leitor("ft_valor"))
+                    vft_valor = leitor("ft_valor")
 
                     i_caixa = leitor("mo_cx_id")
                     Dim cpf_jogador As String = leitor("cpf")
@@ -439,7 +439,7 @@ sair_this:
                             " And mo_entrada = 1 And mo_ma_status = 'T'"
                         leitor2 = cmd2.ExecuteReader
                         If leitor2.Read Then
-                            quant_jogadores = CStr(leitor2("quant_jog"))
+                            quant_jogadores = leitor2("quant_jog")
                         End If
                         connection3.Close()
                         connection3.Open()
@@ -1289,7 +1289,7 @@ sair_this:
 
                         repetido = leitor1("cl_nome")
 
-                        vft_valor = CStr(leitor1("ft_valor"))
+                        vft_valor = leitor1("ft_valor")
 
 
                         i_caixa = leitor1("mo_cx_id")
@@ -1305,7 +1305,7 @@ sair_this:
                                 " And mo_entrada = 1 And mo_ma_status = 'T'"
                             leitor2 = cmd2.ExecuteReader
                             If leitor2.Read Then
-                                quant_jogadores = CStr(leitor2("quant_jog"))
+                                quant_jogadores = leitor2("quant_jog")
                             End If
                             connection3.Close()
                             connection3.Open()
@@ -1732,7 +1732,7 @@ sair_this:
 
                         repetido = leitor1("cl_nome")
 
-                        vft_valor = CStr(leitor1("ft_valor"))
+                        vft_valor = leitor1("ft_valor")
 
 
                         i_caixa = leitor1("mo_cx_id")
@@ -1748,7 +1748,7 @@ sair_this:
                                 " And mo_entrada = 1 And mo_ma_status = 'T'"
                             leitor2 = cmd2.ExecuteReader
                             If leitor2.Read Then
-                                quant_jogadores = CStr(leitor2("quant_jog"))
+                                quant_jogadores = leitor2("quant_jog")
                             End If
                             connection3.Close()
                             connection3.Open()
