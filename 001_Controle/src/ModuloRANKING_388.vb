@@ -254,7 +254,7 @@ Module ModuloRANKING_388
 
         MetodoConexao.connection.Close()
 
-        Dim f_caixa As Integer = 0
+        Dim colocacao As Integer = 0
         Dim pontos_pre As Decimal = 0D
         Dim pontos_select(9) As Decimal
         Dim quant_factores As Integer = 0
@@ -345,7 +345,7 @@ Module ModuloRANKING_388
 
                     id_torneio = reader("trk_tr_id")
                     Jogadores = reader("cl_nome")
-                    f_caixa = CInt(CStr(reader("ft_valor")))
+                    colocacao = CInt(CStr(reader("ft_valor")))
                     i_caixa = reader("mo_cx_id")
 
                     ' This block runs only when the tournament id changes. It refreshes the
@@ -402,8 +402,8 @@ Module ModuloRANKING_388
                         End If
                     End If
 
-                    If f_caixa > 0 And f_caixa < 10 Then
-                        qtd_jog = qtd_jog + f_caixa
+                    If colocacao > 0 And colocacao < 10 Then
+                        qtd_jog = qtd_jog + colocacao
                     End If
 
                     I_id_torneio = id_torneio
@@ -413,12 +413,12 @@ Module ModuloRANKING_388
                     i = 0
                     Players_kings()
 
-                    If f_caixa > 0 Then
+                    If colocacao > 0 Then
                         ' Points per row are 9 × √Players ÷ √position × entrants^0.25, plus the
                         ' ranking's base points. For example, Players=16, position=4 and
                         ' quant_jog=16 give 9×4÷2×2 = 36, and with pontos_pre=10 that is 46. When
-                        ' f_caixa is 0 or less, the row scores no points.
-                        pontos_torneio = CInt(9 * ((Players ^ (0.5)) / (f_caixa ^ (0.5)) * (quant_jog ^ (0.25))) + pontos_pre)
+                        ' colocacao is 0 or less, the row scores no points.
+                        pontos_torneio = CInt(9 * ((Players ^ (0.5)) / (colocacao ^ (0.5)) * (quant_jog ^ (0.25))) + pontos_pre)
                     Else
                         pontos_torneio = 0
                     End If
