@@ -440,7 +440,7 @@ Module ModuloRANKING_388
 
                     Dim cont_coun As Integer = 0
 
-                    Dim teste01_s As String = Nothing
+                    Dim col_jogador_torneio As String = Nothing
                     Dim j_res As Integer = r_quant
                     cont_coun = 0
 
@@ -457,7 +457,7 @@ Module ModuloRANKING_388
                                 head_2(cont_coun) = head_2(cont_coun).Replace(" ", "_")
                                 head_2(cont_coun) = head_2(cont_coun).Replace("-", "_")
 
-                                teste01_s = teste01_s & head_1(cont_coun) & "_" & head_2(cont_coun)
+                                col_jogador_torneio = col_jogador_torneio & head_1(cont_coun) & "_" & head_2(cont_coun)
 
                             End If
 
@@ -474,10 +474,10 @@ Module ModuloRANKING_388
                     If Jogadores = mytorneio(i) And Not mytorneio(i) = "" Then
                         Total(i) = Total(i) + pontos_torneio
 
-                        comando_ins = "UPDATE rank SET `" & teste01_s & "`=" & pontos_torneio & ",Total=" & Total(i) _
+                        comando_ins = "UPDATE rank SET `" & col_jogador_torneio & "`=" & pontos_torneio & ",Total=" & Total(i) _
                                 & " WHERE id= " & i
                     Else
-                        comando_ins = "insert into rank (id,jogador,`" & teste01_s & "`,Total) values (" &
+                        comando_ins = "insert into rank (id,jogador,`" & col_jogador_torneio & "`,Total) values (" &
                                         rank_pos & ",@jogador," & pontos_torneio & "," & pontos_torneio & ")"
 
                         Total(rank_pos) = pontos_torneio
