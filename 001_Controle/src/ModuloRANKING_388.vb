@@ -124,7 +124,7 @@ Module ModuloRANKING_388
         End If
 
         Dim namefield As String = Nothing
-        Dim mytorneio(1500) As String
+        Dim Nome_jogador(1500) As String
         Dim c As Integer = 1
         Dim dtorneio(500) As String
 
@@ -426,13 +426,13 @@ Module ModuloRANKING_388
 
                     i = 0
 
-                    ' Names are appended to mytorneio in order, with no gaps. The search stops at
+                    ' Names are appended to Nome_jogador in order, with no gaps. The search stops at
                     ' the first match or the first empty slot, which is also where a new player
                     ' would go.
                     Do While i <= 1499
                         'pesquisar
-                        If Jogadores = mytorneio(i) Then Exit Do
-                        If mytorneio(i) = Nothing Then Exit Do
+                        If Jogadores = Nome_jogador(i) Then Exit Do
+                        If Nome_jogador(i) = Nothing Then Exit Do
                         i = i + 1
                     Loop
 
@@ -468,10 +468,10 @@ Module ModuloRANKING_388
                     Loop
 
 
-                    ' id in rank is always the player's slot in mytorneio and Total, because
+                    ' id in rank is always the player's slot in Nome_jogador and Total, because
                     ' inserts use rank_pos for both. An UPDATE can therefore address the row by
                     ' the search index i.
-                    If Jogadores = mytorneio(i) And Not mytorneio(i) = "" Then
+                    If Jogadores = Nome_jogador(i) And Not Nome_jogador(i) = "" Then
                         Total(i) = Total(i) + pontos_torneio
 
                         comando_ins = "UPDATE rank SET `" & col_jogador_torneio & "`=" & pontos_torneio & ",Total=" & Total(i) _
@@ -481,7 +481,7 @@ Module ModuloRANKING_388
                                         rank_pos & ",@jogador," & pontos_torneio & "," & pontos_torneio & ")"
 
                         Total(rank_pos) = pontos_torneio
-                        mytorneio(rank_pos) = Jogadores
+                        Nome_jogador(rank_pos) = Jogadores
                         rank_pos += 1
                     End If
                     ' All rank writes go through the separate connection inside one transaction.
