@@ -345,7 +345,7 @@ Module ModuloRANKING_388
 
                     id_torneio = reader("trk_tr_id")
                     Jogadores = reader("cl_nome")
-                    colocacao = CInt(CStr(reader("ft_valor")))
+                    colocacao = CInt(reader("ft_valor"))
                     i_caixa = reader("mo_cx_id")
 
                     ' This block runs only when the tournament id changes. It refreshes the
@@ -364,7 +364,7 @@ Module ModuloRANKING_388
 
                         reader_local = command_teste.ExecuteReader()
                         If reader_local.Read Then
-                            quant_jog = CInt(CStr(reader_local("quant_jog")))
+                            quant_jog = CInt(reader_local("quant_jog"))
                         End If
                         MetodoConexao.connection3.Close()
                         MetodoConexao.connection3.Open()
