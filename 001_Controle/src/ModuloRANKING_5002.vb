@@ -414,7 +414,7 @@ fora:
                     If SQLReader.Read Then
                         id_torneio = SQLReader("trk_tr_id")
                         body_jogador_act = SQLReader("cl_nome")
-                        body_valor_col = CInt(CStr(SQLReader("ft_valor")))
+                        body_valor_col = CInt(SQLReader("ft_valor"))
 
                         i_caixa = SQLReader("mo_cx_id")
                         'CALCULA A PREMIAÇÃO E A QUANTIDADE DE JOGADORES
@@ -434,7 +434,7 @@ fora:
                         command4.CommandText = "Select count(mo_entrada) As quant_jog from movimento where mo_codmat = " & id_torneio & " And mo_entrada = 1 And mo_ma_status = 'T'"
                         SQLReader3 = command4.ExecuteReader()
                         If SQLReader3.Read Then
-                            quant_jog_tr = CInt(CStr(SQLReader3("quant_jog")))
+                            quant_jog_tr = CInt(SQLReader3("quant_jog"))
                         End If
                         connection3.Close()
 
