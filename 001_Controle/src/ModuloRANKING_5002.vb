@@ -623,7 +623,7 @@ nao_muda_torneio:
 
             'FAZ A LEITURA DOS DADOS
 
-            Dim connection_pipl As MySqlCommand = connection.CreateCommand()
+            Dim Rank_mostra As MySqlCommand = connection.CreateCommand()
             Dim sql As String = Nothing
             Dim recCmd As New DataTable
             connection.Close()
@@ -631,11 +631,11 @@ nao_muda_torneio:
             ' Highest total first; ties are ordered by player name.
             sql = "SELECT * FROM rank order by total desc, jogador"
 
-            connection_pipl.CommandType = CommandType.Text
-            connection_pipl.CommandText = sql
+            Rank_mostra.CommandType = CommandType.Text
+            Rank_mostra.CommandText = sql
 
 
-            recCmd.Load(connection_pipl.ExecuteReader)
+            recCmd.Load(Rank_mostra.ExecuteReader)
 
 
             FrmRelatorios.DataGridView12.Columns.Clear()
