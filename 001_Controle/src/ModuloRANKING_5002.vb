@@ -625,7 +625,7 @@ nao_muda_torneio:
 
             Dim Rank_mostra As MySqlCommand = connection.CreateCommand()
             Dim sql As String = Nothing
-            Dim recCmd As New DataTable
+            Dim dtTable As New DataTable
             connection.Close()
             connection.Open()
             ' Highest total first; ties are ordered by player name.
@@ -635,7 +635,7 @@ nao_muda_torneio:
             Rank_mostra.CommandText = sql
 
 
-            recCmd.Load(Rank_mostra.ExecuteReader)
+            dtTable.Load(Rank_mostra.ExecuteReader)
 
 
             FrmRelatorios.DataGridView12.Columns.Clear()
@@ -644,7 +644,7 @@ nao_muda_torneio:
             FrmRelatorios.DataGridView12.Refresh()
 
             With FrmRelatorios.DataGridView12
-                .DataSource = recCmd
+                .DataSource = dtTable
             End With
             ' Hides id, leaving JOGADOR as the first visible column, which is the one frozen
             ' below.
@@ -674,7 +674,7 @@ nao_muda_torneio:
             End Try
             connection.Close()
 
-            recCmd = Nothing
+            dtTable = Nothing
 
         End If
 
