@@ -698,7 +698,7 @@ nao_muda_torneio:
         tr_valor = 0
         'definição das variaveis de premiação e taxa
         'FORMULÁRIO DE CALCULO DOS VALORES DA PREMIAÇÃO
-        Dim connection As MySqlCommand = connection2.CreateCommand()
+        Dim Command As MySqlCommand = connection2.CreateCommand()
         Dim SQLReader As MySqlDataReader = Nothing
 
         'variaveis de calculos
@@ -706,8 +706,8 @@ nao_muda_torneio:
         connection2.Open()
         ' quant_jog counts all entries with mo_entrada = 1, with no status filter. It can differ
         ' from the 'T'-only count used in Ranking.
-        connection.CommandText = "SELECT sum(mo_valor) as Total_valor ,tr_taxa_dealer,tr_taxa,tr_garantidos,tr_per_acres_rank, (SELECT count(mo_entrada) from movimento Where mo_codmat=" & id_torneio & " and mo_entrada=1) as quant_jog from movimento,torneio Where mo_codmat=" & id_torneio & "  and tr_id=mo_codmat"
-        SQLReader = connection.ExecuteReader()
+        Command.CommandText = "SELECT sum(mo_valor) as Total_valor ,tr_taxa_dealer,tr_taxa,tr_garantidos,tr_per_acres_rank, (SELECT count(mo_entrada) from movimento Where mo_codmat=" & id_torneio & " and mo_entrada=1) as quant_jog from movimento,torneio Where mo_codmat=" & id_torneio & "  and tr_id=mo_codmat"
+        SQLReader = Command.ExecuteReader()
         If SQLReader.Read Then
             Total_valor = SQLReader("Total_valor")
             tr_taxa_dealer = SQLReader("tr_taxa_dealer")
