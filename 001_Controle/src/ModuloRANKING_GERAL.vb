@@ -613,7 +613,7 @@ Module ModuloRANKING_GERAL
                         End If
                     Next
                     h_torne = 0
-                    Dim nova1 As String = Nothing
+                    Dim col_jogador_torneio As String = Nothing
                     ' r_quant still holds the tournament count from the first query here.
                     Dim h_prim As Integer = r_quant
                     For h_torne = 0 To h_prim
@@ -625,7 +625,7 @@ Module ModuloRANKING_GERAL
                                 head_2(h_torne) = head_2(h_torne).Replace(" ", "_")
                                 head_2(h_torne) = head_2(h_torne).Replace("-", "_")
 
-                                nova1 += head_1(h_torne) + "_" + head_2(h_torne)
+                                col_jogador_torneio += head_1(h_torne) + "_" + head_2(h_torne)
                             End If
                             Exit For
                         End If
@@ -638,9 +638,9 @@ Module ModuloRANKING_GERAL
                     If nome = head_nome(i) And head_nome(i) <> "" Then
                         Torneio_Pontuaram(i) = Torneio_Pontuaram(i) + CInt(Pts_soma)
 
-                        sq = "UPDATE rank SET `" & nova1 & "`=" & CInt(Pts_soma) & ", Total=" & Torneio_Pontuaram(i) & " WHERE id= " & i
+                        sq = "UPDATE rank SET `" & col_jogador_torneio & "`=" & CInt(Pts_soma) & ", Total=" & Torneio_Pontuaram(i) & " WHERE id= " & i
                     Else
-                        sq = "insert into rank (id,jogador,`" & nova1 & "`,Total) values (" & linha & ",@jogador," & CInt(Pts_soma) & "," & CInt(Pts_soma) & ")"
+                        sq = "insert into rank (id,jogador,`" & col_jogador_torneio & "`,Total) values (" & linha & ",@jogador," & CInt(Pts_soma) & "," & CInt(Pts_soma) & ")"
                         Torneio_Pontuaram(linha) = CInt(Pts_soma)
                         head_nome(linha) = nome
                         linha += 1
