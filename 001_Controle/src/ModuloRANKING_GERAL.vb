@@ -396,7 +396,7 @@ Module ModuloRANKING_GERAL
                 If Leitor_TR_I.Read Then
                     id_torneio = Leitor_TR_I.Item("trk_tr_id")
                     nome = Leitor_TR_I.Item("cl_nome")
-                    pts = CStr(Leitor_TR_I.Item("ft_valor"))
+                    pts = Leitor_TR_I.Item("ft_valor")
                     i_caixa = Leitor_TR_I.Item("mo_cx_id")
 
                     ' Rows are ordered by tr_id, so each tournament's rows are contiguous.
@@ -415,7 +415,7 @@ Module ModuloRANKING_GERAL
                         Command2.CommandText = "Select count(mo_entrada) As quant_jog from movimento where mo_codmat = " & id_torneio & " And mo_entrada = 1 And mo_ma_status = 'T'"
                         Data_Reader = Command2.ExecuteReader
                         If Data_Reader.Read Then
-                            quant_jog_torneio = CInt(CStr(Data_Reader.Item("quant_jog")))
+                            quant_jog_torneio = CInt(Data_Reader.Item("quant_jog"))
                         End If
                         connection3.Close()
                         connection3.Open()
