@@ -421,8 +421,8 @@ Module ModuloRANKING_GERAL
                         connection3.Open()
                         ' A tournament with no 'T' entries reuses the count from the last
                         ' tournament that had some.
-                        If CInt(quant_jog_torneio) > 0 Then
-                            vez = CInt(quant_jog_torneio)
+                        If quant_jog_torneio > 0 Then
+                            vez = quant_jog_torneio
                         Else
                             quant_jog_torneio = vez
                         End If
