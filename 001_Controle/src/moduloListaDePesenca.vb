@@ -430,16 +430,16 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
                 teste = dbDataReaderc("type")
                 vetor_tipo(col) = teste
 
-                Dim tirarmasculas As String = nome_de_coluna_banco(col)
+                Dim campo As String = nome_de_coluna_banco(col)
                 Try
                     Dim stringteste() As String = nome_de_coluna_banco(col).Split(New Char() {"_"c})
                     ' Turns '_' back into spaces for the header, so a '-' that became '_' also
                     ' shows as a space.
-                    tirarmasculas = Replace(nome_de_coluna_banco(col), "_", " ")
+                    campo = Replace(nome_de_coluna_banco(col), "_", " ")
                 Catch ex As Exception
                 End Try
                 col = col + 1
-                wks.Cells(linhas, col).Value = tirarmasculas
+                wks.Cells(linhas, col).Value = campo
 
                 numero_coluna = numero_coluna + 1
             Loop
