@@ -85,7 +85,7 @@ Module moduloListaDePesenca
         ' id.
         rk_geral = 0
         If dbDataReaderRk.Read Then
-            rk_geral = CType(dbDataReaderRk("rk_geral"), String)
+            rk_geral = dbDataReaderRk("rk_geral")
         End If
         connection.Close()
         ' Runs the whole chain synchronously: load DAT, rebuild the table, export to Excel. The
