@@ -118,8 +118,8 @@ Public Class FrmImprimir
             ' present and never forms a group. Groups are filled from index 0 with no gaps, up to
             ' 51 distinct printers.
             If Not GrupoImpresora.Contains(Impressora) Then
-                GrupoImpresora(i) = CStr(Impressora)
-                GrupoImpresoraNome(i) = CStr(ImpNomeLocal)
+                GrupoImpresora(i) = Impressora
+                GrupoImpresoraNome(i) = ImpNomeLocal
                 i = i + 1
             End If
 
@@ -251,7 +251,7 @@ Public Class FrmImprimir
             LinhaPasar = 0
 
             ' The printer name sent to the spooler is the address part, not the display name.
-            PrintPedido.PrinterSettings.PrinterName = CStr(GrupoImpresora(i))
+            PrintPedido.PrinterSettings.PrinterName = GrupoImpresora(i)
             ImpNome = GrupoImpresoraNome(i)
             If ImpNome <> Nothing Then
                 Try
@@ -323,8 +323,8 @@ Public Class FrmImprimir
             Dim test As String = Frm_Transacao_garcao.Cbo_Nome_Cliente.Text
             ' The client text is "nickname-name - card", or "name - card" without a nickname: the
             ' card part is dropped before the name is taken, so it is never printed as the name.
-            Dim numero_Cliente As String = CStr(Split(test, "-")(0))
-            Dim nome_Cliente As String = CStr(Split(Split(test, " - ")(0) & "-", "-")(1))
+            Dim numero_Cliente As String = Split(test, "-")(0)
+            Dim nome_Cliente As String = Split(Split(test, " - ")(0) & "-", "-")(1)
 
             fonteCabecalho = New Font("Arial", 12, FontStyle.Bold)
             mensagem = "CLIENTE"
@@ -506,7 +506,7 @@ Public Class FrmImprimir
             AtualPage = 0
             LinhaPasar = 0
 
-            PrintPedido.PrinterSettings.PrinterName = CStr(Impressora)
+            PrintPedido.PrinterSettings.PrinterName = Impressora
 
             If imp_nome <> Nothing Then
                 Try
