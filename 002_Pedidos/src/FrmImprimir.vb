@@ -411,17 +411,17 @@ Public Class FrmImprimir
             PosicaoY += 30
 
             mensagem = "__________________________________"
-            e.Graphics.DrawString(mensagem.ToString, fonteItemLista, Brushes.Black, CtrMargemEsq - 70, PosicaoY, New StringFormat)
+            e.Graphics.DrawString(mensagem, fonteItemLista, Brushes.Black, CtrMargemEsq - 70, PosicaoY, New StringFormat)
 
             PosicaoY += 15
 
             mensagem = "Garçom : " & Frm_Transacao_garcao.CboGarcom.Text
-            e.Graphics.DrawString(mensagem.ToString, fonteItemLista, Brushes.Black, CtrMargemEsq - 70, PosicaoY, New StringFormat)
+            e.Graphics.DrawString(mensagem, fonteItemLista, Brushes.Black, CtrMargemEsq - 70, PosicaoY, New StringFormat)
 
             PosicaoY += 8
 
             mensagem = "__________________________________"
-            e.Graphics.DrawString(mensagem.ToString, fonteItemLista, Brushes.Black, CtrMargemEsq - 70, PosicaoY, New StringFormat)
+            e.Graphics.DrawString(mensagem, fonteItemLista, Brushes.Black, CtrMargemEsq - 70, PosicaoY, New StringFormat)
 
             'Defina a imagem do cabeçalho e rodapé
             Cabecalho = PosicaoY + 30
