@@ -266,7 +266,6 @@ Public Class FrmImprimir
     End Sub
     Private Sub PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintPedido.PrintPage
 
-        Dim LinhaPasso As Integer = 0
         Dim mensagem As String = Nothing
         Dim fonteCabecalho As New Font("Arial", 12)
         Dim tamanhoString As SizeF
@@ -275,22 +274,15 @@ Public Class FrmImprimir
         Cabecalho = 30
         LeftDistance = 100
         Dim TotalAltura As Integer = 0
-        Dim PosicaoX As Single = 0
         Dim PosicaoY As Single = 0
         Dim Contagem As Integer = 0
         Dim Quantidade As Integer = 0
         Dim fontePedido As New Font("Arial", 9, FontStyle.Bold)
-        Dim fonteCliente As New Font("Arial", 15, FontStyle.Bold)
-        Dim fonteItem As New Font("Arial", 12, FontStyle.Bold)
-        Dim fonteRodape As New Font("Arial", 8)
         Dim fonteItemLista As New Font("Arial", 9)
 
         Dim CtrMargemEsq As Single = e.MarginBounds.Left
         Dim CtrMargemSup As Single = e.MarginBounds.Top + 80
-        Dim CtrMargemDir As Single = e.MarginBounds.Right
-        Dim CtrMargemFin As Single = e.MarginBounds.Bottom
 
-        Dim caneta As New Pen(Color.Black, 1)
         Dim Preco As Decimal
 
         If AtualPage = 0 Then
