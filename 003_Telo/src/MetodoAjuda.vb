@@ -3,17 +3,17 @@ Module MetodoAJUDA
 
     Public Sub AJUDA()
         Dim msAjuda As IO.StreamReader = Nothing
-        Dim youTorneio As String = Nothing
-        Dim youBar As String = Nothing
-        Dim youTelao As String = Nothing
+        Dim TorneioAJUDA As String = Nothing
+        Dim BarAJUDA As String = Nothing
+        Dim TelaoAJUDA As String = Nothing
 
         Try
             msAjuda = IO.File.OpenText("lib\Ajuda")
             ' Lines must come in the order TORNEIO, BAR, TELAO. A line without its key makes index
             ' 1 throw, which skips the remaining lines.
-            youTorneio = Split(msAjuda.ReadLine, "TORNEIO=")(1)
-            youBar = Split(msAjuda.ReadLine, "BAR=")(1)
-            youTelao = Split(msAjuda.ReadLine, "TELAO=")(1)
+            TorneioAJUDA = Split(msAjuda.ReadLine, "TORNEIO=")(1)
+            BarAJUDA = Split(msAjuda.ReadLine, "BAR=")(1)
+            TelaoAJUDA = Split(msAjuda.ReadLine, "TELAO=")(1)
 
         Catch ex As Exception
         Finally
@@ -21,24 +21,24 @@ Module MetodoAJUDA
         End Try
 
         'CASO NÃO TENHA O ARQUIVO    
-        If youTorneio = "" Then
+        If TorneioAJUDA = "" Then
             ' Nothing also equals "" here, so missing or unread entries get this default.
-            youTorneio = "https://videos.example/ajuda/torneio"
+            TorneioAJUDA = "https://videos.example/ajuda/torneio"
         End If
-        If youBar = "" Then
-            youBar = "https://videos.example/ajuda/bar"
+        If BarAJUDA = "" Then
+            BarAJUDA = "https://videos.example/ajuda/bar"
         End If
-        If youTelao = "" Then
-            youTelao = "https://videos.example/ajuda/telao"
+        If TelaoAJUDA = "" Then
+            TelaoAJUDA = "https://videos.example/ajuda/telao"
         End If
 
         Try
             If MODULO = "TORNEIO" Then
-                Process.Start(youTorneio)
+                Process.Start(TorneioAJUDA)
             ElseIf MODULO = "BAR" Then
-                Process.Start(youBar)
+                Process.Start(BarAJUDA)
             ElseIf MODULO = "TELAO" Then
-                Process.Start(youTelao)
+                Process.Start(TelaoAJUDA)
             End If
 
         Catch ex As Exception
