@@ -2,22 +2,22 @@ Module MetodoAJUDA
     Public MODULO As String = Nothing
 
     Public Sub AJUDA()
-        Dim msAjuda As IO.StreamReader = Nothing
+        Dim arquivo As IO.StreamReader = Nothing
         Dim TorneioAJUDA As String = Nothing
         Dim BarAJUDA As String = Nothing
         Dim TelaoAJUDA As String = Nothing
 
         Try
-            msAjuda = IO.File.OpenText("lib\Ajuda")
+            arquivo = IO.File.OpenText("lib\Ajuda")
             ' Lines must come in the order TORNEIO, BAR, TELAO. A line without its key makes index
             ' 1 throw, which skips the remaining lines.
-            TorneioAJUDA = Split(msAjuda.ReadLine, "TORNEIO=")(1)
-            BarAJUDA = Split(msAjuda.ReadLine, "BAR=")(1)
-            TelaoAJUDA = Split(msAjuda.ReadLine, "TELAO=")(1)
+            TorneioAJUDA = Split(arquivo.ReadLine, "TORNEIO=")(1)
+            BarAJUDA = Split(arquivo.ReadLine, "BAR=")(1)
+            TelaoAJUDA = Split(arquivo.ReadLine, "TELAO=")(1)
 
         Catch ex As Exception
         Finally
-            If msAjuda IsNot Nothing Then msAjuda.Close()
+            If arquivo IsNot Nothing Then arquivo.Close()
         End Try
 
         'CASO NÃO TENHA O ARQUIVO    
