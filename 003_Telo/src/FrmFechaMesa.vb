@@ -52,7 +52,7 @@ Public Class FrmFechaMesa
         End Try
 
         Dim j As Integer = 0
-        Dim stringMe_num As Integer = 0
+        Dim numMesa As Integer = 0
 
 
         Try
@@ -68,12 +68,12 @@ Public Class FrmFechaMesa
 
                 ' The value is not reset per row, so a NULL me_num shows the previous row's
                 ' number, or 0 for the first row.
-                stringMe_num = MyReader.Item("me_num")
+                numMesa = MyReader.Item("me_num")
 
             End If
 
 
-            DGVListaMesasFechadas.Rows.Add(stringMe_num, "")
+            DGVListaMesasFechadas.Rows.Add(numMesa, "")
         End While
 
         MetodoConexao.connection.Close()
