@@ -25,16 +25,16 @@ Public Class FrmMesaFinal
             Exit Sub
         End Try
         Dim ValorN As Integer = 0
-        Dim SomaValor As Integer = 0
+        Dim numMesa As Integer = 0
         Try
             cbMesaFinal.Items.Clear()
         Catch
         End Try
         While dr.Read
             If Not IsDBNull(dr("MesaFica")) Then
-                SomaValor = CInt(dr("MesaFica"))
+                numMesa = CInt(dr("MesaFica"))
             End If
-            cbMesaFinal.Items.Add(SomaValor)
+            cbMesaFinal.Items.Add(numMesa)
         End While
 
         connection.Close()
