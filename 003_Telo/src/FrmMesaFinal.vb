@@ -24,7 +24,6 @@ Public Class FrmMesaFinal
             MessageBox.Show(ex.Message, "Clube de Cartas Exemplo", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
-        Dim ValorN As Integer = 0
         Dim numMesa As Integer = 0
         Try
             cbMesaFinal.Items.Clear()
