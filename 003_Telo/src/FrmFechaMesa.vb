@@ -51,7 +51,6 @@ Public Class FrmFechaMesa
             Exit Sub
         End Try
 
-        Dim j As Integer = 0
         Dim numMesa As Integer = 0
 
 
