@@ -29,7 +29,6 @@ Module ModuloRANKING_390
 
         id_ranking = 0
 
-        Dim trkCmd As MySqlCommand = connection3.CreateCommand
         Dim trkCmd_2 As MySqlCommand = connection3.CreateCommand
         Dim trkDtR As MySqlDataReader = Nothing
         FrmRelatorios.DataGridView12.DataSource = Nothing
@@ -333,11 +332,8 @@ Module ModuloRANKING_390
         End Try
 
         Dim total_jogadores_sql As Integer = 0
-        Dim col_num_sql As Integer = 0
         Dim col_pts As Integer = 0
         Dim col_num_jogadores As Integer = 0
-        Dim cnt_col As Integer = 0
-        Dim Players_final As Integer = 0
         'move para agrupar
         Dim total_2(1500) As Integer
         total_final = 0
@@ -347,19 +343,13 @@ Module ModuloRANKING_390
         id_torneio = Nothing
         Dim i_tot_2 As Integer = 0
         Dim i_tr As Integer = 0
-        Dim tot_pontos As Integer = 0
 
-        Dim pts_col As Decimal = 0
-        Dim totpts As Decimal = 0
-        Dim pts_total As Decimal = 0
         'fim def
 
         Dim Cmd_sql As String = Nothing
         Dim total(1500) As Integer
-        Dim ID_tr_jogadores(1500) As String
         Dim i_tot As Integer = 0
         Dim total_3 As Integer = 0
-        Dim i_att As Integer = 0
         ' A separate connection carries the transaction, so all rank writes commit together or
         ' roll back on a MySqlException.
         Dim con As MySqlConnection = New MySqlConnection
