@@ -39,7 +39,6 @@ Module ModuloRANKING_388
 
         id_ranking = 0
 
-        Dim command_local As MySqlCommand = MetodoConexao.connection3.CreateCommand
         Dim command_teste As MySqlCommand = MetodoConexao.connection3.CreateCommand
         Dim reader_local As MySqlDataReader = Nothing
 
@@ -256,7 +255,6 @@ Module ModuloRANKING_388
 
         Dim colocacao As Integer = 0
         Dim pontos_pre As Decimal = 0D
-        Dim pontos_select(9) As Decimal
         Dim quant_factores As Integer = 0
 
         MetodoConexao.connection.Close()
@@ -300,12 +298,9 @@ Module ModuloRANKING_388
             Exit Sub
         End Try
         Dim quant_jog As Integer = 0
-        Dim quant_jog_aux As Integer = 0
 
         Dim pontos_torneio As Integer = 0
-        Dim caixa As Integer = 0
 
-        Dim pontos_base As Integer = 0
 
         Dim Total(1500) As Integer
         total_final = 0
@@ -315,19 +310,12 @@ Module ModuloRANKING_388
 
         Dim I_quant_jog As Integer = 0
         Dim I_id_torneio As Integer = 0
-        Dim soma_coloc_torneio As Integer = 0
-        Dim media_coloc_torneio As Decimal = 0D
 
 
-        Dim soma_coloc_torneio_pts As Decimal = 0D
-        Dim media_coloc_torneio_pts As Decimal = 0D
 
         Dim comando_ins As String = Nothing
-        Dim rank_jogador(1500) As Integer
-        Dim rank_nome(1500) As String
         Dim rproc As Integer = 0
         Dim rank_pos As Integer = 0
-        Dim i_pos As Integer = 0
 
 
         ' This is a dedicated connection, so the transaction's writes are not blocked by the
