@@ -46,11 +46,9 @@ Module ModuloRANKING_5002
 
             id_ranking = 0
 
-            Dim command3 As MySqlCommand = connection3.CreateCommand()
             Dim command4 As MySqlCommand = connection3.CreateCommand()
             FrmRelatorios.DataGridView12.DataSource = Nothing
             Dim SQLReader3 As MySqlDataReader
-            Dim SQLReader4 As MySqlDataReader
             Dim RecTorneio() As String
             Dim RecJogador() As String
 
@@ -70,7 +68,6 @@ Module ModuloRANKING_5002
 
             Dim From1 As String = Nothing
 
-            Dim To_torneio_id As String = Nothing
 
 
             Dim Where_Jogador As String = Nothing
@@ -90,7 +87,6 @@ Module ModuloRANKING_5002
 
             Dim RecID_RANKING() As String
 
-            Dim cod_categoria As Integer
 
             If Trim(FrmRelatorios.Cbo_Id_ranking.Text) = Nothing Then Exit Sub
             Try
@@ -282,7 +278,6 @@ fora:
             connection.Close()
             'Gera o vencedor
             'Variáveis
-            Dim fatores_jp_ranking_qtd As Integer
             Dim factores_jp_fmp() As Decimal 'Factores multiplicadores vetor do premuio
             Dim factores_jp_fmj() As Decimal 'Factores multiplicadores vetor da pontuação 
             Dim factores_jp_fmpp() As Decimal 'Factores multiplicadores vetor do premuio
@@ -374,27 +369,20 @@ fora:
 
             'Variáveis para o Ranking
             Dim quant_jog_tr As Integer = 0
-            Dim body_entrada_a As Integer = 0
             Dim body_entrada_t As Integer = 0
             Dim body_valor_col As Integer = 0
-            Dim b_entrada_a_col As Integer = 0
             Dim body_vet_contador(1500) As Integer
-            Dim body_torneio_act As Integer = 0
             total_final = 0
             Dim body_jogador_act As String = Nothing
             id_torneio = Nothing
             Dim body_torneio_ant As Integer = 0
             Dim body_jogador_ant As Integer = 0
-            Dim fator_multiplicador_qtd_jva As Integer = 0
             Dim fator_multiplicador_pts As Decimal = 0
             Dim fator_multiplicador_prem As Decimal = 0
             Dim string_ranking As String = Nothing
-            Dim body_vet_torneio_pk(1500) As Integer
 
-            Dim vetor_jogador_csv(1500) As String
             Dim cont_torneio As Integer = 0
             Dim body_viet_jogador As Integer = 0
-            Dim body_k As Integer = 0
 
             ' All rank writes go through this separate connection in one transaction. A
             ' MySqlException rolls back every row written in this run.
