@@ -32,7 +32,6 @@ Module ModuloRANKING_385
         If Not ConectarLocal Then MysqlLocalConexao()
         If Not ConectarLocal Then Exit Sub
 
-        Dim Cmd As MySqlCommand = connection3.CreateCommand
         Dim Cmd2 As MySqlCommand = connection3.CreateCommand
         Dim MyDR2 As MySqlDataReader = Nothing
         Dim obj() As String
