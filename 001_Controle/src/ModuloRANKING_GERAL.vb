@@ -347,8 +347,6 @@ Module ModuloRANKING_GERAL
         Dim pts_torneio As Integer = 0
         Dim Pts_soma As Decimal = 0.0
         Dim pts As Integer = 0
-        Dim quant_jog_ant As Integer = 0
-        Dim quant_jog_torneio_ant As Integer = 0
 
         Dim Torneio_Pontuaram(1500) As Integer
         total_final = 0
@@ -365,8 +363,6 @@ Module ModuloRANKING_GERAL
         Dim ren4 As Decimal = 0.0
         Dim sq As String = Nothing
 
-        Dim colocacao_final(1500) As Integer
-        Dim nome_final(1500) As String
         Dim linha_inicial As Integer = 0
         Dim linha As Integer = 0
         Dim col_anterior As Integer = 0
