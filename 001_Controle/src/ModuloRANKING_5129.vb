@@ -690,7 +690,6 @@ rep01:
         Catch erro As Exception
             Exit Sub
         End Try
-        Dim id_ranking_atual As Integer = 0
         Dim str_WHERE_jogador As String = Nothing
         ' The CPF parameter stays on cmd4 and is used by the sum query below.
         If FrmRelatorios.Cbo_jogadores.Text <> "" Then
@@ -1060,7 +1059,6 @@ rep01:
                 id_ranking_primeiro = leitor("rk_id")
             End If
             Dim cmd2 As MySqlCommand = connection3.CreateCommand
-            Dim cmd9 As MySqlCommand = connection3.CreateCommand
             Dim leitor2 As MySqlDataReader
             Dim cmd As MySqlCommand = connection.CreateCommand
             Dim leitor1 As MySqlDataReader = Nothing
@@ -1513,7 +1511,6 @@ rep01:
                 id_ranking_primeiro = leitor("rk_id")
             End If
             Dim cmd2 As MySqlCommand = connection3.CreateCommand
-            Dim cmd9 As MySqlCommand = connection3.CreateCommand
             Dim leitor2 As MySqlDataReader
             Dim cmd As MySqlCommand = connection.CreateCommand
             Dim leitor1 As MySqlDataReader = Nothing
