@@ -146,7 +146,6 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
     End Sub
     Private Sub DROP_CREATE_INSERT_TABLE_REL()
         Dim nomes_coluna_cab(10000) As String
-        Dim nomes_coluna(10000) As String
         Dim nomes_tabela(100000) As String
         Dim coluna_tot_geral(100000) As String
         Dim nome_coluna_periodo(100000) As String
@@ -157,7 +156,6 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
         Dim cabecalho_valores As Integer = 0
         Dim iii As Integer = 0
         Dim linha_sequencia_total As Integer = 3
-        Dim coluna_sequencia_total As Integer = 0
         i = 0
         Dim numero_colunas_preenchidas As Integer = 0
         Dim dbCommandDrop As MySqlCommand = connection.CreateCommand
@@ -820,7 +818,6 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
     ''' tournaments from column 3, and the TOTAL column at c_a after the last tournament.
     ''' </summary>
     Private Sub MontarExcel()
-        Dim linha_a_colocar_dado_no_excel As Integer = 0
         columna_f = Nothing
         dgv_rows = 0
         appExcel = New Excel.Application
@@ -829,7 +826,6 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
         Dim linha As Integer = 3
         Dim numero_colunas_preenchidas As Integer = 0
 
-        Dim nomes_coluna(100000) As String
         Dim nomes_tabela(100000) As String
         Dim coluna_tot_geral(100000) As String
         Dim nome_coluna_periodo(100000) As String
@@ -837,10 +833,6 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
         Dim nome_linha_periodo_ganho(100000) As String
         Dim loops As Integer = 0
         Dim numero_sequencial_lin_d As Integer = 0
-        Dim coluna_sequencia_total As Integer = 0
-        Dim numero_sequencial_col_d As Integer = 0
-        Dim linha_final As Integer = 0
-        Dim ultima_linha_array(0) As String
         Dim linha_sequencia_total As Integer = 0
         Dim c_ultima_coluna_a As Integer = columna_f
         Dim ii As Integer = 0
@@ -851,10 +843,8 @@ WHERE ranking_ranking.trk_rk_id=" & idrk & "
             xlWorkSheet.Cells(linha, 2) = "JOGADOR"
             linha = 4
             numero_sequencial_lin_d = 3
-            Dim valor_a As Integer = 0
             i = 0
             Dim c_a As Integer = 3
-            Dim linha_bco_a As Integer = 0
             For Each texto_linha_d As String In (From row As DataRow In DAT.Rows Group By val = row("trk_rk_id") & "|" & row("rk_nome") & "|" & row("tr_id") & "|" & row("Torneio") & "|" & row("cl_cpf") & "|" & row("Cliente") Into Group Where val IsNot Nothing Select linha_texto = val.ToString())
                 Dim vId As String = Nothing
                 Dim vNome As String = Nothing
