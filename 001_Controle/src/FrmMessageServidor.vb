@@ -22,7 +22,7 @@ Public Class FrmMessageServidor
         End If
 
         Dim Msgs As String = "Este computador vai ser configurado como um " + FrmADMIN.TipodeConfiguracao + " CONFIRMAR?"
-        ' 36 is MsgBoxStyle.YesNo (4) plus Question (32), and a result of 7 is MsgBoxResult.No.
+        ' 36 is MsgBoxStyle.YesNo (4) plus Question (32).
         Dim Vector As Short = MsgBox(Msgs, 36)
         If Vector = vbNo Then
             Exit Sub

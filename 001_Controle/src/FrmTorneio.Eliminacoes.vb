@@ -338,7 +338,7 @@ Partial Public Class FrmTorneio
 
             Dim Mensagem As String = "Você está prestes a zerar as mesas e posições de todos os jogadores. Confirmar?"
             Dim Msgtitulo As String = 20
-            ' Style 20 is Yes/No buttons with the critical icon. A result of 7 is No.
+            ' Style 20 is Yes/No buttons with the critical icon.
             Dim Style As Short = CInt(MsgBox(Mensagem, Msgtitulo))
 
             If Style = vbNo Then

@@ -333,7 +333,7 @@ Partial Public Class FrmTorneio
                     Dim mensaje As String = "Rebuy esgotado Troca por AddOn S/N"
                     Dim conta As String = 20
                     Dim titulo As String = "Pagamentos Atrasados"
-                    ' Style 20 is YesNo (4) plus Critical (16), and a return of 7 means No.
+                    ' Style 20 is YesNo (4) plus Critical (16).
                     ' Answering No resets the type box and aborts the sale, while Yes lets the
                     ' sale continue.
                     Dim x As Int16 = MsgBox(mensaje, conta, titulo)

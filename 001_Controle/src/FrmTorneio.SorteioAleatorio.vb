@@ -256,8 +256,7 @@ Partial Public Class FrmTorneio
             If Dgvtorneios.Rows(linha_fichas).Cells("Fichas").Value > 0 Then
                 If FrmMenuPrincipal.e_imprimir = 1 Then  '          printar o comprovante de entrada? O sistema verificará se esta configurado para imprimir comprovante
                     Dim msg1 As String = "Deseja imprimir comprovante de classificação com a quantidade de fichas deste jogador?"
-                    ' 36 is Yes/No buttons (4) plus the question icon (32); a result of 7 means
-                    ' No.
+                    ' 36 is Yes/No buttons (4) plus the question icon (32).
                     Dim acao As String = 36
                     Dim holder As Short
                     holder = MsgBox(msg1, acao)

@@ -249,7 +249,7 @@ Public Class Frm_impressoras
             Exit Sub
         End If
         Dim msgg As String = "Excluir a impressora  : " + Txt_nome.Text + "-" + Txt_Codigo.Text + " Tem Certeza?"
-        ' 36 = Yes/No buttons (4) + question icon (32). A result of 7 means No.
+        ' 36 = Yes/No buttons (4) + question icon (32).
         Dim st As String = "36"
         Dim result As Short
         result = MsgBox(msgg, st)

@@ -156,7 +156,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             Catch ex As Exception
                 Dim titulo = "Já existe uma planilha de excel aberta neste computador. Favor fechá-la para que o sistema gere uma nova planilha."
                 Dim icon = 20
-                ' Style 20 is Yes/No with a critical icon, and 7 is No. No abandons the export.
+                ' Style 20 is Yes/No with a critical icon. No abandons the export.
                 ' Yes retries the delete once, and a second failure is reported and also
                 ' abandons it. Abandoning closes the hidden Excel.
                 Dim open_excel As Int16 = MsgBox(titulo, icon)

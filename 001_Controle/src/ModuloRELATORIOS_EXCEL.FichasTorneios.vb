@@ -199,7 +199,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             msg2 = 20
 
             res = MsgBox(msg1, msg2)
-            ' A result of 7 is No. The export then ends without saving or showing the workbook.
+            ' On No the export ends without saving or showing the workbook.
             If res = vbNo Then
                 Exit Sub
             Else

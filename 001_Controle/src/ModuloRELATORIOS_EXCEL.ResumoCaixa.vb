@@ -609,7 +609,7 @@ Partial Module ModuloRELATORIOS_EXCEL
             Dim estilo As String = 20
             Dim resp As Int16
             resp = MsgBox(mensagem, estilo)
-            ' 7 is MsgBoxResult.No. On No, nothing is saved and Excel is closed unseen.
+            ' On No, nothing is saved and Excel is closed unseen.
             If resp = vbNo Then
                 xlWorkBook.Close(False)
                 appExcel.Quit()

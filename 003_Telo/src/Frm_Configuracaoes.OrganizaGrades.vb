@@ -34,12 +34,11 @@ Partial Public Class Frm_Configuracaoes
             Dim Botao As String
             Dim Janela As Short
             Continuar = "Você está prestes a zerar as mesas,posições e colocações de todos os jogadores. Confirmar?"
-            ' MsgBox style 20 is 4 (Yes/No buttons) plus 16 (critical icon); a result of 7 means
-            ' the operator pressed No.
+            ' MsgBox style 20 is 4 (Yes/No buttons) plus 16 (critical icon).
             Botao = 20 '4+16+0
             Janela = MsgBox(Continuar, Botao)
             Select Case Janela
-                Case 7
+                Case vbNo
                     zt = 0
                     Timer7.Enabled = True
                     Timer8.Enabled = True

@@ -446,10 +446,10 @@ Partial Public Class Frm_Configuracaoes
         Dim title As String = CStr(&H114)
 
 
-        ' A result of 7 is MsgBoxResult.No, which cancels the closure.
+        ' No cancels the closure.
         Dim result As Short = MsgBox(message, CInt(title))
 
-        If (result = 7) Then
+        If (result = vbNo) Then
             ' Timer8 stays off on both branches. Selecting tab 2 turns it back on.
             Timer8.Enabled = False
             Timer8.Interval = 15000

@@ -354,7 +354,7 @@ Partial Public Class Frm_Configuracaoes
             'Sera perguntado flata de  Botão
             Dim BotaoSimNao_2 As Short = MsgBox(Msgvbquestion, Bottao_Obrigariorio2)
 
-            ' 7 is MsgBoxResult.No, and No is the default button, so Enter cancels the draw.
+            ' No is the default button, so Enter cancels the draw.
             If BotaoSimNao_2 = vbNo Then
                 Timer8.Enabled = False
                 Timer8.Interval = 15000
