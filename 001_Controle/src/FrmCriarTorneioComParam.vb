@@ -72,7 +72,7 @@ Public Class FrmCriarTorneioComParam
     End Sub
 
 
-    Private Sub CriarTorneios(TrId As Integer, NDias As Integer, DataFinal As Integer)
+    Private Sub CriarTorneios(TrId As Integer, NDias As Integer, DataFinal As String)
         Dim cmd As MySqlCommand = connection.CreateCommand
         Dim reader As MySqlDataReader = Nothing
         connection.Close()

@@ -172,4 +172,20 @@ Public Class FormulariosTests
         Assert.True(tela.RdbSistemaSocioSIM.Checked)
         tela.Close()
     End Sub
+
+    ''' <summary>Processar with a tournament picked and an end date chosen: the date reaches CriarTorneios and the click returns.</summary>
+    <Fact>
+    Sub CriarTorneiosComDataFinal()
+        Conectar()
+        Ambiente.Sql(Banco, "DELETE FROM torneio; INSERT INTO torneio (tr_id, tr_nome, tr_data) VALUES (5, 'Semanal', '2032-03-01 20:00:00')")
+        Dim tela As New Controle.FrmCriarTorneioComParam
+        Ambiente.ResponderDialogos(Sub() tela.Show())
+        Dim torneio = CType(tela.Controls.Find("fr_torneio_10", True)(0), ComboBox) ' Protected in the designer
+        torneio.SelectedIndex = torneio.FindStringExact("Semanal  01/03/2032 20H - 5")
+        Assert.Equal(0, torneio.SelectedIndex)
+        tela.DtpDateFinal.Value = New Date(2032, 3, 8, 22, 0, 0)
+
+        Responder(Sub() tela.BtnProcessar.PerformClick())
+        tela.Close()
+    End Sub
 End Class
