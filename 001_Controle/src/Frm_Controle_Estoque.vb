@@ -806,12 +806,10 @@ Public Class Frm_Controle_Estoque
                     Dim nome_codSplit As String()
                     Try
                         ' The combo value is "name-code", for example "AGUA MINERAL SEM GAS-17",
-                        ' so index 1 gives 17. A hyphen inside the 20 name characters moves the
-                        ' code to a later index; CInt then throws and Exit Sub ends the save at
-                        ' this row.
+                        ' so the last part gives 17, also when the name holds a hyphen.
                         nome_codSplit = DGV_items.Rows.Item(DGV_row).Cells.Item(0).Value.Split("-")
 
-                        dce_codmat = CInt(Trim(CStr(CInt(nome_codSplit(1)))))
+                        dce_codmat = CInt(Trim(CStr(CInt(nome_codSplit(UBound(nome_codSplit))))))
 
                     Catch ex As Exception
                         Exit Sub
@@ -880,7 +878,7 @@ Public Class Frm_Controle_Estoque
             Try
                 nome_codSplit = DGV_items.Rows.Item(DGV_row).Cells.Item(0).Value.Split("-")
 
-                dce_codmat = CInt(nome_codSplit(1))
+                dce_codmat = CInt(nome_codSplit(UBound(nome_codSplit)))
 
             Catch ex As Exception
                 Exit Sub

@@ -324,6 +324,25 @@ Partial Public Class VendasTests
         End Try
         Assert.Equal("NF12|", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
     End Sub
+
+    '''<summary>A product whose name holds a hyphen ("Agua-Gas-23" in the list) is saved under its code, and the lines after it too.</summary>
+    <Fact>
+    Sub EstoqueProdutoComHifenNoNome()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'), (22, 'Suco', 'M'), (23, 'Agua-Gas', 'M')")
+        Estoque(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                Documento(f, "NF14")
+                f.RDb_entrada.Checked = True
+                f.Txt_Valor_total.Text = "9,00"
+                Lancar(f.DGV_items, "Agua-21", "1", "2,00", "0")
+                Lancar(f.DGV_items, "Agua-Gas-23", "1", "3,00", "0")
+                Lancar(f.DGV_items, "Suco-22", "1", "4,00", "0")
+                f.Btn_Confirmar.PerformClick()
+            End Sub)
+        Assert.Equal("1|21;2|23;3|22", Linhas("SELECT dce_item, dce_codmat FROM controle_estoque_itens WHERE dce_documento = 'NF14' ORDER BY 1"))
+    End Sub
 End Class
 
 Partial Public Class VendasTests
