@@ -387,7 +387,13 @@ Partial Public Class FrmFicha
 
         ' Takes everything from two characters after the last "-": "Ficha - 12" gives InStrRev 7,
         ' start 9, codmat 12.
-        codmat = Mid(mat, InStrRev(mat, "-") + 2, Len(mat))
+        Try
+            codmat = Mid(mat, InStrRev(mat, "-") + 2, Len(mat))
+        Catch ex As Exception
+            Timers_true()
+            Timer3.Enabled = True
+            Exit Sub
+        End Try
         Call Ler_material()
         ' Overrides the ma_venda price Ler_material just loaded, so @venda is 1 for every insert
         ' and update below.

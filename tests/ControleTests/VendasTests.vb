@@ -585,6 +585,24 @@ Partial Public Class VendasTests
             End Sub)
         Assert.Equal("5|50,00|50,00|F", Linhas("SELECT mo_codmat, mo_quantidade, mo_pago, mo_status FROM movimento WHERE mo_cx_id = 61"))
     End Sub
+
+    '''<summary>A material typed by its name only ("CASH GAME", no " - code") sells nothing and leaves the sheet working.</summary>
+    <Fact>
+    Sub FichasMaterialDigitadoSemCodigo()
+        Entrar()
+        Forms.FrmMenuPrincipal.e_imprimir = 0
+        Fichas(
+            Sub(f)
+                Cartao(f, "7")
+                f.fr_nome_mat_cartao_6.Text = "CASH GAME"
+                Evento(f.fr_nome_mat_cartao_6, "OnLeave", EventArgs.Empty)
+                f.fr_quantidade_cartao_6.Text = "50"
+                Evento(f.fr_quantidade_cartao_6, "OnLeave", EventArgs.Empty)
+                f.CbxPagoForma.SelectedIndex = f.CbxPagoForma.FindStringExact("Dinheiro")
+                f.Bt_confirma_6.PerformClick()
+            End Sub)
+        Assert.Equal("", Linhas("SELECT mo_codmat FROM movimento WHERE mo_cx_id = 61"))
+    End Sub
 End Class
 
 Partial Public Class VendasTests
