@@ -276,8 +276,8 @@ Partial Public Class FrmRelatorios
                 End If
             End If
 
-            ' lP is the cumulative row index, not the number of rows printed on this page.
-            TotalLinhaPasou = TotalLinhaPasou - lP
+            ' TotalLinhaPasou holds the rows still to print; lP is the cumulative row index.
+            TotalLinhaPasou = TotalLinhaGeral - lP
             e.Graphics.DrawLine(lapis, LinhaAtual - 50, RodaPe, LinhaAtualVal + 40, RodaPe)
 
             e.Graphics.DrawString(DateTime.Now.ToString, FontRodape, Brushes.Black, LinhaAtual, RodaPe + 5, New StringFormat)

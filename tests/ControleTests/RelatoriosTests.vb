@@ -173,39 +173,64 @@ Public Class RelatoriosTests
         Assert.Contains(linha.Replace("|", vbTab), IO.File.ReadAllText(arquivo))
         Assert.Empty(vistos)
     End Sub
-    ''' <summary>Consumo's Imprimir shows the clients' consumption in a print preview; printed from it, it reaches the printer (PDF).</summary>
-    <Fact>
-    Sub ConsumoImprimeDaVisualizacao()
-        Entrar()
-        Marco()
+    ''' <summary>
+    ''' Ticks <paramref name="opcoes"/>, opens Imprimir's print preview and prints from it to the printer (PDF); returns the job's text, a form feed
+    ''' between pages. A job past 20 pages is cut there.
+    ''' </summary>
+    Private Shared Function ImprimirConsumo(opcoes As String) As String
         Dim antes = IO.Directory.GetFiles("/tmp/poker-pdf")
+        Dim paginas As Integer
         Using relogio As New Timer With {.Interval = 20}
             AddHandler relogio.Tick,
                 Sub()
                     Dim previa = Application.OpenForms.OfType(Of PrintPreviewDialog).FirstOrDefault()
                     If previa Is Nothing Then Exit Sub
                     relogio.Stop()
+                    AddHandler previa.Document.PrintPage, Sub(s, e)
+                                                              paginas += 1
+                                                              If paginas >= 20 Then e.HasMorePages = False
+                                                          End Sub
                     previa.Document.Print()
                     previa.Close()
                 End Sub
             relogio.Start()
             NosRelatorios(Sub(f)
-                              Confirmar(f, "ChkConsumoJog,ChkCxTodos")
+                              Confirmar(f, opcoes)
                               f.ImprimirToolStripMenuItem.PerformClick()
                           End Sub)
         End Using
         ' The queue is shared: the job is the new PDF that carries the report's title.
-        Dim texto As String = Nothing
         For i = 1 To 50
             For Each pdf In IO.Directory.GetFiles("/tmp/poker-pdf").Except(antes)
                 Dim t = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}).StandardOutput.ReadToEnd()
-                If t.Contains("Relatório de Consumo") Then texto = t
+                If t.Contains("Relatório de Consumo") Then Return t
             Next
-            If texto IsNot Nothing Then Exit For
             Threading.Thread.Sleep(200)
         Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Consumo's Imprimir shows the clients' consumption in a print preview; printed from it, it reaches the printer (PDF).</summary>
+    <Fact>
+    Sub ConsumoImprimeDaVisualizacao()
+        Entrar()
+        Marco()
+        Dim texto = ImprimirConsumo("ChkConsumoJog,ChkCxTodos")
         Assert.Contains("Cliente   : Bia", texto)
         Assert.Matches("11/03/2024 21:00:00 +BAR +Cerveja", texto)
+    End Sub
+
+    ''' <summary>Three clients with a beer each print a page each, then the grand total's page: no page without rows in between.</summary>
+    <Fact>
+    Sub ConsumoImprimeUmaPaginaPorCliente()
+        Entrar()
+        Marco()
+        Ambiente.Sql(Banco, "INSERT INTO cliente (cl_cpf, cl_nome) VALUES ('333', 'Caio'); " &
+            "INSERT INTO movimento (mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_data, mo_cartao) VALUES ('333', 902, 10, 'M', 1, 10.5, '2024-03-11 22:00', 9)")
+        Dim paginas = ImprimirConsumo("ChkConsumoJog,ChkCxM").Split(ChrW(12)).Where(Function(p) p.Trim() <> "").ToList()
+        Assert.Equal({"Ana", "Bia", "Caio"}, paginas.Take(3).Select(Function(p) Text.RegularExpressions.Regex.Match(p, "Cliente +: (\w+)").Groups(1).Value))
+        Assert.Equal(4, paginas.Count)
+        Assert.Contains("Grand Total", paginas(3))
     End Sub
     ''' <summary>
     ''' Players' debts (a club without a company code lists them by totals): the free part of each tournament buy-in
