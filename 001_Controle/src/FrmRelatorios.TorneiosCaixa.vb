@@ -483,7 +483,7 @@ Partial Public Class FrmRelatorios
 
                 J_pote_S = POTE_DINHEIRO
             ElseIf (POTE_DINHEIRO < 1 And POTE > 0) Then
-                J_pote_S = POTE / 100
+                J_pote_S = System.Math.Round((tr_valor - tr_taxa_dealer) - taxa_jackpot_coringa) * (POTE / 100)
             End If
             RAKE_S = System.Math.Round(tr_valor - tr_taxa_dealer - J_pote_S) * (taxa_torneio / 100)
 

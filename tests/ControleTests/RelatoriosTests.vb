@@ -111,7 +111,7 @@ Public Class RelatoriosTests
     <Theory>
     <InlineData("fr_bar_9", 2, "10-Cerveja|10-03-2024|2|10,50|21,00", "R$ 31,50 R$ 21,00 R$ 1,00")>
     <InlineData("fr_ficha_9", 3, "4-CASH GAME|10-03-2024|100|1,00|100,00|100,00|0,00", "R$ 150,00 R$ 120,00 R$ 0,00")>
-    <InlineData("fr_torneio_9", 1, "20-Abril|10-03-2024|2|0,10|20,00|200,00|150,00|-70,00", "R$ 200,00 R$ 150,00 R$ 0,00")>
+    <InlineData("fr_torneio_9", 1, "20-Abril|10-03-2024|2|20,00|18,00|200,00|150,00|-68,00", "R$ 200,00 R$ 150,00 R$ 0,00")>
     <InlineData("fr_resumo,fr_bar_9", 2, "10-03-2024|21,00", "R$ 31,50 R$ 21,00 R$ 1,00")>
     <InlineData("Chk_movimentacao", 2, "10-Cerveja|1|Venda|10-03-2024|2|10,50|21,00", "R$ 31,50 R$ 21,00 R$ 1,00")>
     <InlineData("Chk_caixa,ChkCxTodos", 10, "901|10-03-2024|BAR|Dinheiro no Caixa|21,00", "481,00")>
@@ -145,7 +145,7 @@ Public Class RelatoriosTests
     <Theory>
     <InlineData("fr_bar_9", "relatorio_Bar.xls", "10-Cerveja|03-11-2024|1|10,5|10,5")>
     <InlineData("fr_ficha_9", "relatorio_Fichas.xls", "TOTAL PAGO|R$ 120,00")>
-    <InlineData("fr_torneio_9", "relatorio_Torneios.xls", "20-Abril|03-10-2024|2|0,1|20|200|150|-70")>
+    <InlineData("fr_torneio_9", "relatorio_Torneios.xls", "20-Abril|03-10-2024|2|20|18|200|150|-68")>
     <InlineData("fr_resumo,fr_bar_9", "relatorio.xls", "TOTAL|31,5")>
     <InlineData("fr_resumo,fr_ficha_9", "relatorio.xls", "03-11-2024|50|20")>
     <InlineData("Chk_movimentacao", "relatorio_de_movimentacao.xls", "TOTAL DE VENDA|R$ 31,50")>
