@@ -390,10 +390,9 @@ Partial Public Class FrmRelatorios
         TOTAL_PAGO = Nothing
 
         connection1.Open()
-        ' This total covers every tournament movement of the cashbox, not only the current
-        ' product.
         MySqlCmd.CommandText = "select cast(sum(mo_pago) as DECIMAL(10,2)) As TOTAL_PAGO " &
-            "from movimento where mo_cx_id = " & cx_id & " and mo_ma_status = 'T'"
+            "from movimento where mo_cx_id = " & cx_id & " and mo_ma_status = 'T' and mo_codmat = @mo_codmat"
+        MySqlCmd.Parameters.AddWithValue("@mo_codmat", mo_codmat)
 
         Try
             MySqlRdr = MySqlCmd.ExecuteReader

@@ -262,4 +262,20 @@ Public Class RelatoriosTests
                           Assert.Equal({"902|11-03-2024|FICHAS|Vale|30,00"}, Enumerable.Range(0, f.DataGridView12.RowCount).Select(Function(i) Linha(f.DataGridView12, i)).Where(Function(l) l.Contains("|Vale|")))
                       End Sub)
     End Sub
+
+    ''' <summary>Two tournaments on one cash day: each row of the tournaments' report shows what its own players paid, and the total paid counts each payment once.</summary>
+    <Fact>
+    Sub TorneiosDoMesmoCaixaMostramCadaUmOSeuPago()
+        Entrar()
+        Marco()
+        Ambiente.Sql(Banco, "INSERT INTO material (ma_codmat, ma_nome, ma_status, ma_venda) VALUES (21, 'Maio', 'T', 50); " &
+            "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_taxa) VALUES (21, 'Maio', '2024-03-10 22:00', 10); " &
+            "INSERT INTO movimento (mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_data, mo_cartao, mo_entrada, mo_status) VALUES ('111', 901, 21, 'T', 1, 50, 30, '2024-03-10 22:00', 7, 1, 'F')")
+        NosRelatorios(Sub(f)
+                          Confirmar(f, "fr_torneio_9")
+                          Assert.Equal({"20-Abril|10-03-2024|2|20,00|18,00|200,00|150,00|-68,00", "21-Maio|10-03-2024|1|0|5,00|50,00|30,00|-25,00"},
+                                       Enumerable.Range(0, f.DataGridView12.RowCount).Select(Function(i) Linha(f.DataGridView12, i)))
+                          Assert.Equal("R$ 180,00", f.fr_total_pag_9.Text)
+                      End Sub)
+    End Sub
 End Class
