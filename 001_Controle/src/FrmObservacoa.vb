@@ -8,6 +8,7 @@ Public Class FrmObservacoa
     Public CxId As Integer = 0
     Public Cartao As Integer = 0
     Public Cpf As String = Nothing
+    Private LeituraFalhou As Boolean = False
 
     Private Sub FrmObservacoa_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
@@ -17,6 +18,7 @@ Public Class FrmObservacoa
 
     Sub LerObservacao()
         TxtObservacao.Text = Nothing
+        LeituraFalhou = True
         Dim cmd As MySqlCommand = connection.CreateCommand
         Dim DR As MySqlDataReader = Nothing
         ' Close then Open, so Open works whether or not the shared connection was already open.
@@ -38,6 +40,7 @@ Public Class FrmObservacoa
             If Not IsDBNull(DR("mo_observacao")) Then TxtObservacao.Text = DR("mo_observacao")
 
         End If
+        LeituraFalhou = False
         connection.Close()
     End Sub
 
@@ -69,9 +72,9 @@ Public Class FrmObservacoa
     End Sub
 
     ''' <summary>
-    ''' Saves on every close, even when the text is unchanged.
+    ''' Saves on every close, even when the text is unchanged, but not after a failed read.
     ''' </summary>
     Private Sub FrmObservacoa_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        IntegerObservacao()
+        If Not LeituraFalhou Then IntegerObservacao()
     End Sub
 End Class
