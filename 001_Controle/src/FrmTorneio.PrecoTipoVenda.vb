@@ -82,8 +82,9 @@ Partial Public Class FrmTorneio
                 Exit Sub
             End Try
 
-            ' Per-call values are reset here. fechado_10, tr_ajuste, tr_tot_pote and
-            ' tr_TxtPerDealer are not reset, so a NULL column keeps whatever an earlier call read.
+            ' Per-call values are reset here. tr_ajuste, tr_tot_pote and tr_TxtPerDealer are not
+            ' reset, so a NULL column keeps whatever an earlier call read.
+            fechado_10 = 0
             count_rebuy = 0
             Dim tr_valor_entrada As Decimal = 0
             Dim tr_valor_rebuy As Decimal = 0

@@ -247,6 +247,25 @@ Public Class VendaTorneioTests
         Assert.Equal("100,00|1", CDec(ana.Cells("Total").Value).ToString("N2") & "|" & CStr(ana.Cells("Entrada").Value))
         f.Close()
     End Sub
+    ''' <summary>The closed "Noite" refuses the entry, and "Madrugada" picked after it (open, its tr_fechado NULL) sells it.</summary>
+    <Fact>
+    Sub TorneioAbertoDepoisDeUmFechadoVende()
+        Dim f = Abrir(1, "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_fechado, tr_qtd_entrada, tr_entrada, tr_fichas_entrada, tr_valor_entrada, tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora) " &
+                         "SELECT 21, 'Madrugada', tr_data, NULL, 1, 1, 10000, 100, tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora FROM torneio WHERE tr_id=20;" &
+                         "INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Madrugada', 'T')")
+        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
+        Dim avisos As New List(Of String)
+        For Each torneio In {"Noite - 20", "Madrugada - 21"}
+            lista.SelectedIndex = -1
+            Responder(Sub() lista.SelectedIndex = lista.FindStringExact(torneio))
+            Cartao(f, 21)
+            avisos = Vender(f, "Entrada")
+        Next
+
+        Assert.DoesNotContain(avisos, Function(v) v.Contains("Este torneio esta fechado"))
+        Assert.Equal("21", Valor("SELECT GROUP_CONCAT(mo_codmat) FROM movimento WHERE mo_ma_status='T'"))
+        f.Close()
+    End Sub
     ''' <summary>Relação Jogadores: the players go to the spreadsheet, by table and seat or, with chips, by chip count.</summary>
     <Theory>
     <InlineData(False, "relacao_Jogadores.xls", "Mesa|Posição|Jogador|Documento|Cidade|Cartão|Qtd. Ficha")>
