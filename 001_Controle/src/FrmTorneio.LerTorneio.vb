@@ -71,6 +71,7 @@ Partial Public Class FrmTorneio
         ' These are reset before reading so that a missing row or a NULL column leaves them at
         ' zero or Nothing. Fields not reset here keep the previous tournament's value when their
         ' column is NULL.
+        fechado_10 = 0
         tr_mesas_com = 0
         tr_qtd_mesas = 0
         tr_entrada_atehora = Nothing

@@ -247,7 +247,8 @@ Public Class VendaTorneioTests
         Assert.Equal("100,00|1", CDec(ana.Cells("Total").Value).ToString("N2") & "|" & CStr(ana.Cells("Entrada").Value))
         f.Close()
     End Sub
-    ''' <summary>The closed "Noite" refuses the entry, and "Madrugada" picked after it (open, its tr_fechado NULL) sells it.</summary>
+    ''' <summary>The closed "Noite" refuses the entry, and "Madrugada" picked after it (open, its tr_fechado NULL) is not
+    ''' called closed, neither when confirmed before its kind of sale is picked nor when it sells the entry.</summary>
     <Fact>
     Sub TorneioAbertoDepoisDeUmFechadoVende()
         Dim f = Abrir(1, "INSERT INTO torneio (tr_id, tr_nome, tr_data, tr_fechado, tr_qtd_entrada, tr_entrada, tr_fichas_entrada, tr_valor_entrada, tr_datdesc, tr_tempo_time_chip, tr_entrada_atehora, tr_reentrada_atehora) " &
@@ -259,7 +260,8 @@ Public Class VendaTorneioTests
             lista.SelectedIndex = -1
             Responder(Sub() lista.SelectedIndex = lista.FindStringExact(torneio))
             Cartao(f, 21)
-            avisos = Vender(f, "Entrada")
+            If torneio.StartsWith("Madrugada") Then avisos = Responder(Sub() f.Bt_confirma_5.PerformClick())
+            avisos.AddRange(Vender(f, "Entrada"))
         Next
 
         Assert.DoesNotContain(avisos, Function(v) v.Contains("Este torneio esta fechado"))
