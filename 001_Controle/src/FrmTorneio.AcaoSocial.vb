@@ -58,7 +58,7 @@ Partial Public Class FrmTorneio
 
         ' Delete-then-insert keeps a single 'T' ASSOCIADOS total row per till and user. If a later
         ' step fails, the row stays deleted until the next call.
-        comando.CommandText = "DELETE FROM relatorio_caixa WHERE rc_cx_id=" & FrmMenuPrincipal.caixa_id & " AND rc_ma_status='T' AND rc_descricao = 'ASSOCIADOS' AND ra_usuario=@usuario; "
+        comando.CommandText = "DELETE FROM relatorio_caixa WHERE rc_cx_id=" & FrmMenuPrincipal.caixa_id & " AND rc_ma_status='T' AND rc_descricao = 'ASSOCIADOS' AND rc_usuario=@usuario; "
         ' The @usuario parameter stays on comando, so the SELECT and INSERT below reuse it.
         comando.Parameters.AddWithValue("@usuario", USUARIO)
         Try
