@@ -208,7 +208,7 @@ FrmMenuPrincipal.caixa_id & ",@cpf,@tipo_compra," & Str(quantidade_fichas) & ","
         connection5.Close()
         connection5.Open()
 
-        comando.CommandText = "DELETE FROM relatorio_caixa WHERE rc_cx_id=" & FrmMenuPrincipal.caixa_id & " AND rc_ma_status='T' AND rc_descricao = 'ACAO SOCIAL' AND ra_usuario=@usuario; "
+        comando.CommandText = "DELETE FROM relatorio_caixa WHERE rc_cx_id=" & FrmMenuPrincipal.caixa_id & " AND rc_ma_status='T' AND rc_descricao = 'ACAO SOCIAL' AND rc_usuario=@usuario; "
         comando.Parameters.AddWithValue("@usuario", USUARIO)
         Try
             comando.ExecuteNonQuery()
