@@ -51,6 +51,8 @@ Public Class Frmteste
             Dim MyFile As StreamReader = File.OpenText("mysql.ini")
             PLinha0 = MyFile.ReadLine()
             DS1 = Mid(PLinha0, InStr(1, PLinha0, "=", CompareMethod.Binary) + 1, Len(PLinha0))
+            MyFile.ReadLine()
+            MyFile.ReadLine()
             PLinha1 = MyFile.ReadLine()
             BD0 = Mid(PLinha1, InStr(1, PLinha1, "=", CompareMethod.Binary) + 1, Len(PLinha1))
             MyFile.Close()

@@ -372,4 +372,19 @@ Public Class ClientesTests
         Assert.Equal("3", Valor("SELECT COUNT(*) FROM cliente"))
         f.Close()
     End Sub
+
+    ''' <summary>The developer's test form: a state picked in its first list fills the second with that state's cities.</summary>
+    <Fact>
+    Sub TesteEstadoEscolhidoListaSuasCidades()
+        Conectar()
+        Dim f As New Frmteste
+        f.ComboBox1.Items.Add("RS")
+        Dim vistos = Responder(Sub()
+                                   f.Show()
+                                   f.ComboBox1.SelectedIndex = 0
+                               End Sub)
+        Assert.Empty(vistos)
+        Assert.Equal({"Porto Alegre"}, f.ComboBox2.Items.Cast(Of String))
+        f.Close()
+    End Sub
 End Class
