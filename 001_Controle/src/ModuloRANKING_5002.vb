@@ -415,6 +415,8 @@ fora:
                         ' id_torneio is set from the current row.
                         Premiacao()
                         body_pts = 0
+                        fator_multiplicador_pts = 0
+                        fator_multiplicador_prem = 0
                         connection3.Close()
                         connection3.Open()
                         ' Counts entrants with status 'T'. When the count is zero, the previous
