@@ -404,6 +404,8 @@ Module ModuloRANKING_GERAL
 
                         ModuloRANKING_GERAL.Premiacao()
                         coluna = 0
+                        fmp3 = 0
+                        ren4 = 0
 
                         connection3.Close()
                         connection3.Open()
@@ -452,7 +454,7 @@ Module ModuloRANKING_GERAL
                         connection3.Close()
                         connection3.Open()
                         ' Takes one factor row whose upper bound fjpr_fmj2 is at least the entry
-                        ' count. With no match, fmp3 keeps the previous tournament's value. A zero
+                        ' count. With no match, fmp3 stays at the 0 set above. A zero
                         ' becomes 1 so the product stays neutral.
                         Command2.CommandText = "SELECT fjpr_fmp FROM factores_jp_ranking where fjpr_fmj2 >=" & quant_jog_torneio & " And fjpr_tr_id=" & id_ranking & " limit 1"
                         Data_Reader = Command2.ExecuteReader

@@ -273,11 +273,12 @@ Public Class RankingTests
     ''' The season with one change, scored by the company's module: a ranking in automatic mode (278) scores by the
     ''' automatic formula; a tournament's bonus percentage (10% on Abril) counts once; the pool band is the nearest
     ''' above the pool, whatever order the bands were saved in (385); a tournament whose pool is above every band
-    ''' has no prize factor, as if 1 (5002); a player without a place scores nothing.
+    ''' has no prize factor, as if 1 (5002, 278); a player without a place scores nothing.
     ''' </summary>
     <Theory>
     <InlineData(278, "UPDATE ranking SET rk_fac_man = 0 WHERE rk_id = 5", "Aninha-Ana|53|31|84 ; Caio|21|52|73 ; Bia|32|0|32")>
     <InlineData(278, "UPDATE torneio SET tr_per_acres_rank = 10 WHERE tr_id = 20", "Aninha-Ana|27500|15000|42500 ; Caio|11000|25000|36000 ; Bia|16500|0|16500")>
+    <InlineData(278, "UPDATE torneio SET tr_garantidos = 1000 WHERE tr_id = 21; UPDATE factores_jp_ranking SET fjpr_fmp2 = 500, fjpr_fmpp = 2", "Aninha-Ana|50000|15000|65000 ; Caio|20000|25000|45000 ; Bia|30000|0|30000")>
     <InlineData(385, "DELETE FROM fatores_vpb_385; INSERT INTO fatores_vpb_385 VALUES (1, 100000, 1000, 1, 5), (2, 1000, 0, 2, 5)", "Aninha-Ana|105|61|166 ; Caio|61|85|146 ; Bia|74|0|74")>
     <InlineData(385, DaniSemColocacao, "Aninha-Ana|53|37|90 ; Caio|31|53|84 ; Bia|37|0|37 ; Dani|0|0|0")>
     <InlineData(388, DaniSemColocacao, "Aninha-Ana|21|15|36 ; Caio|12|21|33 ; Bia|15|0|15 ; Dani|0|0|0")>
