@@ -231,6 +231,7 @@ Partial Public Class Frm_Transacao_garcao
         Dim Nome_produto As String = Nothing
         Linha = DgvPedidosAnteriores.CurrentCell.RowIndex
         Nome_produto = DgvPedidosAnteriores.Rows.Item(Linha).Cells("Produto(s)").Value
+        id = DgvPedidosAnteriores.Rows.Item(Linha).Cells("Id").Value
 
         Dim Cliente As String
         Dim array0() As String

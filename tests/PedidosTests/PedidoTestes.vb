@@ -120,6 +120,26 @@ Public Class PedidoTestes
         Assert.DoesNotMatch("2\s+Chopp", bilhete)
     End Sub
 
+    ''' <summary>
+    ''' A line right-clicked, then another picked by a left click: the delete removes the line its
+    ''' question names.
+    ''' </summary>
+    <Fact>
+    Public Sub Pedidos_anteriores_apagar_a_linha_escolhida_por_ultimo()
+        Ambiente.Sql(Banco, "INSERT INTO cartao (ca_numero, ca_cx_id, ca_cpf) VALUES (13, 1, '222');
+            INSERT INTO movimento (mo_cartao, mo_codmat, mo_quantidade, mo_valor, mo_cpf, mo_cx_id, mo_ma_status, mo_numero_pedido, mo_numero_garcom) VALUES
+            (13, 1, 1, 8.50, '222', 1, 'M', 1, 1), (13, 2, 1, 6, '222', 1, 'M', 1, 1)")
+        NoCartao("13")
+        Terminal.Dgvmovimento.CurrentCell = Terminal.Dgvmovimento(0, 0)
+        Disparar(Terminal.Dgvmovimento, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+        Disparar(Terminal.DgvPedidosAnteriores, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(2, 1, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)))
+        Terminal.DgvPedidosAnteriores.CurrentCell = Terminal.DgvPedidosAnteriores(2, 0)
+        Disparar(Terminal.DgvPedidosAnteriores, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(2, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        Dim avisos = Responder(Sub() Terminal.ToolStripMenuItem1.PerformClick(), DialogResult.Yes)
+        Assert.Contains("Excluir a compra do produto : Chopp", avisos.Single())
+        Assert.Equal({"2"}, Ambiente.Sql(Banco, "SELECT mo_codmat FROM movimento WHERE mo_cartao = 13").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Sub
+
     <Fact>
     Public Sub Trocar_de_garcom_mostra_os_pedidos_do_escolhido()
         Ambiente.Sql(Banco, "INSERT INTO movimento (mo_cartao, mo_codmat, mo_quantidade, mo_valor, mo_cpf, mo_cx_id, mo_ma_status, mo_numero_pedido, mo_numero_garcom) VALUES (11, 2, 1, 6, '111', 1, 'M', 1, 2)")
