@@ -526,15 +526,21 @@ Partial Public Class Frm_Configuracaoes
             es_tipo = "M"
         End If
 
-        Dim com As MySqlCommand = connection.CreateCommand
+        connection4.Close()
+        connection4.Open()
+
+        Dim Transact_COM_4 As MySqlTransaction = Nothing
+        Transact_COM_4 = connection4.BeginTransaction
+
+        Dim com As New MySqlCommand(vbNullString, connection4, Transact_COM_4)
 
         connection.Close()
         connection.Open()
 
         com.CommandText = vbNullString
 
-        ' The delete runs on connection, outside the transaction opened below on connection4. A
-        ' rollback of the inserts does not bring the deleted rows back.
+        ' The delete runs in the transaction of the inserts below, so a rollback brings the
+        ' deleted rows back.
         com.CommandText = "DELETE FROM premiacao" & _
                             " WHERE pre_torneio_id=" & tc_tr_id & " AND pr_tipo='" & es_tipo & "'"
         Try
@@ -543,12 +549,6 @@ Partial Public Class Frm_Configuracaoes
             MsgBox(ex.Message)
             Exit Sub
         End Try
-
-        connection4.Close()
-        connection4.Open()
-
-        Dim Transact_COM_4 As MySqlTransaction = Nothing
-        Transact_COM_4 = connection4.BeginTransaction
 
         Dim Com_4 As MySqlCommand
 
@@ -605,6 +605,9 @@ Partial Public Class Frm_Configuracaoes
             Transact_COM_4.Commit()
         Catch ex As MySql.Data.MySqlClient.MySqlException
             Transact_COM_4.Rollback()
+        Catch ex As Exception
+            Transact_COM_4.Rollback()
+            Throw
         End Try
 
         connection4.Close()

@@ -37,4 +37,20 @@ Public Class PremiacaoTests
         End Try
         Assert.True(Ate(Function() tela.LblPr1.Text = "2º) 500,00", 12000))
     End Sub
+
+    ''' <summary>
+    ''' An amount that isn't a number stops the save: the prizes stored before stay, and another
+    ''' tournament's prizes can still be changed (the save's transaction doesn't stay open).
+    ''' </summary>
+    <Fact>
+    Sub ValorQueNaoENumeroMantemOsPremiosGravados()
+        TorneioManual("INSERT INTO premiacao (pre_torneio_id, pre_colocacao, pre_valor, pr_tipo, pre_texto) VALUES (7,1,1500,'M',''),(7,2,800,'M',''),(8,1,300,'M','');")
+        Abrir()
+        Dim c = Config()
+        SelecionarManual(7)
+        c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
+        Assert.Throws(Of InvalidCastException)(Sub() Editar(c.DgvPremio, 1, 1, "oito"))
+        Linhas("SET SESSION innodb_lock_wait_timeout = 2; DELETE FROM premiacao WHERE pre_torneio_id = 8")
+        Assert.Equal("1,1500,00;2,800,00", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 ORDER BY pre_colocacao"))
+    End Sub
 End Class
