@@ -55,19 +55,6 @@ Partial Public Class Frm_Configuracaoes
         End If
 
         cmd.Parameters.AddWithValue("@torneio", Torneio)
-        ' The record is replaced by delete then insert. Every row for this card and tournament
-        ' goes, and one is written back from the grid row.
-        cmd.CommandText = ("delete from fichas_torneio where ft_torneio_id = @torneio And ft_cartao = " & Cartao)
-        Try
-            oReader = cmd.ExecuteReader()
-        Catch myerror As MySqlException
-            MsgBox("Error: " & myerror.Message)
-            Exit Sub
-        Finally
-        End Try
-        connection.Close()
-
-        connection.Open()
         cmd.CommandText = "SELECT * FROM cartao where ca_numero = " & Cartao & " and " &
                       "ca_cx_id = " & caixa_id & ";"
 
@@ -117,6 +104,18 @@ Partial Public Class Frm_Configuracaoes
             End If
         End If
 
+        connection.Close()
+        connection.Open()
+        ' The record is replaced by delete then insert. Every row for this card and tournament
+        ' goes, and one is written back from the grid row.
+        cmd.CommandText = ("delete from fichas_torneio where ft_torneio_id = @torneio And ft_cartao = " & Cartao)
+        Try
+            oReader = cmd.ExecuteReader()
+        Catch myerror As MySqlException
+            MsgBox("Error: " & myerror.Message)
+            Exit Sub
+        Finally
+        End Try
         connection.Close()
         connection.Open()
         ' ft_colocacao receives the table (Mesa) and ft_valor the placing. Max_colocacao and the
