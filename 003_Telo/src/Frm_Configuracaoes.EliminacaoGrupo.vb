@@ -40,9 +40,6 @@ Partial Public Class Frm_Configuracaoes
             posicao = CInt(CStr(Dgv_sorteio_jog_ja.Rows(LinhaSelect).Cells("Posição").Value))
         End If
 
-        ' The old row for this card is deleted first, so recording the same player again replaces
-        ' the result instead of adding a second row.
-        command.CommandText = "delete from fichas_torneio where ft_torneio_id = @torneio And ft_cartao = " & num_cartao
         ' @torneio is added once and reused by every later statement on this command. @cpf and
         ' @premio (126-127) are reused the same way. Adding any of them again would give a
         ' duplicate parameter.
@@ -50,16 +47,6 @@ Partial Public Class Frm_Configuracaoes
         Dim premio As Decimal
         Dim DescricaoPremio As String
         Dim nova_ficha As Decimal
-        Try
-            reader = command.ExecuteReader
-        Catch ex As MySqlException
-            MsgBox("Error: " & ex.Message)
-            Return
-        Finally
-        End Try
-        connection.Close()
-
-        connection.Open()
 
         'BUSCAR CPF 
         command.CommandText = "SELECT * FROM cartao where ca_numero = " & num_cartao & " and ca_cx_id = " & caixa_id & ";"
@@ -101,6 +88,18 @@ Partial Public Class Frm_Configuracaoes
                 premio = CDec(reader("pre_valor"))
             End If
         End If
+        connection.Close()
+        connection.Open()
+        ' The old row for this card is deleted first, so recording the same player again replaces
+        ' the result instead of adding a second row.
+        command.CommandText = "delete from fichas_torneio where ft_torneio_id = @torneio And ft_cartao = " & num_cartao
+        Try
+            reader = command.ExecuteReader
+        Catch ex As MySqlException
+            MsgBox("Error: " & ex.Message)
+            Return
+        Finally
+        End Try
         connection.Close()
         connection.Open()
 
