@@ -591,10 +591,11 @@ Partial Public Class Frm_Configuracaoes
 
                         Sql = "INSERT INTO premiacao " & _
                                     "(pre_torneio_id,pre_colocacao,pre_valor,pr_tipo,pre_texto) " & _
-                                            "VALUES (" & tc_tr_id & ",@colocacao,'" & CDec(pre_valor) & "','" & es_tipo & "',@texto)"
+                                            "VALUES (" & tc_tr_id & ",@colocacao,@valor,'" & es_tipo & "',@texto)"
 
                         Com_4 = New MySqlCommand(Sql, connection4, Transact_COM_4)
                         Com_4.Parameters.AddWithValue("@colocacao", pre_colocacao)
+                        Com_4.Parameters.AddWithValue("@valor", CDec(pre_valor))
                         Com_4.Parameters.AddWithValue("@texto", ClmTxtTexo & "")
                         Com_4.ExecuteNonQuery()
 

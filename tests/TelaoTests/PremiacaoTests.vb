@@ -53,4 +53,16 @@ Public Class PremiacaoTests
         Linhas("SET SESSION innodb_lock_wait_timeout = 2; DELETE FROM premiacao WHERE pre_torneio_id = 8")
         Assert.Equal("1,1500,00;2,800,00", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 ORDER BY pre_colocacao"))
     End Sub
+
+    ''' <summary>A prize with cents is stored with its cents.</summary>
+    <Fact>
+    Sub PremioComCentavos()
+        TorneioManual()
+        Abrir()
+        Dim c = Config()
+        SelecionarManual(7)
+        c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
+        Editar(c.DgvPremio, 0, 1, "1500,50")
+        Assert.Equal("1,1500,50", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7"))
+    End Sub
 End Class
