@@ -92,6 +92,7 @@ Partial Public Class Frm_Transacao_garcao
     Private Sub Txt_Cartão_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Cartão.Leave, Txt_Cartão.TextChanged
         DgvPedidosAnteriores.DataSource = Nothing
         DgvPedidosAnteriores.Rows.Clear()
+        id = 0
 
         If Txt_Cartão.Text = "" Then
             Cbo_Nome_Cliente.Text = ""

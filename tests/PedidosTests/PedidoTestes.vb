@@ -138,6 +138,13 @@ Public Class PedidoTestes
         Dim avisos = Responder(Sub() Terminal.ToolStripMenuItem1.PerformClick(), DialogResult.Yes)
         Assert.Contains("Excluir a compra do produto : Chopp", avisos.Single())
         Assert.Equal({"2"}, Ambiente.Sql(Banco, "SELECT mo_codmat FROM movimento WHERE mo_cartao = 13").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+
+        ' Another card typed: its earlier lines aren't listed, so there is no line to delete.
+        Disparar(Terminal.DgvPedidosAnteriores, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(2, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)))
+        Terminal.Txt_Cartão.Text = "8"
+        Assert.Equal(0, Terminal.DgvPedidosAnteriores.RowCount)
+        avisos = Responder(Sub() Terminal.ToolStripMenuItem1.PerformClick(), DialogResult.Yes)
+        Assert.Equal({"ERRO: Por favor selecionado o caixa id que quer eliminar "}, avisos)
     End Sub
 
     <Fact>
