@@ -14,6 +14,12 @@ Partial Public Class FrmIncluirTorneio
         connection.Close()
         connection.Open()
 
+        ' The delete runs in the transaction of the inserts below, so a rollback brings the
+        ' deleted levels back.
+        Dim trans As MySqlTransaction
+        trans = connection.BeginTransaction(IsolationLevel.ReadCommitted)
+        cmd3.Transaction = trans
+
         ' Only rows of the current es_tipo are removed, so structures of other types for the same
         ' tournament are kept.
         cmd3.CommandText = "delete from estrutura where es_torneio_id = " & torneio_id & " AND es_tipo = @es_tipo"
@@ -28,19 +34,13 @@ Partial Public Class FrmIncluirTorneio
             Exit Sub
         End Try
 
-        ' Closing the connection also ends the reader left open by the delete, because
-        ' Connector/NET allows only one open reader per connection and the insert below could not
-        ' run while it stays open.
-        connection.Close()
+        ' The reader left open by the delete is closed, because Connector/NET allows only one
+        ' open reader per connection and the insert below could not run while it stays open.
+        reader.Close()
 
-        connection.Open()
         'Inserir
         Dim ComandoSalvar As MySqlCommand
         ComandoSalvar = connection.CreateCommand
-        Dim trans As MySqlTransaction
-        trans = Nothing
-
-        trans = connection.BeginTransaction(IsolationLevel.ReadCommitted)
 
         ComandoSalvar.Connection = connection
         ComandoSalvar.Transaction = trans
@@ -108,8 +108,7 @@ Partial Public Class FrmIncluirTorneio
                 i = i + 1
             Next
             ' Commit happens only after every row is inserted, so a failure on any row rolls back
-            ' all inserts of this call. The delete above ran outside this transaction and stays
-            ' applied either way.
+            ' all inserts of this call and the delete above with them.
             trans.Commit()
 
         Catch ex As Exception
@@ -123,6 +122,7 @@ Partial Public Class FrmIncluirTorneio
                                       " was encountered while attempting to roll back the transaction.")
                 End If
             End Try
+            MsgBox("Níveis não gravados: " & ex.Message)
         End Try
         connection.Close()
         ' pri_torneio is reset to 0 whether the inserts were committed or rolled back.

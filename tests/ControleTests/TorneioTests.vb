@@ -134,6 +134,20 @@ Public Class TorneioTests
         Assert.Equal("Quinta Feira", Valor("SELECT ma_nome FROM material WHERE ma_codmat=7 AND ma_status='T'"))
         f.Close()
     End Sub
+
+    ''' <summary>A blind level's time that isn't a number: the save says the levels weren't saved, and the stored ones stay.</summary>
+    <Fact>
+    Sub NivelComTempoQueNaoENumeroAvisaEMantemOsNiveis()
+        Dim f = Cadastro()
+        Escolher(f, 7)
+        f.DataGridView13.Rows(1).Cells(3).Value = "vinte"
+        Dim vistos = Responder(Sub() f.Btn_confimar.PerformClick())
+
+        Assert.Contains(vistos, Function(v) v.Contains("Níveis não gravados"))
+        Assert.Equal("1|25|50;2|50|100", Valor("SELECT es_id, es_sblind, es_bblind FROM estrutura WHERE es_torneio_id=7 ORDER BY es_id"))
+        f.Close()
+    End Sub
+
     <Fact>
     Sub NovoEDuplicarGravamOutroTorneioComSeusNiveisRebuysERanking()
         Dim f = Cadastro()
