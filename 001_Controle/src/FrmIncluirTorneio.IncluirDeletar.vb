@@ -186,26 +186,25 @@ Partial Public Class FrmIncluirTorneio
         connection.Close()
         connection.Open()
 
+        ' The delete runs in the transaction of the inserts below, so a rollback brings the
+        ' deleted tiers back.
+        Dim trans As MySqlTransaction
+        trans = connection.BeginTransaction(IsolationLevel.ReadCommitted)
+        cmd3.Transaction = trans
 
         cmd3.CommandText = "delete from rebuy where re_id = " & torneio_id
 
         'Execução do comando e leitura dos dados retornados do banco
         Try
             reader = cmd3.ExecuteReader()
+            reader.Close()
         Catch myerror As Exception
             MsgBox(myerror.Message)
         End Try
 
-        connection.Close()
-
-        connection.Open()
         'Inserir
         Dim ComandoSalvar As MySqlCommand
         ComandoSalvar = connection.CreateCommand
-        Dim trans As MySqlTransaction
-        trans = Nothing
-
-        trans = connection.BeginTransaction(IsolationLevel.ReadCommitted)
 
         ComandoSalvar.Connection = connection
         ComandoSalvar.Transaction = trans
@@ -272,6 +271,7 @@ Partial Public Class FrmIncluirTorneio
                                       " was encountered while attempting to roll back the transaction.")
                 End If
             End Try
+            MsgBox("Rebuys não gravados: " & ex.Message)
         End Try
         connection.Close()
 
