@@ -242,12 +242,13 @@ Partial Public Class FrmIncluirTorneio
                     '3 ISERE FICHAS DEALER
 
                     Try
-                        ' If either conversion fails a message is shown and the insert below still
-                        ' runs for this row.
+                        ' If either conversion fails a message is shown and the failure goes on to
+                        ' the Catch below, so no tier is saved with another row's values.
                         re_fichas_bonus_dealer = CInt(DataGridView17.Rows.Item(i).Cells(2).Value)
                         rebuy_valor = CDec(DataGridView17.Rows.Item(i).Cells(3).Value)
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Throw
                     End Try
 
                     ComandoSalvar.CommandText = "insert into rebuy (re_id,re_rebuy,re_fichas,re_valor,re_fichas_bonus_dealer) values(" & torneio_id & "," & rebuy_id & "," & rebuy_fichas & ",@rebuy_valor," & re_fichas_bonus_dealer & ")"

@@ -148,6 +148,19 @@ Public Class TorneioTests
         f.Close()
     End Sub
 
+    ''' <summary>A rebuy level's value that isn't a number: the save says the rebuys weren't saved, and the stored ones stay (none takes another level's value).</summary>
+    <Fact>
+    Sub RebuyComValorQueNaoENumeroAvisaEMantemOsRebuys()
+        Dim f = Cadastro()
+        Escolher(f, 7)
+        f.DataGridView17.Rows(1).Cells(3).Value = "cem"
+        Dim vistos = Responder(Sub() f.Btn_confimar.PerformClick())
+
+        Assert.Contains(vistos, Function(v) v.Contains("Rebuys não gravados"))
+        Assert.Equal("1|5000|100.00;2|5000|150.00", Valor("SELECT re_rebuy, re_fichas, re_valor FROM rebuy WHERE re_id=7 ORDER BY re_rebuy"))
+        f.Close()
+    End Sub
+
     <Fact>
     Sub NovoEDuplicarGravamOutroTorneioComSeusNiveisRebuysERanking()
         Dim f = Cadastro()
