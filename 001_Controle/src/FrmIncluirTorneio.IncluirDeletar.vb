@@ -68,6 +68,14 @@ Partial Public Class FrmIncluirTorneio
 
                 If es_id > 0 Then
 
+                    ' A cleared cell holds DBNull and is saved empty (time 0), not with the
+                    ' previous level's value.
+                    es_nivel = Nothing
+                    es_ante = Nothing
+                    es_tempo = 0
+                    es_sblind = Nothing
+                    es_bblind = Nothing
+
                     If Not IsDBNull(DataGridView13.Rows.Item(i).Cells(1).Value) Then
 
                         es_nivel = DataGridView13.Rows.Item(i).Cells(1).Value

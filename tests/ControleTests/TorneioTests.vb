@@ -148,6 +148,18 @@ Public Class TorneioTests
         f.Close()
     End Sub
 
+    ''' <summary>A blind level's small blind cleared (a cleared cell holds DBNull): it is saved empty, not with the level before's.</summary>
+    <Fact>
+    Sub NivelComBlindApagadoGravaVazio()
+        Dim f = Cadastro()
+        Escolher(f, 7)
+        f.DataGridView13.Rows(1).Cells(4).Value = DBNull.Value
+        Responder(Sub() f.Btn_confimar.PerformClick())
+
+        Assert.Equal("1|25|50;2||100", Valor("SELECT es_id, es_sblind, es_bblind FROM estrutura WHERE es_torneio_id=7 ORDER BY es_id"))
+        f.Close()
+    End Sub
+
     ''' <summary>A rebuy level's value that isn't a number: the save says the rebuys weren't saved, and the stored ones stay (none takes another level's value).</summary>
     <Fact>
     Sub RebuyComValorQueNaoENumeroAvisaEMantemOsRebuys()
