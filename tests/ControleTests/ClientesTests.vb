@@ -203,6 +203,29 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
+    ''' <summary>Ana has a complement, a paid fee and a group; Carla's nickname, complement, fee, paid flag and group are empty (NULL).</summary>
+    Private Shared Sub CamposVaziosNaCarla()
+        Ambiente.Sql(Banco, "UPDATE cliente SET cl_complemento='Apto 2', cl_associado_valor=80, cl_pago=1, cl_patota='Quinta' WHERE cl_cpf='111';" &
+                     "UPDATE cliente SET cl_apelido=NULL, cl_complemento=NULL, cl_associado_valor=NULL, cl_pago=NULL, cl_patota=NULL WHERE cl_cpf='333'")
+    End Sub
+
+    Private Shared Function Opcionais(f As FrmClientes) As String
+        Return String.Join("|", f.fr_apelido.Text, f.fr_complemento.Text, f.TxtValorAssoc.Text, f.chkPagoAssociado.Checked, f.Txt_Patota.Text)
+    End Function
+
+    ''' <summary>A client clicked after Ana shows his own empty fields, not Ana's, and saving him keeps them empty.</summary>
+    <Fact>
+    Sub CliqueEmClienteComCamposVaziosNaoMostraOsDoAnterior()
+        Dim f = Abrir()
+        CamposVaziosNaCarla()
+        Clicar(f.DgvClientes, 0)
+        Clicar(f.DgvClientes, 2)
+        Assert.Equal("||0,00|False|", Opcionais(f))
+        Responder(Sub() f.BtnEditar.PerformClick())
+        Assert.Equal("|||0.00|0", Valor("SELECT cl_apelido, cl_complemento, cl_patota, cl_associado_valor, cl_pago FROM cliente WHERE cl_cpf='333'"))
+        f.Close()
+    End Sub
+
     ''' <summary>Raises a control's Leave, as moving to the next field does.</summary>
     Friend Shared Sub Sair(c As Control)
         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
