@@ -310,30 +310,30 @@ Partial Public Class FrmClientes
             Consulta = reader("cl_cpf")
             If Not IsDBNull(reader("cl_id")) Then cl_id = CInt(CStr(reader("cl_id")))
 
-            nome = reader("cl_nome")
-            apelido = reader("cl_apelido")
-            cidade = reader("cl_cidade")
-            endereco = reader("cl_endereco")
-            numero = reader("cl_numero")
-            bairro = reader("cl_bairro")
-            complemento = reader("cl_complemento")
-            email_cli = reader("cl_email")
-            telefone = reader("cl_telefone")
-            datanasc = reader("cl_datanasc")
-            cep = reader("cl_cep")
-            uf = reader("cl_uf")
+            If Not IsDBNull(reader("cl_nome")) Then nome = reader("cl_nome") Else nome = Nothing
+            If Not IsDBNull(reader("cl_apelido")) Then apelido = reader("cl_apelido") Else apelido = Nothing
+            If Not IsDBNull(reader("cl_cidade")) Then cidade = reader("cl_cidade") Else cidade = Nothing
+            If Not IsDBNull(reader("cl_endereco")) Then endereco = reader("cl_endereco") Else endereco = Nothing
+            If Not IsDBNull(reader("cl_numero")) Then numero = reader("cl_numero") Else numero = Nothing
+            If Not IsDBNull(reader("cl_bairro")) Then bairro = reader("cl_bairro") Else bairro = Nothing
+            If Not IsDBNull(reader("cl_complemento")) Then complemento = reader("cl_complemento") Else complemento = Nothing
+            If Not IsDBNull(reader("cl_email")) Then email_cli = reader("cl_email") Else email_cli = Nothing
+            If Not IsDBNull(reader("cl_telefone")) Then telefone = reader("cl_telefone") Else telefone = Nothing
+            If Not IsDBNull(reader("cl_datanasc")) Then datanasc = reader("cl_datanasc") Else datanasc = Nothing
+            If Not IsDBNull(reader("cl_cep")) Then cep = reader("cl_cep") Else cep = Nothing
+            If Not IsDBNull(reader("cl_uf")) Then uf = reader("cl_uf") Else uf = Nothing
 
             If Not IsDBNull(reader("cl_data_cadastra")) Then DateTimePicker2.Value = reader("cl_data_cadastra")
-            If Not IsDBNull(reader("cl_estado")) Then estado = reader("cl_estado")
-            If Not IsDBNull(reader("cl_WhatsApp")) Then WhatsApp = reader("cl_WhatsApp")
+            If Not IsDBNull(reader("cl_estado")) Then estado = reader("cl_estado") Else estado = 0
+            If Not IsDBNull(reader("cl_WhatsApp")) Then WhatsApp = reader("cl_WhatsApp") Else WhatsApp = 0
 
-            If Not IsDBNull(reader("cl_Patota")) Then Patota = reader("cl_Patota")
-            If Not IsDBNull(reader("cl_nivel")) Then cl_nivel = reader("cl_nivel")
+            If Not IsDBNull(reader("cl_Patota")) Then Patota = reader("cl_Patota") Else Patota = Nothing
+            If Not IsDBNull(reader("cl_nivel")) Then cl_nivel = reader("cl_nivel") Else cl_nivel = 0
 
-            If Not IsDBNull(reader("cl_cartao")) Then Cl_cartao = reader("cl_cartao")
-            If Not IsDBNull(reader("cl_limite_credito")) Then cl_limite_credito = reader("cl_limite_credito")
+            If Not IsDBNull(reader("cl_cartao")) Then Cl_cartao = reader("cl_cartao") Else Cl_cartao = 0
+            If Not IsDBNull(reader("cl_limite_credito")) Then cl_limite_credito = reader("cl_limite_credito") Else cl_limite_credito = 0
             Try
-                If Not IsDBNull(reader("cl_associa_data_hora")) Then Associado_Data_hora = reader("cl_associa_data_hora")
+                If Not IsDBNull(reader("cl_associa_data_hora")) Then Associado_Data_hora = reader("cl_associa_data_hora") Else Associado_Data_hora = ""
             Catch ex As Exception
 
                 Associado_Data_hora = ""

@@ -226,6 +226,18 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
+    ''' <summary>A client loaded by typing his document after Ana shows his own empty fields, not Ana's.</summary>
+    <Fact>
+    Sub DocumentoDeClienteComCamposVaziosCarregaOsSeus()
+        Dim f = Abrir()
+        CamposVaziosNaCarla()
+        Clicar(f.DgvClientes, 0)
+        f.TxtDocumento.Text = "333"
+        Sair(f.TxtDocumento)
+        Assert.Equal("Carla Dias|||", String.Join("|", f.fr_nome.Text, f.fr_apelido.Text, f.fr_complemento.Text, f.Txt_Patota.Text))
+        f.Close()
+    End Sub
+
     ''' <summary>Raises a control's Leave, as moving to the next field does.</summary>
     Friend Shared Sub Sair(c As Control)
         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
