@@ -338,6 +338,8 @@ Partial Public Class FrmClientes
 
                 Associado_Data_hora = ""
             End Try
+            If Not IsDBNull(reader("cl_associado_valor")) Then cl_associado_valor = CDec(CStr(reader("cl_associado_valor"))) Else cl_associado_valor = 0
+            If Not IsDBNull(reader("cl_pago")) Then PagoAssociado = CInt(CStr(reader("cl_pago"))) Else PagoAssociado = 0
 
             cl_foto = Nothing
             If Not IsDBNull(reader("cl_foto")) Then

@@ -226,7 +226,7 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
-    ''' <summary>A client loaded by typing his document after Ana shows his own empty fields, not Ana's.</summary>
+    ''' <summary>A client loaded by typing his document after Ana shows his own empty fields, fee and paid flag, not Ana's.</summary>
     <Fact>
     Sub DocumentoDeClienteComCamposVaziosCarregaOsSeus()
         Dim f = Abrir()
@@ -234,7 +234,8 @@ Public Class ClientesTests
         Clicar(f.DgvClientes, 0)
         f.TxtDocumento.Text = "333"
         Sair(f.TxtDocumento)
-        Assert.Equal("Carla Dias|||", String.Join("|", f.fr_nome.Text, f.fr_apelido.Text, f.fr_complemento.Text, f.Txt_Patota.Text))
+        Assert.Equal("Carla Dias", f.fr_nome.Text)
+        Assert.Equal("||0,00|False|", Opcionais(f))
         f.Close()
     End Sub
 
