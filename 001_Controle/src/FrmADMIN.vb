@@ -1595,6 +1595,7 @@ Public Class FrmADMIN
         Catch ex As Exception
 
             If TabControlADMIN.Visible = True Then
+                ConnectarTeste = False
                 ConexaoTesteMensagem = "Erro!"
 
                 Exit Sub

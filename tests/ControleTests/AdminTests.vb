@@ -52,6 +52,27 @@ Public Class AdminTests
         Assert.Equal({Ambiente.Servidor, "7001", "manual", "SERVIDOR"}, File.ReadAllLines("ServDef.ini").Skip(1))
     End Sub
 
+    ''' <summary>After a Testar conexão that succeeded, Gravar with a server that can't be reached says Erro! and leaves mysql.ini as it was.</summary>
+    <Fact>
+    Sub GravarServidorInalcancavelAposTesteBemSucedidoRecusa()
+        Conectar()
+        Dim ini = File.ReadAllLines("mysql.ini")
+        Try
+            Dim vistos = LoginMenuTests.NaTela(Of Controle.FrmADMIN)(Sub() Forms.FrmAccessoSist.SERVIDORToolStripMenuItem.PerformClick(), AddressOf EntrarAdmin,
+                Sub(a) LoginMenuTests.Disparar(a.BtnTestarConexao, "OnClick"),
+                Sub(a)
+                    a.txtHost.Text = "servidor.invalid"
+                    LoginMenuTests.Disparar(a.btnSalvarConfigServidor, "OnClick")
+                End Sub)
+
+            Assert.Equal("MessageBoxForm: Succeso! / MessageBoxForm: Erro!", vistos)
+            Assert.Equal(ini, File.ReadAllLines("mysql.ini"))
+        Finally
+            File.WriteAllLines("mysql.ini", ini)
+            Controle.MysqlLocalConexao()
+        End Try
+    End Sub
+
     ''' <summary>A mysql.ini naming a server that refuses the login opens the server setup instead of the login.</summary>
     <Fact>
     Sub PartidaSemServidorAbreOAdmin()
