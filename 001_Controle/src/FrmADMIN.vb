@@ -1607,7 +1607,8 @@ Public Class FrmADMIN
             End If
             Dim match As String
             Try
-                match = Trim(Split(ex.Message, ":")(1))
+                ' With the colon added, a message without one (a server that can't be reached) gives an empty match.
+                match = Trim(Split(ex.Message & ":", ":")(1))
 
 
             Catch exstr As Exception

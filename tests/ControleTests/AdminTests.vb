@@ -73,6 +73,24 @@ Public Class AdminTests
         End Try
     End Sub
 
+    ''' <summary>With mysql.ini naming a server that can't be reached, the admin signs in and gets the server setup showing that host, to correct it.</summary>
+    <Fact>
+    Sub EntrarComServidorInalcancavelMostraAConfiguracao()
+        Conectar()
+        Dim ini = File.ReadAllLines("mysql.ini")
+        File.WriteAllLines("mysql.ini", ini.Select(Function(l) If(l.StartsWith("SERVIDOR="), "SERVIDOR=servidor.invalid", l)))
+        Forms.FrmADMIN.Dispose()
+        Dim campos As String = Nothing
+        Try
+            LoginMenuTests.NaTela(Of Controle.FrmADMIN)(Sub() Forms.FrmAccessoSist.SERVIDORToolStripMenuItem.PerformClick(), AddressOf EntrarAdmin,
+                Sub(a) campos = a.txtHost.Text & "|" & a.TabControlADMIN.Visible)
+        Finally
+            File.WriteAllLines("mysql.ini", ini)
+            Controle.MysqlLocalConexao()
+        End Try
+        Assert.Equal("servidor.invalid|True", campos)
+    End Sub
+
     ''' <summary>A mysql.ini naming a server that refuses the login opens the server setup instead of the login.</summary>
     <Fact>
     Sub PartidaSemServidorAbreOAdmin()
