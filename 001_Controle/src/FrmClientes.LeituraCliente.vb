@@ -392,6 +392,7 @@ Partial Public Class FrmClientes
 
             Patota = Nothing
             cl_nivel = 0
+            cl_foto = Nothing
 
         End If
         Mostra_dados()

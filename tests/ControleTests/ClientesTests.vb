@@ -239,6 +239,24 @@ Public Class ClientesTests
         f.Close()
     End Sub
 
+    ''' <summary>A new document typed after viewing Ana, who has a photo, is saved as a client without her photo.</summary>
+    <Fact>
+    Sub NovoDocumentoAposClienteComFotoGravaSemAFoto()
+        Dim f = Abrir()
+        Using imagem As New Bitmap(8, 8)
+            imagem.Save(Path.Combine(PastaFotoCliente, "ana.png"), Imaging.ImageFormat.Png)
+        End Using
+        Ambiente.Sql(Banco, "UPDATE cliente SET cl_foto='ana.png' WHERE cl_cpf='111'")
+        Clicar(f.DgvClientes, 0)
+        f.TxtDocumento.Text = "444"
+        Sair(f.TxtDocumento)
+        f.fr_nome.Text = "Eva Rocha"
+        f.fr_telefone.Text = "51999990004"
+        Responder(Sub() f.BtnEditar.PerformClick())
+        Assert.Equal("Eva Rocha|", Valor("SELECT cl_nome, cl_foto FROM cliente WHERE cl_cpf='444'"))
+        f.Close()
+    End Sub
+
     ''' <summary>Raises a control's Leave, as moving to the next field does.</summary>
     Friend Shared Sub Sair(c As Control)
         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
