@@ -209,10 +209,10 @@ Partial Public Class FrmRanking
 
 
             DR = cmd.ExecuteReader
-        Catch ex As Exception
         Catch mysqlex As MySqlException
             MsgBox(mysqlex.Message)
             Exit Sub
+        Catch ex As Exception
         Finally
 
 

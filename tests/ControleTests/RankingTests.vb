@@ -179,6 +179,22 @@ Public Class RankingTests
         Assert.Equal("6", Linhas("SELECT rk_id FROM ranking_ranking"))
     End Sub
 
+    ''' <summary>Company 5129: a ranking picked into a general ranking whose link the database refuses is told with the database's message.</summary>
+    <Fact>
+    Sub Ranking5129VinculoRecusadoEAvisado()
+        Entrar(5129)
+        Arrumar("INSERT INTO ranking (rk_id, rk_nome, rk_fac_man) VALUES (5, 'Liga', 1); INSERT INTO ranking (rk_id, rk_nome, rk_geral) VALUES (9, 'Geral', 1); DROP TRIGGER IF EXISTS recusa; " &
+                "CREATE TRIGGER recusa BEFORE INSERT ON ranking_ranking FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'Vinculo recusado'")
+        Try
+            NoRanking(Sub(f)
+                          Escolher(f, "Geral")
+                          Assert.Equal({"Vinculo recusado"}, Dialogos(Sub() EscolherNaLinhaNova(f.Dgv_ranking_ranking, "Liga  -  5")))
+                      End Sub)
+        Finally
+            Ambiente.Sql(Banco, "DROP TRIGGER recusa")
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Importar Ranking (the list's context menu, on a ranking): the tournaments of the ranking chosen in its
     ''' submenu are added to it; one it has already is told and skipped.
