@@ -233,10 +233,11 @@ Partial Public Class FrmRanking
         Dim id_torneio As String
         ' Column 1 removes the link for the ranking named in column 0 of the same row.
         If columnIndex = 1 Then
-            id_torneio = Split(Dgv_ranking_ranking.Rows(linha).Cells(0).Value, "-")(1)
             Dim id_ranking_ranking As Integer = 0
             Try
-                ' A non-numeric id fails this conversion and leaves without deleting anything.
+                ' An empty row or a text without "-" has no id, and a non-numeric id fails the
+                ' conversion: either leaves without deleting anything.
+                id_torneio = Split(Dgv_ranking_ranking.Rows(linha).Cells(0).Value, "-")(1)
                 id_ranking_ranking = Trim(id_torneio)
             Catch ex As Exception
                 Exit Sub

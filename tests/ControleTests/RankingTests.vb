@@ -179,6 +179,18 @@ Public Class RankingTests
         Assert.Equal("6", Linhas("SELECT rk_id FROM ranking_ranking"))
     End Sub
 
+    ''' <summary>Company 5129: the unlink button on the general ranking's empty last row unlinks nothing and leaves the screen working.</summary>
+    <Fact>
+    Sub Ranking5129DesvincularNaLinhaVaziaNadaFaz()
+        Entrar(5129)
+        Arrumar("INSERT INTO ranking (rk_id, rk_nome, rk_fac_man) VALUES (5, 'Liga', 1); INSERT INTO ranking (rk_id, rk_nome, rk_geral) VALUES (9, 'Geral', 1); INSERT INTO ranking_ranking VALUES (5, 9)")
+        NoRanking(Sub(f)
+                      Escolher(f, "Geral")
+                      NaGrade(f.Dgv_ranking_ranking, "CellContentClick", 1, f.Dgv_ranking_ranking.NewRowIndex)
+                  End Sub)
+        Assert.Equal("5", Linhas("SELECT rk_id FROM ranking_ranking"))
+    End Sub
+
     ''' <summary>Company 5129: a ranking picked into a general ranking whose link the database refuses is told with the database's message.</summary>
     <Fact>
     Sub Ranking5129VinculoRecusadoEAvisado()
