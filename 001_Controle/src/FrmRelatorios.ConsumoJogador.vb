@@ -74,16 +74,16 @@ Partial Public Class FrmRelatorios
         End If
         If ChkCxF.Checked = True Then
             tipo_rel = "'F'"
-            ' " UNION " is only inserted once a previous SELECT exists. UNION, unlike UNION ALL,
-            ' merges rows that are identical in every column.
-            If Trim(Sql) <> Nothing Then Sql &= " UNION "
+            ' " UNION ALL " is only inserted once a previous SELECT exists. ALL keeps rows that are
+            ' identical in every column, such as two equal movements in the same second.
+            If Trim(Sql) <> Nothing Then Sql &= " UNION ALL "
             ' For cash game, Valor is mo_pago + mo_quantidade, and only movements with mo_codmat =
             ' 4 are read.
             Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento, ma_nome as Consumo, (mo_pago+mo_quantidade) as Valor FROM (movimento,Caixa,material,cliente) WHERE " & ClienteCondicao & "  mo_cx_id = cx_id AND mo_codmat=4 AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  "
         End If
         If ChkCxT.Checked = True Then
             tipo_rel = "'T'"
-            If Trim(Sql) <> Nothing Then Sql &= " UNION "
+            If Trim(Sql) <> Nothing Then Sql &= " UNION ALL "
             Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,tr_nome as Evento, mo_tipo_compra as Consumo, mo_valor as Valor FROM (movimento,Caixa,torneio,cliente,material ) WHERE " & ClienteCondicao & " mo_cx_id = cx_id AND tr_id=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND ma_codmat=mo_codmat AND cl_cpf=mo_cpf and ma_status=mo_ma_status "
         End If
         If Trim(Sql) = Nothing Then Exit Sub
@@ -296,13 +296,13 @@ Partial Public Class FrmRelatorios
         End If
         If ChkCxF.Checked = True Then
             tipo_rel = "'F'"
-            If Trim(Sql) <> Nothing Then Sql &= " UNION "
+            If Trim(Sql) <> Nothing Then Sql &= " UNION ALL "
             ' Comprado is at least 1. A sum of quantities that is 0 is shown as 1.
             Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento, mo_data as Data,'Cash game' as Evento,  ma_nome as Consumo,  IF(sum(mo_quantidade)=0,1,sum(mo_quantidade)) as Comprado,(mo_valor) as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,material,cliente) WHERE " & ClienteCondicao & "  mo_cx_id = cx_id AND ma_codmat=mo_codmat AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND cl_cpf=mo_cpf and ma_status=mo_ma_status  " & Agrupar
         End If
         If ChkCxT.Checked = True Then
             tipo_rel = "'T'"
-            If Trim(Sql) <> Nothing Then Sql &= " UNION "
+            If Trim(Sql) <> Nothing Then Sql &= " UNION ALL "
             ' The LEFT JOIN keeps tournament movements that have no torneio row. Their Evento is
             ' plain 'TORNEIO'; otherwise it is 'TORNEIO (name)'.
             Sql &= " SELECT cl_nome as Cliente,cl_cpf as Documento,mo_data as Data,IF(tr_nome IS NULL,'TORNEIO',CONCAT('TORNEIO ','(', tr_nome,')')) as Evento, mo_tipo_compra as Consumo, sum(mo_quantidade) as Comprado,mo_valor-mo_valor_gratuito as mo_valor,sum(mo_desc) as mo_desc, sum(mo_pago) as Pagado,mo_tipo_pagamento, sum(mo_devolvidas) as Devolvidos, sum(mo_recebido) as mo_recebido,mo_usuario,mo_observacao FROM (movimento,Caixa,cliente,material ) LEFT JOIN torneio ON tr_id=mo_codmat WHERE " & ClienteCondicao & " mo_cx_id = cx_id AND cx_data >= '" & ano_ini & "-" & mes_ini & "-" & dia_ini & "' AND cx_data <= '" & ano_fim & "-" & mes_fim & "-" & dia_fim & "' AND mo_ma_status=" & tipo_rel & " AND ma_codmat=mo_codmat AND cl_cpf=mo_cpf and ma_status=mo_ma_status " & Agrupar

@@ -232,6 +232,31 @@ Public Class RelatoriosTests
         Assert.Equal(4, paginas.Count)
         Assert.Contains("Grand Total", paginas(3))
     End Sub
+    ''' <summary>Ana's second beer, bought in the same order and second as the first: a movement of its own.</summary>
+    Private Const CervejaRepetida As String = "INSERT INTO movimento (mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_quantidade, mo_valor, mo_pago, mo_data, mo_tipo_pag, mo_cartao, mo_entrada, mo_status, mo_vale, mo_desc, mo_tipo_pagamento) VALUES " &
+        "('111', 901, 10, 'M', 2, 10.5, 21, '2024-03-10 21:00', 1, 7, 0, 'F', 0, 0, 'Dinheiro')"
+
+    ''' <summary>Consumo printed for every kind lists each of two identical movements.</summary>
+    <Fact>
+    Sub ConsumoImpressoListaMovimentosIguais()
+        Entrar()
+        Marco()
+        Ambiente.Sql(Banco, CervejaRepetida)
+        Dim texto = ImprimirConsumo("ChkConsumoJog,ChkCxTodos")
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(texto, "10/03/2024 21:00:00 +BAR +Cerveja").Count)
+    End Sub
+
+    ''' <summary>Consumo's analytic view for every kind counts each of two identical movements in its total.</summary>
+    <Fact>
+    Sub ConsumoAnaliticoContaMovimentosIguais()
+        Entrar()
+        Marco()
+        Ambiente.Sql(Banco, CervejaRepetida)
+        NosRelatorios(Sub(f)
+                          Confirmar(f, "ChkConsumoJog,ChkCxTodos,ChkCxCAnalitico")
+                          Assert.Equal("R$ 402,50", f.Txt_Total_Cta.Text)
+                      End Sub)
+    End Sub
     ''' <summary>
     ''' Players' debts (a club without a company code lists them by totals): the free part of each tournament buy-in
     ''' comes off what the player owes, also when the player bought in twice that day (Bia: 2 × 100, 20 free each, 50 paid,
