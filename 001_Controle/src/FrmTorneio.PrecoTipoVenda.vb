@@ -440,7 +440,8 @@ Partial Public Class FrmTorneio
                     ValorPerDealer = tr_valor_rebuy * (tr_perc_dealer / 100)
                     Txt_ver_precio_tipovenda.Text = tr_valor_rebuy
                     If Chk_taxa_dealer.Checked = True Then
-                        Txt_ver_precio_tipovenda.Text += tr_taxa_dealer
+                        ' Two rebuys are sold, so the fee is charged twice, as on the path below.
+                        Txt_ver_precio_tipovenda.Text += tr_taxa_dealer * 2
                     End If
 
                     MetodoConexao.connection1.Close()

@@ -116,6 +116,18 @@ Public Class VendaTorneioTests
         Assert.Equal("Entrada Jackpot|140.00|1", Valor("SELECT mo_tipo_compra, mo_valor, mo_taxa_delear_estado FROM movimento WHERE mo_codmat=20 AND mo_ma_status='T'"))
         f.Close()
     End Sub
+    ''' <summary>A double rebuy of the table's levels 1 and 2 (50 + 60) with the dealer fee shows the fee twice: 130.</summary>
+    <Fact>
+    Sub RebuyDuploComTaxaDoDealerCobraATaxaDuasVezes()
+        Dim f = Abrir(ajuste:="UPDATE torneio SET tr_taxa_dealer=10 WHERE tr_id=20")
+        Cartao(f, 21)
+        Vender(f, "Entrada")
+        Responder(Sub() f.CbxTipoCompra.SelectedIndex = f.CbxTipoCompra.Items.IndexOf("Rebuy duplo"))
+
+        Assert.True(f.Chk_taxa_dealer.Checked)
+        Assert.Equal("130,00", f.Txt_ver_precio_tipovenda.Text)
+        f.Close()
+    End Sub
     ''' <summary>Sales the rules refuse write nothing: a closed tournament, a rebuy before the entry, a second entry,
     ''' a rebuy after the add-on.</summary>
     <Theory>
