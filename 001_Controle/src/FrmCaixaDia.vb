@@ -92,8 +92,8 @@ Public Class FrmCaixaDia
     End Function
 
     ''' <summary>
-    ''' Reloads the grid for the current module. Clearing relCheq re-enables Excel export after a
-    ''' drill-down report.
+    ''' Reloads the grid for the current module. Clearing relCheq re-enables Excel export and saving
+    ''' after a drill-down report.
     ''' </summary>
     Private Sub LER_CAIXA()
         relCheq = False
@@ -108,7 +108,7 @@ Public Class FrmCaixaDia
 
     ''' <summary>
     ''' Rebuilds the grid from the designer column objects. Failures while clearing are ignored. If
-    ''' the columns cannot be re-added, Erro makes CAIXA stop.
+    ''' the columns cannot be re-added, Erro makes CAIXA stop and GRAVAR_CAIXADIA skip the save.
     ''' </summary>
     Private Sub MontarDGV()
         Erro = False
@@ -441,6 +441,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
             Qread = Comando.ExecuteReader()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Clube Exemplo - CAIXA TORNEIO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Erro = True
             Exit Sub
         End Try
 
@@ -842,6 +843,11 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
 
         ' While a cleared checkbox is being handled, the grid is not re-saved.
         If UpdateCompensado Then
+            Exit Sub
+        End If
+        ' Nor while it shows a drill-down report or failed to load: saving it would replace the
+        ' session's rows with the report's or with none.
+        If relCheq Or Erro Then
             Exit Sub
         End If
         If ConectarLocal = False Then
@@ -1348,7 +1354,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
         connection5.Close()
 
         If CInt(mo_tipo_pag) > 0 Then
-            ' Blocks Excel export until LER_CAIXA runs again.
+            ' Blocks Excel export and saving until LER_CAIXA runs again.
             relCheq = True
             RelTipoPagamento(MODULO_CAIXA_DIA, CAIX_ID)
         End If

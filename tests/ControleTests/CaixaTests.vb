@@ -343,6 +343,27 @@ Public Class CaixaTests
         Assert.Equal("1|2031/03/05", Linhas("SELECT mo_compensado, mo_data_compensado FROM movimento WHERE mo_tipo_pag = 7"))
     End Sub
 
+    ''' <summary>Delete on a line of a payment type's list (five cash payments) removes it from the list only: the
+    ''' day's manual line and closing balance stay saved.</summary>
+    <Fact>
+    Sub CaixaDiaExcluirNaListaDoTipoDePagamentoMantemOCaixaGravado()
+        CaixaDoDia()
+        Ambiente.Sql(Banco, "INSERT INTO movimento (mo_cartao, mo_cpf, mo_cx_id, mo_codmat, mo_ma_status, mo_status, mo_quantidade, mo_valor, mo_pago, mo_tipo_pag, mo_usuario, mo_data) VALUES " &
+                     "(7, '111', 10, 4, 'F', 'A', 10, 1, 10, 1, 'caixa1', NOW()), (7, '111', 10, 4, 'F', 'A', 10, 1, 10, 1, 'caixa1', NOW()), (7, '111', 10, 4, 'F', 'A', 10, 1, 10, 1, 'caixa1', NOW()), (7, '111', 10, 4, 'F', 'A', 10, 1, 10, 1, 'caixa1', NOW())")
+        CaixaDia("F",
+            Sub(f)
+                Dim g = f.DgvListado
+                Editar(g, 0, g.RowCount - 1, "Gorjeta")
+                Editar(g, 1, g.RowCount - 2, "15")
+                Grade(g, "OnCellDoubleClick", 0, 1)
+                Assert.Equal(5, g.RowCount)
+                g.CurrentCell = g(0, 4)
+                Disparar(g, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            End Sub)
+        Assert.Equal("Gorjeta|15,00|1", Linhas("SELECT rc_descricao, rc_valor, rc_manual FROM relatorio_caixa WHERE rc_descricao = 'Gorjeta'"))
+        Assert.Equal(1, Valor("SELECT COUNT(*) FROM relatorio_caixa WHERE rc_descricao = 'SALDO DO CAIXA_10'"))
+    End Sub
+
     ''' <summary>The tournament, bar and members' modules (FrmTorneio, FrmVendasBar, FrmClientes) each show their own day.</summary>
     <Theory>
     <InlineData("T", "Dinheiro|50,00")>
