@@ -864,7 +864,9 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
         connection.Close()
         connection.Open()
         ' All rows of this cash and module are removed before the grid is re-inserted, so saving
-        ' twice does not duplicate them. This delete runs outside the transaction below.
+        ' twice does not duplicate them. This delete runs in the transaction of the inserts below.
+        transaction = connection.BeginTransaction()
+        COM_EXC_1_caixa_aberto.Transaction = transaction
         COM_EXC_1_caixa_aberto.CommandText = "DELETE FROM relatorio_caixa WHERE rc_cx_id=" + CAIX_ID.ToString + " AND rc_ma_status=@modulo"
         COM_EXC_1_caixa_aberto.Parameters.AddWithValue("@modulo", If(MODULO_CAIXA_DIA, ""))
 
@@ -874,12 +876,9 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
             MessageBox.Show(ex.Message, "Clube Exemplo - GRAVAR CAIXA", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
-        connection.Close()
-        connection.Open()
 
-        ' The inserts commit together; a MySqlException rolls all of them back.
-        transaction = connection.BeginTransaction()
-
+        ' The inserts commit together with the delete; any failure rolls all of them back, keeps
+        ' the saved rows and closing balance, and ends the save.
         Dim Descrição As String = Nothing
         Dim Valor As Decimal = 0
 
@@ -943,9 +942,10 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
 
             Next
             transaction.Commit()
-        Catch e As MySqlException
+        Catch e As Exception
             MessageBox.Show(e.Message, "Clube Exemplo - GRAVAR CAIXA", MessageBoxButtons.OK, MessageBoxIcon.Error)
             transaction.Rollback()
+            Exit Sub
         End Try
         connection.Close()
 
