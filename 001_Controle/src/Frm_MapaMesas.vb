@@ -754,8 +754,9 @@ Public Class Frm_MapaMesas
                             Mysqlconexao.Open()
                             addtorneio.CommandText = vbNullString
                             ' Tournament id, table and seat are integers and are built into the
-                            ' text.
-                            addtorneio.CommandText = "SELECT * FROM fichas_torneio WHERE ft_torneio_id=" & TorneioId & "  AND ft_colocacao=" & MesaInativa & "  AND ft_posicao= " & PosicaoInativa
+                            ' text. Only the seat's marker (a row without card) is looked up and
+                            ' changed; an eliminated player who kept the seat keeps his record.
+                            addtorneio.CommandText = "SELECT * FROM fichas_torneio WHERE ft_torneio_id=" & TorneioId & "  AND ft_colocacao=" & MesaInativa & "  AND ft_posicao= " & PosicaoInativa & " AND ft_cartao=0"
 
                             Try
                                 ReadTorneio = addtorneio.ExecuteReader
@@ -765,7 +766,7 @@ Public Class Frm_MapaMesas
                             End Try
 
                             Dim Encontrado As Boolean = False
-                            ' Whether the seat already has a record decides between the delete,
+                            ' Whether the seat already has a marker decides between the delete,
                             ' update and insert below.
                             If ReadTorneio.Read() Then
                                 Encontrado = True
@@ -774,14 +775,14 @@ Public Class Frm_MapaMesas
                             End If
                             Mysqlconexao.Close()
                             Mysqlconexao.Open()
-                            ' Activating deletes the seat's record and inactivating sets
-                            ' ft_inativa=1. With no record, a bare row with tournament, table,
+                            ' Activating deletes the seat's marker and inactivating sets its
+                            ' ft_inativa=1. With no marker, a bare row with tournament, table,
                             ' seat and ft_inativa is inserted.
                             If Encontrado Then
                                 If Inativo = 0 Then
-                                    addtorneio.CommandText = "DELETE FROM fichas_torneio WHERE ft_torneio_id=" & TorneioId & " AND ft_colocacao=" & MesaInativa & " AND ft_posicao= " & PosicaoInativa
+                                    addtorneio.CommandText = "DELETE FROM fichas_torneio WHERE ft_torneio_id=" & TorneioId & " AND ft_colocacao=" & MesaInativa & " AND ft_posicao= " & PosicaoInativa & " AND ft_cartao=0"
                                 Else
-                                    addtorneio.CommandText = "UPDATE fichas_torneio SET ft_inativa=" & Inativo & " WHERE ft_torneio_id=" & TorneioId & " AND ft_colocacao=" & MesaInativa & " AND ft_posicao= " & PosicaoInativa
+                                    addtorneio.CommandText = "UPDATE fichas_torneio SET ft_inativa=" & Inativo & " WHERE ft_torneio_id=" & TorneioId & " AND ft_colocacao=" & MesaInativa & " AND ft_posicao= " & PosicaoInativa & " AND ft_cartao=0"
                                 End If
                             Else
                                 addtorneio.CommandText = "INSERT INTO fichas_torneio (ft_torneio_id, ft_colocacao, ft_posicao, ft_inativa) VALUES (" & TorneioId & ", " & MesaInativa & ", " & PosicaoInativa & ", " & Inativo & ")"

@@ -99,4 +99,20 @@ Public Class MapaMesasTests
         m.Close()
         f.Close()
     End Sub
+
+    ''' <summary>A player eliminated in 3rd place kept table 1 seat 7, which the map shows free: making it inactive and
+    ''' active again keeps his record.</summary>
+    <Fact>
+    Sub AtivarAssentoDeEliminadoMantemSeuRegistro()
+        Dim f As FrmTorneio = Nothing
+        Dim m = Mapa(f)
+        Ambiente.Sql(Banco, "INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_cpf, ft_colocacao, ft_posicao, ft_valor, ft_premio) VALUES (20, 23, '903', 1, 7, 3, 100)")
+        Menu(m, 1, 7, m.SorteioMesasToolStripMenuItem)
+        Menu(m, 1, 7, m.SorteioMesasToolStripMenuItem)
+
+        Assert.Equal("7-Disponível", Mesa(m, 1).Rows(6).Cells(0).Value)
+        Assert.Equal("3|100.00|0", Valor("SELECT ft_valor, ft_premio, ft_inativa FROM fichas_torneio WHERE ft_cartao=23"))
+        m.Close()
+        f.Close()
+    End Sub
 End Class
