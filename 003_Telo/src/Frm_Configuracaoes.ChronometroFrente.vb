@@ -186,7 +186,7 @@ Partial Public Class Frm_Configuracaoes
             Try
                 command.ExecuteNonQuery()
             Catch ex As Exception
-                Exit Sub
+                MsgBox(ex.Message)
             End Try
             connection.Close()
         End If

@@ -76,4 +76,24 @@ Public Class RelogioTests
         Assert.True(Ate(Function() c.Lbl_Anim_pausa.Text = "INTERVALO" AndAlso tela.Panel_Inteval.Visible))
         c.Btn_pausa.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' A level's state that can't be stored (the database refuses it) is told, and the clock still
+    ''' moves on to the level.
+    ''' </summary>
+    <Fact>
+    Sub EstadoQueNaoGravaAvisaEAvancaNivel()
+        TorneioManual("CREATE TRIGGER recusa BEFORE UPDATE ON estrutura FOR EACH ROW SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'estrutura recusada'")
+        Try
+            Dim tela = Abrir()
+            Dim c = Config()
+            SelecionarManual(7)
+            Assert.Single(ResponderDialogos(Sub() c.Btn_prox_nivel.PerformClick()))
+            Assert.Equal("BLINDS 50 / 100", tela.Lbl_BlindsAtual.Text)
+            ResponderDialogos(Sub() c.Btn_prox_nivel.PerformClick())
+            Assert.Equal("Pausa", c.LbL_niv.Text)
+        Finally
+            Ambiente.Sql(Banco, "DROP TRIGGER recusa")
+        End Try
+    End Sub
 End Class
