@@ -178,11 +178,11 @@ Partial Public Class Frm_Configuracaoes
                     End If
 
                     ' The combo text is "name - id" as built by the queries in Ler_ultimo_uso, so
-                    ' element 1 holds the id. es_tipo "S" marks the torneio table and "M" the
+                    ' the last element holds the id. es_tipo "S" marks the torneio table and "M" the
                     ' manual one.
                     Dim split As String() = Cbo_torneios.Text.Split(New Char() {"-"c})
                     tc_tr_id = 0
-                    tc_tr_id = split(1)
+                    tc_tr_id = split(Math.Max(split.Length - 1, 1))
                     es_tipo = Nothing
                     es_tipo = "S"
                 ElseIf Rdb_Manual.Checked = True Then
@@ -192,7 +192,7 @@ Partial Public Class Frm_Configuracaoes
                     End If
                     Dim split As String() = Cbo_manual.Text.Split(New Char() {"-"c})
                     tc_tr_id = 0
-                    tc_tr_id = split(1)
+                    tc_tr_id = split(Math.Max(split.Length - 1, 1))
                     es_tipo = Nothing
                     es_tipo = "M"
 
@@ -394,9 +394,9 @@ Partial Public Class Frm_Configuracaoes
 
         If Rdb_torneios.Checked = True Then
             ' If neither radio is checked, uu_id stays 0 and the highest uu_id is used.
-            uu_id = Split(Cbo_torneios.Text, " - ")(1)
+            uu_id = Split(Cbo_torneios.Text, " - ").Last()
         ElseIf Rdb_Manual.Checked = True Then
-            uu_id = Split(Cbo_manual.Text, " -")(1)
+            uu_id = Split(Cbo_manual.Text, " -").Last()
         End If
 
         If uu_id = 0 Then

@@ -31,13 +31,13 @@ Partial Public Class Frm_Configuracaoes
                 If Cbo_torneios.Text = Nothing Then
                     Exit Sub
                 Else
-                    ' The combo text must be "name-id": the id is the second piece split on '-',
+                    ' The combo text must be "name-id": the id is the last piece split on '-',
                     ' and CInt throws if it is not numeric.
                     Dim separador = New Char() {Microsoft.VisualBasic.ChrW(45)}
                     Dim words As String = Cbo_torneios.Text
                     Dim palavra() As String = words.Split(separador)
                     tc_tr_id = 0
-                    tc_tr_id = CInt(palavra(1))
+                    tc_tr_id = CInt(palavra(Math.Max(palavra.Length - 1, 1)))
 
 
                     es_tipo = Nothing
@@ -53,7 +53,7 @@ Partial Public Class Frm_Configuracaoes
                     Dim words As String = Cbo_manual.Text
                     Dim palavra() As String = words.Split(separador)
                     tc_tr_id = 0
-                    tc_tr_id = CInt(palavra(1))
+                    tc_tr_id = CInt(palavra(Math.Max(palavra.Length - 1, 1)))
 
                     es_tipo = Nothing
                     es_tipo = "M"
@@ -257,7 +257,7 @@ Partial Public Class Frm_Configuracaoes
         Dim Separador = New Char() {Microsoft.VisualBasic.ChrW(45)}
         Dim words As String = Cbo_manual.Text
         Dim words_torneio() As String = words.Split(Separador)
-        torneio_caixa_A = CInt(words_torneio(1))
+        torneio_caixa_A = CInt(words_torneio(Math.Max(words_torneio.Length - 1, 1)))
 
         chrono_frente = 0
         Chronometro_dgv()
@@ -325,7 +325,7 @@ Partial Public Class Frm_Configuracaoes
             ' A missing or non-numeric id here exits quietly, with the totals unchanged.
             Dim words As String() = Split(Cbo_manual.Text, "-")
 
-            torneio_id = CInt(words(1))
+            torneio_id = CInt(words(Math.Max(words.Length - 1, 1)))
 
         Catch ex As Exception
             Exit Sub
@@ -413,7 +413,7 @@ Partial Public Class Frm_Configuracaoes
         Dim words As String = Cbo_torneios.Text
         Dim words_torneio() As String = words.Split(Separador)
         uu_id = 0
-        uu_id = words_torneio(1)
+        uu_id = words_torneio(Math.Max(words_torneio.Length - 1, 1))
         es_tipo = Nothing
         es_tipo = "S"
 
@@ -423,7 +423,7 @@ Partial Public Class Frm_Configuracaoes
         connection.Open()
         sqlcmd.CommandText = "delete from estrutura where es_torneio_id = @es_torneio_id AND es_tipo = @es_tipo"
         sqlcmd.Parameters.Clear()
-        sqlcmd.Parameters.AddWithValue("@es_torneio_id", CInt(words_torneio(1)))
+        sqlcmd.Parameters.AddWithValue("@es_torneio_id", CInt(words_torneio(Math.Max(words_torneio.Length - 1, 1))))
         sqlcmd.Parameters.AddWithValue("@es_tipo", es_tipo)
 
         Dim i As Integer
@@ -469,7 +469,7 @@ Partial Public Class Frm_Configuracaoes
                 ' parameters.
                 sqlcmd.CommandText = "insert into estrutura (es_torneio_id, es_id, es_nivel, es_ante, es_tempo, es_sblind, es_bblind, es_tipo) values(@es_torneio_id," & es_id & ",@es_nivel, @es_ante," & es_tempo & ",@es_sblind,@es_bblind,@es_tipo)"
                 sqlcmd.Parameters.Clear()
-                sqlcmd.Parameters.AddWithValue("@es_torneio_id", CInt(words_torneio(1)))
+                sqlcmd.Parameters.AddWithValue("@es_torneio_id", CInt(words_torneio(Math.Max(words_torneio.Length - 1, 1))))
                 sqlcmd.Parameters.AddWithValue("@es_nivel", If(es_nivel, ""))
                 sqlcmd.Parameters.AddWithValue("@es_ante", If(es_ante, ""))
                 sqlcmd.Parameters.AddWithValue("@es_sblind", If(es_sblind, ""))

@@ -127,12 +127,12 @@ Partial Public Class Frm_Configuracaoes
         Dim es_id_torneio As Integer = 0
         If Rdb_Manual.Checked = True Then
 
-            ' The tournament id is the text after the first "-"; "X-12" gives 12. Without a
+            ' The tournament id is the text after the last "-"; "X-12" gives 12. Without a
             ' hyphen, index 1 throws and the sub exits: nothing is written to the database and the
             ' level does not advance.
             Dim partsTorneio As String() = (Cbo_manual.Text).Split(New [Char]() {"-"c})
             Try
-                es_id_torneio = partsTorneio(1)
+                es_id_torneio = partsTorneio(Math.Max(partsTorneio.Length - 1, 1))
             Catch ex As Exception
                 Exit Sub
             End Try
@@ -144,7 +144,7 @@ Partial Public Class Frm_Configuracaoes
 
             Dim partsTorneio As String() = (Cbo_torneios.Text).Split(New [Char]() {"-"c})
             Try
-                es_id_torneio = partsTorneio(1)
+                es_id_torneio = partsTorneio(Math.Max(partsTorneio.Length - 1, 1))
             Catch ex As Exception
                 Exit Sub
             End Try

@@ -74,11 +74,11 @@ Partial Public Class Frm_Configuracaoes
         Dim torneio_nome_sql As String = Nothing
         Try
             ' The combo text is expected as "name (date) -id", the form built further down. For
-            ' "Final (date) -12", strTokens(1) is "12" and the name is the text before "(", with
+            ' "Final (date) -12", the last token is "12" and the name is the text before "(", with
             ' the trailing space trimmed later.
             Dim strTokens() As String = Cbo_manual.Text.Split("-")
-            torneio_nome_sql = Split(strTokens(0), "(")(0)
-            torneio_id = strTokens(1)
+            torneio_nome_sql = Split(Cbo_manual.Text.Substring(0, Cbo_manual.Text.LastIndexOf("-")), "(")(0)
+            torneio_id = strTokens(Math.Max(strTokens.Length - 1, 1))
 
         Catch ex As Exception
             ' Text not in that form, such as text with no "-" or a non-numeric id, sends the save
@@ -391,7 +391,7 @@ Partial Public Class Frm_Configuracaoes
 
         Dim Id As Integer = 0
         ' Type "S" rows belong to Cbo_torneios and type "M" rows to manual tournaments. The id is
-        ' the text after the first "-".
+        ' the text after the last "-".
         If Rdb_torneios.Checked = True Then
 
 
@@ -399,7 +399,7 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
             Dim strtokenx() As String = Cbo_torneios.Text.Split("-")
-            Id = strtokenx(1)
+            Id = strtokenx(Math.Max(strtokenx.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
 
@@ -411,7 +411,7 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
             Dim strtokenx() As String = Cbo_manual.Text.Split("-")
-            If strtokenx.Length > 1 Then Integer.TryParse(strtokenx(1), Id)
+            If strtokenx.Length > 1 Then Integer.TryParse(strtokenx(strtokenx.Length - 1), Id)
             es_tipo = Nothing
             es_tipo = "M"
 
@@ -510,7 +510,7 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
             Dim strtokenx() As String = Cbo_torneios.Text.Split("-")
-            Id = strtokenx(1)
+            Id = strtokenx(Math.Max(strtokenx.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
 
@@ -522,7 +522,7 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
             Dim strtokenx() As String = Cbo_manual.Text.Split("-")
-            If strtokenx.Length > 1 Then Integer.TryParse(strtokenx(1), Id)
+            If strtokenx.Length > 1 Then Integer.TryParse(strtokenx(strtokenx.Length - 1), Id)
             es_tipo = Nothing
             es_tipo = "M"
 

@@ -24,9 +24,9 @@ Partial Public Class Frm_Configuracaoes
         Dim ope_op_qpremio As Integer
 
         Try
-            ' The tournament id is the text after the first "-" in the combo entry. With no "-" or
+            ' The tournament id is the text after the last "-" in the combo entry. With no "-" or
             ' a non-numeric id, the method stops before any query runs.
-            torneio_id = Split(Cbo_torneios.Text, "-")(1)
+            torneio_id = Split(Cbo_torneios.Text, "-").Last()
         Catch ex As Exception
             Exit Sub
         End Try
@@ -266,7 +266,7 @@ Partial Public Class Frm_Configuracaoes
             Txt_tot_premio.Text = "0.00"
         End If
         Try
-            torneio_id = Split(Cbo_manual.Text, "-")(1)
+            torneio_id = Split(Cbo_manual.Text, "-").Last()
         Catch ex As Exception
             Exit Sub
         End Try
@@ -399,7 +399,7 @@ Partial Public Class Frm_Configuracaoes
         End If
 
         Try
-            torneio_id = Split(Cbo_torneios.Text, "-")(1)
+            torneio_id = Split(Cbo_torneios.Text, "-").Last()
         Catch ex As Exception
             Exit Sub
         End Try
@@ -509,7 +509,7 @@ Partial Public Class Frm_Configuracaoes
             ' If neither radio button is checked, the id and type from the previous call are
             ' reused.
             tc_tr_id = Nothing
-            tc_tr_id = resu_1(1)
+            tc_tr_id = resu_1(Math.Max(resu_1.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
 
@@ -521,7 +521,7 @@ Partial Public Class Frm_Configuracaoes
 
             Dim resu_1() As String = Cbo_manual.Text.Split(New Char() {"-"c})
             tc_tr_id = Nothing
-            tc_tr_id = resu_1(1)
+            tc_tr_id = resu_1(Math.Max(resu_1.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "M"
         End If

@@ -110,10 +110,10 @@ Partial Public Class Frm_Configuracaoes
             If altera = 0 Then
                 x = torneio_id
             Else
-                ' Takes the id after the first "-" in the combo text, so "Name-12" gives 12. Text
-                ' without a "-" makes torneios(1) throw.
+                ' Takes the id after the last "-" in the combo text, so "Name-12" gives 12. Text
+                ' without a "-" makes the index throw.
                 Dim torneios() As String = Cbo_manual.Text.Split("-")
-                x = torneios(1)
+                x = torneios(Math.Max(torneios.Length - 1, 1))
 
             End If
             es_tipo = Nothing
@@ -122,7 +122,7 @@ Partial Public Class Frm_Configuracaoes
         ' When this option is checked, its id and type replace anything the manual branch set.
         If Rdb_torneios.Checked = True Then
             Dim torneios() As String = Cbo_torneios.Text.Split("-")
-            x = torneios(1)
+            x = torneios(Math.Max(torneios.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
         End If
@@ -443,9 +443,9 @@ Partial Public Class Frm_Configuracaoes
             End With
             connection.Open()
             command6.CommandText = Nothing
-            ' The tournament id is the part after the first "-" in the combo text.
+            ' The tournament id is the part after the last "-" in the combo text.
             Dim torneios() As String = Split(Cbo_torneios.Text, "-")
-            Dim sorteio As Integer = torneios(1)
+            Dim sorteio As Integer = torneios(Math.Max(torneios.Length - 1, 1))
             ' The name shows as nickname*full name when cl_apelido is not empty, and as cl_nome
             ' alone otherwise. Only entries with mo_entrada=1 are listed, oldest first.
             command6.CommandText = " Select mo_cpf As CPF,If((cl_apelido <> ''),concat (cl_apelido,'*',cl_nome) ,cl_nome) as Jogador,mo_cartao,mo_codmat from movimento,cliente Where mo_cx_id=@caixa_id  And mo_ma_status='T'  And cl_cpf=mo_cpf  And mo_codmat=@sorteio  And mo_entrada=1 order by mo_data"

@@ -45,13 +45,13 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
             Dim torneio_id As Integer = 0
-            ' The combo text must hold the tournament id after the first "-". A text without "-",
+            ' The combo text must hold the tournament id after the last "-". A text without "-",
             ' or with an id that is not a number, ends the Sub with the grid empty.
             Dim partes() As String = Cbo_manual.Text.Split("-"c)
             Dim contador_nivel As Integer
             Dim nivel_exibido As String
             Try
-                torneio_id = partes(1)
+                torneio_id = partes(Math.Max(partes.Length - 1, 1))
             Catch ex As Exception
                 Exit Sub
             End Try

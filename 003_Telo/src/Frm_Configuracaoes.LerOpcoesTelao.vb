@@ -63,7 +63,7 @@ Partial Public Class Frm_Configuracaoes
                     Try
                         ' Same id rule as the display handlers, but a missing or non-numeric id
                         ' ends the click silently.
-                        uu_torneio = dt2(1)
+                        uu_torneio = dt2(Math.Max(dt2.Length - 1, 1))
                     Catch ex As Exception
                         Exit Sub
                     End Try
@@ -78,7 +78,7 @@ Partial Public Class Frm_Configuracaoes
                     Dim dt2 As String()
                     dt2 = Me.Cbo_torneios.Text.Split("-")
                     Try
-                        uu_torneio = dt2(1)
+                        uu_torneio = dt2(Math.Max(dt2.Length - 1, 1))
                     Catch ex As Exception
                         Exit Sub
                     End Try
@@ -236,9 +236,9 @@ Partial Public Class Frm_Configuracaoes
             End If
             Dim dt2 As String()
             dt2 = Me.Cbo_torneios.Text.Split("-")
-            ' The id is the text after the first "-", e.g. "Final-12" gives 12. Here a missing "-"
+            ' The id is the text after the last "-", e.g. "Final-12" gives 12. Here a missing "-"
             ' or a non-numeric id is not caught and leaves the handler with an exception.
-            torn_id = dt2(1)
+            torn_id = dt2(Math.Max(dt2.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
         ElseIf Me.Rdb_Manual.Checked = True Then
@@ -247,7 +247,7 @@ Partial Public Class Frm_Configuracaoes
             End If
             Dim dt2 As String()
             dt2 = Me.Cbo_manual.Text.Split("-")
-            torn_id = dt2(1)
+            torn_id = dt2(Math.Max(dt2.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "M"
         End If
@@ -334,7 +334,7 @@ Partial Public Class Frm_Configuracaoes
             End If
             Dim dt2 As String()
             dt2 = Me.Cbo_torneios.Text.Split("-")
-            torn_id = dt2(1)
+            torn_id = dt2(Math.Max(dt2.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
         ElseIf Me.Rdb_Manual.Checked = True Then
@@ -343,7 +343,7 @@ Partial Public Class Frm_Configuracaoes
             End If
             Dim dt2 As String()
             dt2 = Me.Cbo_manual.Text.Split("-")
-            torn_id = dt2(1)
+            torn_id = dt2(Math.Max(dt2.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "M"
         End If
@@ -471,7 +471,7 @@ Partial Public Class Frm_Configuracaoes
             End If
             Dim dt2 As String()
             dt2 = Me.Cbo_torneios.Text.Split("-")
-            torn_id = dt2(1)
+            torn_id = dt2(Math.Max(dt2.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
         ElseIf Me.Rdb_Manual.Checked = True Then
@@ -480,7 +480,7 @@ Partial Public Class Frm_Configuracaoes
             End If
             Dim dt2 As String()
             dt2 = Me.Cbo_manual.Text.Split("-")
-            torn_id = dt2(1)
+            torn_id = dt2(Math.Max(dt2.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "M"
         End If

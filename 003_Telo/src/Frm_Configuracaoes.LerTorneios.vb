@@ -251,8 +251,8 @@ Partial Public Class Frm_Configuracaoes
 
         Dim items As String() = Cbo_torneios.Text.Split(New Char() {"-"c}) 'Extrai ID do torneio, para fazer o select na base de dados
 
-        ' "Torneio - 42".Split("-") gives items(1) = " 42", which converts to 42.
-        torneio_caixa_A = items(1)
+        ' "Torneio - 42".Split("-") ends with " 42", which converts to 42.
+        torneio_caixa_A = items(Math.Max(items.Length - 1, 1))
         chrono_frente = 0
         Chronometro_dgv()
 
@@ -283,7 +283,7 @@ Partial Public Class Frm_Configuracaoes
 
             cmd.CommandText = Nothing
             cmd.CommandText = " SELECT uu_id From ultimo_uso WHERE uu_id=@uu_id"
-            cmd.Parameters.AddWithValue("@uu_id", items(1))
+            cmd.Parameters.AddWithValue("@uu_id", items(Math.Max(items.Length - 1, 1)))
 
             Dim esta As Integer = 0
 
@@ -303,7 +303,7 @@ Partial Public Class Frm_Configuracaoes
 
             ' esta stays 0 when no row matches, so the structure is reloaded only when this
             ' tournament id is found in ultimo_uso.
-            If esta = items(1) Then
+            If esta = items(Math.Max(items.Length - 1, 1)) Then
                 Frm_Estructura_Load(sender, e)
             End If
 
@@ -335,7 +335,7 @@ Partial Public Class Frm_Configuracaoes
             ' Text with no "-" or a non-numeric id makes this throw, and the check is skipped
             ' without a message.
             Try
-                TR_ID = items_torneio(1)
+                TR_ID = items_torneio(Math.Max(items_torneio.Length - 1, 1))
             Catch ex As Exception
                 Return
             End Try
@@ -352,7 +352,7 @@ Partial Public Class Frm_Configuracaoes
             Dim items_torneio As String() = Cbo_torneios.Text.Split(New Char() {"-"c}) 'Extrai ID do torneio, para fazer o select na base de dados
 
             Try
-                TR_ID = items_torneio(1)
+                TR_ID = items_torneio(Math.Max(items_torneio.Length - 1, 1))
             Catch ex As Exception
                 Return
             End Try

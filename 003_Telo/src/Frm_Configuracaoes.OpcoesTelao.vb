@@ -29,9 +29,9 @@ Partial Public Class Frm_Configuracaoes
             Dim torneio_free As String = Cbo_torneios.Text
             Dim variavel As String = torneio_free
             Dim arr As String() = variavel.Split("-")
-            ' The selector text must contain a "-" with the tournament id straight after it. For
-            ' example, "Torneio-12" gives arr(1) = "12", which is converted to 12.
-            id_torneio = arr(1)
+            ' The selector text must end in a "-" followed by the tournament id. For example,
+            ' "Torneio-12" gives "12", which is converted to 12.
+            id_torneio = arr(Math.Max(arr.Length - 1, 1))
             es_tipo = Nothing
             ' "S" marks a system tournament and "M" a manual one. The same id can have one options
             ' row per type.
@@ -41,7 +41,7 @@ Partial Public Class Frm_Configuracaoes
             Dim torneio_free As String = Cbo_manual.Text
             Dim variavel As String = torneio_free
             Dim arr As String() = variavel.Split("-")
-            id_torneio = arr(1)
+            id_torneio = arr(Math.Max(arr.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "M"
         End If
@@ -121,7 +121,7 @@ Partial Public Class Frm_Configuracaoes
             Dim torneio_free As String = Cbo_torneios.Text
             Dim variavel As String = torneio_free
             Dim arr As String() = variavel.Split("-")
-            id_torneio = arr(1)
+            id_torneio = arr(Math.Max(arr.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
         ElseIf Rdb_Manual.Checked = True Then
@@ -129,7 +129,7 @@ Partial Public Class Frm_Configuracaoes
             Dim torneio_free As String = Cbo_manual.Text
             Dim variavel As String = torneio_free
             Dim arr As String() = variavel.Split("-")
-            id_torneio = arr(1)
+            id_torneio = arr(Math.Max(arr.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "M"
         End If
@@ -279,7 +279,7 @@ Partial Public Class Frm_Configuracaoes
             Dim torneio_free As String = Cbo_torneios.Text
             Dim variavel As String = torneio_free
             Dim arr As String() = variavel.Split("-")
-            id_torneio = arr(1)
+            id_torneio = arr(Math.Max(arr.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "S"
         ElseIf Rdb_Manual.Checked = True Then
@@ -287,7 +287,7 @@ Partial Public Class Frm_Configuracaoes
             Dim torneio_free As String = Cbo_manual.Text
             Dim variavel As String = torneio_free
             Dim arr As String() = variavel.Split("-")
-            id_torneio = arr(1)
+            id_torneio = arr(Math.Max(arr.Length - 1, 1))
             es_tipo = Nothing
             ' The tournament type comes from whichever radio button is checked. If neither is
             ' checked, the id stays 0.
@@ -364,7 +364,7 @@ Partial Public Class Frm_Configuracaoes
                 Dim variavel As String = torneio_free
                 Dim arr As String() = variavel.Split("-")
                 Try
-                    id_torneio = arr(1)
+                    id_torneio = arr(Math.Max(arr.Length - 1, 1))
                 Catch ex As Exception
                     Exit Sub
                 End Try
@@ -375,7 +375,7 @@ Partial Public Class Frm_Configuracaoes
                 Dim variavel As String = torneio_free
                 Dim arr As String() = variavel.Split("-")
                 Try
-                    id_torneio = arr(1)
+                    id_torneio = arr(Math.Max(arr.Length - 1, 1))
                 Catch ex As Exception
                     Exit Sub
                 End Try

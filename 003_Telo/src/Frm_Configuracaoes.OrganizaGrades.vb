@@ -337,16 +337,16 @@ Partial Public Class Frm_Configuracaoes
                 Exit Sub
             End If
 
-            ' The text must read name-id with no hyphen in the name; field (1) is converted to
+            ' The text must read name-id; the field after the last hyphen is converted to
             ' Integer, so a missing hyphen or a non-numeric id throws.
-            IdTorneio = Split(Cbo_manual.Text, "-")(1)
+            IdTorneio = Split(Cbo_manual.Text, "-").Last()
             TipoTorneio = "M"
         ElseIf Rdb_torneios.Checked Then
 
             If Cbo_torneios.Text = Nothing Then
                 Exit Sub
             End If
-            IdTorneio = Split(Cbo_torneios.Text, "-")(1)
+            IdTorneio = Split(Cbo_torneios.Text, "-").Last()
             TipoTorneio = "S"
         End If
 
@@ -499,7 +499,7 @@ Partial Public Class Frm_Configuracaoes
         ' The id is read from Cbo_torneios whichever radio button is checked, and the option is
         ' always stored with type M.
         es_tor = Cbo_torneios.Text.Split(New Char() {"-"c})
-        MNid_tor = es_tor(1)
+        MNid_tor = es_tor(Math.Max(es_tor.Length - 1, 1))
         es_tipo = Nothing
         es_tipo = "M"
 

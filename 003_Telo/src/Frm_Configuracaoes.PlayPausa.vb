@@ -437,11 +437,11 @@ Partial Public Class Frm_Configuracaoes
             Else
 
                 Try
-                    ' The tournament id must follow the first dash in the combo text. For example,
+                    ' The tournament id must follow the last dash in the combo text. For example,
                     ' "Name-12" gives 12. Without a dash the error is ignored and uu_id stays 0.
                     Dim ID_SELECIONADO() As String = Cbo_torneios.Text.Split("-")
                     uu_id = 0
-                    uu_id = ID_SELECIONADO(1)
+                    uu_id = ID_SELECIONADO(Math.Max(ID_SELECIONADO.Length - 1, 1))
                 Catch ex As Exception
                     '*******ID do torneio não selecionado ****
                 End Try

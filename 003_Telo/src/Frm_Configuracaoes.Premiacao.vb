@@ -14,19 +14,19 @@ Partial Public Class Frm_Configuracaoes
             ' the previous call.
             If Rdb_torneios.Checked Then
                 If Cbo_torneios.Text = Nothing Then Exit Sub
-                ' The combo text must read as name-id, with the numeric id as the second
+                ' The combo text must read as name-id, with the numeric id as the last
                 ' hyphen-separated part. Text without a hyphen, or with a non-numeric part there,
                 ' throws.
                 Dim data() As String = Cbo_torneios.Text.Split("-")
                 tc_tr_id = 0
-                tc_tr_id = data(1)
+                tc_tr_id = data(Math.Max(data.Length - 1, 1))
 
                 es_tipo = Nothing : es_tipo = "S"
             ElseIf Rdb_Manual.Checked Then
                 If Cbo_manual.Text = Nothing Then Exit Sub
                 Dim data() As String = Cbo_manual.Text.Split("-")
                 tc_tr_id = 0
-                tc_tr_id = data(1)
+                tc_tr_id = data(Math.Max(data.Length - 1, 1))
 
                 es_tipo = Nothing : es_tipo = "M"
 
@@ -144,14 +144,14 @@ Partial Public Class Frm_Configuracaoes
             If Cbo_torneios.Text = Nothing Then Exit Sub
             Dim data() As String = Cbo_torneios.Text.Split("-")
             tc_tr_id = 0
-            tc_tr_id = data(1)
+            tc_tr_id = data(Math.Max(data.Length - 1, 1))
 
             es_tipo = Nothing : es_tipo = "S"
         ElseIf Rdb_Manual.Checked Then
             If Cbo_manual.Text = Nothing Then Exit Sub
             Dim data() As String = Cbo_manual.Text.Split("-")
             tc_tr_id = 0
-            tc_tr_id = data(1)
+            tc_tr_id = data(Math.Max(data.Length - 1, 1))
             es_tipo = Nothing : es_tipo = "M"
 
         End If
@@ -227,7 +227,7 @@ Partial Public Class Frm_Configuracaoes
             If Cbo_torneios.Text = Nothing Then Exit Sub
             Dim data() As String = Cbo_torneios.Text.Split("-")
             tc_tr_id = 0
-            tc_tr_id = data(1)
+            tc_tr_id = data(Math.Max(data.Length - 1, 1))
 
             es_tipo = Nothing : es_tipo = "S"
         Else : Exit Sub
@@ -430,7 +430,7 @@ Partial Public Class Frm_Configuracaoes
             If Cbo_torneios.Text = Nothing Then Exit Sub
             Dim data() As String = Cbo_torneios.Text.Split("-")
             tc_tr_id = 0
-            tc_tr_id = data(1)
+            tc_tr_id = data(Math.Max(data.Length - 1, 1))
 
             es_tipo = Nothing : es_tipo = "S"
         Else : Exit Sub

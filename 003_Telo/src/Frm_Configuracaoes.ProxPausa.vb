@@ -430,7 +430,7 @@ Partial Public Class Frm_Configuracaoes
 #Region " Novo Manual "
 
     ''' <summary>
-    ''' The combo text is split on hyphens and the second part is used as the manual id. Nothing
+    ''' The combo text is split on hyphens and the last part is used as the manual id. Nothing
     ''' happens with an empty combo.
     ''' </summary>
     Private Sub Btn_delete_manual_Click(sender As Object, e As EventArgs) Handles Btn_delete_manual.Click
@@ -451,7 +451,7 @@ Partial Public Class Frm_Configuracaoes
         es_tipo = "M"
 
         cmd.CommandText = "delete from telao_tr_manual where tm_tr_id = @id"
-        cmd.Parameters.AddWithValue("@id", Partes(1))
+        cmd.Parameters.AddWithValue("@id", Partes(Math.Max(Partes.Length - 1, 1)))
 
         Try
             Reader = cmd.ExecuteReader()

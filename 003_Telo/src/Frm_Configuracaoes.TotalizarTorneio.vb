@@ -12,15 +12,15 @@ Partial Public Class Frm_Configuracaoes
             Limpa() 'Limpa todos os dados
         Else 'Faço a soma de todos os movimentos para aquele evento em especifico. 
             Dim var = Cbo_torneios.Text.Split("-") 'Aqui eu separo o id do torneio que está na combo
-            ' The combo text must hold the tournament id after the first "-". Text without a "-"
+            ' The combo text must hold the tournament id after the last "-". Text without a "-"
             ' throws here.
-            uu_id = var(1)
+            uu_id = var(Math.Max(var.Length - 1, 1))
 
             tr_fichas_total = 0
 
             Dim cmd = connection.CreateCommand 'Crio o comando
             ' This one parameter is reused by every query text assigned to cmd below.
-            cmd.Parameters.AddWithValue("@codmat", var(1))
+            cmd.Parameters.AddWithValue("@codmat", var(Math.Max(var.Length - 1, 1)))
             Dim rd As MySqlDataReader = Nothing
 
             ' Closing first drops any reader left open by an earlier command, since the connection
@@ -345,7 +345,7 @@ Partial Public Class Frm_Configuracaoes
 
             ' codmat is set only after the whole calculation has run. Any earlier exit leaves it
             ' unchanged.
-            codmat = var(1)
+            codmat = var(Math.Max(var.Length - 1, 1))
 
             Dim caixa_retirada As Decimal = 0
             Dim caixa_sangria As Decimal = 0
@@ -373,14 +373,14 @@ Partial Public Class Frm_Configuracaoes
         Else 'Faço a soma de todos os movimentos para aquele evento em especifico. 
             Dim var = Cbo_manual.Text.Split("-") 'Aqui eu separo o id do torneio que está na combo
             uu_id = 0
-            uu_id = var(1)
+            uu_id = var(Math.Max(var.Length - 1, 1))
             es_tipo = Nothing
             es_tipo = "M"
 
             connection.Close() 'Forço o fechamento da connection antes de utilizá-la novamente
             connection.Open() 'Abro a conexão
 
-            cmd.Parameters.AddWithValue("@tm_tr_id", var(1))
+            cmd.Parameters.AddWithValue("@tm_tr_id", var(Math.Max(var.Length - 1, 1)))
             cmd.CommandText = "Select *  from telao_tr_manual where tm_tr_id=@tm_tr_id "
             Try
                 rd = cmd.ExecuteReader

@@ -35,14 +35,14 @@ Partial Public Class Frm_Configuracaoes
                 ' example, "Torneio-12" gives 12. Without a "-" the index below throws.
                 Dim array As String() = Cbo_torneios.Text.Split(New Char() {"-"c})
                 uu_id = 0
-                uu_id = array(1)
+                uu_id = array(Math.Max(array.Length - 1, 1))
                 es_tipo = Nothing
                 ' Rows are told apart by es_tipo: "S" for the tournament list, "M" for the manual
                 ' list.
                 es_tipo = "S"
 
                 cmd_select_update.CommandText = "SELECT COUNT(es_torneio_id) AS quant FROM estrutura WHERE es_torneio_id=@torneio_id AND es_tipo=@tipo "
-                cmd_select_update.Parameters.AddWithValue("@torneio_id", array(1))
+                cmd_select_update.Parameters.AddWithValue("@torneio_id", array(Math.Max(array.Length - 1, 1)))
                 cmd_select_update.Parameters.AddWithValue("@tipo", es_tipo)
                 Dim total_niveis As Integer
 
@@ -94,7 +94,7 @@ Partial Public Class Frm_Configuracaoes
                 cmd_select_update.CommandText = "UPDATE estrutura SET es_estado=@estado WHERE es_id=@id AND es_torneio_id=@torneio_id AND es_tipo=@tipo "
                 cmd_select_update.Parameters.AddWithValue("@estado", estado)
                 cmd_select_update.Parameters.AddWithValue("@id", id)
-                cmd_select_update.Parameters.AddWithValue("@torneio_id", array_s(1))
+                cmd_select_update.Parameters.AddWithValue("@torneio_id", array_s(Math.Max(array_s.Length - 1, 1)))
                 cmd_select_update.Parameters.AddWithValue("@tipo", es_tipo)
 
 
@@ -127,12 +127,12 @@ Partial Public Class Frm_Configuracaoes
 
                 Dim array As String() = Cbo_manual.Text.Split(New Char() {"-"c})
                 uu_id = 0
-                uu_id = array(1)
+                uu_id = array(Math.Max(array.Length - 1, 1))
                 es_tipo = Nothing
                 es_tipo = "M"
 
                 cmd_select_update.CommandText = "SELECT COUNT(es_torneio_id) AS quant FROM estrutura WHERE es_torneio_id=@torneio_id AND es_tipo=@tipo"
-                cmd_select_update.Parameters.AddWithValue("@torneio_id", array(1))
+                cmd_select_update.Parameters.AddWithValue("@torneio_id", array(Math.Max(array.Length - 1, 1)))
                 cmd_select_update.Parameters.AddWithValue("@tipo", es_tipo)
                 Dim total_niveis As Integer
 
@@ -174,7 +174,7 @@ Partial Public Class Frm_Configuracaoes
                 cmd_select_update.CommandText = "UPDATE estrutura SET es_estado=@estado WHERE es_id=@id AND es_torneio_id=@torneio_id AND es_tipo=@tipo"
                 cmd_select_update.Parameters.AddWithValue("@estado", estado)
                 cmd_select_update.Parameters.AddWithValue("@id", id)
-                cmd_select_update.Parameters.AddWithValue("@torneio_id", array_s(1))
+                cmd_select_update.Parameters.AddWithValue("@torneio_id", array_s(Math.Max(array_s.Length - 1, 1)))
                 cmd_select_update.Parameters.AddWithValue("@tipo", es_tipo)
 
 
@@ -451,13 +451,13 @@ Partial Public Class Frm_Configuracaoes
                 Dim array As String() = Cbo_torneios.Text.Split(New Char() {"-"c})
 
                 uu_id = 0
-                uu_id = array(1)
+                uu_id = array(Math.Max(array.Length - 1, 1))
                 es_tipo = Nothing
                 es_tipo = "S"
 
 
                 cmd_select.CommandText = "SELECT COUNT(es_torneio_id) AS quant FROM estrutura WHERE es_torneio_id=@torneio_id AND es_tipo=@tipo "
-                cmd_select.Parameters.AddWithValue("@torneio_id", array(1))
+                cmd_select.Parameters.AddWithValue("@torneio_id", array(Math.Max(array.Length - 1, 1)))
                 cmd_select.Parameters.AddWithValue("@tipo", es_tipo)
 
                 Dim total_niveis As Integer
@@ -498,7 +498,7 @@ Partial Public Class Frm_Configuracaoes
                     connection.Open()
                     Dim array_s As String() = Cbo_torneios.Text.Split(New Char() {"-"c})
                     uu_id = 0
-                    uu_id = array(1)
+                    uu_id = array(Math.Max(array.Length - 1, 1))
 
                     cmd_select.CommandText = Nothing
                     cmd_select.Parameters.Clear()
@@ -506,7 +506,7 @@ Partial Public Class Frm_Configuracaoes
                     cmd_select.CommandText = "UPDATE estrutura SET es_estado=@estado WHERE es_id=@id AND es_torneio_id=@torneio_id AND es_tipo=@tipo "
                     cmd_select.Parameters.AddWithValue("@estado", proximo_estado)
                     cmd_select.Parameters.AddWithValue("@id", id)
-                    cmd_select.Parameters.AddWithValue("@torneio_id", array_s(1))
+                    cmd_select.Parameters.AddWithValue("@torneio_id", array_s(Math.Max(array_s.Length - 1, 1)))
                     cmd_select.Parameters.AddWithValue("@tipo", es_tipo)
 
                     Try
@@ -543,12 +543,12 @@ Partial Public Class Frm_Configuracaoes
                 Dim array As String() = Cbo_manual.Text.Split(New Char() {"-"c})
 
                 uu_id = 0
-                uu_id = array(1)
+                uu_id = array(Math.Max(array.Length - 1, 1))
                 es_tipo = Nothing
                 es_tipo = "M"
 
                 cmd_select.CommandText = "SELECT COUNT(es_torneio_id) AS quant FROM estrutura WHERE es_torneio_id=@torneio_id AND es_tipo=@tipo "
-                cmd_select.Parameters.AddWithValue("@torneio_id", array(1))
+                cmd_select.Parameters.AddWithValue("@torneio_id", array(Math.Max(array.Length - 1, 1)))
                 cmd_select.Parameters.AddWithValue("@tipo", es_tipo)
                 Dim total_niveis As Integer
 
@@ -586,7 +586,7 @@ Partial Public Class Frm_Configuracaoes
                     connection.Open()
                     Dim array_s As String() = Cbo_manual.Text.Split(New Char() {"-"c})
                     uu_id = 0
-                    uu_id = array(1)
+                    uu_id = array(Math.Max(array.Length - 1, 1))
                     es_tipo = Nothing
                     es_tipo = "M"
 
@@ -596,7 +596,7 @@ Partial Public Class Frm_Configuracaoes
                     cmd_select.CommandText = "UPDATE estrutura SET es_estado=@estado WHERE es_id=@id AND es_torneio_id=@torneio_id AND es_tipo=@tipo"
                     cmd_select.Parameters.AddWithValue("@estado", proximo_estado)
                     cmd_select.Parameters.AddWithValue("@id", id)
-                    cmd_select.Parameters.AddWithValue("@torneio_id", array_s(1))
+                    cmd_select.Parameters.AddWithValue("@torneio_id", array_s(Math.Max(array_s.Length - 1, 1)))
                     cmd_select.Parameters.AddWithValue("@tipo", es_tipo)
 
 

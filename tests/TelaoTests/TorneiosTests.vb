@@ -38,4 +38,34 @@ Public Class TorneiosTests
         Assert.Equal("2", tela.Lbl_Rebuy.Text)
         Assert.Equal("1.500,00", tela.lbl_Premio.Text)
     End Sub
+
+    ''' <summary>
+    ''' A tournament whose name has a hyphen ("Sexta-Feira", or a manual "Noite-Feira") is found by
+    ''' the id at the end of its entry: its totals, its levels, the level reached, its prizes and
+    ''' its saved structure (the name kept whole).
+    ''' </summary>
+    <Fact>
+    Sub NomeComHifen()
+        TorneioSistema("UPDATE torneio SET tr_nome = 'Sexta-Feira'; UPDATE telao_tr_manual SET tm_tr_nome = 'Noite-Feira'")
+        Dim tela = Abrir()
+        Dim c = Config()
+        SelecionarSistema()
+        Assert.Equal("3-0-0", tela.Lbl_Entradas.Text)
+        Assert.Equal("BLINDS 25 / 50", tela.Lbl_BlindsAtual.Text)
+        c.Btn_prox_nivel.PerformClick()
+        Assert.Equal("1", Valor("SELECT es_estado FROM estrutura WHERE es_torneio_id = 50 AND es_tipo = 'S' AND es_id = 1"))
+        c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
+        Editar(c.DgvPremio, 0, 1, "1500")
+        Assert.Equal("50,1,1500,00", Linhas("SELECT pre_torneio_id, pre_colocacao, pre_valor FROM premiacao"))
+
+        tela = Abrir()
+        c = Config()
+        SelecionarManual(7)
+        Assert.Equal("BLINDS 25 / 50", tela.Lbl_BlindsAtual.Text)
+        c.Btn_prox_nivel.PerformClick()
+        Assert.Equal("1", Valor("SELECT es_estado FROM estrutura WHERE es_torneio_id = 7 AND es_tipo = 'M' AND es_id = 1"))
+        Editar(c.Dgv_Niveis, 1, 4, "40")
+        c.Btn_guardar.PerformClick()
+        Assert.Equal("Noite-Feira,40", Linhas("SELECT tm_tr_nome, es_sblind FROM telao_tr_manual, estrutura WHERE tm_tr_id = 7 AND es_torneio_id = 7 AND es_tipo = 'M' AND es_id = 2"))
+    End Sub
 End Class
