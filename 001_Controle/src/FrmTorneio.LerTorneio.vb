@@ -6,7 +6,7 @@ Partial Public Class FrmTorneio
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads the tournament whose id follows the first "-" in fr_nome_mat_cartao_5 into the form's
+    ''' Loads the tournament whose id follows the last "-" in fr_nome_mat_cartao_5 into the form's
     ''' fields. It returns without touching the database when the text is blank, shorter than five
     ''' characters, or the id does not start with a digit from 1 to 9.
     ''' </summary>
@@ -33,10 +33,10 @@ Partial Public Class FrmTorneio
         If (torneio.Length.ToString < 5) Then
             Return
         End If
-        ' Takes everything from two characters past the first "-" to the end. For "Main Event -
+        ' Takes everything from two characters past the last "-" to the end. For "Main Event -
         ' 42", the "-" is at position 12, so reading starts at 14 and yields "42". With no "-",
-        ' InStr gives 0 and reading starts at position 2.
-        torneio_id_m = Mid(torneio, InStr(1, torneio, "-") + 2, Len(torneio))
+        ' InStrRev gives 0 and reading starts at position 2.
+        torneio_id_m = Mid(torneio, InStrRev(torneio, "-") + 2, Len(torneio))
         If (Trim(torneio_id_m) = Nothing) Then
             Return
         End If
@@ -46,7 +46,7 @@ Partial Public Class FrmTorneio
         If ("123456789".Contains(torneio_id_m.Substring(0, 1))) Then
             Try
                 ' codmat gets the same text as torneio_id_m.
-                codmat = Mid(torneio, InStr(1, torneio, "-") + 2, Len(torneio))
+                codmat = Mid(torneio, InStrRev(torneio, "-") + 2, Len(torneio))
             Catch ex As Exception
                 Dim s As String() = fr_nome_mat_cartao_5.Text.Split("-"c)
                 torneio_id_m = s(2)
