@@ -49,12 +49,12 @@ Partial Public Class FrmTorneio
             ' vez is 1 for every call and becomes 2 only before the second GRebuy_fichas call in
             ' the non-programmed "Rebuy duplo" path.
             vez = 1
-            ' The tournament id is the text after the first "-" in the combo, so "Torneio - 12"
-            ' gives 12. Text without "-" throws here. Because the id is an Integer, only digits
-            ' reach the SQL below.
+            ' The tournament id is the text after the last "-" in the combo, so "Torneio - 12"
+            ' gives 12. Text without "-" throws here unless it is all digits. Because the id is an
+            ' Integer, only digits reach the SQL below.
             Dim complemento As Integer
             'verificando qual o id da tabela torneio
-            complemento = Trim(Split(fr_nome_mat_cartao_5.Text, "-")(1))
+            complemento = Trim(Split(fr_nome_mat_cartao_5.Text, "-").Last())
 
             Dim comando2 As MySql.Data.MySqlClient.MySqlCommand
             comando2 = MetodoConexao.connection2.CreateCommand
