@@ -465,9 +465,9 @@ Partial Public Class FrmTorneio
         If Trim(fr_nome_mat_cartao_5.Text) = Nothing Then
             Exit Sub
         End If
-        ' The text must contain a "-": "Name - 12" gives codmat 12. Without one, Split returns a
-        ' single element and index 1 throws.
-        codmat = Trim(Split(fr_nome_mat_cartao_5.Text, "-")(1))
+        ' The id is the text after the last "-": "Name - 12" gives codmat 12. Without a "-", the
+        ' whole text is taken, and converting it to codmat throws unless it is all digits.
+        codmat = Trim(Split(fr_nome_mat_cartao_5.Text, "-").Last())
 
         Dim cmd2 As MySqlCommand = connection2.CreateCommand()
         Dim dr As MySqlDataReader = Nothing
