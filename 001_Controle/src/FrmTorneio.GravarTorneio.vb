@@ -46,8 +46,8 @@ Partial Public Class FrmTorneio
             re_fichas_bonus_dealer_dealer = 0
             re_fichas_associado = 0
 
-            ' The name field must read like "name - code". For example, in "Ana - 123" the hyphen
-            ' is at position 5, so Mid starts at 7 and yields "123".
+            ' The name field must read like "name - code". For example, in "Ana - 123" the last
+            ' hyphen is at position 5, so Mid starts at 7 and yields "123".
             If Trim(NomeMat) = Nothing Then Exit Sub
 
             If NomeMat.Length.ToString < 5 Then
@@ -57,14 +57,14 @@ Partial Public Class FrmTorneio
             End If
             Dim Pegarcodigo As String
 
-            Pegarcodigo = Mid(NomeMat, InStr(1, NomeMat, "-") + 2, Len(NomeMat))
+            Pegarcodigo = Mid(NomeMat, InStrRev(NomeMat, "-") + 2, Len(NomeMat))
 
             If Trim(Pegarcodigo) = Nothing Then Exit Sub
 
             ' A code starting with 0 or a non-digit clears the field and returns focus, with no
             ' message and without setting altera_torneio.
             If "123456789".Contains(Pegarcodigo.Substring(0, 1)) Then
-                codmat = Mid(NomeMat, InStr(1, NomeMat, "-") + 2, Len(NomeMat))
+                codmat = Mid(NomeMat, InStrRev(NomeMat, "-") + 2, Len(NomeMat))
             Else
                 fr_nome_mat_cartao_5.Text = " "
                 fr_nome_mat_cartao_5.Focus()
