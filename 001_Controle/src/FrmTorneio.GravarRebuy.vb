@@ -38,8 +38,8 @@ Partial Public Class FrmTorneio
                 '6-S- $ 102.- FREEBIE SNG FINAIS
 
                 cod_material = Mid(nome_material,
-                Microsoft.VisualBasic.InStr(1, nome_material, "-") + 2, Len(nome_material))  'codigo or nome do  meterial saida
-                ' The code is taken from two characters after the first dash, which skips the
+                Microsoft.VisualBasic.InStrRev(nome_material, "-") + 2, Len(nome_material))  'codigo or nome do  meterial saida
+                ' The code is taken from two characters after the last dash, which skips the
                 ' separator and one following character. "A- 17" gives InStr = 2 and a start of 4,
                 ' so the code is "17".
                 If Trim(cod_material) = vbNullString Then Exit Sub
@@ -48,7 +48,7 @@ Partial Public Class FrmTorneio
                 ' clears the box and refocuses it. CInt below still needs the whole remainder to
                 ' be numeric.
                 If "123456789".Contains(cod_material.Substring(0, 1)) Then
-                    codmat = Mid(nome_material, Microsoft.VisualBasic.InStr(1, nome_material, "-") + 2, Len(nome_material))
+                    codmat = Mid(nome_material, Microsoft.VisualBasic.InStrRev(nome_material, "-") + 2, Len(nome_material))
                 Else
                     If Trim(fr_nome_mat_cartao_5.Text) <> vbNullString Then
                         fr_nome_mat_cartao_5.Text = vbNullString
@@ -506,10 +506,10 @@ Partial Public Class FrmTorneio
         C = nome_r.Split("-")
         Dim ft_torneio_id As Integer = 0
         Try
-            ' C(1) is the second dash-separated segment of the material name, so "X-17-..." gives
-            ' tournament 17. A missing segment or non-numeric text lands in the Catch, which falls
-            ' back to torneio_id.
-            ft_torneio_id = C(1)
+            ' The last dash-separated segment of the material name is the tournament, so "X - 17"
+            ' gives tournament 17. A missing segment or non-numeric text lands in the Catch, which
+            ' falls back to torneio_id.
+            ft_torneio_id = C(Math.Max(C.Length - 1, 1))
         Catch ex As Exception
             ft_torneio_id = torneio_id
         End Try
