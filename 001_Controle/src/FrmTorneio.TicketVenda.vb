@@ -297,9 +297,8 @@ Partial Public Class FrmTorneio
                 connection2.Open()
                 comando_mat.CommandText = Nothing
                 comando_mat.CommandText = "Select count(mo_rebuy) as count_rebuy  from movimento where mo_codmat=@codmat And mo_cartao=@cartao And mo_cx_id=@cx_id And mo_rebuy=1"
-                ' The code is the text after the first "-" in the name combo. Text without a "-"
-                ' throws here.
-                comando_mat.Parameters.AddWithValue("@codmat", Trim(Split(fr_nome_mat_cartao_5.Text, "-")(1)))
+                ' The code is the text after the last "-" in the name combo.
+                comando_mat.Parameters.AddWithValue("@codmat", Trim(Split(fr_nome_mat_cartao_5.Text, "-").Last()))
                 comando_mat.Parameters.AddWithValue("@cartao", Trim(Fr_cartao_cliente_5.Text))
                 comando_mat.Parameters.AddWithValue("@cx_id", caixa_id)
 
