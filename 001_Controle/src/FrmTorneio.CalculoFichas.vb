@@ -10,10 +10,10 @@ Partial Public Class FrmTorneio
 
         Dim cm As MySqlCommand = connection.CreateCommand()
         Dim reader As MySqlDataReader = Nothing
-        ' The second segment after splitting on "-" is the numeric code. Text with no "-" makes
-        ' partes(1) throw, and any text after a second "-" is ignored.
+        ' The last segment after splitting on "-" is the numeric code. Text with no "-" makes
+        ' the index throw.
         Dim partes() As String = fr_nome_mat_cartao_5.Text.Split(New Char() {"-"c})
-        codmat = partes(1)
+        codmat = partes(Math.Max(partes.Length - 1, 1))
 
         qtd_rebuy_prg = 0
         qtd_rebuy_prg_comp = 0
@@ -644,7 +644,7 @@ Partial Public Class FrmTorneio
         Else
         End If
 
-        ' critical_torneio ends up holding either the text ma_codmat or the code after the first
+        ' critical_torneio ends up holding either the text ma_codmat or the code after the last
         ' "-".
         critical_torneio = Nothing
 
@@ -657,7 +657,7 @@ Partial Public Class FrmTorneio
             Dim partes() As String = fr_nome_mat_cartao_5.Text.Split(New Char() {"-"c})
 
             ' CInt throws when the text has no "-" or the segment is not numeric.
-            critical_torneio = CInt(partes(1))
+            critical_torneio = CInt(partes(Math.Max(partes.Length - 1, 1)))
 
         End If
 
