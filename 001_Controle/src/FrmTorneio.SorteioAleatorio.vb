@@ -374,10 +374,10 @@ Partial Public Class FrmTorneio
             Dim cmd16 As MySqlCommand = connection.CreateCommand()
             Dim Reader16 As MySqlDataReader = Nothing
 
-            ' Takes the text after the first hyphen: "Name-15" gives "15", "A-B-15" gives "B".
-            ' With no hyphen the index throws, the outer Catch swallows it and CompraEntradaJa
-            ' stays False.
-            torneio_id = Me.fr_nome_mat_cartao_5.Text.Split("-")(1)
+            ' Takes the text after the last hyphen: "Name-15" gives "15", "A-B-15" gives "15".
+            ' With no hyphen the whole text is taken and, unless it is all digits, the conversion
+            ' throws, the outer Catch swallows it and CompraEntradaJa stays False.
+            torneio_id = Me.fr_nome_mat_cartao_5.Text.Split("-").Last()
 
             connection.Close()
             connection.Open()
