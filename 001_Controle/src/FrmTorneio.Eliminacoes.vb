@@ -64,9 +64,8 @@ Partial Public Class FrmTorneio
                     Exit Sub
                 End If
                 Try
-                    ' Text without a '-', or with a non-numeric second part, falls back to
-                    ' torneio_id.
-                    fr_split_select = Split(fr_nome_mat_cartao_5.Text, "-")(1)
+                    ' Text that is not a number after its last '-' falls back to torneio_id.
+                    fr_split_select = Split(fr_nome_mat_cartao_5.Text, "-").Last()
                 Catch ex As Exception
                     fr_split_select = torneio_id
                 End Try
@@ -458,9 +457,9 @@ Partial Public Class FrmTorneio
             MetodoConexao.connection.Open()
             cmd.CommandText = Nothing
 
-            ' The combo text must contain a '-'. The part after it is the tournament id; without
-            ' it this index throws.
-            cmd.Parameters.AddWithValue("@torneio", linha_menu(1))
+            ' The combo text must contain a '-'. The part after the last one is the tournament id;
+            ' without it this index throws.
+            cmd.Parameters.AddWithValue("@torneio", linha_menu(Math.Max(linha_menu.Length - 1, 1)))
             cmd.CommandText = "SELECT min(ft_valor) as eliminados FROM fichas_torneio WHERE ft_torneio_id=@torneio AND ft_valor>0"
             Try
                 reader = cmd.ExecuteReader()
