@@ -486,9 +486,9 @@ inicio:
 
         comm.CommandText = ""
         comm.CommandText = "SELECT max(ft_valor) as max_eliminados FROM fichas_torneio WHERE ft_torneio_id=@torneio_id AND ft_valor>0"
-        ' The tournament id is the second "-"-separated part of the selected name. A name without
+        ' The tournament id is the last "-"-separated part of the selected name. A name without
         ' "-" throws here.
-        comm.Parameters.AddWithValue("@torneio_id", torneio(1))
+        comm.Parameters.AddWithValue("@torneio_id", torneio(Math.Max(torneio.Length - 1, 1)))
         Try
             reader = comm.ExecuteReader()
         Catch ex As Exception
