@@ -30,7 +30,7 @@ Partial Public Class FrmTorneio
 
             Try
 
-                n = Convert.ToInt32(Split(Me.Fr_nome_mat_cartao_5.Text, "-")(1))
+                n = Convert.ToInt32(Split(Me.Fr_nome_mat_cartao_5.Text, "-").Last())
 
             Catch ex As Exception
 
@@ -349,7 +349,7 @@ Partial Public Class FrmTorneio
             cmd.CommandText = Nothing
 
             cmd.CommandText = "SELECT ft_valor FROM fichas_torneio WHERE ft_torneio_id=@torneio  And ft_valor=@colocacao"
-            cmd.Parameters.AddWithValue("@torneio", Split(Me.Fr_nome_mat_cartao_5.Text, "-")(1))
+            cmd.Parameters.AddWithValue("@torneio", Split(Me.Fr_nome_mat_cartao_5.Text, "-").Last())
             cmd.Parameters.AddWithValue("@colocacao", Me.Dgvtorneios.Rows(Linha_colocacao).Cells.Item("Colocação").Value)
 
             Try
@@ -534,7 +534,7 @@ Partial Public Class FrmTorneio
 
 
         ' The field is read as "name-id". For "Main Event-42" the id is "42". If the name itself
-        ' has a hyphen, as in "Sit-Go-17", the third part "17" is used.
+        ' has a hyphen, as in "Sit-Go-17", the last part "17" is used.
         If Not IsNumeric((parts(1))) Then
             Try
                 parts(1) = parts(2)
@@ -555,7 +555,7 @@ Partial Public Class FrmTorneio
         sql = "SELECT tr_entrada,tr_rebuy,tr_addon,tr_start_by,tr_reentrada  FROM torneio where tr_id=@tr_id"
 
         cmd = New MySqlCommand(sql, connection)
-        cmd.Parameters.AddWithValue("@tr_id", parts(1))
+        cmd.Parameters.AddWithValue("@tr_id", parts(Math.Max(parts.Length - 1, 1)))
 
         Try
 
