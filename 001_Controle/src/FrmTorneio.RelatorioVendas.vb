@@ -243,9 +243,8 @@ Partial Public Class FrmTorneio
         End Try
 
         Try
-            ' The tournament id is the second hyphen-separated piece of the combo text, so the
-            ' tournament name itself must not contain a hyphen.
-            torneio_id = Split(fr_nome_mat_cartao_5.Text, "-")(1)
+            ' The tournament id is the last hyphen-separated piece of the combo text.
+            torneio_id = Split(fr_nome_mat_cartao_5.Text, "-").Last()
         Catch ex As Exception
             Exit Sub
         End Try
@@ -388,7 +387,7 @@ Partial Public Class FrmTorneio
         Dim materia_id As Int32 = 0
 
         Try
-            materia_id = Split(fr_nome_mat_cartao_5.Text, "-")(1)
+            materia_id = Split(fr_nome_mat_cartao_5.Text, "-").Last()
         Catch EX As Exception
             ' Falls back to the id saved by the last Relatorio_vendas call.
             materia_id = torneio_id
@@ -442,7 +441,7 @@ Partial Public Class FrmTorneio
         Dim Prim_col As Int32
 
         Try
-            materia_id = Split(fr_nome_mat_cartao_5.Text, "-")(1)
+            materia_id = Split(fr_nome_mat_cartao_5.Text, "-").Last()
         Catch EX As Exception
             materia_id = torneio_id
         End Try
