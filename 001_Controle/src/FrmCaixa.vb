@@ -1551,7 +1551,7 @@ Public Class FrmCaixa
         Dim DR As MySqlDataReader = Nothing
         connection6.Close()
         connection6.Open()
-        ft_torneio_id = Split(FrmTorneio.fr_nome_mat_cartao_5.Text, "-")(1)
+        ft_torneio_id = Split(FrmTorneio.fr_nome_mat_cartao_5.Text, "-").Last()
         TrCmd.CommandText = ""
         TrCmd.CommandText = "SELECT " _
                                     & "ft_premio " _
