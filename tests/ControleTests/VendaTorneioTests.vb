@@ -128,6 +128,16 @@ Public Class VendaTorneioTests
         Assert.Equal("130,00", f.Txt_ver_precio_tipovenda.Text)
         f.Close()
     End Sub
+    ''' <summary>A tournament whose name has a hyphen ("Sexta-Feira - 20" in the list) sells its entry at its price, under its own id.</summary>
+    <Fact>
+    Sub TorneioComHifenNoNomeVendeAEntrada()
+        Dim f = Abrir(ajuste:="UPDATE torneio SET tr_nome='Sexta-Feira' WHERE tr_id=20")
+        Cartao(f, 21)
+        Vender(f, "Entrada")
+
+        Assert.Equal("Entrada|100.00|10000", Valor("SELECT mo_tipo_compra, mo_valor, mo_qtd_fichas FROM movimento WHERE mo_codmat=20 AND mo_ma_status='T'"))
+        f.Close()
+    End Sub
     ''' <summary>Sales the rules refuse write nothing: a closed tournament, a rebuy before the entry, a second entry,
     ''' a rebuy after the add-on.</summary>
     <Theory>
