@@ -30,11 +30,11 @@ Partial Public Class FrmIncluirTorneio
             End If
 
             Try
-                ' The id is taken as the text starting two characters after the first "-". For
+                ' The id is taken as the text starting two characters after the last "-". For
                 ' "Sunday Cup - 42" the "-" is at position 12, so Mid starts at 14 and gives "42".
-                ' With no "-", InStr returns 0, Mid starts at 2, and "142" becomes "42". If an
+                ' With no "-", InStrRev returns 0, Mid starts at 2, and "142" becomes "42". If an
                 ' exception is caught here, torneio_id keeps its previous value.
-                torneio_id = Mid(texto_torneio, InStr(1, texto_torneio, "-") + 2, Len(texto_torneio))
+                torneio_id = Mid(texto_torneio, InStrRev(texto_torneio, "-") + 2, Len(texto_torneio))
 
             Catch ex As Exception
 
