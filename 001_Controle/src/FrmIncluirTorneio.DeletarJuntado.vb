@@ -13,9 +13,9 @@ Partial Public Class FrmIncluirTorneio
         ' @cpf is bound once and serves both the lookup and the insert below.
         cmdX.Parameters.AddWithValue("@cpf", Cpfjogadores_torneio_juntado)
 
-        ' The combo text looks like "FT-15-23/07/2017". The date uses "/", so element 1 is the id,
-        ' here 15.
-        torneio_id = Split(Fr_torneio_10.Text, "-")(1)
+        ' The combo text looks like "FT  23/07/2017 20H - 15". The date uses "/", so the last
+        ' element is the id, here 15.
+        torneio_id = Split(Fr_torneio_10.Text, "-").Last()
 
         ' Closing first lets Open succeed whether connection3 was left open or closed.
         connection3.Close()
@@ -91,12 +91,12 @@ Partial Public Class FrmIncluirTorneio
             If DataGridView18.Rows(linhakk).Cells("Código").Value = "" Then
                 Return
             End If
-            'TRY PARA ELE SELECIONAR DO COMBO O TORNEIO NO FORMATO "FT-000-23/07/2017"
-            'ENTÃO SERÁ APLICADO A FUNÇÃO SPLIT PARA DELE RETIRAR O ID DO MEIO : FT-[2]-23/07/2017
+            'TRY PARA ELE SELECIONAR DO COMBO O TORNEIO NO FORMATO "FT  23/07/2017 20H - 000"
+            'ENTÃO SERÁ APLICADO A FUNÇÃO SPLIT PARA DELE RETIRAR O ID DO FIM : FT  23/07/2017 20H - [000]
             Try
-                ' Text without "-" gives a one-element array, so index 1 throws. The whole text is
-                ' then tried as the id. If that fails too, the handler returns.
-                torneio_id_x = Split(Fr_torneio_10.Text, "-")(1)
+                ' The id is the last piece split on "-"; text without "-" is that piece whole. If it
+                ' is not a number, the whole text is tried again and the handler returns.
+                torneio_id_x = Split(Fr_torneio_10.Text, "-").Last()
             Catch ex As Exception
                 Try
                     torneio_id_x = Fr_torneio_10.Text
@@ -105,9 +105,9 @@ Partial Public Class FrmIncluirTorneio
                 End Try
             End Try
 
-            ' Código uses the same dash format as the combo. Element 1 is the merged tournament's
-            ' id.
-            ju_torneio_id_id = Split(DataGridView18.Rows(linhakk).Cells("Código").Value, "-")(1)
+            ' Código uses the same dash format as the combo. The last element is the merged
+            ' tournament's id.
+            ju_torneio_id_id = Split(DataGridView18.Rows(linhakk).Cells("Código").Value, "-").Last()
 
             connection2.Close()
             connection2.Open()
@@ -227,10 +227,10 @@ Partial Public Class FrmIncluirTorneio
         Dim cmd4inx As MySqlCommand = connection1.CreateCommand()
         Dim reader4inx As MySqlDataReader = Nothing
 
-        'TRY PARA ELE SELECIONAR DO COMBO O TORNEIO NO FORMATO "FT-000-23/07/2017"
-        'ENTÃO SERÁ APLICADO A FUNÇÃO SPLIT PARA DELE RETIRAR O ID DO MEIO : FT-[2]-23/07/2017
+        'TRY PARA ELE SELECIONAR DO COMBO O TORNEIO NO FORMATO "FT  23/07/2017 20H - 000"
+        'ENTÃO SERÁ APLICADO A FUNÇÃO SPLIT PARA DELE RETIRAR O ID DO FIM : FT  23/07/2017 20H - [000]
         Try
-            torneio_id = Split(Fr_torneio_10.Text, "-")(1)
+            torneio_id = Split(Fr_torneio_10.Text, "-").Last()
         Catch ex As Exception
             Try
                 torneio_id = Fr_torneio_10.Text
