@@ -146,7 +146,7 @@ Partial Public Class FrmIncluirTorneio
 #End Region
     ''' <summary>
     ''' Handles a tournament code typed into the merge grid. The cell is read as "name-id", split on
-    ''' "-", and the id is the second piece. The merge goes ahead only after three things: the link
+    ''' "-", and the id is the last piece. The merge goes ahead only after three things: the link
     ''' is new, the target is chosen in Fr_torneio_10, and the user confirms.
     ''' </summary>
     Private Sub DataGridView18_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView18.CellEndEdit
@@ -173,9 +173,9 @@ Partial Public Class FrmIncluirTorneio
             Exit Sub
         End If
         'N8 permite alterar
-        torneio_id = Split(Fr_torneio_10.Text, "-")(1)
+        torneio_id = Split(Fr_torneio_10.Text, "-").Last()
 
-        ju_torneio_id_id = Split(Me.DataGridView18.Rows(RowS).Cells("Código").Value, "-")(1)
+        ju_torneio_id_id = Split(Me.DataGridView18.Rows(RowS).Cells("Código").Value, "-").Last()
         ju_nome = Split(Me.DataGridView18.Rows(RowS).Cells("Código").Value, "-")(0)
 
         ' Closing and reopening drops any reader still open on this connection, because a MySQL
@@ -264,7 +264,7 @@ Partial Public Class FrmIncluirTorneio
         Dim Estilo As String
         Dim Resultado As Int16
 
-        torneio_id1 = Split(Fr_torneio_10.Text, "-")(1)
+        torneio_id1 = Split(Fr_torneio_10.Text, "-").Last()
         nome = Split(Fr_torneio_10.Text, "-")(0)
 
         msg_importar = "Deseja importar todos jogadores classificados do Torneio: " & ju_torneio_id_id & "-" & ju_nome & " com suas respectivas quantidades de fichas para o torneio" & torneio_id1 & "-" & nome & " ?"
@@ -303,8 +303,8 @@ Partial Public Class FrmIncluirTorneio
         Dim RowS As Integer
         RowS = DataGridView18.CurrentCell.RowIndex
 
-        torneio_id = Split(Fr_torneio_10.Text, "-")(1)
-        ju_torneio_id_id = Split(Me.DataGridView18.Rows(RowS).Cells("Código").Value, "-")(1)
+        torneio_id = Split(Fr_torneio_10.Text, "-").Last()
+        ju_torneio_id_id = Split(Me.DataGridView18.Rows(RowS).Cells("Código").Value, "-").Last()
 
         If ju_torneio_id_id > 0 Then
 
@@ -412,7 +412,7 @@ Partial Public Class FrmIncluirTorneio
         cmd_Vincular_cartao.Parameters.AddWithValue("@cpf", Cpfjogadores_torneio_juntado)
 
 
-        torneio_id = Split(Fr_torneio_10.Text, "-")(1)
+        torneio_id = Split(Fr_torneio_10.Text, "-").Last()
         connection.Close()
         connection.Open()
 
@@ -597,7 +597,7 @@ Partial Public Class FrmIncluirTorneio
 
             connection2.Close()
 
-            torneio_id = Split(Fr_torneio_10.Text, "-")(1)
+            torneio_id = Split(Fr_torneio_10.Text, "-").Last()
 
             connection2.Open()
 
