@@ -18,11 +18,11 @@ Partial Public Class FrmIncluirTorneio
             Exit Sub
         End If
         idtorneio = 0
-        ' The combo text must be "name - id". Piece 1 of the split is the id, so "Main - 12" gives
-        ' " 12", which converts to 12. A text with no "-" throws here.
-        idtorneio = Split(Fr_torneio_10.Text, "-")(1)
+        ' The combo text must be "name - id". The last piece of the split is the id, so "Main - 12"
+        ' gives " 12", which converts to 12. A text with no "-" throws here unless it is a number.
+        idtorneio = Split(Fr_torneio_10.Text, "-").Last()
         id_ranking = 0
-        id_ranking = Split(dgv_torneio_ranking.Rows(linha).Cells("Ranking").Value, "-")(1)
+        id_ranking = Split(dgv_torneio_ranking.Rows(linha).Cells("Ranking").Value, "-").Last()
         ' Close then Open resets connection1 whatever state it was in.
         connection1.Close()
         connection1.Open()
@@ -87,7 +87,7 @@ Partial Public Class FrmIncluirTorneio
         ' In edit mode the id comes from the combo. In insert mode torneio_id must already be set
         ' before this runs.
         If altera_torneio_10 <> 0 Then
-            torneio_id = Split(Fr_torneio_10.Text, "-")(1)
+            torneio_id = Split(Fr_torneio_10.Text, "-").Last()
         End If
         Sql = Nothing
         Transaction = Nothing
@@ -100,7 +100,7 @@ Partial Public Class FrmIncluirTorneio
             For w As Integer = 0 To dgv_torneio_ranking.RowCount - 1
                 If dgv_torneio_ranking.Rows(w).Cells("Ranking").Value <> Nothing Then
 
-                    id_ranking = Split(dgv_torneio_ranking.Rows(w).Cells("Ranking").Value, "-")(1)
+                    id_ranking = Split(dgv_torneio_ranking.Rows(w).Cells("Ranking").Value, "-").Last()
                     Dim comando1 As MySqlCommand = connection5.CreateCommand()
                     comando1.Transaction = Transaction
                     connection.Close()
@@ -139,7 +139,7 @@ Partial Public Class FrmIncluirTorneio
                 If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
                 dgv_torneio_ranking.CurrentCell = dgv_torneio_ranking.Item(e.ColumnIndex, e.RowIndex)
                 linha = dgv_torneio_ranking.CurrentCell.RowIndex
-                id_ranking = Split(dgv_torneio_ranking.Rows(linha).Cells(0).Value, "-")(1)
+                id_ranking = Split(dgv_torneio_ranking.Rows(linha).Cells(0).Value, "-").Last()
             End If
         Catch ex As Exception
         End Try
@@ -158,7 +158,7 @@ Partial Public Class FrmIncluirTorneio
         End If
         connection.Close()
         connection.Open()
-        ' The grid values are built as "name - id", matching the Split(...)(1) parsing used on the
+        ' The grid values are built as "name - id", matching the Split(...).Last() parsing used on the
         ' Ranking cell elsewhere.
         comando.CommandText = "SELECT concat(rk_nome,' - ',rk_id) as ranking from ranking,torneio_ranking where trk_tr_id = " & torneio_id & " and rk_id=trk_rk_id  ORDER BY rk_nome "
         Try
@@ -210,9 +210,9 @@ Partial Public Class FrmIncluirTorneio
             Exit Sub
         End If
         Dim idtorneio As Integer
-        idtorneio = Split(Fr_torneio_10.Text, "-")(1)
+        idtorneio = Split(Fr_torneio_10.Text, "-").Last()
         id_ranking = 0
-        id_ranking = Split(dgv_torneio_ranking.Rows(linha).Cells(0).Value, "-")(1)
+        id_ranking = Split(dgv_torneio_ranking.Rows(linha).Cells(0).Value, "-").Last()
         cmd.CommandText = "DELETE FROM torneio_ranking WHERE trk_rk_id = " & id_ranking & " And trk_tr_id = " & idtorneio & ";"
         Try
             cmd.ExecuteNonQuery()
@@ -230,7 +230,7 @@ Partial Public Class FrmIncluirTorneio
         ' RowCount - 2 skips the last row, the blank entry row. dupl becomes 1 when any listed
         ' ranking id equals id_ranking.
         For x As Integer = 0 To dgv_torneio_ranking.RowCount - 2
-            Dim idnom As Integer = CInt(Split(dgv_torneio_ranking.Rows(x).Cells(0).Value, "-")(1))
+            Dim idnom As Integer = CInt(Split(dgv_torneio_ranking.Rows(x).Cells(0).Value, "-").Last())
             If idnom = id_ranking Then
                 dupl = 1
             End If
