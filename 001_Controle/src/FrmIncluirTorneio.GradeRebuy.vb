@@ -227,10 +227,10 @@ Partial Public Class FrmIncluirTorneio
             Exit Sub
         End If
         Dim cmd3 As MySqlCommand = MetodoConexao.connection.CreateCommand
-        ' The tournament id is the text after the first "-": "abc-15" gives 15. Text with no dash
+        ' The tournament id is the text after the last "-": "abc-15" gives 15. Text with no dash
         ' has no partes_torneio(1) and throws here.
         Dim partes_torneio As String() = Fr_torneio_10.Text.Split("-")
-        Dim id_torneio As Integer = partes_torneio(1)
+        Dim id_torneio As Integer = partes_torneio(Math.Max(partes_torneio.Length - 1, 1))
         ' Opening a MySqlConnection that is already open throws, so the shared connection is
         ' closed first.
         MetodoConexao.connection.Close()
