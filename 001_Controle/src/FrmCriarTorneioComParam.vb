@@ -58,12 +58,12 @@ Public Class FrmCriarTorneioComParam
         End If
 
         ' The item text ends with " - " and the tr_id, as built by the query in
-        ' Busca_todos_torneio, so index 1 after the split is the id.
+        ' Busca_todos_torneio, so the last piece after the split is the id.
         Dim VarArray = Split(fr_torneio_10.Text, " - ")
         If UBound(VarArray) < 1 Then
             Exit Sub
         End If
-        Dim idTorneio As String = Trim(VarArray(1))
+        Dim idTorneio As String = Trim(VarArray(Math.Max(VarArray.Length - 1, 1)))
 
         Dim NDias As String = NUP_Dias.Value.ToString
         Dim DataFinal As String = DtpDateFinal.Value.ToString("yyyyMMddHHmmss")
