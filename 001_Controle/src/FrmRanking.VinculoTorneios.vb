@@ -127,14 +127,13 @@ Partial Public Class FrmRanking
         linha = Dgv_torneio_ranking.CurrentCell.RowIndex
         Dim col = Dgv_torneio_ranking.CurrentCell.ColumnIndex
         ' Column 1 works as the unlink button. Cell 0 holds the text built in Ler_torneio_id,
-        ' ending in "  -  " and tr_id, so element 1 of the split on "-" is the tournament id: "...
-        ' -  42" gives "  42", trimmed to 42. If the name contains "-", element 1 is part of the
-        ' name instead, the conversion fails and nothing is deleted.
+        ' ending in "  -  " and tr_id, so the last element of the split on "-" is the tournament
+        ' id: "... -  42" gives "  42", trimmed to 42.
         If col = 1 Then
             Dim str As String = Nothing
             Dim id_torneio As Integer = 0
             Try
-                str = Split(Dgv_torneio_ranking.Rows(linha).Cells(0).Value, "-")(1)
+                str = Split(Dgv_torneio_ranking.Rows(linha).Cells(0).Value, "-").Last()
                 id_torneio = Trim(str)
             Catch ex As Exception
                 Exit Sub
@@ -410,13 +409,13 @@ Partial Public Class FrmRanking
             ' Uses connection1 so this reader does not clash with one open on connection. The
             ' tournament id goes in as a parameter; id_ranking is a Long and is concatenated.
             comando1.CommandText = "SELECT trk_tr_id FROM torneio_ranking WHERE trk_rk_id=" & id_ranking & " and trk_tr_id=@trk_tr_id"
-            comando1.Parameters.AddWithValue("@trk_tr_id", Trim(split(1)))
+            comando1.Parameters.AddWithValue("@trk_tr_id", Trim(split(Math.Max(split.Length - 1, 1))))
             reader1 = comando1.ExecuteReader()
             If reader1.Read() Then
                 ' rk_id holds the tournament id read back, not a ranking id.
                 rk_id = reader1("trk_tr_id")
-                If rk_id = split(1) Then
-                    MsgBox("O torneio    " & split(1) & "   já está vínculado con o ranking   " & id_ranking, MsgBoxStyle.Exclamation, "ERRO")
+                If rk_id = split(Math.Max(split.Length - 1, 1)) Then
+                    MsgBox("O torneio    " & split(Math.Max(split.Length - 1, 1)) & "   já está vínculado con o ranking   " & id_ranking, MsgBoxStyle.Exclamation, "ERRO")
                     MetodoConexao.connection.Close()
                     MetodoConexao.connection1.Close()
                     Exit Sub
@@ -429,7 +428,7 @@ Partial Public Class FrmRanking
 
             comando.CommandText = Nothing
             comando.CommandText = "INSERT INTO torneio_ranking (trk_rk_id,trk_tr_id) VALUES(" & id_ranking & ",@trk_tr_id);"
-            comando.Parameters.AddWithValue("@trk_tr_id", Trim(split(1)))
+            comando.Parameters.AddWithValue("@trk_tr_id", Trim(split(Math.Max(split.Length - 1, 1))))
 
         Catch ex As Exception
             Exit Sub
