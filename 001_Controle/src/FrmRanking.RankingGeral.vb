@@ -169,8 +169,8 @@ Partial Public Class FrmRanking
         ' Mono raises this before the grid's new row holds the picked ranking: run it again, once, when it does.
         If Dgv_ranking_ranking.Rows(linha).IsNewRow AndAlso sender IsNot Nothing Then BeginInvoke(New Action(Sub() Dgv_ranking_ranking_CellEndEdit(Nothing, e))) : Exit Sub
         Try
-            ' The cell holds text like "Liga-12"; index 1 is the linked ranking id ("12"). A value
-            ' without "-" or an empty cell throws here and the edit is dropped without a message.
+            ' The cell holds text like "Liga-12"; the last element is the linked ranking id ("12").
+            ' A value without "-" or an empty cell throws and the edit is dropped without a message.
             Dim gravar_id_ranking As String() = Dgv_ranking_ranking.Rows(linha).Cells(0).Value.Split("-")
             If Trim(Dgv_ranking_ranking.Rows(linha).Cells(0).Value) = Nothing Then
                 Exit Sub
@@ -179,13 +179,13 @@ Partial Public Class FrmRanking
             connection1.Open()
             cmd1.CommandText = Nothing
             cmd1.CommandText = "SELECT rk_id FROM ranking_ranking WHERE trk_rk_id=" & id_ranking & " and rk_id=@rk_id"
-            cmd1.Parameters.AddWithValue("@rk_id", gravar_id_ranking(1))
+            cmd1.Parameters.AddWithValue("@rk_id", gravar_id_ranking(Math.Max(gravar_id_ranking.Length - 1, 1)))
             DR1 = cmd1.ExecuteReader
             If DR1.Read Then
                 Buscar_nome_torneio = DR1("rk_id")
                 ' Stops a second link between the same two rankings before the insert.
-                If Buscar_nome_torneio = gravar_id_ranking(1) Then
-                    MsgBox("O Ranking    " & gravar_id_ranking(1) & "   já está vínculado con o ranking   " & id_ranking, MsgBoxStyle.Exclamation, "ERRO")
+                If Buscar_nome_torneio = gravar_id_ranking(Math.Max(gravar_id_ranking.Length - 1, 1)) Then
+                    MsgBox("O Ranking    " & gravar_id_ranking(Math.Max(gravar_id_ranking.Length - 1, 1)) & "   já está vínculado con o ranking   " & id_ranking, MsgBoxStyle.Exclamation, "ERRO")
                     connection.Close()
                     connection1.Close()
                     Exit Sub
@@ -198,7 +198,7 @@ Partial Public Class FrmRanking
 
             cmd.CommandText = Nothing
             cmd.CommandText = "INSERT INTO ranking_ranking (trk_rk_id,rk_id) VALUES(" & id_ranking & ",@rk_id);"
-            cmd.Parameters.AddWithValue("@rk_id", gravar_id_ranking(1))
+            cmd.Parameters.AddWithValue("@rk_id", gravar_id_ranking(Math.Max(gravar_id_ranking.Length - 1, 1)))
         Catch ex As Exception
             Exit Sub
         Finally
@@ -235,9 +235,9 @@ Partial Public Class FrmRanking
         If columnIndex = 1 Then
             Dim id_ranking_ranking As Integer = 0
             Try
-                ' An empty row or a text without "-" has no id, and a non-numeric id fails the
-                ' conversion: either leaves without deleting anything.
-                id_torneio = Split(Dgv_ranking_ranking.Rows(linha).Cells(0).Value, "-")(1)
+                ' The id is the text after the last "-" (the whole text without one). An empty row
+                ' or a non-numeric id fails the conversion and leaves without deleting anything.
+                id_torneio = Split(Dgv_ranking_ranking.Rows(linha).Cells(0).Value, "-").Last()
                 id_ranking_ranking = Trim(id_torneio)
             Catch ex As Exception
                 Exit Sub
