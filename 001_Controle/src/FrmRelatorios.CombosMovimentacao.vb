@@ -131,10 +131,10 @@ Partial Public Class FrmRelatorios
         Try
 
             ' The text has the form "name - id". For "Liga A - 12" the split gives "Liga A " and "
-            ' 12", and the id is trimmed when it is bound. Text with no '-' makes ranking(1)
-            ' throw, and the method exits with Cbo_torneios unchanged.
+            ' 12", and the last piece, the id, is trimmed when it is bound. Text with no '-' makes
+            ' ranking(1) throw, and the method exits with Cbo_torneios unchanged.
             Dim ranking As String() = Cbo_Id_ranking.Text.Split("-") ' Dividindo o valor em dois
-            id_ranking = ranking(1)
+            id_ranking = ranking(Math.Max(ranking.Length - 1, 1))
         Catch
             Exit Sub
         End Try
@@ -157,7 +157,7 @@ Partial Public Class FrmRelatorios
         ' A zero rk_geral means a plain ranking, so its tournaments are listed. Any other value
         ' lists the child rankings from ranking_ranking that are themselves plain (rk_geral=0).
         If torneio_geral = 0 Then
-            ' The date uses '/' rather than '-', so the only '-' in each entry is the one before
+            ' The date uses '/' rather than '-', so the last '-' in each entry is the one before
             ' tr_id, which Ler_Jogadore_tr_rk later picks out with Split("-").
             str_sql = "SELECT concat(tr_nome,'   ',DATE_FORMAT(tr_data,'%d/%m/%Y'),'  -  ',tr_id) as nome from torneio_ranking left join torneio on tr_id = trk_tr_id where  trk_rk_id = @rk_id ORDER BY tr_nome desc"
         Else
@@ -216,7 +216,7 @@ Partial Public Class FrmRelatorios
         MetodoConexao.connection.Open()
         Dim ranking As String() = Cbo_Id_ranking.Text.Split("-") ' Dividindo o valor em dois
         ' In ranking mode with no tournament chosen, players from every tournament of the ranking
-        ' are listed. Otherwise the list is limited to the tournament id taken after the '-'.
+        ' are listed. Otherwise the list is limited to the tournament id taken after the last '-'.
         If Cbo_Id_ranking.Enabled = True And Cbo_torneios.Enabled = True And Cbo_torneios.Text = "" Then
             MetodoConexao.connection.Close()
             MetodoConexao.connection.Open()
@@ -231,11 +231,11 @@ Partial Public Class FrmRelatorios
             If Trim(Cbo_torneios.Text) = Nothing Then Exit Sub
             Dim Torneios As String() = Cbo_torneios.Text.Split("-") ' Dividindo o valor em torneio
             str_sql = "SELECT  torneio.`tr_id` AS trk_tr_id, IFNULL(fichas_torneio.`ft_valor`,9999) AS ft_valor, concat(cl_nome,'  - ',cl_cpf) as Jogador  FROM `torneio_ranking` torneio_ranking INNER JOIN `ranking` ranking On torneio_ranking.`trk_rk_id` = ranking.`rk_id` INNER JOIN `torneio` torneio ON torneio_ranking.`trk_tr_id` = torneio.`tr_id` LEFT OUTER JOIN `movimento` movimento ON torneio.`tr_id` = movimento.`mo_codmat` LEFT OUTER JOIN `fichas_torneio` fichas_torneio ON torneio.`tr_id` = fichas_torneio.`ft_torneio_id` AND fichas_torneio.`ft_cartao` = movimento.`mo_cartao` INNER JOIN `cliente` cliente ON movimento.`mo_cpf` = cliente.`cl_cpf` WHERE trk_rk_id=@rk_id AND   movimento.`mo_entrada` = 1 AND trk_tr_id=@tr_id  group by cl_nome order by cl_nome"
-            cmd.Parameters.AddWithValue("@tr_id", Trim(Torneios(1)))
+            cmd.Parameters.AddWithValue("@tr_id", Trim(Torneios(Math.Max(Torneios.Length - 1, 1))))
 
         End If
         ' The parameters are named, so adding @rk_id after @tr_id does not affect binding.
-        cmd.Parameters.AddWithValue("@rk_id", Trim(ranking(1)))
+        cmd.Parameters.AddWithValue("@rk_id", Trim(ranking(Math.Max(ranking.Length - 1, 1))))
 
         cmd.CommandType = 1
         cmd.CommandText = str_sql
