@@ -303,6 +303,28 @@ Public Class TorneioTests
                                     "(SELECT COUNT(*) FROM movimento WHERE mo_codmat=7 AND mo_ma_status='T')"))
         f.Close()
     End Sub
+    ''' <summary>A tournament, a ranking and a merged tournament whose names have a hyphen: each is loaded, linked and merged under its own id.</summary>
+    <Fact>
+    Sub NomesComHifenUsamOProprioId()
+        Dim f = Cadastro()
+        Dim cx = Controle.My.MyProject.Forms.FrmMenuPrincipal.caixa_id
+        Ambiente.Sql(Banco, $"UPDATE torneio SET tr_nome='Pre-Quinta' WHERE tr_id=7; UPDATE ranking SET rk_nome='Anual-B' WHERE rk_id=4; DELETE FROM fichas_torneio; DELETE FROM movimento WHERE mo_ma_status='T'; DELETE FROM cartao WHERE ca_cx_id={cx};" &
+            $"INSERT INTO torneio (tr_id, tr_nome, tr_data) VALUES (8, 'Sab-ado', '2031-03-01 20:00:00'); INSERT INTO fichas_torneio (ft_torneio_id, ft_cartao, ft_qtdfichas, ft_cpf, ft_cx_id) VALUES (8, 11, 3000, '901', {cx})")
+        f.Btn_novo.PerformClick()
+        Escolher(f, 7)
+        Assert.Equal("Pre-Quinta", f.fr_nome_10.Text)
+
+        Dim rk = f.dgv_torneio_ranking
+        rk.CurrentCell = rk.Rows(rk.Rows.Add("Anual-B - 4")).Cells(0)
+        Responder(Sub() Evento(rk, "OnCellEndEdit", New DataGridViewCellEventArgs(0, rk.CurrentCell.RowIndex)))
+        Dim juntar = f.DataGridView18
+        juntar.CurrentCell = juntar.Rows(juntar.Rows.Add(f.Codigo.Items.Cast(Of String).Single(Function(i) i.EndsWith("-  8")))).Cells(0)
+        Responder(Sub() Evento(juntar, "OnCellEndEdit", New DataGridViewCellEventArgs(0, juntar.CurrentCell.RowIndex)))
+
+        Assert.Equal("3;4", Valor("SELECT trk_rk_id FROM torneio_ranking WHERE trk_tr_id=7 ORDER BY 1"))
+        Assert.Equal("7|8|901|3000", Valor("SELECT ju_torneio_id, ju_torneio_id_id, ft_cpf, ft_qtdfichas FROM juntar_torneio, fichas_torneio WHERE ft_torneio_id=ju_torneio_id"))
+        f.Close()
+    End Sub
     ''' <summary>Opens a screen from its menu item (it is shown modal), reads it and closes it.</summary>
     Friend Shared Function PeloMenu(Of T As Form)(item As ToolStripMenuItem, ler As Func(Of T, String)) As String
         Dim lido As String = Nothing
