@@ -433,11 +433,11 @@ Partial Public Class FrmIncluirTorneio
         Dim codigo As Integer = 0
 
         ' The combo text is expected as name-id; for "Liga-12" the split gives {"Liga", "12"} and
-        ' codigo becomes 12.
+        ' codigo becomes 12, the last piece.
         Dim decifra As String() = Cbo_id_ranking.Text.Split("-")
 
         'Converte o valor
-        codigo = CInt(decifra(1))
+        codigo = CInt(decifra(Math.Max(decifra.Length - 1, 1)))
 
 
         cmd.CommandText = "DELETE FROM torneio_ranking WHERE trk_rk_id = " & codigo & " And trk_tr_id = " & torneio_id & ";"
