@@ -343,10 +343,10 @@ Partial Public Class FrmRelatorios
         Try
 
             ' The combo text must look like "name-id", and the id is read from the part after the
-            ' first "-". For example, "Liga-12" gives 12. Text without a "-" or without a number
+            ' last "-". For example, "Liga-12" gives 12. Text without a "-" or without a number
             ' exits without a message.
             lArray = Cbo_Id_ranking.Text.Split("-")
-            int_pos_id_ranking = CInt(lArray(1))
+            int_pos_id_ranking = CInt(lArray(Math.Max(lArray.Length - 1, 1)))
 
         Catch ex As Exception
             Exit Sub
