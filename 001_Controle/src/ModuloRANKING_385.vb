@@ -39,8 +39,8 @@ Module ModuloRANKING_385
 
         id_ranking = Nothing
         FrmRelatorios.DataGridView12.DataSource = Nothing
-        ' Text without a hyphen is not a list entry, so the filter is cleared. Otherwise obj(1)
-        ' holds the tournament id bound to @tr_id.
+        ' Text without a hyphen is not a list entry, so the filter is cleared. Otherwise the last
+        ' piece of obj holds the tournament id bound to @tr_id.
         obj = FrmRelatorios.Cbo_torneios.Text.Split("-")
         If obj.Count = 1 Then FrmRelatorios.Cbo_torneios.Text = Nothing
 
@@ -85,10 +85,10 @@ Module ModuloRANKING_385
         Dim Qtd_fator_jp_ranking As Integer
 
         Try
-            ' Expects "text-id" in the combo. When the second part is missing or not a number, the
-            ' report is silently not built.
+            ' Expects "text-id" in the combo; the id is the last part. When it is missing or not a
+            ' number, the report is silently not built.
             Dim values() As String = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-            id_ranking = CInt(values(1))
+            id_ranking = CInt(values(Math.Max(values.Length - 1, 1)))
         Catch ex As Exception
             Exit Sub
         End Try
@@ -96,7 +96,7 @@ Module ModuloRANKING_385
         Dim aux As String = Nothing
         If Trim(FrmRelatorios.Cbo_torneios.Text) <> Nothing Then
             aux = " And   trk_tr_id = @tr_id"
-            cmd21.Parameters.AddWithValue("@tr_id", obj(1))
+            cmd21.Parameters.AddWithValue("@tr_id", obj(Math.Max(obj.Length - 1, 1)))
         End If
 
         Dim aux2 As String = Nothing
