@@ -73,9 +73,9 @@ Module ModuloRANKING_388
         Else
             Dim ii_res1 As String() = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
             Try
-                ' The id is the part after the dash. Text without a dash, or a non-numeric id,
+                ' The id is the part after the last dash. Text without a dash, or a non-numeric id,
                 ' ends the report silently.
-                id_ranking = ii_res1(1)
+                id_ranking = ii_res1(Math.Max(ii_res1.Length - 1, 1))
             Catch ex As Exception
                 Exit Sub
             End Try
@@ -86,7 +86,7 @@ Module ModuloRANKING_388
             cond_tor = " And   trk_tr_id = @trk_tr_id"
             ' The parameters stay on this command and are reused by every later CommandText that
             ' contains the same condition.
-            command.Parameters.AddWithValue("@trk_tr_id", i_res1(1))
+            command.Parameters.AddWithValue("@trk_tr_id", i_res1(Math.Max(i_res1.Length - 1, 1)))
         End If
 
         Dim cond_jog As String = Nothing
