@@ -55,7 +55,7 @@ Module ModuloRANKING_5002
             'Retira id e nome dos conbos para que seja lido o codigo puro
             RecTorneio = FrmRelatorios.Cbo_torneios.Text.Split("-")
             ' Combo text is expected as "name-code". Without a "-" the text is cleared, so the
-            ' tournament filter at the If below is not applied and RecTorneio(1) is never read.
+            ' tournament filter at the If below is not applied and the id is never read.
             If RecTorneio.Count = 1 Then
                 FrmRelatorios.Cbo_torneios.Text = Nothing
             End If
@@ -90,10 +90,10 @@ Module ModuloRANKING_5002
 
             If Trim(FrmRelatorios.Cbo_Id_ranking.Text) = Nothing Then Exit Sub
             Try
-                ' The ranking id is the part after the first "-". If there is no such part or it
+                ' The ranking id is the part after the last "-". If there is no such part or it
                 ' is not numeric, the sub exits silently.
                 RecID_RANKING = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-                id_ranking = RecID_RANKING(1)
+                id_ranking = RecID_RANKING(Math.Max(RecID_RANKING.Length - 1, 1))
 
             Catch ex As Exception
                 Exit Sub
@@ -106,7 +106,7 @@ Module ModuloRANKING_5002
                 ' From1 is appended to several queries below. The @tr_id and @cpf parameters stay
                 ' on the shared command for every query it runs afterwards.
                 From1 = " And trk_tr_id = @tr_id"
-                command.Parameters.AddWithValue("@tr_id", Trim(RecTorneio(1)))
+                command.Parameters.AddWithValue("@tr_id", Trim(RecTorneio(Math.Max(RecTorneio.Length - 1, 1))))
             End If
 
             Where_Jogador = Nothing
