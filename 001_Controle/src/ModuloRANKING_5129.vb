@@ -48,11 +48,11 @@ Module ModuloRANKING_5129
         End If
 
         Try
-            ' The id is the text after the first hyphen of "name-id". With no hyphen, var(1)
+            ' The id is the text after the last hyphen of "name-id". With no hyphen, var(1)
             ' throws. A non-numeric id fails the Integer conversion. Both cases end the sub
             ' without a message.
             Dim var As String() = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-            id_ranking = var(1)
+            id_ranking = var(Math.Max(var.Length - 1, 1))
         Catch erro As Exception
             Exit Sub
         End Try
@@ -129,7 +129,7 @@ Module ModuloRANKING_5129
 
         Try
             Dim var As String() = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-            id_ranking = var(1)
+            id_ranking = var(Math.Max(var.Length - 1, 1))
         Catch erro As Exception
             Exit Sub
         End Try
@@ -138,7 +138,7 @@ Module ModuloRANKING_5129
         ' sub. Both filters therefore also apply to the entry query.
         If Trim(FrmRelatorios.Cbo_torneios.Text) <> vbNullString Then
             str_WHERE_torneio = " And trk_tr_id = @trk_tr_id"
-            cmd4.Parameters.AddWithValue("@trk_tr_id", var_2(1))
+            cmd4.Parameters.AddWithValue("@trk_tr_id", var_2(Math.Max(var_2.Length - 1, 1)))
         End If
 
 
@@ -686,7 +686,7 @@ rep01:
 
         Try
             Dim var As String() = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-            id_ranking = var(1)
+            id_ranking = var(Math.Max(var.Length - 1, 1))
         Catch erro As Exception
             Exit Sub
         End Try
@@ -1030,7 +1030,7 @@ rep01:
         id_ranking = 0
         Try
             Dim var As String() = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-            id_ranking = var(1)
+            id_ranking = var(Math.Max(var.Length - 1, 1))
         Catch erro As Exception
             Exit Sub
         End Try
@@ -1484,7 +1484,7 @@ rep01:
         id_ranking = 0
         Try
             Dim var As String() = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-            id_ranking = var(1)
+            id_ranking = var(Math.Max(var.Length - 1, 1))
         Catch erro As Exception
             Exit Sub
         End Try
