@@ -54,7 +54,7 @@ Module ModuloRANKING_GERAL
         FrmRelatorios.DataGridView12.DataSource = Nothing
 
         ' Combo texts are "text-id" pairs. A text without a dash is cleared so that filter is
-        ' skipped, and dados(1) below is the id after the first dash.
+        ' skipped, and the last piece of dados below is the id after the last dash.
         Dim dados() As String = FrmRelatorios.Cbo_torneios.Text.Split(New Char() {"-"c})
         If dados.Count = 1 Then
             FrmRelatorios.Cbo_torneios.Text = Nothing
@@ -86,7 +86,7 @@ Module ModuloRANKING_GERAL
             Dim delimiter3 As Char = "-"
             Dim substrings3() As String = textboxContents3.Split(delimiter3)
             ' A ranking text with no dash throws here, and the routine quits silently.
-            id_ranking = substrings3(1)
+            id_ranking = substrings3(Math.Max(substrings3.Length - 1, 1))
         Catch cRanking As Exception
             Exit Sub
         End Try
@@ -98,7 +98,7 @@ Module ModuloRANKING_GERAL
 
         If FrmRelatorios.Cbo_torneios.Text <> "" Then
             quer_torn = " And trk_tr_id = @trk_tr_id"
-            Command_geral.Parameters.AddWithValue("@trk_tr_id", dados(1))
+            Command_geral.Parameters.AddWithValue("@trk_tr_id", dados(Math.Max(dados.Length - 1, 1)))
         End If
 
         Dim quer_join As String = Nothing
