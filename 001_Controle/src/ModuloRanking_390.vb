@@ -64,7 +64,7 @@ Module ModuloRANKING_390
             ' Combo text is expected as "name-id". Without a hyphen, sfich_rk(1) throws and the
             ' report is abandoned.
             Dim sfich_rk() As String = FrmRelatorios.Cbo_Id_ranking.Text.Split("-")
-            id_ranking = sfich_rk(1)
+            id_ranking = sfich_rk(Math.Max(sfich_rk.Length - 1, 1))
         Catch ex As Exception
             Exit Sub
         End Try
@@ -76,7 +76,7 @@ Module ModuloRANKING_390
             torneio_1 = " And   trk_tr_id = @trk_tr_id"
             ' The tournament filter is added to comando once and reused by the later queries on the
             ' same command.
-            comando.Parameters.AddWithValue("@trk_tr_id", sfich(1))
+            comando.Parameters.AddWithValue("@trk_tr_id", sfich(Math.Max(sfich.Length - 1, 1)))
         End If
 
         Dim jogadores_1 As String
