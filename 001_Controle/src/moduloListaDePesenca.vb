@@ -65,7 +65,7 @@ Module moduloListaDePesenca
         id_ranking = 0
         Try
             Dim split As String() = FrmRelatorios.Cbo_Id_ranking.Text.Split(New Char() {"-"c})
-            id_ranking = CInt(split(1))
+            id_ranking = CInt(split(Math.Max(split.Length - 1, 1)))
         Catch ex As Exception
             Exit Sub
         End Try
