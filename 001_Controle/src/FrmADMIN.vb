@@ -166,7 +166,7 @@ Public Class FrmADMIN
     Private Sub BtnEntrar_Click(sender As Object, e As EventArgs) Handles BtnEntrar.Click
         Call FlushMemory()
         chk_Manual.Checked = True
-        If txtCodEmp.Text.Equals("") Then
+        If txtCodEmp.Text.Equals("") OrElse Not Integer.TryParse(txtCodEmp.Text, Nothing) Then
             MessageBox.Show("Favor inserir informação no campo indicado.", "EconomiC", MessageBoxButtons.OK, MessageBoxIcon.Error)
             SetErro.SetError(txtCodEmp, "Inserir informação")
             txtCodEmp.Clear()

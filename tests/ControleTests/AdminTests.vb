@@ -91,6 +91,23 @@ Public Class AdminTests
         Assert.Equal("servidor.invalid|True", campos)
     End Sub
 
+    ''' <summary>A company code that isn't a number is refused as an empty one is: the sign-in asks for the code again.</summary>
+    <Fact>
+    Sub EntrarComCodigoQueNaoENumeroPedeOCodigo()
+        Conectar()
+        Dim campos As String = Nothing
+        Dim vistos = LoginMenuTests.NaTela(Of Controle.FrmADMIN)(Sub() Forms.FrmAccessoSist.SERVIDORToolStripMenuItem.PerformClick(),
+            Sub(a)
+                a.txtCodEmp.Text = "70O1"
+                a.txtSenhaLog.Text = SenhaAdmin
+                LoginMenuTests.Disparar(a.BtnEntrar, "OnClick")
+                campos = a.txtCodEmp.Text & "|" & a.TabControlADMIN.Visible
+            End Sub)
+
+        Assert.Equal("MessageBoxForm: Favor inserir informação no campo indicado.", vistos)
+        Assert.Equal("|False", campos)
+    End Sub
+
     ''' <summary>A mysql.ini naming a server that refuses the login opens the server setup instead of the login.</summary>
     <Fact>
     Sub PartidaSemServidorAbreOAdmin()
