@@ -101,7 +101,7 @@ Partial Public Class FrmRelatorios
         ' appears, is in the SQL.
         If ClienteCondicao <> Nothing Then cmd.Parameters.AddWithValue("@cpf", Trim(pureCPF))
         ' Leitura is never changed, so the loop ends only through Exit While when Read returns
-        ' False.
+        ' False or fails.
         Dim Leitura As Integer = False
         Try
 
@@ -156,6 +156,7 @@ Partial Public Class FrmRelatorios
 
             Catch myerror As MySqlException
                 MessageBox.Show(myerror.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit While
             Finally
 
             End Try
