@@ -332,9 +332,11 @@ Partial Public Class FrmIncluirTorneio
     End Sub
 
     ''' <summary>
-    ''' This removes the row from the grid only; no database command is run.
+    ''' This removes the row from the grid only; no database command is run. With no current row,
+    ''' or on the new row at the bottom, there is nothing to remove.
     ''' </summary>
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        If DataGridView18.CurrentRow Is Nothing OrElse DataGridView18.CurrentRow.IsNewRow Then Exit Sub
         Dim linha_selecionada As Integer = DataGridView18.CurrentCell.RowIndex
         DataGridView18.Rows.RemoveAt(linha_selecionada)
     End Sub

@@ -303,6 +303,17 @@ Public Class TorneioTests
                                     "(SELECT COUNT(*) FROM movimento WHERE mo_codmat=7 AND mo_ma_status='T')"))
         f.Close()
     End Sub
+    ''' <summary>Delete on the merged list's empty new row (right-clicked first): nothing is removed and no error comes.</summary>
+    <Fact>
+    Sub ExcluirJuntadoNaLinhaNovaNaoFazNada()
+        Dim f = Cadastro()
+        Escolher(f, 7)
+        Dim juntar = f.DataGridView18
+        Evento(juntar, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(0, juntar.NewRowIndex, 5, 5, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)))
+        Responder(Sub() f.ToolStripMenuItem1.PerformClick())
+        Assert.Equal(1, juntar.RowCount)
+        f.Close()
+    End Sub
     ''' <summary>A tournament, a ranking and a merged tournament whose names have a hyphen: each is loaded, linked and merged under its own id.</summary>
     <Fact>
     Sub NomesComHifenUsamOProprioId()
