@@ -323,6 +323,7 @@ Partial Public Class FrmIncluirTorneio
             reader = cmd.ExecuteReader()
         Catch myerror As Exception
             MsgBox(myerror.Message)
+            Exit Sub
         End Try
 
         If reader.Read() Then
