@@ -764,6 +764,7 @@ Partial Public Class FrmIncluirTorneio
             reader = cmd.ExecuteReader()
         Catch myerror As Exception
             MsgBox(myerror.Message)
+            Exit Sub
         End Try
 
         'Enquanto o leitor estiver lendo, insere os itens da listbox
