@@ -555,7 +555,7 @@ Partial Public Class FrmIncluirTorneio
                 reader = cmd_Vincular_cartao.ExecuteReader()
             Catch myerror As Exception
                 MsgBox(myerror.Message)
-
+                Exit Sub
             End Try
 
             If reader.Read Then
