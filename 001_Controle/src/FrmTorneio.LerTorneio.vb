@@ -83,13 +83,17 @@ Partial Public Class FrmTorneio
         tr_perc_dealer = 0.0
         HoraFinalBonus = False
         tr_sorteio_randomica = 0
-        ' Only the first row is used. When no row matches, no field is reloaded, but the box text
-        ' is still rebuilt below.
+        nomemat = Nothing
+        torneio_nome = Nothing
+        tr_logo_evento = Nothing
+        PicLogo_evento.Image = Nothing
+        ' Only the first row is used. When no row matches (a tournament deleted since the list was
+        ' loaded), no other field is reloaded, and the box text rebuilt below shows no name.
         If (reader.Read()) Then
             If (Not IsDBNull(reader.Item("tr_nome"))) Then
                 nomemat = reader.Item("tr_nome")
             End If
-            ' If tr_name is NULL, nomemat keeps its earlier value, and that value becomes the
+            ' If tr_nome is NULL, nomemat stays Nothing from the reset above, and so does the
             ' tournament name.
             torneio_nome = nomemat
             If (Not IsDBNull(reader.Item("tr_id"))) Then

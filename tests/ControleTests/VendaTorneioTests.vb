@@ -329,4 +329,17 @@ Public Class VendaTorneioTests
                      Valor("SELECT sql_nom_rel, sql_par1_rel, sql_par2_rel, sql_par48_rel, sql_pasta_pdf_rel, sql_dat_rel FROM releconomic"))
         f.Close()
     End Sub
+    ''' <summary>"Madrugada", deleted on the tournaments screen after this list was loaded, is picked from the list
+    ''' while "Noite" is loaded: the box does not show Noite's name with Madrugada's id.</summary>
+    <Fact>
+    Sub TorneioExcluidoEscolhidoNaListaNaoMostraONomeDoAnterior()
+        Dim f = Abrir(ajuste:="INSERT INTO torneio (tr_id, tr_nome, tr_data) SELECT 21, 'Madrugada', tr_data FROM torneio WHERE tr_id=20")
+        Dim lista = Ctl(Of ComboBox)(f, "fr_nome_mat_cartao_5")
+        lista.SelectedIndex = -1
+        Ambiente.Sql(Banco, "DELETE FROM torneio WHERE tr_id=21")
+        Responder(Sub() lista.SelectedIndex = lista.FindStringExact("Madrugada - 21"))
+
+        Assert.DoesNotContain("Noite", lista.Text)
+        f.Close()
+    End Sub
 End Class
