@@ -480,7 +480,8 @@ Public Class Frm_Controle_Estoque
 
         End Try
 
-        ' SaiLoop never changes, so the loop ends only through Exit While when Read returns False.
+        ' SaiLoop never changes, so the loop ends only through Exit While, when Read returns False or
+        ' after a database error is shown.
         Dim SaiLoop As Integer = 0
 
         Sub_total = Decimal.Zero
@@ -538,6 +539,7 @@ Public Class Frm_Controle_Estoque
 
             Catch myerror As MySqlException
                 MsgBox("Error: " & myerror.ToString)
+                Exit While
 
             End Try
 
