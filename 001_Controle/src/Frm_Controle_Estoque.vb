@@ -716,12 +716,15 @@ Public Class Frm_Controle_Estoque
         command.Parameters("@ce_valor_total").Value = ce_valor_total
         command.Parameters.AddWithValue("@ce_documento", ce_documento)
 
-        ' A failed header write only shows the message, and the lines below are still rewritten.
+        ' A failed header write shows the message and ends the save: the document's lines are not
+        ' rewritten, and the screen keeps what was typed.
         Try
             command.ExecuteNonQuery()
 
         Catch myerror As Exception
             MsgBox(myerror.Message)
+            connection.Close()
+            Exit Sub
 
         End Try
 

@@ -325,6 +325,28 @@ Partial Public Class VendasTests
         Assert.Equal("NF12|", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
     End Sub
 
+    ''' <summary>A document header the database refuses ends the save: none of its lines are written without it.</summary>
+    <Fact>
+    Sub EstoqueCabecalhoRecusadoNaoGravaItens()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'); DROP TRIGGER IF EXISTS recusa; " &
+                     "CREATE TRIGGER recusa BEFORE INSERT ON controle_estoque FOR EACH ROW SIGNAL SQLSTATE '45000'")
+        Try
+            Estoque(
+                Sub(f)
+                    f.BtnNovo.PerformClick()
+                    Documento(f, "NF15")
+                    f.RDb_entrada.Checked = True
+                    f.Txt_Valor_total.Text = "9,00"
+                    Lancar(f.DGV_items, "Agua-21", "1", "9,00", "0")
+                    Dialogos(Sub() f.Btn_Confirmar.PerformClick())
+                End Sub)
+        Finally
+            Ambiente.Sql(Banco, "DROP TRIGGER recusa")
+        End Try
+        Assert.Equal("|", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
+    End Sub
+
     '''<summary>A product whose name holds a hyphen ("Agua-Gas-23" in the list) is saved under its code, and the lines after it too.</summary>
     <Fact>
     Sub EstoqueProdutoComHifenNoNome()
