@@ -1076,7 +1076,7 @@ Public Class Frm_Controle_Estoque
 
     Private Sub Txt_Valor_total_Leave(sender As Object, e As System.EventArgs) Handles Txt_Valor_total.Leave
 
-        If Txt_Valor_total.Text = "" Or Txt_Valor_total.Text = "," Then
+        If Txt_Valor_total.Text = "" Or Txt_Valor_total.Text = "," Or Not IsNumeric(Txt_Valor_total.Text) Then
 
             Txt_Valor_total.Text = "0,00"
             Txt_Valor_total.BackColor = Color.White
@@ -1097,7 +1097,7 @@ Public Class Frm_Controle_Estoque
             Txt_Valor_total.BackColor = Color.White
         End If
 
-        If Sub_total <> Decimal.Zero Then
+        If Sub_total <> Decimal.Zero AndAlso IsNumeric(Txt_Valor_total.Text) Then
             If CDbl(Txt_Valor_total.Text) = Sub_total Then
                 Txt_Valor_total.BackColor = Color.LightGreen
             ElseIf CDbl(Txt_Valor_total.Text) < Sub_total Then

@@ -347,6 +347,22 @@ Partial Public Class VendasTests
         Assert.Equal("|", Linhas("SELECT (SELECT GROUP_CONCAT(ce_documento) FROM controle_estoque), (SELECT GROUP_CONCAT(dce_documento) FROM controle_estoque_itens)"))
     End Sub
 
+    ''' <summary>A total typed with a doubled comma ("1,,50") on a document with lines is taken as zero when the box is left.</summary>
+    <Fact>
+    Sub EstoqueTotalComVirgulaDobradaViraZero()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M')")
+        Estoque(
+            Sub(f)
+                f.BtnNovo.PerformClick()
+                Documento(f, "NF16")
+                Lancar(f.DGV_items, "Agua-21", "1", "9,00", "0")
+                f.Txt_Valor_total.Text = "1,,50"
+                Evento(f.Txt_Valor_total, "OnLeave", EventArgs.Empty)
+                Assert.Equal("0,00", f.Txt_Valor_total.Text)
+            End Sub)
+    End Sub
+
     '''<summary>A product whose name holds a hyphen ("Agua-Gas-23" in the list) is saved under its code, and the lines after it too.</summary>
     <Fact>
     Sub EstoqueProdutoComHifenNoNome()
