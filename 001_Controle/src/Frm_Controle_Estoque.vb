@@ -548,7 +548,7 @@ Public Class Frm_Controle_Estoque
 
         If Pass = True Then
 
-            PassDoc = sub_chek
+            PassDoc = Sub_total
 
         Else
             Try

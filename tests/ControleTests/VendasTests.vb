@@ -363,6 +363,16 @@ Partial Public Class VendasTests
             End Sub)
     End Sub
 
+    ''' <summary>The document list shows a document red when its total is below the sum of all its lines (25,00 against 21,00 + 10,00).</summary>
+    <Fact>
+    Sub EstoqueListaSomaTodasAsLinhas()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'), (22, 'Suco', 'M'); " &
+                     "INSERT INTO controle_estoque (ce_documento, ce_e_s, ce_data, ce_valor_total) VALUES ('NF17', 1, '2032-03-01', 25); " &
+                     "INSERT INTO controle_estoque_itens (dce_documento, dce_item, dce_codmat, dce_quantidade, dce_valor_unit, dce_imposto) VALUES ('NF17', 1, 21, 10, 2, 1), ('NF17', 2, 22, 4, 2.5, 0)")
+        Estoque(Sub(f) Assert.Equal(Color.Red, f.DGV_items.Rows(0).DefaultCellStyle.BackColor))
+    End Sub
+
     '''<summary>A product whose name holds a hyphen ("Agua-Gas-23" in the list) is saved under its code, and the lines after it too.</summary>
     <Fact>
     Sub EstoqueProdutoComHifenNoNome()
