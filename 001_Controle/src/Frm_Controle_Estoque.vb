@@ -1693,11 +1693,11 @@ Public Class Frm_Controle_Estoque
             PassDoc = Trim(DGV_items.Rows(cout).Cells.Item("Documento").Value)
             Ler_controle_estoque_itens()
 
-            If CStr(DGV_items.Rows(cout).Cells.Item("Total").Value) <= PassDoc Then
+            If CDec(DGV_items.Rows(cout).Cells.Item("Total").Value) < CDec(PassDoc) Then
 
                 DGV_items.Rows(cout).DefaultCellStyle.BackColor = Color.Red
 
-            ElseIf CStr(DGV_items.Rows(cout).Cells.Item("Total").Value) > PassDoc Then
+            ElseIf CDec(DGV_items.Rows(cout).Cells.Item("Total").Value) > CDec(PassDoc) Then
 
                 DGV_items.Rows(cout).DefaultCellStyle.BackColor = Color.Green
 

@@ -373,6 +373,20 @@ Partial Public Class VendasTests
         Estoque(Sub(f) Assert.Equal(Color.Red, f.DGV_items.Rows(0).DefaultCellStyle.BackColor))
     End Sub
 
+    ''' <summary>The document list compares totals as amounts: 100,00 against a line of 31,00 is green, 31,00 against 31,00 is not red.</summary>
+    <Fact>
+    Sub EstoqueListaComparaValores()
+        Entrar()
+        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'); " &
+                     "INSERT INTO controle_estoque (ce_documento, ce_e_s, ce_data, ce_valor_total) VALUES ('NF18', 1, '2032-03-02', 100), ('NF19', 1, '2032-03-01', 31); " &
+                     "INSERT INTO controle_estoque_itens (dce_documento, dce_item, dce_codmat, dce_quantidade, dce_valor_unit, dce_imposto) VALUES ('NF18', 1, 21, 1, 31, 0), ('NF19', 1, 21, 1, 31, 0)")
+        Estoque(
+            Sub(f)
+                Assert.Equal(Color.Green, f.DGV_items.Rows(0).DefaultCellStyle.BackColor)
+                Assert.NotEqual(Color.Red, f.DGV_items.Rows(1).DefaultCellStyle.BackColor)
+            End Sub)
+    End Sub
+
     '''<summary>A product whose name holds a hyphen ("Agua-Gas-23" in the list) is saved under its code, and the lines after it too.</summary>
     <Fact>
     Sub EstoqueProdutoComHifenNoNome()
