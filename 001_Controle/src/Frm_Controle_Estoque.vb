@@ -900,7 +900,7 @@ Public Class Frm_Controle_Estoque
         connection.Open()
 
         command.CommandText = ""
-        command.CommandText = "Select max(DATE_FORMAT(dce_data,'%d-%m-%Y')) as Data FROM controle_estoque_itens where dce_codmat = '" & dce_codmat & "'"
+        command.CommandText = "Select DATE_FORMAT(max(dce_data),'%d-%m-%Y') as Data FROM controle_estoque_itens where dce_codmat = '" & dce_codmat & "'"
 
         Try
             ' Execute query
