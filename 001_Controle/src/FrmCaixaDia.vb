@@ -631,7 +631,7 @@ AND (SELECT CAST((SUM(mo_pago+mo_devolvidas-mo_quantidade)-SUM(mo_recebido)) AS 
                     End If
                 End If
             Else
-                If DgvListado.Rows(lin).Cells("manual").Value = "0" Or ("1" And CellValue <> "Custo de Produtos") Then
+                If DgvListado.Rows(lin).Cells("manual").Value = "0" Or (DgvListado.Rows(lin).Cells("manual").Value = "1" And CellValue <> "Custo de Produtos") Then
                     ValorTotal += rcvalor_dup
                 End If
             End If

@@ -364,6 +364,15 @@ Public Class CaixaTests
         Assert.Equal(1, Valor("SELECT COUNT(*) FROM relatorio_caixa WHERE rc_descricao = 'SALDO DO CAIXA_10'"))
     End Sub
 
+    ''' <summary>A cash-out by cheque (the client's card closed) comes off the day's net once: the gross keeps the opening balance and the cash paid in.</summary>
+    <Fact>
+    Sub CaixaDiaRecebidoSaiUmaVezDoLiquido()
+        CaixaDoDia()
+        Ambiente.Sql(Banco, "UPDATE movimento SET mo_status = 'F'")
+        CaixaDia("F", Sub(f) Assert.Equal("560,00|510,00", f.LblSomme.Text & "|" & f.LblValCaixa.Text))
+        Assert.Equal("510,00", Linhas("SELECT rc_valor FROM relatorio_caixa WHERE rc_descricao = 'SALDO DO CAIXA_10'"))
+    End Sub
+
     ''' <summary>The tournament, bar and members' modules (FrmTorneio, FrmVendasBar, FrmClientes) each show their own day.</summary>
     <Theory>
     <InlineData("T", "Dinheiro|50,00")>
