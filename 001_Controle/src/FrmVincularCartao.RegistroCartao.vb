@@ -330,10 +330,11 @@ Partial Public Class FrmVincularCartao
         connection.Open()
         ' The movement has quantity 0 and value 0, so it adds nothing to the balances summed in
         ' ver_caixa_aberto_cliente. Its type 'F' is the one shown there as "Fichas".
-        comando.CommandText = "INSERT INTO MOVIMENTO (mo_cartao,mo_cpf,mo_codmat,mo_quantidade,mo_valor,mo_cx_id,mo_status,mo_ma_status,mo_permanencia) VALUES (@numero,@cpf,4,0,0,@cx_id,'A','F','01:00:00');"
+        comando.CommandText = "INSERT INTO MOVIMENTO (mo_cartao,mo_cpf,mo_codmat,mo_quantidade,mo_valor,mo_cx_id,mo_status,mo_ma_status,mo_permanencia,mo_data) VALUES (@numero,@cpf,4,0,0,@cx_id,'A','F','01:00:00',@data);"
         comando.Parameters.AddWithValue("@numero", numero)
         comando.Parameters.AddWithValue("@cpf", cpf)
         comando.Parameters.AddWithValue("@cx_id", caixa_id)
+        comando.Parameters.AddWithValue("@data", Now)
         Try
             Try
                 reader = comando.ExecuteReader

@@ -206,6 +206,30 @@ Public Class CaixaTests
         Assert.Equal("30|222", Linhas("SELECT ca_numero, ca_cpf FROM cartao JOIN caixa ON cx_id = ca_cx_id AND cx_status = 'A'"))
     End Sub
 
+    ''' <summary>
+    ''' With company 5140 a card linked on VINCULAR CARTÕES gets its opening chip movement; the chips sheet (FrmFicha)
+    ''' still shows the register's totals: Ana's 100 chips, 60 paid, rake 100.
+    ''' </summary>
+    <Fact>
+    Sub VincularCartaoNa5140MantemOsTotaisDasFichas()
+        CaixaDoDia()
+        Dim empresa = Forms.FrmAccessoSist.codigo_empresa
+        Try
+            Forms.FrmAccessoSist.codigo_empresa = 5140
+            VincularCartao(
+                Sub(f)
+                    f.Txt_Cliente.Text = "Bia B  - 222"
+                    f.TxtCartao.Text = "8"
+                    f.BtnRegistrar.PerformClick()
+                End Sub)
+            NaTela(Of Controle.FrmFicha)(
+                Sub() Forms.FrmMenuPrincipal.FichasToolStripMenuItem1.PerformClick(),
+                Sub(f) Assert.Equal("100|60|100", f.fr_total_6.Text & "|" & f.fr_pagas_6.Text & "|" & f.fr_rake_6.Text))
+        Finally
+            Forms.FrmAccessoSist.codigo_empresa = empresa
+        End Try
+    End Sub
+
     ''' <summary>Menu TROCAR DE CAIXA: a double-click opens that register and closes the others; the main menu follows.</summary>
     <Fact>
     Sub TrocarCaixaAbreOEscolhidoEFechaOsOutros()
