@@ -287,7 +287,7 @@ Partial Public Class Frm_Configuracaoes
                                 " WHERE tm_tr_id=" & torneio_id & ""
 
         COM.Parameters().AddWithValue("@jogadores", Txt_jog_eliminado.Text)
-        COM.Parameters().AddWithValue("@qfichas", txt_tot_fichas.Text)
+        COM.Parameters().AddWithValue("@qfichas", tr_fichas_total)
         ' The entries box is stored in tm_tr_qjog.
         COM.Parameters().AddWithValue("@qjog", Txt_Entradas.Text)
         COM.Parameters().AddWithValue("@qrebuy", Txt_rebuy.Text)
@@ -304,8 +304,8 @@ Partial Public Class Frm_Configuracaoes
 
         connection.Close()
 
-        ' Formatting happens only after the update, so the values sent to the database are the
-        ' unformatted box texts.
+        ' Formatting happens only after the update. The chips go as the count read above, so a
+        ' box grouped here by an earlier save ("150.000") is still stored whole.
         Try
             txt_tot_fichas.Text = Format(CInt(txt_tot_fichas.Text), "N0")
         Catch ex As Exception

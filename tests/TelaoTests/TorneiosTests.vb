@@ -40,6 +40,25 @@ Public Class TorneiosTests
     End Sub
 
     ''' <summary>
+    ''' A manual tournament's chips typed and left show grouped ("150.000"); leaving another total
+    ''' afterwards still stores them whole.
+    ''' </summary>
+    <Fact>
+    Sub FichasAgrupadasGravadasInteiras()
+        TorneioManual()
+        Abrir()
+        Dim c = Config()
+        SelecionarManual(7)
+        c.txt_tot_fichas.Focus()
+        c.txt_tot_fichas.Text = "150000"
+        c.Txt_rebuy.Focus()
+        Assert.Equal("150.000", c.txt_tot_fichas.Text)
+        c.Txt_rebuy.Text = "2"
+        c.Txt_AddOn.Focus()
+        Assert.Equal("150000,2", Linhas("SELECT tm_tr_qfichas, tm_tr_qrebuy FROM telao_tr_manual WHERE tm_tr_id = 7"))
+    End Sub
+
+    ''' <summary>
     ''' A tournament whose name has a hyphen ("Sexta-Feira", or a manual "Noite-Feira") is found by
     ''' the id at the end of its entry: its totals, its levels, the level reached, its prizes and
     ''' its saved structure (the name kept whole).
