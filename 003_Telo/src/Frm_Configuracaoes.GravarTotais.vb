@@ -420,8 +420,8 @@ Partial Public Class Frm_Configuracaoes
                         " WHERE ope_torneio_id=" & torneio_id & " AND ope_tipo='S'"
 
         COM.Parameters().AddWithValue("@jogadores", Txt_jog_eliminado.Text)
-        ' Chips are converted to Integer here. The other counts are passed as text.
-        COM.Parameters().AddWithValue("@qfichas", CInt(txt_tot_fichas.Text))
+        ' Chips go as the count read from the box above. The other counts are passed as text.
+        COM.Parameters().AddWithValue("@qfichas", tr_fichas_total)
         COM.Parameters().AddWithValue("@qentreent", Txt_Entradas.Text)
         COM.Parameters().AddWithValue("@qrebuy", Txt_rebuy.Text)
         COM.Parameters().AddWithValue("@qaddon", Txt_AddOn.Text)

@@ -59,6 +59,26 @@ Public Class TorneiosTests
     End Sub
 
     ''' <summary>
+    ''' Totals edited by hand: the chips shown grouped ("35.000") with their first digits deleted
+    ''' don't stop leaving the box, and the next total left is saved.
+    ''' </summary>
+    <Fact>
+    Sub FichasEditadasSemOsPrimeirosDigitos()
+        TorneioSistema("INSERT INTO opcoes_enabilitade (ope_torneio_id, ope_tipo) VALUES (50, 'S')")
+        Abrir()
+        Dim c = Config()
+        SelecionarSistema()
+        c.Chk_Modificar_manualmente.Checked = True
+        c.txt_tot_fichas.Focus()
+        c.txt_tot_fichas.Select(0, 2)
+        c.txt_tot_fichas.SelectedText = ""
+        c.Txt_jog_eliminado.Focus()
+        c.Txt_jog_eliminado.Text = "2"
+        c.Txt_rebuy.Focus()
+        Assert.Equal("2", Valor("SELECT op_qjogadores FROM opcoes_enabilitade WHERE ope_torneio_id = 50 AND ope_tipo = 'S'"))
+    End Sub
+
+    ''' <summary>
     ''' A tournament whose name has a hyphen ("Sexta-Feira", or a manual "Noite-Feira") is found by
     ''' the id at the end of its entry: its totals, its levels, the level reached, its prizes and
     ''' its saved structure (the name kept whole).
