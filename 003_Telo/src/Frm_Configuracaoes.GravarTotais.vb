@@ -572,7 +572,7 @@ Partial Public Class Frm_Configuracaoes
                 ' big-screen label keeps its old text.
                 If pre_valor = "" Or pre_valor = vbNullString Then
                 Else
-                    If CInt(pre_valor) = 0 Then
+                    If CDec(pre_valor) = 0 Then
                     Else
                         ' Labels follow the grid row index, not the placement number, and only the
                         ' first five rows reach the big screen.

@@ -65,4 +65,16 @@ Public Class PremiacaoTests
         Editar(c.DgvPremio, 0, 1, "1500,50")
         Assert.Equal("1,1500,50", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7"))
     End Sub
+
+    ''' <summary>A prize below one half is stored too.</summary>
+    <Fact>
+    Sub PremioMenorQueMeio()
+        TorneioManual()
+        Abrir()
+        Dim c = Config()
+        SelecionarManual(7)
+        c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
+        Editar(c.DgvPremio, 0, 1, "0,40")
+        Assert.Equal("1,0,40", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7"))
+    End Sub
 End Class
