@@ -608,7 +608,7 @@ Partial Public Class Frm_Configuracaoes
             Transact_COM_4.Rollback()
         Catch ex As Exception
             Transact_COM_4.Rollback()
-            Throw
+            MsgBox(ex.Message)
         End Try
 
         connection4.Close()

@@ -31,16 +31,13 @@ Public Class PremiacaoTests
         Assert.Equal("1,800,00", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 AND pr_tipo = 'M'"))
         Assert.Equal("1º", c.DgvPremio(0, 0).Value)
         Editar(c.DgvPremio, 1, 1, "500")
-        Try ' saving it throws (the program shows the error); the grid keeps the amount
-            Editar(c.DgvPremio, 0, 1, "8,,0")
-        Catch ex As InvalidCastException
-        End Try
+        Ambiente.ResponderDialogos(Sub() Editar(c.DgvPremio, 0, 1, "8,,0")) ' saving it shows the error
         Assert.True(Ate(Function() tela.LblPr1.Text = "2º) 500,00", 12000))
     End Sub
 
     ''' <summary>
-    ''' An amount that isn't a number stops the save: the prizes stored before stay, and another
-    ''' tournament's prizes can still be changed (the save's transaction doesn't stay open).
+    ''' An amount that isn't a number stops the save with a message: the prizes stored before stay,
+    ''' and another tournament's prizes can still be changed (the save's transaction doesn't stay open).
     ''' </summary>
     <Fact>
     Sub ValorQueNaoENumeroMantemOsPremiosGravados()
@@ -49,7 +46,7 @@ Public Class PremiacaoTests
         Dim c = Config()
         SelecionarManual(7)
         c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
-        Assert.Throws(Of InvalidCastException)(Sub() Editar(c.DgvPremio, 1, 1, "oito"))
+        Assert.Single(Ambiente.ResponderDialogos(Sub() Editar(c.DgvPremio, 1, 1, "oito")))
         Linhas("SET SESSION innodb_lock_wait_timeout = 2; DELETE FROM premiacao WHERE pre_torneio_id = 8")
         Assert.Equal("1,1500,00;2,800,00", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 ORDER BY pre_colocacao"))
     End Sub
