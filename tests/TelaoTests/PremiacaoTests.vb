@@ -51,7 +51,7 @@ Public Class PremiacaoTests
         Assert.Equal("1,1500,00;2,800,00", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 ORDER BY pre_colocacao"))
     End Sub
 
-    ''' <summary>A prize with cents is stored with its cents.</summary>
+    ''' <summary>A prize with cents is stored with its cents, and so is a prize below one half.</summary>
     <Fact>
     Sub PremioComCentavos()
         TorneioManual()
@@ -60,18 +60,7 @@ Public Class PremiacaoTests
         SelecionarManual(7)
         c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
         Editar(c.DgvPremio, 0, 1, "1500,50")
-        Assert.Equal("1,1500,50", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7"))
-    End Sub
-
-    ''' <summary>A prize below one half is stored too.</summary>
-    <Fact>
-    Sub PremioMenorQueMeio()
-        TorneioManual()
-        Abrir()
-        Dim c = Config()
-        SelecionarManual(7)
-        c.TabControl_MENU.SelectedTab = c.TabPage_Pesonalizar
-        Editar(c.DgvPremio, 0, 1, "0,40")
-        Assert.Equal("1,0,40", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7"))
+        Editar(c.DgvPremio, 1, 1, "0,40")
+        Assert.Equal("1,1500,50;2,0,40", Linhas("SELECT pre_colocacao, pre_valor FROM premiacao WHERE pre_torneio_id = 7 ORDER BY pre_colocacao"))
     End Sub
 End Class
