@@ -363,27 +363,22 @@ Partial Public Class VendasTests
             End Sub)
     End Sub
 
-    ''' <summary>The document list shows a document red when its total is below the sum of all its lines (25,00 against 21,00 + 10,00).</summary>
+    ''' <summary>
+    ''' The document list compares each total with the sum of all its lines, as amounts: 25,00 against 21,00 + 10,00
+    ''' is red, 100,00 against 31,00 is green, 31,00 against 31,00 is not red.
+    ''' </summary>
     <Fact>
-    Sub EstoqueListaSomaTodasAsLinhas()
+    Sub EstoqueListaComparaComASomaDasLinhas()
         Entrar()
         Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'), (22, 'Suco', 'M'); " &
-                     "INSERT INTO controle_estoque (ce_documento, ce_e_s, ce_data, ce_valor_total) VALUES ('NF17', 1, '2032-03-01', 25); " &
-                     "INSERT INTO controle_estoque_itens (dce_documento, dce_item, dce_codmat, dce_quantidade, dce_valor_unit, dce_imposto) VALUES ('NF17', 1, 21, 10, 2, 1), ('NF17', 2, 22, 4, 2.5, 0)")
-        Estoque(Sub(f) Assert.Equal(Color.Red, f.DGV_items.Rows(0).DefaultCellStyle.BackColor))
-    End Sub
-
-    ''' <summary>The document list compares totals as amounts: 100,00 against a line of 31,00 is green, 31,00 against 31,00 is not red.</summary>
-    <Fact>
-    Sub EstoqueListaComparaValores()
-        Entrar()
-        Ambiente.Sql(Banco, "DELETE FROM controle_estoque; DELETE FROM controle_estoque_itens; INSERT INTO material (ma_codmat, ma_nome, ma_status) VALUES (21, 'Agua', 'M'); " &
-                     "INSERT INTO controle_estoque (ce_documento, ce_e_s, ce_data, ce_valor_total) VALUES ('NF18', 1, '2032-03-02', 100), ('NF19', 1, '2032-03-01', 31); " &
-                     "INSERT INTO controle_estoque_itens (dce_documento, dce_item, dce_codmat, dce_quantidade, dce_valor_unit, dce_imposto) VALUES ('NF18', 1, 21, 1, 31, 0), ('NF19', 1, 21, 1, 31, 0)")
+                     "INSERT INTO controle_estoque (ce_documento, ce_e_s, ce_data, ce_valor_total) VALUES ('NF17', 1, '2032-03-01', 25), ('NF18', 1, '2032-03-02', 100), ('NF19', 1, '2032-03-01', 31); " &
+                     "INSERT INTO controle_estoque_itens (dce_documento, dce_item, dce_codmat, dce_quantidade, dce_valor_unit, dce_imposto) VALUES ('NF17', 1, 21, 10, 2, 1), ('NF17', 2, 22, 4, 2.5, 0), ('NF18', 1, 21, 1, 31, 0), ('NF19', 1, 21, 1, 31, 0)")
         Estoque(
             Sub(f)
-                Assert.Equal(Color.Green, f.DGV_items.Rows(0).DefaultCellStyle.BackColor)
-                Assert.NotEqual(Color.Red, f.DGV_items.Rows(1).DefaultCellStyle.BackColor)
+                Dim cor = Function(doc As String) f.DGV_items.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Documento").Value) = doc).DefaultCellStyle.BackColor
+                Assert.Equal(Color.Red, cor("NF17"))
+                Assert.Equal(Color.Green, cor("NF18"))
+                Assert.NotEqual(Color.Red, cor("NF19"))
             End Sub)
     End Sub
 
